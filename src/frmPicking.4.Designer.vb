@@ -1,0 +1,54 @@
+Partial Class frmPicking
+  Inherits WMS_RF3_ControlLibrary.CSForm
+
+  Friend WithEvents btnH_ClosePick As WMS_RF3_ControlLibrary.CSButton
+  Friend WithEvents btnH_SONo As WMS_RF3_ControlLibrary.CSButton
+  Friend WithEvents txtH_SONo As WMS_RF3_ControlLibrary.UpperCaseTextBox
+  Friend WithEvents rbH_PickByWO As System.Windows.Forms.RadioButton
+  Friend WithEvents rbH_PickBySO As System.Windows.Forms.RadioButton
+  Friend WithEvents chkTHB_BondedStatus As System.Windows.Forms.CheckBox
+  Friend WithEvents CsLabel15 As WMS_RF3_ControlLibrary.CSLabel
+  Friend WithEvents CsLabel14 As WMS_RF3_ControlLibrary.CSLabel
+  Friend WithEvents CsLabel13 As WMS_RF3_ControlLibrary.CSLabel
+  Friend WithEvents txtTHB_SOUOM As WMS_RF3_ControlLibrary.CSTextBox
+  Friend WithEvents txtTHB_SOGrade As WMS_RF3_ControlLibrary.CSTextBox
+  Friend WithEvents CsLabel12 As WMS_RF3_ControlLibrary.CSLabel
+  Friend WithEvents CsLabel11 As WMS_RF3_ControlLibrary.CSLabel
+  Friend WithEvents btnTQ_ViewPallet As WMS_RF3_ControlLibrary.CSButton
+  Friend WithEvents cboTQ_PackPalletNo As WMS_RF3_ControlLibrary.UpperCaseComboBox
+  Friend WithEvents btnTQ_NewPallet As WMS_RF3_ControlLibrary.CSButton
+  Friend WithEvents Panel1 As System.Windows.Forms.Panel
+  Friend WithEvents lblTQ_WOUOM As WMS_RF3_ControlLibrary.CSLabel
+  Friend WithEvents txtTQ_WOQtyOpen As WMS_RF3_ControlLibrary.CSTextBox
+  Friend WithEvents txtTQ_ItemNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
+  Friend WithEvents chkTQ_BondedStatus As System.Windows.Forms.CheckBox
+  Friend WithEvents txtTQ_Grade As WMS_RF3_ControlLibrary.CSTextBox
+  Friend WithEvents btnTQ_Pick As WMS_RF3_ControlLibrary.CSButton
+  Friend WithEvents CsLabel16 As WMS_RF3_ControlLibrary.CSLabel
+  Friend WithEvents txtTQ_Qty As WMS_RF3_ControlLibrary.UpperCaseTextBox
+  Friend WithEvents txtTQ_ItemDescription As WMS_RF3_ControlLibrary.MultiLineTextBox
+  Friend WithEvents CsLabel17 As WMS_RF3_ControlLibrary.CSLabel
+  Friend WithEvents CsLabel18 As WMS_RF3_ControlLibrary.CSLabel
+  Friend WithEvents txtTQ_Location As WMS_RF3_ControlLibrary.UpperCaseTextBox
+  Friend WithEvents txtTQ_WOLocationFrom As WMS_RF3_ControlLibrary.UpperCaseTextBox
+  Friend WithEvents CsLabel19 As WMS_RF3_ControlLibrary.CSLabel
+  Friend WithEvents btnTQ_Back As WMS_RF3_ControlLibrary.CSButton
+  Friend WithEvents btnTQ_Clear As WMS_RF3_ControlLibrary.CSButton
+  Friend WithEvents tabShipment1 As System.Windows.Forms.TabPage
+  Friend WithEvents txtS1_Supplier As WMS_RF3_ControlLibrary.UpperCaseTextBox
+  Friend WithEvents lblS1_Supplier As WMS_RF3_ControlLibrary.CSLabel
+  Friend WithEvents txtS1_ContainerNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
+  Friend WithEvents lblS1_ContainerNo As WMS_RF3_ControlLibrary.CSLabel
+  Friend WithEvents txtS1_VesselNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
+  Friend WithEvents lblS1_VesselNo As WMS_RF3_ControlLibrary.CSLabel
+  Friend WithEvents txtS1_VehicleNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
+  Friend WithEvents lblS1_VehicleNo As WMS_RF3_ControlLibrary.CSLabel
+  Friend WithEvents txtS1_Trucker As WMS_RF3_ControlLibrary.UpperCaseTextBox
+  Friend WithEvents lblS1_Trucker As WMS_RF3_ControlLibrary.CSLabel
+  Friend WithEvents txtS1_Carrier As WMS_RF3_ControlLibrary.UpperCaseTextBox
+  Friend WithEvents lblS1_Carrier As WMS_RF3_ControlLibrary.CSLabel
+  Friend WithEvents txtS1_ShippingMode As WMS_RF3_ControlLibrary.UpperCaseTextBox
+  Friend WithEvents lblS1_ShippingMode As WMS_RF3_ControlLibrary.CSLabel
+  Friend WithEvents txtS1_ETADate As WMS_RF3_ControlLibrary.UpperCaseTextBox
+  Friend WithEvents lblS1_ETADate As WMS_RF3_ControlLibrary.CSLabel
+End Class

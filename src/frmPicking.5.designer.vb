@@ -1,0 +1,52 @@
+Partial Class frmPicking
+    Inherits WMS_RF3_ControlLibrary.CSForm
+
+    Friend WithEvents txtS1_ShipmentNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents lblS1_ShipmentNo As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents tabShipment2 As System.Windows.Forms.TabPage
+    Friend WithEvents txtS2_SODespatchStation As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents lblS2_RcCheckinStation As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtS2_SOWarehouse As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents lblS2_RcWarehouse As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtS2_BOLNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents lblS2_BOLNo As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtS2_HAWBNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents lblS2_HAWBNo As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtS2_AWBNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents lblS2_AWBNo As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents btnTQ_Location As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents CsLabel20 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents CsLabel22 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents btnA1_Header As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnA2_Header As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnTQ_UOM As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents txtTQ_UOM As WMS_RF3_ControlLibrary.CSTextBox
+    Friend WithEvents txtTQ_WOPalletFrom As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents txtTQ_PalletNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents CsLabel35 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents btnTQ_Item As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnTQ_QtyBal As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnA2_Trx As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnA2_Details As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnA1_Trx As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnA1_Details As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnTQ_Details As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnTQ_Header As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnTQ_Attr As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnTHB_Attr As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnTHB_Details As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnTHB_Header As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnTHB_Back As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents tabAttribute3 As System.Windows.Forms.TabPage
+    Friend WithEvents btnA3_Trx As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnA3_Details As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnA3_Header As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnA3_Back As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents txtA3_UDF5 As WMS_RF3_ControlLibrary.CSTextBox
+    Friend WithEvents txtA3_UDF4 As WMS_RF3_ControlLibrary.CSTextBox
+    Friend WithEvents txtA3_UDF3 As WMS_RF3_ControlLibrary.CSTextBox
+    Friend WithEvents txtA3_UDF2 As WMS_RF3_ControlLibrary.CSTextBox
+    Friend WithEvents txtA3_UDF1 As WMS_RF3_ControlLibrary.CSTextBox
+    Friend WithEvents lblA3_UDF1 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents lblA3_UDF2 As WMS_RF3_ControlLibrary.CSLabel
+End Class

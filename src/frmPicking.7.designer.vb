@@ -1,0 +1,55 @@
+Partial Class frmPicking
+    Inherits WMS_RF3_ControlLibrary.CSForm
+
+    Friend WithEvents btnA4_Trx As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnA4_Details As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnA4_Header As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnA4_Back As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents lblA4_LineRemark As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents chkA1_Acknowledge As System.Windows.Forms.CheckBox
+    Friend WithEvents chkA2_Acknowledge As System.Windows.Forms.CheckBox
+    Friend WithEvents chkA3_Acknowledge As System.Windows.Forms.CheckBox
+    Friend WithEvents chkA4_Acknowledge As System.Windows.Forms.CheckBox
+    Friend WithEvents btnTIS_ViewPallet As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents cboTIS_PackPalletNo As WMS_RF3_ControlLibrary.UpperCaseComboBox
+    Friend WithEvents btnTIS_NewPallet As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents CsButton8 As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents CsButton9 As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents CsButton10 As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents CsButton11 As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents CsButton12 As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents Panel_TIS As System.Windows.Forms.Panel
+    Friend WithEvents txtTIS_ScanQtyTotal As WMS_RF3_ControlLibrary.NumericTextBox
+    Friend WithEvents CsLabel38 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents cboTIS_ActionMode As WMS_RF3_ControlLibrary.CSComboBox
+    Friend WithEvents lvwTIS_Listview As System.Windows.Forms.ListView
+    Friend WithEvents txtTIS_ItemNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents CsLabel39 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents btnTIS_AbortScan As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnTIS_StartScan As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnTIS_PostTrx As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnTIS_PalletFrom As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents txtTIS_WOZoneFrom As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents txtTIS_PalletNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents btnTIS_Location As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents txtTIS_Location As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents txtTIS_SerialNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents CsLabel40 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents tabInstructions As System.Windows.Forms.TabPage
+    Friend WithEvents rbI_PackingInstructions As System.Windows.Forms.RadioButton
+    Friend WithEvents rbI_PickingInstructions As System.Windows.Forms.RadioButton
+    Friend WithEvents rbI_DeliveryInstructions As System.Windows.Forms.RadioButton
+    Friend WithEvents txtI_Instructions As WMS_RF3_ControlLibrary.CSTextBox
+    Friend WithEvents tabSOUDF As System.Windows.Forms.TabPage
+    Friend WithEvents tabSDUDF As System.Windows.Forms.TabPage
+    Friend WithEvents txtSO_UDF1 As WMS_RF3_ControlLibrary.CSTextBox
+    Friend WithEvents CsLabel41 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtSO_UDF5 As WMS_RF3_ControlLibrary.CSTextBox
+    Friend WithEvents txtSO_UDF4 As WMS_RF3_ControlLibrary.CSTextBox
+    Friend WithEvents txtSO_UDF3 As WMS_RF3_ControlLibrary.CSTextBox
+    Friend WithEvents txtSO_UDF2 As WMS_RF3_ControlLibrary.CSTextBox
+    Friend WithEvents txtSO_UDF10 As WMS_RF3_ControlLibrary.CSTextBox
+    Friend WithEvents txtSO_UDF9 As WMS_RF3_ControlLibrary.CSTextBox
+    Friend WithEvents txtSO_UDF8 As WMS_RF3_ControlLibrary.CSTextBox
+End Class

@@ -1,0 +1,4 @@
+Partial Public Class frmPicking
+    Inherits WMS_RF3_ControlLibrary.CSForm
+
+End Class

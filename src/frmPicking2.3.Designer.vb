@@ -1,0 +1,66 @@
+Partial Class frmPicking2
+    Inherits WMS_RF3_ControlLibrary.CSForm
+
+    Friend WithEvents MenuItem1 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem2 As System.Windows.Forms.MenuItem
+    Friend WithEvents TabControl1 As WMS_RF3_ControlLibrary.CSTabControl
+    Friend WithEvents tabHeader As System.Windows.Forms.TabPage
+    Friend WithEvents PanelB As System.Windows.Forms.Panel
+    Friend WithEvents PanelA As System.Windows.Forms.Panel
+    Friend WithEvents tabHistory As System.Windows.Forms.TabPage
+    Friend WithEvents tabUndo As System.Windows.Forms.TabPage
+    Friend WithEvents tabAttribute1 As System.Windows.Forms.TabPage
+    Friend WithEvents tabAttribute2 As System.Windows.Forms.TabPage
+    Friend WithEvents tabTrxQty_orig As System.Windows.Forms.TabPage
+    Friend WithEvents tabTrxCarton As System.Windows.Forms.TabPage
+    Friend WithEvents tabTrxSerial As System.Windows.Forms.TabPage
+    Friend WithEvents tabTrxItemSerial As System.Windows.Forms.TabPage
+    Friend WithEvents btnH_Clear As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnH_Get As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnH_Client As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents txtH_Client As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents btnH_WONo As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents txtH_WONo As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents txtH_CustomerName As WMS_RF3_ControlLibrary.MultiLineTextBox
+    Friend WithEvents dtpH_DlvrDate As WMS_RF3_ControlLibrary.CSDateTimePicker
+    Friend WithEvents Label10 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtH_Customer As WMS_RF3_ControlLibrary.CSTextBox
+    Friend WithEvents Label9 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtH_Status As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents Label8 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents lblOI_LocationFrom As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtOI_ZoneFrom As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents txtOI_LocationFrom As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents lblOI_PalletNoFrom As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtOI_PalletNoFrom As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents lblOI_QtyToPick As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtOI_QtyToPick As WMS_RF3_ControlLibrary.CSTextBox
+    Friend WithEvents lblOI_UOM As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents lblOI_ItemNo As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtOI_ItemNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents btnOI_Refresh As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents lvwOI_Listview As System.Windows.Forms.ListView
+    Friend WithEvents CsLabel9 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents CsLabel7 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtA1_CountryOrigin As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents btnA1_Back As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents CsLabel6 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtA1_ItemSize As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents CsLabel5 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtA1_ItemColor As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents CsLabel4 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtA1_ItemClass As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents CsLabel3 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtA1_MfgDate As WMS_RF3_ControlLibrary.DateTextBox
+    Friend WithEvents CsLabel2 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtA1_ExpiryDate As WMS_RF3_ControlLibrary.DateTextBox
+    Friend WithEvents CsLabel1 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtA1_LotNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents CsLabel8 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtA1_BatchNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents btnA2_Back As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents CsLabel10 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtA2_Supplier As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents CsLabel23 As WMS_RF3_ControlLibrary.CSLabel
+
+End Class

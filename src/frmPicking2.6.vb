@@ -1,0 +1,8 @@
+Partial Public Class frmPicking2
+    Inherits WMS_RF3_ControlLibrary.CSForm
+
+#Region " Windows Form Designer generated code "
+
+#End Region
+
+End Class

@@ -1,0 +1,51 @@
+Partial Class frmPickingAdhoc
+    Inherits WMS_RF3_ControlLibrary.CSForm
+
+    Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
+    Friend WithEvents tabHeader As System.Windows.Forms.TabPage
+    Friend WithEvents tabDetail As System.Windows.Forms.TabPage
+    Friend WithEvents txtH_Client As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents btnH_Client As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnH_MobileLocation As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents txtH_MobileLocation As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents btnH_NewDestPalletNo As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents PanelA As System.Windows.Forms.Panel
+    Friend WithEvents btnH_Clear As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents PanelB As System.Windows.Forms.Panel
+    Friend WithEvents btnH_Get As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnH_CreateSODetails As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents tabTrxLoc As System.Windows.Forms.TabPage
+    Friend WithEvents btnTL_SourceLocation As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents txtTL_SourceLocation As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents txtTL_SourcePalletNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents btnTL_SourcePalletNo As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents lvwTL_SourcePalletContents As System.Windows.Forms.ListView
+    Friend WithEvents tabTrx1 As System.Windows.Forms.TabPage
+    Friend WithEvents lvwD_MobilePalletContents As System.Windows.Forms.ListView
+    Friend WithEvents btnTL_PickItem As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents Panel_SKU As System.Windows.Forms.Panel
+    Friend WithEvents CsLabel2 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents Panel_ITM As System.Windows.Forms.Panel
+    Friend WithEvents txtT_ItemNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents CsLabel1 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtT3_SKUNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents btnTL_PickPallet As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents CsLabel4 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents CsLabel5 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents CsLabel3 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtT_Qty As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents btnT3_PickSKU As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnT_PickQty As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents txtH_MobileLocationStatus As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents lblH_Status As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents btnH_NewSONo As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnH_SONo As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents txtH_SONo As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents rbT3_SKU As System.Windows.Forms.RadioButton
+    Friend WithEvents rbT_Qty As System.Windows.Forms.RadioButton
+    Friend WithEvents tabUndo As System.Windows.Forms.TabPage
+    Friend WithEvents Panel_SER As System.Windows.Forms.Panel
+    Friend WithEvents rbT3_Serial As System.Windows.Forms.RadioButton
+    Friend WithEvents btnT3_PickSerial As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents CsLabel8 As WMS_RF3_ControlLibrary.CSLabel
+End Class

@@ -1,0 +1,4 @@
+Partial Public Class frmPickingRALVIMEX_WELTAVEX
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,53 @@
+Partial Class frmReceiving
+    Inherits WMS_RF3_ControlLibrary.CSForm
+
+    Friend WithEvents txtA3_UDF2 As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents txtA3_UDF1 As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents lblA3_UDF5 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents lblA3_UDF4 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents lblA3_UDF3 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents lblA3_UDF2 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents lblA3_UDF1 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents btnA3_Trx As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnA3_Details As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnA3_Header As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnA3_Back As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents chkA3_KeepValues As System.Windows.Forms.CheckBox
+    Friend WithEvents tabAttribute4 As System.Windows.Forms.TabPage
+    Friend WithEvents btnA4_Trx As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnA4_Details As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnA4_Header As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnA4_Back As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents lblA3_UDF1_Description As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents lblA3_UDF2_Description As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents lblA3_UDF3_Description As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents lblA3_UDF4_Description As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents lblA3_UDF5_Description As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtA4_LineRemark As System.Windows.Forms.TextBox
+    Friend WithEvents lblA4_LineRemark As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents tabTrxSKU As System.Windows.Forms.TabPage
+    Friend WithEvents btnTSK_ViewPallet As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents cboTSK_PalletNo As WMS_RF3_ControlLibrary.UpperCaseComboBox
+    Friend WithEvents btnTSK_NewPallet As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents chkTSK_CartonNo As System.Windows.Forms.CheckBox
+    Friend WithEvents txtTSK_CartonNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents Panel_TSK As System.Windows.Forms.Panel
+    Friend WithEvents txtTSK_SkuNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents lblTSK_SkuNo As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents cboTSK_ActionMode As WMS_RF3_ControlLibrary.CSComboBox
+    Friend WithEvents btnTSK_PostTrx As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents lvwTSK_Listview As System.Windows.Forms.ListView
+    Friend WithEvents btnTSK_AbortScan As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnTSK_StartScan As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents txtTSK_ScanQtyTotal As WMS_RF3_ControlLibrary.NumericTextBox
+    Friend WithEvents btnTSK_ClosePallet As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents txtTSK_Location As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents lblTSK_UnclosePallets As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents CsLabel9 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents btnTS_AbortScan As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnTS_StartScan As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnTS_PostTrx As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents Panel_TS As System.Windows.Forms.Panel
+    Friend WithEvents lblTS_TotalQty As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtTS_ScanQtyTotal As WMS_RF3_ControlLibrary.NumericTextBox
+End Class

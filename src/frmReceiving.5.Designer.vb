@@ -1,0 +1,54 @@
+Partial Class frmReceiving
+    Inherits WMS_RF3_ControlLibrary.CSForm
+
+    Friend WithEvents lvwTS_Listview As System.Windows.Forms.ListView
+    Friend WithEvents cboTS_ActionMode As WMS_RF3_ControlLibrary.CSComboBox
+    Friend WithEvents lblTS_SerialNo As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtTS_SerialNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents lblTS_ItemNo As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents lblTS_SerialsFor As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents btnTQ_Serial As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnTSK_NewCartonNo As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents SIP As Microsoft.WindowsCE.Forms.InputPanel
+    Friend WithEvents btnTS_NewCartonNo As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents txtTS_CartonNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents chkTS_CartonNo As System.Windows.Forms.CheckBox
+    Friend WithEvents tabUndoSerial As System.Windows.Forms.TabPage
+    Friend WithEvents lblUS_SerialNo As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents btnUS_UndoCheckIn As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents txtUS_SerialNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents lblH_ASN As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents lblA1_MfgDateFormat As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents lblA1_ExpiryDateFormat As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents chkA1_Acknowledge As System.Windows.Forms.CheckBox
+    Friend WithEvents chkA2_Acknowledge As System.Windows.Forms.CheckBox
+    Friend WithEvents tabSettings As System.Windows.Forms.TabPage
+    Friend WithEvents chkSET_TrxSKUValidateOnPost As System.Windows.Forms.CheckBox
+    Friend WithEvents CsLabel37 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents btnD_DescriptionToggle As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents tabAttribute3a As System.Windows.Forms.TabPage
+    Friend WithEvents chkA3a_KeepValues As System.Windows.Forms.CheckBox
+    Friend WithEvents btnA3a_Trx As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnA3a_Details As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnA3a_Header As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnA3a_Back As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents txtA3a_UDF10 As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents txtA3a_UDF9 As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents txtA3a_UDF8 As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents txtA3a_UDF7 As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents txtA3a_UDF6 As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents lblA3a_UDF6 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents lblA3a_UDF7 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents lblA3a_UDF8 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents lblA3a_UDF9 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents lblA3a_UDF10 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents lblA3a_UDF6_Description As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents lblA3a_UDF7_Description As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents lblA3a_UDF8_Description As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents lblA3a_UDF9_Description As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents lblA3a_UDF10_Description As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents btnA2_PPQPacking As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents Panel_TPC As System.Windows.Forms.Panel
+    Friend WithEvents CsLabel40 As WMS_RF3_ControlLibrary.CSLabel
+End Class

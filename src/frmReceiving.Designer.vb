@@ -1,0 +1,51 @@
+Partial Class frmReceiving
+    Inherits WMS_RF3_ControlLibrary.CSForm
+
+    Friend WithEvents MenuItem1 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem2 As System.Windows.Forms.MenuItem
+    Friend WithEvents TabControl1 As WMS_RF3_ControlLibrary.CSTabControl
+    Friend WithEvents tabHeader As System.Windows.Forms.TabPage
+    Friend WithEvents Label5 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents btnH_ReceiptNo As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnH_Client As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents Label6 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents Label7 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents lvwP_Listview_old As System.Windows.Forms.ListView
+    Friend WithEvents ColumnLineNo As System.Windows.Forms.ColumnHeader
+    Friend WithEvents tabTrxQty As System.Windows.Forms.TabPage
+    Friend WithEvents Label2 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents ColumnItemNo As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnUOM As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnQtyReq As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents btnTQ_Add As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents Label11 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtTQ_Qty As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents btnTQ_NewPallet As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnTQ_ClosePallet As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents ColumnQtyRcv As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnBatch As System.Windows.Forms.ColumnHeader
+    Friend WithEvents PanelB As System.Windows.Forms.Panel
+    Friend WithEvents PanelA As System.Windows.Forms.Panel
+    Friend WithEvents txtH_Status As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents txtH_ReceiptNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents txtH_Client As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents txtH_Supplier As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents txtTQ_Location As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents txtTQ_ItemNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents cboTQ_PalletNo As WMS_RF3_ControlLibrary.UpperCaseComboBox
+    Friend WithEvents txtH_DocRefNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents btnH_NewReceiptNo As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents txtH_PONo As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents btnH_PONo As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnH_Clear As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents dtpH_ExpReceiptDate As WMS_RF3_ControlLibrary.CSDateTimePicker
+    Friend WithEvents btnH_CloseReceipt As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnH_Get As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnTQ_ViewPallet As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents Label9 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents cboH_ReceiptType As WMS_RF3_ControlLibrary.CSComboBox
+    Friend WithEvents btnH_SaveReceipt As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents txtH_Remark As WMS_RF3_ControlLibrary.CSTextBox
+    Friend WithEvents tabAttribute1 As System.Windows.Forms.TabPage
+End Class

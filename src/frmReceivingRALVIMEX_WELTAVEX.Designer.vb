@@ -1,0 +1,57 @@
+Partial Class frmReceivingRALVIMEX_WELTAVEX
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtT_Location As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents txtT_CartonNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents txtT_ItemNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents cboT_PalletNo As WMS_RF3_ControlLibrary.UpperCaseComboBox
+    Friend WithEvents txtT_PalletCartonCount As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents txtT_LastCartonNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents txtTH_ItemNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents txtTH_CartonNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents txtTH_PalletNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents txtH_DocRefNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents txtD_ItemNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents txtU_CartonNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents txtH_PONo As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents btnH_PONo As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnH_Clear As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents Label25 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents dtpH_ExpReceiptDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents btnH_SaveReceiptHeader As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnH_Get As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnT_ViewPallet As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnH_NewReceiptNo As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents Label9 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtT_BatchNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents Label10 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents Label12 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtT_CartonRcvdWeight As WMS_RF3_ControlLibrary.CSTextBox
+    Friend WithEvents Label19 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtT_ASNQtyReq As WMS_RF3_ControlLibrary.CSTextBox
+    Friend WithEvents txtT_ASNQtyRcvd As WMS_RF3_ControlLibrary.CSTextBox
+    Friend WithEvents txtD_ItemDescription As WMS_RF3_ControlLibrary.MultiLineTextBox
+    Friend WithEvents Label31 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents Label21 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtD_BatchNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents Label32 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtT_ItemDescription As WMS_RF3_ControlLibrary.MultiLineTextBox
+    Friend WithEvents Label26 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtU_Qty As WMS_RF3_ControlLibrary.CSTextBox
+    Friend WithEvents txtU_ItemNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents Label29 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtU_BatchNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents Label28 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents Label17 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtTH_BatchNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents tabSerials As System.Windows.Forms.TabPage
+    Friend WithEvents txtZ_KeyboardSink As WMS_RF3_ControlLibrary.CSTextBox
+    Friend WithEvents lblT_ASNQtyRcvd As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtT_Grade As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents btnT_Grade As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnT_FindPutawayLocation As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnT_PopupPickface As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnU_ReopenPallet As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents txtU_LastCartonNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents Label8 As WMS_RF3_ControlLibrary.CSLabel
+End Class

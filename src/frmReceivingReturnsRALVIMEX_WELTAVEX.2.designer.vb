@@ -1,0 +1,65 @@
+Partial Class frmReceivingReturnsRALVIMEX_WELTAVEX
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MenuItem1 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem2 As System.Windows.Forms.MenuItem
+    Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
+    Friend WithEvents tabHeader As System.Windows.Forms.TabPage
+    Friend WithEvents tabDetail As System.Windows.Forms.TabPage
+    Friend WithEvents tabHistory As System.Windows.Forms.TabPage
+    Friend WithEvents lvwTH_Listview As System.Windows.Forms.ListView
+    Friend WithEvents Label5 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents btnH_ReceiptNo As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnH_Client As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents Label6 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents Label7 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents lvwD_Listview As System.Windows.Forms.ListView
+    Friend WithEvents ColumnLineNo As System.Windows.Forms.ColumnHeader
+    Friend WithEvents tabTrx As System.Windows.Forms.TabPage
+    Friend WithEvents ColumnItemNo As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnUOM As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnQtyReq As System.Windows.Forms.ColumnHeader
+    Friend WithEvents btnD_Refresh As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents btnT_Add As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents Label11 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtT_Qty As WMS_RF3_ControlLibrary.NumericTextBox
+    Friend WithEvents Label1 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents Label4 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents btnT_NewPallet As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents Label3 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents Label13 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents btnT_ClosePallet As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents txtTH_Qty As WMS_RF3_ControlLibrary.CSTextBox
+    Friend WithEvents Label14 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents Label16 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents Label15 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents Label18 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents lblTH_UOM As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents cboD_ItemDisplayMode As System.Windows.Forms.ComboBox
+    Friend WithEvents tabUndo As System.Windows.Forms.TabPage
+    Friend WithEvents lblD_UOM As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents Label20 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtD_QtyRcvd As WMS_RF3_ControlLibrary.CSTextBox
+    Friend WithEvents Label22 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents Label23 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtD_QtyReq As WMS_RF3_ControlLibrary.CSTextBox
+    Friend WithEvents ColumnQtyRcv As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnBatch As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Label24 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtD_QtyBal As WMS_RF3_ControlLibrary.CSTextBox
+    Friend WithEvents btnD_Select As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents cboU_PalletNo As System.Windows.Forms.ComboBox
+    Friend WithEvents Label30 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents btnU_Remove As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents Label27 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents PanelB As System.Windows.Forms.Panel
+    Friend WithEvents PanelA As System.Windows.Forms.Panel
+    Friend WithEvents txtH_Status As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents txtH_ReceiptNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents txtH_Client As WMS_RF3_ControlLibrary.UpperCaseTextBox
+
+End Class

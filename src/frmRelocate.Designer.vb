@@ -1,0 +1,53 @@
+Partial Class frmRelocate
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MenuItem1 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem2 As System.Windows.Forms.MenuItem
+    Friend WithEvents PanelA As System.Windows.Forms.Panel
+    Friend WithEvents PanelB As System.Windows.Forms.Panel
+    Friend WithEvents btnL_Clear As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents txtL_Client As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents btnL_Client As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnL_Details As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents txtPalletNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents txtL_SourceLocation As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents txtL_DestinationLocation As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents txtL_Warehouse As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents lblL_Warehouse As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtStatusMessage As WMS_RF3_ControlLibrary.CSTextBox
+    Friend WithEvents chkP_Grade As System.Windows.Forms.CheckBox
+    Friend WithEvents txtP_Grade As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents btnP_Grade As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnPalletNo As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents chkPrintLabel As System.Windows.Forms.CheckBox
+    Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
+    Friend WithEvents tabLocation As System.Windows.Forms.TabPage
+    Friend WithEvents btnL_RelocateLocation As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents tabOthers As System.Windows.Forms.TabPage
+    Friend WithEvents tabCarton As System.Windows.Forms.TabPage
+    Friend WithEvents tabSerial As System.Windows.Forms.TabPage
+    Friend WithEvents tabItem As System.Windows.Forms.TabPage
+    Friend WithEvents tabPallet As System.Windows.Forms.TabPage
+    Friend WithEvents btnL_DestinationLocation As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnL_SourceLocation As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnL_GetSourceInventory As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents rbP_Source As System.Windows.Forms.RadioButton
+    Friend WithEvents pnlP_Source As System.Windows.Forms.Panel
+    Friend WithEvents rbP_Destination As System.Windows.Forms.RadioButton
+    Friend WithEvents pnlP_Destination As System.Windows.Forms.Panel
+    Friend WithEvents lvwP_Destination As System.Windows.Forms.ListView
+    Friend WithEvents lvwP_Source As System.Windows.Forms.ListView
+    Friend WithEvents btnP_SourceMoveToDestination As System.Windows.Forms.Button
+    Friend WithEvents txtP_DestinationPalletNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents btnP_DestinationAddPallet As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnL_GetDestinationInventory As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnI_Grade As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents txtI_Grade As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents chkI_Grade As System.Windows.Forms.CheckBox
+    Friend WithEvents pnlI_Destination As System.Windows.Forms.Panel
+    Friend WithEvents btnI_DestinationGetPalletItems As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents txtI_DestinationPalletNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents lvwI_Destination As System.Windows.Forms.ListView
+    Friend WithEvents pnlI_Source As System.Windows.Forms.Panel
+    Friend WithEvents btnI_SourceMoveToDestination As System.Windows.Forms.Button
+End Class

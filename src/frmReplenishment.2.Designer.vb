@@ -1,0 +1,55 @@
+Partial Class frmReplenishment
+    Inherits WMS_RF3_ControlLibrary.CSForm
+
+    Friend WithEvents MenuItem1 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem2 As System.Windows.Forms.MenuItem
+    Friend WithEvents TabControl1 As WMS_RF3_ControlLibrary.CSTabControl
+    Friend WithEvents PanelB As System.Windows.Forms.Panel
+    Friend WithEvents PanelA As System.Windows.Forms.Panel
+    Friend WithEvents btnH_Clear As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnH_Get As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnH_Client As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents txtH_Client As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents txtH_Status As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents Label8 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtTHB_ASNQtyRcvd As WMS_RF3_ControlLibrary.CSTextBox
+    Friend WithEvents tabHeader As System.Windows.Forms.TabPage
+    Friend WithEvents btnH_Start As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnH_RefreshStatus As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnH_End As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents tabLocFromDetails As System.Windows.Forms.TabPage
+    Friend WithEvents tabLocToDetails As System.Windows.Forms.TabPage
+    Friend WithEvents lvwLFD_Listview As System.Windows.Forms.ListView
+    Friend WithEvents lvwLTD_Listview As System.Windows.Forms.ListView
+    Friend WithEvents txtLF_InputText As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents lblLF_ItemNo As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtLF_LocationFrom As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents lblLF_LocationFrom As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtLT_InputText As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents lblLT_ItemNo As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtLT_LocationTo As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents lblLT_LocationTo As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtLT_ActualQty As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents lblLT_ActualQty As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents lblLT_WOUOM As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtLT_WOQty As WMS_RF3_ControlLibrary.CSTextBox
+    Friend WithEvents CsLabel13 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents tabSerial As System.Windows.Forms.TabPage
+    Friend WithEvents txtS_SerialNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents lvwS_Listview As System.Windows.Forms.ListView
+    Friend WithEvents btnS_Done As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnS_Remove As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents CsLabel11 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtS_ReqQty As WMS_RF3_ControlLibrary.NumericTextBox
+    Friend WithEvents CsLabel14 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtS_TotalQty As WMS_RF3_ControlLibrary.NumericTextBox
+    Friend WithEvents CsLabel12 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents btnLT_UOM As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents tabHistory As System.Windows.Forms.TabPage
+    Friend WithEvents btnHIST_Clear As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents CsLabel15 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents lvwHIST_ListView As System.Windows.Forms.ListView
+    Friend WithEvents lblLFD_ItemDescription As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents lblLTD_ItemDescription As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtLT_UOM As WMS_RF3_ControlLibrary.CSTextBox
+End Class

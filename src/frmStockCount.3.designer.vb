@@ -1,0 +1,53 @@
+Partial Class frmStockCount
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtTC_Grade As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents CsLabel19 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents CsLabel18 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents CsLabel17 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents CsLabel16 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents CsLabel20 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtTC_CountQty As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents btnTC_Update As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents txtTC_ExpiryDate As WMS_RF3_ControlLibrary.DateTextBox
+    Friend WithEvents txtTC_MfgDate As WMS_RF3_ControlLibrary.DateTextBox
+    Friend WithEvents btnTQ_ViewPallet As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnTQ_Location As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnTQ_Pallet As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents cboTQ_PalletNo As WMS_RF3_ControlLibrary.UpperCaseComboBox
+    Friend WithEvents btnTQ_NewPallet As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents txtTQ_Location As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents PanelB As System.Windows.Forms.Panel
+    Friend WithEvents btnN_Get As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents PanelA As System.Windows.Forms.Panel
+    Friend WithEvents btnN_Clear As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnTC_CountQty As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents rbN_StockTake As System.Windows.Forms.RadioButton
+    Friend WithEvents rbN_CycleCount As System.Windows.Forms.RadioButton
+    Friend WithEvents btnN_Stop As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents tabTrxSKU As System.Windows.Forms.TabPage
+    Friend WithEvents tabTrxSerial As System.Windows.Forms.TabPage
+    Friend WithEvents btnTSK_Update As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents Panel_TSK As System.Windows.Forms.Panel
+    Friend WithEvents CsLabel22 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtTSK_ScanQtyTotal As WMS_RF3_ControlLibrary.NumericTextBox
+    Friend WithEvents cboTSK_ActionMode As WMS_RF3_ControlLibrary.CSComboBox
+    Friend WithEvents lvwTSK_Listview As System.Windows.Forms.ListView
+    Friend WithEvents lblTSK_SkuNo As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtTSK_SkuNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents btnTS_Update As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents Panel_TS As System.Windows.Forms.Panel
+    Friend WithEvents lblTS_TotalQty As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtTS_ScanQtyTotal As WMS_RF3_ControlLibrary.NumericTextBox
+    Friend WithEvents lvwTS_Listview As System.Windows.Forms.ListView
+    Friend WithEvents cboTS_ActionMode As WMS_RF3_ControlLibrary.CSComboBox
+    Friend WithEvents lblTS_SerialNo As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtTS_SerialNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents btnTS_ResetCount As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnTSK_ResetCount As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnD_ResetCount As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnTC_Attr3 As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnTC_Attr2 As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnTC_Attr1 As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnTC_Attr4 As WMS_RF3_ControlLibrary.CSButton
+End Class

@@ -1,0 +1,55 @@
+Partial Class frmStockCountQtyRecording
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtA3_UDF3 As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents txtA3_UDF2 As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents txtA3_UDF1 As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents lblA3_UDF1 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents lblA3_UDF2 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents lblA3_UDF3 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents lblA3_UDF4 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents lblA3_UDF5 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents lblA3_UDF1_Description As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents lblA3_UDF2_Description As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents lblA3_UDF3_Description As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents lblA3_UDF4_Description As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents lblA3_UDF5_Description As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents CsLabel38 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtA2_Owner As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents CsLabel14 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtA2_Supplier As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents CsLabel23 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents CsLabel33 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents CsLabel32 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents CsLabel31 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents CsLabel30 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents CsLabel21 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtA2_CatchWeight As WMS_RF3_ControlLibrary.NumericTextBox
+    Friend WithEvents CsLabel24 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtA2_PPQQty As WMS_RF3_ControlLibrary.NumericTextBox
+    Friend WithEvents CsLabel25 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtA2_PPQPacking As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents CsLabel26 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtA2_ItemWeight As WMS_RF3_ControlLibrary.NumericTextBox
+    Friend WithEvents CsLabel27 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtA2_ItemDepth As WMS_RF3_ControlLibrary.NumericTextBox
+    Friend WithEvents CsLabel28 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtA2_ItemWidth As WMS_RF3_ControlLibrary.NumericTextBox
+    Friend WithEvents CsLabel29 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtA2_ItemHeight As WMS_RF3_ControlLibrary.NumericTextBox
+    Friend WithEvents btnH_StopRecording As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnTQ_Remove As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnTQ_Add As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents lvwTQ_Listview As System.Windows.Forms.ListView
+    Friend WithEvents CsLabel15 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents btnH_Pallet As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents cboH_PalletNo As WMS_RF3_ControlLibrary.UpperCaseComboBox
+    Friend WithEvents btnH_NewPallet As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnH_Location As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents tabAttr4 As System.Windows.Forms.TabPage
+    Friend WithEvents txtA4_LineRemark As System.Windows.Forms.TextBox
+    Friend WithEvents lblA4_LineRemark As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents chkA4_KeepValues As System.Windows.Forms.CheckBox
+    Friend WithEvents btnH_ViewPallet As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents chkTQ_BondedStatus As System.Windows.Forms.CheckBox
+End Class

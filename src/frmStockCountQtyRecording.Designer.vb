@@ -1,0 +1,52 @@
+Partial Class frmStockCountQtyRecording
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btnH_StartRecording As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents txtT_Location As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents tabStkTakeRef As System.Windows.Forms.TabPage
+    Friend WithEvents btnN_Client As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents txtN_Client As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents lblStkTakeNo As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtN_StockTakeNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents CsLabel3 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents CsLabel4 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents cboT_SerialNo As WMS_RF3_ControlLibrary.UpperCaseComboBox
+    Friend WithEvents txtT_LastSerialNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents CsLabel5 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents btnT_Remove As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnN_Go As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents tabTrx As System.Windows.Forms.TabPage
+    Friend WithEvents CsLabel1 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtTQ_ItemDescription As WMS_RF3_ControlLibrary.MultiLineTextBox
+    Friend WithEvents btnTQ_ItemNo As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnTQ_UOM As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents btnTQ_Grade As WMS_RF3_ControlLibrary.CSButton
+    Friend WithEvents txtTQ_Grade As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents txtTQ_UOM As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents CsLabel2 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtTQ_Qty As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents txtTQ_ItemNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents tabAttr1 As System.Windows.Forms.TabPage
+    Friend WithEvents tabAttr2 As System.Windows.Forms.TabPage
+    Friend WithEvents tabAttr3 As System.Windows.Forms.TabPage
+    Friend WithEvents txtA1_CustomLotNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents CsLabel7 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtA1_CountryOrigin As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents CsLabel6 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtA1_ItemSize As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents CsLabel8 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtA1_ItemColor As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents CsLabel9 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtA1_ItemClass As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents CsLabel10 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtA1_MfgDate As WMS_RF3_ControlLibrary.DateTextBox
+    Friend WithEvents CsLabel11 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtA1_ExpiryDate As WMS_RF3_ControlLibrary.DateTextBox
+    Friend WithEvents CsLabel12 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtA1_LotNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents CsLabel13 As WMS_RF3_ControlLibrary.CSLabel
+    Friend WithEvents txtA1_BatchNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents chkA3_KeepValues As System.Windows.Forms.CheckBox
+    Friend WithEvents txtA3_UDF5 As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents txtA3_UDF4 As WMS_RF3_ControlLibrary.UpperCaseTextBox
+End Class
