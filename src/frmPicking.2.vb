@@ -44,8 +44,8 @@ Partial Public Class frmPicking
     Private m_SkuInfo As New clsSkuInfo("", "")
     Private m_SerialInfo As New clsSerialInfo("", "", "", "")
     Private m_SDSerialNoInfo As New clsSerialInfo("", "", "", "")
-    Private m_SerialRecnumInfo As New clsRecnumInfo
-    Private m_PickLineRecnumInfo As New clsRecnumInfo
+    Private m_SerialRecnumInfo As New clsRecnumInfo(-1)
+    Private m_PickLineRecnumInfo As New clsRecnumInfo(-1)
     Private m_Location As String = ""
     Private m_PickingLocation As New clsLocation
     Private m_TempLocation As New clsLocation

@@ -12,17 +12,6 @@ Partial Public Class frmReceiving
 
     ' UDF6, UDF7, UDF8, UDF9 AND UDF10 IN Tab Page A3a
 
-    Private Const D_LV_UDF2 As Integer = 20
-    Private Const D_LV_UDF3 As Integer = 21
-    Private Const D_LV_UDF4 As Integer = 22
-    Private Const D_LV_UDF5 As Integer = 23
-    Private Const D_LV_UDF6 As Integer = 24
-    Private Const D_LV_UDF7 As Integer = 25
-    Private Const D_LV_UDF8 As Integer = 26
-    Private Const D_LV_UDF9 As Integer = 27
-    Private Const D_LV_UDF10 As Integer = 28
-    Private Const D_LV_EXPIRY_DATE As Integer = 29
-    Private Const D_LV_MFG_DATE As Integer = 30
 
 #End Region
 

@@ -31,25 +31,15 @@ Partial Public Class frmReceivingReturnsRALVIMEX_WELTAVEX
     ''' <summary>
     ''' Cleared after each detail reload.
     ''' </summary>
-    Private m_btabDetail_Dirty As Boolean
 
-    Private m_bASNCompleted As Boolean
-    Private m_bPOCompleted As Boolean
 
-    Private m_PalletLabelMode As String
-    Private m_PalletLabelName As String
-    Private m_CartonLabelMode As String
-    Private m_CartonLabelName As String
     ''' <summary>
     ''' Grade of the detail row last selected, copied to the transaction page on Select.
     ''' </summary>
-    Private m_D_Grade As String
     ''' <summary>
     ''' Grade last set on the transaction page.
     ''' </summary>
-    Private m_T_PreviousGrade As String
 
-    Private m_ProductInfo As clsProductInfo
 
     Private Sub frmReceivingCarton_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Control positioning and size 

@@ -4,8 +4,6 @@ Imports NetworkPrintingHelper
 Partial Public Class frmReceivingReturnsRALVIMEX_WELTAVEX
     Inherits System.Windows.Forms.Form
 
-    Private UOM As String
-    Private CurrentTabControlPage As Integer
 
     Private Sub TabControl1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabControl1.SelectedIndexChanged
         ' Leaving the header tab with client and receipt filled loads the receipt once. An empty

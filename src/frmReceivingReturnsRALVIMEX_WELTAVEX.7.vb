@@ -3,9 +3,6 @@ Partial Public Class frmReceivingReturnsRALVIMEX_WELTAVEX
 
 #Region " Modular Variables "
 
-	Private m_ReturnCartonNo As String
-	Private m_ReturnCartonItemNo As String
-	Private m_ClientInfo As clsClientInfo
 
 #End Region
 

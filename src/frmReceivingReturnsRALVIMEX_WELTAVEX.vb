@@ -15,146 +15,6 @@ Partial Public Class frmReceivingReturnsRALVIMEX_WELTAVEX
     Inherits System.Windows.Forms.Form
 
     Private components As System.ComponentModel.IContainer
-    Private mainMenu1 As System.Windows.Forms.MainMenu
-    Friend WithEvents MenuItem1 As System.Windows.Forms.MenuItem
-    Friend WithEvents MenuItem2 As System.Windows.Forms.MenuItem
-    Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
-    Friend WithEvents tabHeader As System.Windows.Forms.TabPage
-    Friend WithEvents tabDetail As System.Windows.Forms.TabPage
-    Friend WithEvents tabHistory As System.Windows.Forms.TabPage
-    Friend WithEvents lvwTH_Listview As System.Windows.Forms.ListView
-    Friend WithEvents Label5 As WMS_RF3_ControlLibrary.CSLabel
-    Friend WithEvents btnH_ReceiptNo As WMS_RF3_ControlLibrary.CSButton
-    Friend WithEvents btnH_Client As WMS_RF3_ControlLibrary.CSButton
-    Friend WithEvents Label6 As WMS_RF3_ControlLibrary.CSLabel
-    Friend WithEvents Label7 As WMS_RF3_ControlLibrary.CSLabel
-    Friend WithEvents lvwD_Listview As System.Windows.Forms.ListView
-    Friend WithEvents ColumnLineNo As System.Windows.Forms.ColumnHeader
-    Friend WithEvents tabTrx As System.Windows.Forms.TabPage
-    Friend WithEvents ColumnItemNo As System.Windows.Forms.ColumnHeader
-    Friend WithEvents ColumnUOM As System.Windows.Forms.ColumnHeader
-    Friend WithEvents ColumnQtyReq As System.Windows.Forms.ColumnHeader
-    Friend WithEvents btnD_Refresh As WMS_RF3_ControlLibrary.CSButton
-    Friend WithEvents Panel1 As System.Windows.Forms.Panel
-    Friend WithEvents btnT_Add As WMS_RF3_ControlLibrary.CSButton
-    Friend WithEvents Label11 As WMS_RF3_ControlLibrary.CSLabel
-    Friend WithEvents txtT_Qty As WMS_RF3_ControlLibrary.NumericTextBox
-    Friend WithEvents Label1 As WMS_RF3_ControlLibrary.CSLabel
-    Friend WithEvents Label4 As WMS_RF3_ControlLibrary.CSLabel
-    Friend WithEvents btnT_NewPallet As WMS_RF3_ControlLibrary.CSButton
-    Friend WithEvents Panel2 As System.Windows.Forms.Panel
-    Friend WithEvents Label3 As WMS_RF3_ControlLibrary.CSLabel
-    Friend WithEvents Label13 As WMS_RF3_ControlLibrary.CSLabel
-    Friend WithEvents btnT_ClosePallet As WMS_RF3_ControlLibrary.CSButton
-    Friend WithEvents txtTH_Qty As WMS_RF3_ControlLibrary.CSTextBox
-    Friend WithEvents Label14 As WMS_RF3_ControlLibrary.CSLabel
-    Friend WithEvents Label16 As WMS_RF3_ControlLibrary.CSLabel
-    Friend WithEvents Label15 As WMS_RF3_ControlLibrary.CSLabel
-    Friend WithEvents Label18 As WMS_RF3_ControlLibrary.CSLabel
-    Friend WithEvents lblTH_UOM As WMS_RF3_ControlLibrary.CSLabel
-    Friend WithEvents cboD_ItemDisplayMode As System.Windows.Forms.ComboBox
-    Friend WithEvents tabUndo As System.Windows.Forms.TabPage
-    Friend WithEvents lblD_UOM As WMS_RF3_ControlLibrary.CSLabel
-    Friend WithEvents Label20 As WMS_RF3_ControlLibrary.CSLabel
-    Friend WithEvents txtD_QtyRcvd As WMS_RF3_ControlLibrary.CSTextBox
-    Friend WithEvents Label22 As WMS_RF3_ControlLibrary.CSLabel
-    Friend WithEvents Label23 As WMS_RF3_ControlLibrary.CSLabel
-    Friend WithEvents txtD_QtyReq As WMS_RF3_ControlLibrary.CSTextBox
-    Friend WithEvents ColumnQtyRcv As System.Windows.Forms.ColumnHeader
-    Friend WithEvents ColumnBatch As System.Windows.Forms.ColumnHeader
-    Friend WithEvents Label24 As WMS_RF3_ControlLibrary.CSLabel
-    Friend WithEvents txtD_QtyBal As WMS_RF3_ControlLibrary.CSTextBox
-    Friend WithEvents btnD_Select As WMS_RF3_ControlLibrary.CSButton
-    Friend WithEvents cboU_PalletNo As System.Windows.Forms.ComboBox
-    Friend WithEvents Label30 As WMS_RF3_ControlLibrary.CSLabel
-    Friend WithEvents Panel4 As System.Windows.Forms.Panel
-    Friend WithEvents btnU_Remove As WMS_RF3_ControlLibrary.CSButton
-    Friend WithEvents Label27 As WMS_RF3_ControlLibrary.CSLabel
-    Friend WithEvents Panel3 As System.Windows.Forms.Panel
-    Friend WithEvents PanelB As System.Windows.Forms.Panel
-    Friend WithEvents PanelA As System.Windows.Forms.Panel
-    Friend WithEvents txtH_Status As WMS_RF3_ControlLibrary.UpperCaseTextBox
-    Friend WithEvents txtH_ReceiptNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
-    Friend WithEvents txtH_Client As WMS_RF3_ControlLibrary.UpperCaseTextBox
-    Friend WithEvents txtH_Supplier As WMS_RF3_ControlLibrary.UpperCaseTextBox
-    Friend WithEvents txtT_Location As WMS_RF3_ControlLibrary.UpperCaseTextBox
-    Friend WithEvents txtT_CartonNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
-    Friend WithEvents txtT_ItemNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
-    Friend WithEvents cboT_PalletNo As WMS_RF3_ControlLibrary.UpperCaseComboBox
-    Friend WithEvents txtT_PalletCartonCount As WMS_RF3_ControlLibrary.UpperCaseTextBox
-    Friend WithEvents txtT_LastCartonNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
-    Friend WithEvents txtTH_ItemNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
-    Friend WithEvents txtTH_CartonNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
-    Friend WithEvents txtTH_PalletNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
-    Friend WithEvents txtH_DocRefNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
-    Friend WithEvents txtD_ItemNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
-    Friend WithEvents txtU_CartonNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
-    Friend WithEvents txtH_PONo As WMS_RF3_ControlLibrary.UpperCaseTextBox
-    Friend WithEvents btnH_PONo As WMS_RF3_ControlLibrary.CSButton
-    Friend WithEvents btnH_Clear As WMS_RF3_ControlLibrary.CSButton
-    Friend WithEvents Label25 As WMS_RF3_ControlLibrary.CSLabel
-    Friend WithEvents dtpH_ExpReceiptDate As System.Windows.Forms.DateTimePicker
-    Friend WithEvents btnH_CloseReceipt As WMS_RF3_ControlLibrary.CSButton
-    Friend WithEvents btnH_Get As WMS_RF3_ControlLibrary.CSButton
-    Friend WithEvents btnT_ViewPallet As WMS_RF3_ControlLibrary.CSButton
-    Friend WithEvents btnH_NewReceiptNo As WMS_RF3_ControlLibrary.CSButton
-    Friend WithEvents Label9 As WMS_RF3_ControlLibrary.CSLabel
-    Friend WithEvents txtT_BatchNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
-    Friend WithEvents Label10 As WMS_RF3_ControlLibrary.CSLabel
-    Friend WithEvents Label12 As WMS_RF3_ControlLibrary.CSLabel
-    Friend WithEvents txtT_CartonRcvdWeight As WMS_RF3_ControlLibrary.CSTextBox
-    Friend WithEvents Label19 As WMS_RF3_ControlLibrary.CSLabel
-    Friend WithEvents txtT_ASNQtyReq As WMS_RF3_ControlLibrary.CSTextBox
-    Friend WithEvents txtT_ASNQtyRcvd As WMS_RF3_ControlLibrary.CSTextBox
-    Friend WithEvents txtD_ItemDescription As WMS_RF3_ControlLibrary.MultiLineTextBox
-    Friend WithEvents Label31 As WMS_RF3_ControlLibrary.CSLabel
-    Friend WithEvents Label21 As WMS_RF3_ControlLibrary.CSLabel
-    Friend WithEvents txtD_BatchNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
-    Friend WithEvents Label32 As WMS_RF3_ControlLibrary.CSLabel
-    Friend WithEvents txtT_ItemDescription As WMS_RF3_ControlLibrary.MultiLineTextBox
-    Friend WithEvents Label26 As WMS_RF3_ControlLibrary.CSLabel
-    Friend WithEvents txtU_Qty As WMS_RF3_ControlLibrary.CSTextBox
-    Friend WithEvents txtU_ItemNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
-    Friend WithEvents Label29 As WMS_RF3_ControlLibrary.CSLabel
-    Friend WithEvents txtU_BatchNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
-    Friend WithEvents Label28 As WMS_RF3_ControlLibrary.CSLabel
-    Friend WithEvents Label17 As WMS_RF3_ControlLibrary.CSLabel
-    Friend WithEvents txtTH_BatchNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
-    Friend WithEvents tabSerials As System.Windows.Forms.TabPage
-    Public WithEvents txtZ_KeyboardSink As WMS_RF3_ControlLibrary.CSTextBox
-    Friend WithEvents lblT_ASNQtyRcvd As WMS_RF3_ControlLibrary.CSLabel
-    Friend WithEvents txtT_Grade As WMS_RF3_ControlLibrary.UpperCaseTextBox
-    Friend WithEvents btnT_Grade As WMS_RF3_ControlLibrary.CSButton
-    Friend WithEvents btnT_FindPutawayLocation As WMS_RF3_ControlLibrary.CSButton
-    Friend WithEvents btnT_PopupPickface As WMS_RF3_ControlLibrary.CSButton
-    Friend WithEvents btnU_ReopenPallet As WMS_RF3_ControlLibrary.CSButton
-    Friend WithEvents txtU_LastCartonNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
-    Friend WithEvents Label8 As WMS_RF3_ControlLibrary.CSLabel
-    Friend WithEvents Label2 As WMS_RF3_ControlLibrary.CSLabel
-    Friend WithEvents txtU_PalletStatus As WMS_RF3_ControlLibrary.UpperCaseTextBox
-    Friend WithEvents Label34 As WMS_RF3_ControlLibrary.CSLabel
-    Friend WithEvents txtH_ReceiptType As WMS_RF3_ControlLibrary.UpperCaseTextBox
-    Friend WithEvents Label35 As WMS_RF3_ControlLibrary.CSLabel
-    Friend WithEvents lblT_UnclosePallets As WMS_RF3_ControlLibrary.CSLabel
-    Friend WithEvents txtS_CartonNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
-    Friend WithEvents btnS_CartonDetails As WMS_RF3_ControlLibrary.CSButton
-    Friend WithEvents btnS_NewCartonNo As WMS_RF3_ControlLibrary.CSButton
-    Friend WithEvents cboS_SerialNo As WMS_RF3_ControlLibrary.UpperCaseComboBox
-    Friend WithEvents lblOrigPltNo As WMS_RF3_ControlLibrary.CSLabel
-    Friend WithEvents Label36 As WMS_RF3_ControlLibrary.CSLabel
-    Friend WithEvents Label37 As WMS_RF3_ControlLibrary.CSLabel
-    Friend WithEvents btnS_Remove As WMS_RF3_ControlLibrary.CSButton
-    Friend WithEvents txtS_SerialCount As WMS_RF3_ControlLibrary.CSTextBox
-    Friend WithEvents btnS_Add As WMS_RF3_ControlLibrary.CSButton
-    Friend WithEvents btnS_AddCarton As WMS_RF3_ControlLibrary.CSButton
-    Friend WithEvents txtS_ItemDescription As WMS_RF3_ControlLibrary.MultiLineTextBox
-    Friend WithEvents txtS_ItemNo As WMS_RF3_ControlLibrary.CSTextBox
-    Friend WithEvents Label38 As WMS_RF3_ControlLibrary.CSLabel
-    Friend WithEvents Label39 As WMS_RF3_ControlLibrary.CSLabel
-    Friend WithEvents txtS_SerialStatus As WMS_RF3_ControlLibrary.CSTextBox
-    Friend WithEvents Label40 As WMS_RF3_ControlLibrary.CSLabel
-    Friend WithEvents btnT_Serials As WMS_RF3_ControlLibrary.CSButton
-    Private WithEvents SIP As Microsoft.WindowsCE.Forms.InputPanel
 
 #Region " Local Constants and Enumerations "
 
@@ -209,15 +69,11 @@ Partial Public Class frmReceivingReturnsRALVIMEX_WELTAVEX
     ''' Left unset, so this is Nothing until first assigned, and string calls on it must allow for
     ''' that.
     ''' </summary>
-    Private m_LastActiveControlName As String
 
     ''' <summary>
     ''' The count starts at 0. The pallet number and status start as Nothing, not "", so an
     ''' empty-string test alone does not show that no pallet is current.
     ''' </summary>
-    Private CurrentPalletCartonCount As Integer
-    Private CurrentPalletNo As String
-    Private CurrentPalletStatus As String
 
     ''' <summary>
     ''' Starts as "" rather than Nothing, so it can be compared or joined before any unit of measure

@@ -8,8 +8,6 @@ Partial Public Class frmReplenishment_Backup
 
 #End Region
 
-    Const D_LV_TASK_NO As Int32 = 33
-    Const D_LV_ACTIVITY_NO As Int32 = 34
 
 
     '******************************************************************************************************************************

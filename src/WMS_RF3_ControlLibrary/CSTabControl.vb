@@ -1,0 +1,5 @@
+''' <summary>Tab control of the WMS RF3 job screens.</summary>
+Public Class CSTabControl
+  Inherits System.Windows.Forms.TabControl
+
+End Class

@@ -1,0 +1,138 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Threading
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' What the tests share: one UI thread (the program's forms and message boxes live there, as on the
+''' device), the SQL Server stand-in with a fresh database, and the start of the program behind the
+''' licence check. A test acts as the user: it posts the program's calls to the UI thread and answers
+''' the modal message boxes from this side, reading their text.
+''' </summary>
+Public Module TestHost
+
+  Private m_Sync As Form
+  Private m_Server As SqlServer.TdsServer
+
+  ''' <summary>The folder of the program (WMSRF3.exe, WMSCE.SDF, Sounds).</summary>
+  Public ReadOnly Property AppDir As String
+    Get
+      Return Path.GetDirectoryName(GetType(TestHost).Assembly.Location)
+    End Get
+  End Property
+
+  Private Sub StartUi()
+    If m_Sync IsNot Nothing Then Exit Sub
+    Dim Ready As New ManualResetEvent(False)
+    Dim UiThread As New Thread(Sub()
+                                 m_Sync = New Form
+                                 Dim Handle As IntPtr = m_Sync.Handle
+                                 Ready.Set()
+                                 Application.Run()
+                               End Sub)
+    UiThread.SetApartmentState(ApartmentState.STA)
+    UiThread.IsBackground = True
+    UiThread.Start()
+    Ready.WaitOne()
+  End Sub
+
+  ''' <summary>Runs a call on the UI thread and waits for it.</summary>
+  Public Function OnUi(Of T)(Work As Func(Of T)) As T
+    StartUi()
+    Return CType(m_Sync.Invoke(Work), T)
+  End Function
+
+  Public Sub OnUi(Work As Action)
+    OnUi(Function()
+           Work()
+           Return True
+         End Function)
+  End Sub
+
+  ''' <summary>A call of the program's that runs on the UI thread while the test goes on.</summary>
+  Public Class Pending
+    Public ReadOnly Done As New ManualResetEvent(False)
+    Public Failure As Exception
+
+    ''' <summary>Waits until the call has ended, and rethrows what it threw.</summary>
+    Public Sub Finish(Optional TimeoutMs As Integer = 30000)
+      Assert.True(Done.WaitOne(TimeoutMs), "the program's call did not end")
+      If Failure IsNot Nothing Then Throw New Exception("the program's call failed", Failure)
+    End Sub
+  End Class
+
+  ''' <summary>Starts a call that shows a modal window on the UI thread and returns at once.</summary>
+  Public Function Begin(Work As Action) As Pending
+    StartUi()
+    Dim Result As New Pending
+    m_Sync.BeginInvoke(New Action(Sub()
+                                    Try
+                                      Work()
+                                    Catch ex As Exception
+                                      Result.Failure = ex
+                                    End Try
+                                    Result.Done.Set()
+                                  End Sub))
+    Return Result
+  End Function
+
+  ''' <summary>Waits for an open form that fits, the newest first.</summary>
+  Public Function WaitForm(Fits As Func(Of Form, Boolean), Optional TimeoutMs As Integer = 20000) As Form
+    Dim Until As Date = Now.AddMilliseconds(TimeoutMs)
+    Do
+      Dim Found As Form = OnUi(Function()
+                                 For i As Integer = Application.OpenForms.Count - 1 To 0 Step -1
+                                   Dim f As Form = Application.OpenForms(i)
+                                   If f.Visible AndAlso Fits(f) Then Return f
+                                 Next
+                                 Return Nothing
+                               End Function)
+      If Found IsNot Nothing Then Return Found
+      If Now > Until Then Throw New TimeoutException("no such window opened")
+      Thread.Sleep(50)
+    Loop
+  End Function
+
+  Public Function WaitForm(Of T As Form)(Optional TimeoutMs As Integer = 20000) As T
+    Return CType(WaitForm(Function(f) TypeOf f Is T, TimeoutMs), T)
+  End Function
+
+  ''' <summary>Waits for the next message box, presses the button named and returns its title and text.</summary>
+  Public Function Answer(Optional Button As String = "OK", Optional TimeoutMs As Integer = 20000) As String
+    Dim Box As Form = WaitForm(Function(f) f.GetType().Name = "MessageBoxForm", TimeoutMs)
+    Return OnUi(Function()
+                  Dim Text As String = CStr(Box.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(Box))
+                  Dim Buttons As Button() = CType(Box.GetType().GetField("buttons", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(Box), Button())
+                  Dim Pressed As Boolean = False
+                  For Each b As Button In Buttons
+                    If b IsNot Nothing AndAlso b.Text.Replace("&", "") = Button Then
+                      b.PerformClick()
+                      Pressed = True
+                      Exit For
+                    End If
+                  Next
+                  Assert.True(Pressed, "no button " & Button & " on: " & Text)
+                  Return Box.Text & ": " & Text
+                End Function)
+  End Function
+
+  ''' <summary>Fresh stand-in database and settings pointing at it.</summary>
+  Public Sub StartServer()
+    If m_Server IsNot Nothing Then m_Server.Stop()
+    Dim ServerDir As String = Path.GetDirectoryName(GetType(SqlServer.TdsServer).Assembly.Location)
+    m_Server = New SqlServer.TdsServer(0, Path.Combine(ServerDir, "schema.sql"), Path.Combine(ServerDir, "seed.sql"), Path.Combine(ServerDir, "procs"))
+    m_Server.Start()
+    File.Copy(Path.Combine(AppDir, "WMSCE.SDF.new"), Path.Combine(AppDir, "WMSCE.SDF"), True)
+    OnUi(Sub()
+           g_AppPath = GetAppPath()
+           g_CEDB = New SQLCEDatabase
+           g_CEDB.DBDirName = g_AppPath
+           g_CEDB.DBFileName = "WMSCE.SDF"
+           g_CEDB.Connect()
+           CE_SYSTEM_CONFIG_UpdateValue("DB_TCP_PORT", CStr(m_Server.Port))
+           g_CEDB.Disconnect()
+         End Sub)
+  End Sub
+
+End Module
