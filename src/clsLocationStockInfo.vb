@@ -61,6 +61,27 @@ Public Class clsLocationStockInfo
     End Get
   End Property
   Private m_PalletList As New ArrayList
+  ' Item, Pallet, PalletListItem and PalletList_PalletNo are other names for PalletList.
+  ReadOnly Property Item(ByVal i As Integer) As String
+    Get
+      Return PalletList(i)
+    End Get
+  End Property
+  ReadOnly Property Pallet(ByVal i As Integer) As String
+    Get
+      Return PalletList(i)
+    End Get
+  End Property
+  ReadOnly Property PalletListItem(ByVal i As Integer) As String
+    Get
+      Return PalletList(i)
+    End Get
+  End Property
+  ReadOnly Property PalletList_PalletNo(ByVal i As Integer) As String
+    Get
+      Return PalletList(i)
+    End Get
+  End Property
 
   ReadOnly Property ItemQtyListCount() As Integer
     Get

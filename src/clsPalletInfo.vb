@@ -639,6 +639,21 @@ Get_Item_Std:
         End Get
     End Property
 
+    ''' <summary>
+    ''' Item and StdItem are other names for StdItemList.
+    ''' </summary>
+    Public ReadOnly Property Item(ByVal i As Integer) As clsPalletInfo_ItemQty
+        Get
+            Return m_StdItemList(i)
+        End Get
+    End Property
+
+    Public ReadOnly Property StdItem(ByVal i As Integer) As clsPalletInfo_ItemQty
+        Get
+            Return m_StdItemList(i)
+        End Get
+    End Property
+
     Public ReadOnly Property ItemSerialListCount() As Integer
         Get
             ItemSerialListCount = m_ItemSerialList.Count

@@ -72,6 +72,47 @@ Public Class clsPickLine
     Public SONo As String
     Public SOLineNo As Integer
     Public CatchWeight As Double
+    ' UDF1 to UDF5 are other names for PH_UDF1 to PH_UDF5.
+    Public Property UDF1() As String
+        Get
+            Return PH_UDF1
+        End Get
+        Set(ByVal Value As String)
+            PH_UDF1 = Value
+        End Set
+    End Property
+    Public Property UDF2() As String
+        Get
+            Return PH_UDF2
+        End Get
+        Set(ByVal Value As String)
+            PH_UDF2 = Value
+        End Set
+    End Property
+    Public Property UDF3() As String
+        Get
+            Return PH_UDF3
+        End Get
+        Set(ByVal Value As String)
+            PH_UDF3 = Value
+        End Set
+    End Property
+    Public Property UDF4() As String
+        Get
+            Return PH_UDF4
+        End Get
+        Set(ByVal Value As String)
+            PH_UDF4 = Value
+        End Set
+    End Property
+    Public Property UDF5() As String
+        Get
+            Return PH_UDF5
+        End Get
+        Set(ByVal Value As String)
+            PH_UDF5 = Value
+        End Set
+    End Property
     ''' <summary>
     ''' Resets every field so a reused instance carries nothing from the previous line. Blank dates
     ''' become #1/1/1900#, strings become "" and numbers become 0.

@@ -19,6 +19,14 @@ Public Class clsProductInfo
         SKU_UOM = 6
     End Enum
 
+    ''' <summary>
+    ''' Serial number flag restriction given as the constructor's query mode; NonFlag restricts
+    ''' nothing, so the whole product is read.
+    ''' </summary>
+    Enum enmSerialNoFlag
+        NonFlag = QueryMode_Enum.ALL
+    End Enum
+
     Dim cmd1 As New SqlCommand
     Dim cmd2 As New SqlCommand
     Dim cmd3 As New SqlCommand
@@ -61,6 +69,7 @@ Public Class clsProductInfo
     Dim m_DefaultGrade As String
     Dim m_DefaultCountryOrigin As String
     Dim m_ImageFilename As String
+    Dim m_ItemNoNextLevelChildFlag_Pick As String = ""
     Dim m_UOMList As New ArrayList
     Dim m_BarcodeList As New ArrayList
     Dim m_PPQList As New ArrayList
@@ -234,6 +243,13 @@ Public Class clsProductInfo
 
                     m_RecordExists = True
 
+                    ' Read apart, so a product master without this column still loads.
+                    Try
+                        m_ItemNoNextLevelChildFlag_Pick = rdr("item_no_next_level_child_flag_pick").ToString
+                    Catch ex As Exception
+                        m_ItemNoNextLevelChildFlag_Pick = ""
+                    End Try
+
                     ' Only the first row is read, and RecordExists becomes True only when that row
                     ' got this far; an error part way through keeps the fields already set but
                     ' leaves RecordExists False.
@@ -383,6 +399,7 @@ SkipUOM:
         m_WeightRequiredFlag = ""
         m_DimensionsFlag = ""
         m_SerialNoFlag = ""
+        m_ItemNoNextLevelChildFlag_Pick = ""
         m_SerialLength = 0
         ' Reset to 1 rather than 0, the same value the load uses when no usable count is stored.
         m_NumSerial = 1
@@ -633,6 +650,15 @@ SkipUOM:
         Set(ByVal Value As String)
             m_OthersFlag = Value
         End Set
+    End Property
+
+    ''' <summary>
+    ''' "Y" when picking the item also asks for its next-level child item.
+    ''' </summary>
+    Public ReadOnly Property ItemNoNextLevelChildFlag_Pick() As String
+        Get
+            Return m_ItemNoNextLevelChildFlag_Pick
+        End Get
     End Property
 
     Public Property CatchWeightFlag() As String

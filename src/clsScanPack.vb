@@ -636,6 +636,8 @@ Public Class clsSODetail_MatchingPallet
         Friend Location As String
         Friend Qty As Double
         Friend UOM As String
+        Friend Zone As String
+        Friend RecNum As Long
 
     End Class
 
@@ -643,7 +645,17 @@ Public Class clsSODetail_MatchingPallet
     ''' Gets a list of pallets for a given so line
     ''' </summary>
     Public Sub Refresh()
+        GetMatchingPalletList()
+    End Sub
 
+    ''' <summary>
+    ''' Reads the pallets matching one SO line at once.
+    ''' </summary>
+    Public Sub New(ByVal InClient As String, ByVal InSONo As String, ByVal InSOLineNo As Integer)
+        m_Client = InClient
+        m_SONo = InSONo
+        m_SOLineNo = InSOLineNo
+        GetMatchingPalletList()
     End Sub
 
 
@@ -721,6 +733,8 @@ Public Class clsSODetail_MatchingPallet
                 pp.PalletNo = rdr("pallet_no").ToString
                 pp.Qty = CDbl(rdr("qty"))
                 pp.UOM = rdr("uom").ToString
+                pp.Zone = rdr("zone").ToString
+                pp.RecNum = DBLong(rdr("rec_num"))
                 m_MatchingPalletList.Add(pp)
 
             End While

@@ -516,6 +516,22 @@ Public Class clsSerialInfo
         End Set
     End Property
 
+    ''' <summary>
+    ''' Where the serial is recorded: "A" expected on an ASN, "M" in the warehouse, "H" in history
+    ''' (picked). DALTETRO_Status is another name for it.
+    ''' </summary>
+    Public ReadOnly Property AMH_Status() As String
+        Get
+            Return m_AMHStatus
+        End Get
+    End Property
+
+    Public ReadOnly Property DALTETRO_Status() As String
+        Get
+            Return m_AMHStatus
+        End Get
+    End Property
+
     Public ReadOnly Property SerialExists() As Boolean
         Get
             Return m_SerialExists

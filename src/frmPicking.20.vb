@@ -42,7 +42,7 @@ Partial Public Class frmPicking
             ' GetNextPickLine searches from this number onward, so the line just loaded stays a
             ' candidate while it still has a balance.
             m_Previous_TaskActivityNo = .TaskActivityNo
-            .PalletNoFrom = m_lvwD_ListviewPrivate.Items(InPtr).SubItems(D_LV_PALLET_NO_FROM).Text
+            .PalletNoFrom = m_lvwD_ListviewPrivate.Items(InPtr).SubItems(D_LV_PALLET_FROM).Text
             .ZoneFrom = m_lvwD_ListviewPrivate.Items(InPtr).SubItems(D_LV_ZONE_FROM).Text
             .LocationFrom = m_lvwD_ListviewPrivate.Items(InPtr).SubItems(D_LV_LOCATION_FROM).Text
             .QtyReq = CDbl2(m_lvwD_ListviewPrivate.Items(InPtr).SubItems(D_LV_QTY_REQ).Text)
@@ -52,8 +52,8 @@ Partial Public Class frmPicking
             ' closed.
             .QtyBal = .QtyReq - .QtyPicked
             .UOM = m_lvwD_ListviewPrivate.Items(InPtr).SubItems(D_LV_UOM).Text
-            .PalletNoTo = m_lvwD_ListviewPrivate.Items(InPtr).SubItems(D_LV_PALLET_NO_TO).Text
-            .DespatchStation = m_lvwD_ListviewPrivate.Items(InPtr).SubItems(D_LV_DESPACTH_STATION).Text
+            .PalletNoTo = m_lvwD_ListviewPrivate.Items(InPtr).SubItems(D_LV_PALLET_TO).Text
+            .DespatchStation = m_lvwD_ListviewPrivate.Items(InPtr).SubItems(D_LV_DESPATCH_STATION).Text
             .Grade = m_lvwD_ListviewPrivate.Items(InPtr).SubItems(D_LV_GRADE).Text
             .LotNo = m_lvwD_ListviewPrivate.Items(InPtr).SubItems(D_LV_LOT_NO).Text
             .BatchNo = m_lvwD_ListviewPrivate.Items(InPtr).SubItems(D_LV_BATCH_NO).Text

@@ -36,10 +36,10 @@ Partial Public Class frmPicking2
     With m_PickLine
       'Part: Identification (for Query, Confirmation)
       .ItemNo = m_lvwD_ListviewPrivate.Items(InPtr).SubItems(D_LV_ITEM_NO).Text
-      .ItemDescription = m_lvwD_ListviewPrivate.Items(InPtr).SubItems(D_LV_ITEM_DESC).Text
+      .ItemDescription = m_lvwD_ListviewPrivate.Items(InPtr).SubItems(D_LV_ITEM_DESCRIPTION).Text
 
       'Get WaveNo, TaskNo, ActivityNo
-      .TaskActivityNo = CInt2(m_lvwD_ListviewPrivate.Items(InPtr).SubItems(D_LV_TASKACTIVITY_NO).Text)   'Get TaskActivityNo
+      .TaskActivityNo = CInt2(m_lvwD_ListviewPrivate.Items(InPtr).SubItems(D_LV_TASK_ACTIVITY_NO).Text)   'Get TaskActivityNo
       .TaskNo = CInt2(m_lvwD_ListviewPrivate.Items(InPtr).SubItems(D_LV_TASK_NO).Text)
       .ActivityNo = CInt2(m_lvwD_ListviewPrivate.Items(InPtr).SubItems(D_LV_ACTIVITY_NO).Text)
       ' GetNextPickLine starts its search from this TaskActivityNo, so loading a line moves the
@@ -47,7 +47,7 @@ Partial Public Class frmPicking2
       m_Previous_TaskActivityNo = .TaskActivityNo
 
       'Pallet and Location to pick from
-      .PalletNoFrom = m_lvwD_ListviewPrivate.Items(InPtr).SubItems(D_LV_PALLET_NO).Text
+      .PalletNoFrom = m_lvwD_ListviewPrivate.Items(InPtr).SubItems(D_LV_PALLET_FROM).Text
       'Zone From
       .ZoneFrom = m_lvwD_ListviewPrivate.Items(InPtr).SubItems(D_LV_ZONE_FROM).Text
       .LocationFrom = m_lvwD_ListviewPrivate.Items(InPtr).SubItems(D_LV_LOCATION_FROM).Text
@@ -59,7 +59,7 @@ Partial Public Class frmPicking2
       .UOM = m_lvwD_ListviewPrivate.Items(InPtr).SubItems(D_LV_UOM).Text
 
       'Dock
-      .PalletNoTo = m_lvwD_ListviewPrivate.Items(InPtr).SubItems(D_LV_PALLET_NOTO).Text
+      .PalletNoTo = m_lvwD_ListviewPrivate.Items(InPtr).SubItems(D_LV_PALLET_TO).Text
       .DespatchStation = m_lvwD_ListviewPrivate.Items(InPtr).SubItems(D_LV_DESPATCH_STATION).Text
 
       'Attribute 1 fields
@@ -303,7 +303,7 @@ Partial Public Class frmPicking2
 
     For lvw = 0 To m_lvwD_ListviewPrivate.Items.Count - 1
 
-      iActivityNo = CInt2(m_lvwD_ListviewPrivate.Items(lvw).SubItems(D_LV_TASKACTIVITY_NO).Text)   'Get TaskActivityNo
+      iActivityNo = CInt2(m_lvwD_ListviewPrivate.Items(lvw).SubItems(D_LV_TASK_ACTIVITY_NO).Text)   'Get TaskActivityNo
       If iActivityNo >= m_Previous_TaskActivityNo Then
         '20080910 Find the first line with unpicked balance
         dQtyReq = CDbl2(m_lvwD_ListviewPrivate.Items(lvw).SubItems(D_LV_QTY_REQ).Text)

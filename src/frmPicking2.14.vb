@@ -120,16 +120,16 @@ Partial Public Class frmPicking2
                     .ActivityNo = CInt2(m_lvwD_ListviewPrivate.Items(iLvwD_ItemIndex).SubItems(D_LV_ACTIVITY_NO).Text)
                     ' The matched line's task activity number is kept for later use by the form.
                     m_Previous_TaskActivityNo = .TaskActivityNo
-                    .PalletNoFrom = m_lvwD_ListviewPrivate.Items(iLvwD_ItemIndex).SubItems(D_LV_PALLET_NO_FROM).Text
+                    .PalletNoFrom = m_lvwD_ListviewPrivate.Items(iLvwD_ItemIndex).SubItems(D_LV_PALLET_FROM).Text
                     .ZoneFrom = m_lvwD_ListviewPrivate.Items(iLvwD_ItemIndex).SubItems(D_LV_ZONE_FROM).Text
                     .LocationFrom = m_lvwD_ListviewPrivate.Items(iLvwD_ItemIndex).SubItems(D_LV_LOCATION_FROM).Text
-                    .QtyReq = CDbl2(m_lvwD_ListviewPrivate.Items(iLvwD_ItemIndex).SubItems(D_LV_QTY).Text)
+                    .QtyReq = CDbl2(m_lvwD_ListviewPrivate.Items(iLvwD_ItemIndex).SubItems(D_LV_QTY_REQ).Text)
                     .QtyPicked = CDbl2(m_lvwD_ListviewPrivate.Items(iLvwD_ItemIndex).SubItems(D_LV_QTY_PICKED).Text)
                     ' The quantity still to pick is shown, not the quantity ordered. For example,
                     ' 10 required with 4 picked shows 6.
                     .QtyBal = .QtyReq - .QtyPicked
                     .UOM = m_lvwD_ListviewPrivate.Items(iLvwD_ItemIndex).SubItems(D_LV_UOM).Text
-                    .PalletNoTo = m_lvwD_ListviewPrivate.Items(iLvwD_ItemIndex).SubItems(D_LV_PALLET_NO_TO).Text
+                    .PalletNoTo = m_lvwD_ListviewPrivate.Items(iLvwD_ItemIndex).SubItems(D_LV_PALLET_TO).Text
                     .DespatchStation = m_lvwD_ListviewPrivate.Items(iLvwD_ItemIndex).SubItems(D_LV_DESPATCH_STATION).Text
                     .Grade = m_lvwD_ListviewPrivate.Items(iLvwD_ItemIndex).SubItems(D_LV_GRADE).Text
                     .LotNo = m_lvwD_ListviewPrivate.Items(iLvwD_ItemIndex).SubItems(D_LV_LOT_NO).Text

@@ -639,7 +639,7 @@ Partial Public Class frmReceiving
 
 #Region "Control Entering Events"
 
-    Private Sub frmReceiving_Closing(ByVal sender As Object, ByVal e As CancelEventArgs)
+    Private Sub frmReceiving_Closing(ByVal sender As Object, ByVal e As CancelEventArgs) Handles MyBase.Closing
         ClosingForm(Me, e)
     End Sub
 

@@ -66,7 +66,7 @@ Partial Public Class frmReceiving
 
                     strSKU = txtTSK_SkuNo.Text
 
-                    If Not VerifyCheckdigit(strSKU, m_ClientInfo.SerialCheckdigitType, IIf(m_ClientInfo.SerialCheckdigitFlag = "T", True, False)) Then
+                    If Not clsCheckdigit.VerifyCheckdigit(strSKU, m_ClientInfo.SerialCheckdigitType, IIf(m_ClientInfo.SerialCheckdigitFlag = "T", True, False)) Then
 
                         Sound_Error()
                         ErrorMsgBox(txtTSK_SkuNo.Text & " Checkdigit Error!", Text)
@@ -444,11 +444,7 @@ Partial Public Class frmReceiving
         End If
     End Sub
 
-    ''' <summary>
-    ''' This has no Handles clause, so it runs only if attached to txtTPC_CartonNo.KeyUp with
-    ''' AddHandler.
-    ''' </summary>
-    Private Sub txtTPC_CartonNo_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtTPC_CartonNo_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtTPC_CartonNo.KeyUp
 
         Dim fFound As Boolean = False
         Dim fReady As Boolean

@@ -16,7 +16,7 @@ Partial Public Class frmReceiving
     ''' m_LastActiveControlName names the button that opened the popup. Each case clears it first,
     ''' so the popup result is handled once even if the form is activated again.
     ''' </summary>
-    Private Sub frmReceivingQty_Activated(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmReceivingQty_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
         If m_LastActiveControlName <> "" Then
             Select Case m_LastActiveControlName
                 Case "btnH_Client"

@@ -180,57 +180,6 @@ Partial Public Class frmReplenishment_Backup
         Return 0
 
     End Function
-    ''' <summary>
-    ''' Returns True when the row at InPtr fits the scan. With no SKU only the item number is
-    ''' compared. With a SKU the item must equal m_SkuInfo.ItemNo rather than InItemNo, and each of
-    ''' size, colour and class is checked only when its product flag is "Y". InPtr must be a valid
-    ''' row index.
-    ''' </summary>
-    Private Function MatchLvwDSkuItem(ByVal InPtr As Integer, ByVal InItemNo As String, _
-                                       ByVal InSkuNo As String) As Boolean
-        Dim TestLviStkItem As ListViewItem
-        Dim TestLviSkuItem As ListViewItem
-        Dim DescFound As Boolean
-        Dim ItemFound As Boolean
-
-        TestLviStkItem = m_lvwD_ListviewPrivate.Items(InPtr)
-        DescFound = False
-
-        If InSkuNo = "" Then
-            If TestLviStkItem.SubItems(1).Text <> InItemNo Then
-                Return False
-            Else
-                Return True
-            End If
-        Else
-            If TestLviStkItem.SubItems(1).Text <> m_SkuInfo.ItemNo Then
-                Return False
-            Else
-                ' A blank attribute on the row acts as a wildcard. For example, a row with empty
-                ' size matches a SKU of any size even when ItemSizeFlag is "Y".
-                If m_ProductInfo.ItemSizeFlag = "Y" And _
-                    TestLviStkItem.SubItems(17).Text <> "" And _
-                    TestLviStkItem.SubItems(17).Text <> m_SkuInfo.ItemSize Then
-                    Return False
-                Else
-                    If m_ProductInfo.ItemColorFlag = "Y" And _
-                        TestLviStkItem.SubItems(D_LV_ITEM_COLOR).Text <> "" And _
-                        TestLviStkItem.SubItems(D_LV_ITEM_COLOR).Text <> m_SkuInfo.ItemColor Then
-                        Return False
-                    Else
-                        If m_ProductInfo.ItemClassFlag = "Y" And _
-                            TestLviStkItem.SubItems(D_LV_ITEM_CLASS).Text <> "" And _
-                            TestLviStkItem.SubItems(D_LV_ITEM_CLASS).Text <> m_SkuInfo.ItemClass Then
-                            Return False
-                        Else
-                            Return True
-                        End If
-                    End If
-                End If
-            End If
-        End If
-
-    End Function
 
     ''' <summary>
     ''' Asks the procedure to assign replenishment tasks for the client and work order. Every row it
@@ -398,12 +347,6 @@ Partial Public Class frmReplenishment_Backup
 
     End Function
 
-    Private Sub btnH_SONo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnH_SONo.Click
-        ' The clicked button's name is stored before the popup opens, so it is known which control
-        ' started the lookup.
-        m_LastActiveControlName = CType(sender, Button).Name
-        g_frmPopup.PopupOpenSOs(Me, txtH_SONo, txtH_Client.Text, "", False)
-    End Sub
 
     Private Sub MenuItem2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem2.Click
         ' Tab 0 reloads the header and tab 1 refreshes the detail page. Tabs 3 to 13 and 15 to 17

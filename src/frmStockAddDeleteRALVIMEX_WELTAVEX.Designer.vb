@@ -1,6 +1,7 @@
 Partial Class frmStockAddDeleteRALVIMEX_WELTAVEX
     Inherits System.Windows.Forms.Form
 
+    Private mainMenu1 As System.Windows.Forms.MainMenu
     Friend WithEvents MenuItem1 As System.Windows.Forms.MenuItem
     Friend WithEvents MenuItem2 As System.Windows.Forms.MenuItem
     Friend WithEvents TabControl1 As System.Windows.Forms.TabControl

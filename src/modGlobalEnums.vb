@@ -18,6 +18,14 @@ Public Enum TaskType As Byte
     Relabel = Asc("L")
     Replenishment = Asc("R")
     StockTake = Asc("I")
+    ' The menus test these names; each is the code of the task it opens.
+    RECEIVINGSTANDARD = Asc("S")
+    PICKINGSTANDARD = Asc("P")
+    frmDespatchPallet = Asc("D")
+    frmReplenishment = Asc("R")
+    frmRelocate = Asc("T")
+    frmStockCountQtyStockRecording = Asc("I")
+    frmStockAdjustmentDelete = Asc("A")
 End Enum
 
 Module modGlobalEnums

@@ -12,8 +12,8 @@ Module modNETCF
   '          directory.
   '************************************************
   Public Function GetAppPath() As String
-    ' Name of the executing assembly
-    Return System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetName.CodeBase.ToString)
+    ' Name of the executing assembly; CodeBase is a file:// URI
+    Return System.IO.Path.GetDirectoryName(New Uri(System.Reflection.Assembly.GetExecutingAssembly.GetName.CodeBase.ToString).LocalPath)
   End Function
 
 End Module

@@ -1,4 +1,5 @@
 Imports System.IO
+Imports System.Linq
 Imports System.Reflection
 Imports System.Threading
 
@@ -134,5 +135,87 @@ Public Module TestHost
            g_CEDB.Disconnect()
          End Sub)
   End Sub
+
+
+  ''' <summary>The seeded RF user of the stand-in (seed.sql).</summary>
+  Public Const RfUser As String = "RFUSER1"
+  Public Const RfPassword As String = "TEST"
+
+  ''' <summary>
+  ''' What Main does once the licence check is behind it: fresh data, the settings database, the
+  ''' server connection, the site information, units of measure, grades and the menu type.
+  ''' </summary>
+  Public Sub ConnectAsMain(Optional MenuType As String = "STANDARD")
+    StartServer()
+    OnUi(Sub()
+           For Each f As Form In New ArrayList(g_OpenedForms)
+             f.Dispose()
+           Next
+           g_OpenedForms.Clear()
+           g_UserProfile = New clsUserProfile
+           g_CEDB.Connect()
+           CE_SYSTEM_CONFIG_UpdateValue("MENU_TYPE", MenuType)
+           g_SQLDB = New SQL2KDatabase
+           g_SQLDB.SQLServer = CE_SYSTEM_CONFIG_ReadOne("DB_SERVER")(1)
+           g_SQLDB.SQLDatabase = CE_SYSTEM_CONFIG_ReadOne("DB_DATABASE")(1)
+           g_SQLDB.SQLUserID = CE_SYSTEM_CONFIG_ReadOne("DB_USER_ID")(1)
+           g_SQLDB.SQLTCPPort = CE_SYSTEM_CONFIG_ReadOne("DB_TCP_PORT")(1)
+           g_SQLDB.SQLConnectTimeout = CE_SYSTEM_CONFIG_ReadOne("DB_CONNECT_TIMEOUT")(1)
+           g_SQLDB.Connect()
+           g_SiteInfo.ReadSiteInfo()
+           clsUOM.Refresh()
+           clsGradeList.GetGradeList()
+           g_DeviceInfo.MenuType = CE_SYSTEM_CONFIG_ReadOne("MENU_TYPE")(1)
+           If g_DeviceInfo.MenuType = "" Then g_DeviceInfo.MenuType = "CARTON"
+         End Sub)
+  End Sub
+
+  ''' <summary>A control of a form, by its name.</summary>
+  Public Function Ctl(Owner As Form, Name As String) As Control
+    Return OnUi(Function() Owner.Controls.Find(Name, True)(0))
+  End Function
+
+  ''' <summary>Types into the boxes named, then presses the button named; returns the messages it gave, answered with OK.</summary>
+  Public Function Enter(Owner As Form, Button As String, ParamArray NameValues As String()) As String
+    OnUi(Sub()
+           For i As Integer = 0 To NameValues.Length - 2 Step 2
+             Owner.Controls.Find(NameValues(i), True)(0).Text = NameValues(i + 1)
+           Next
+         End Sub)
+    Return Tap(Ctl(Owner, Button))
+  End Function
+
+  ''' <summary>Taps a control as the user does; returns the messages it gave, each answered with OK.</summary>
+  Public Function Tap(Target As Control) As String
+    Dim Click As Pending = Begin(Sub() GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Target, New Object() {EventArgs.Empty}))
+    Dim Messages As String = ""
+    Do Until Click.Done.WaitOne(300)
+      If OnUi(Function() Application.OpenForms.Cast(Of Form).Any(Function(f) f.GetType().Name = "MessageBoxForm")) Then Messages &= Answer() & vbLf
+    Loop
+    Click.Finish()
+    Return Messages
+  End Function
+
+  ''' <summary>Logs in through frmLogin; returns the messages it gave ("" for a login without one).</summary>
+  Public Function LogIn(UserID As String, Password As String) As String
+    Dim Login As frmLogin = OnUi(Function() New frmLogin)
+    Dim Shown As Pending = Begin(Sub() Login.ShowDialog())
+    WaitForm(Of frmLogin)()
+    Dim Messages As String = Enter(Login, "btnLogin", "txtUserID", UserID, "txtUserPassword", Password)
+    If Messages <> "" Then OnUi(AddressOf Login.Close)
+    Shown.Finish()
+    Return Messages
+  End Function
+
+  ''' <summary>After the login: the user defaults, the menus, and the main menu on the screen.</summary>
+  Public Function OpenMainMenu() As Form
+    OnUi(Sub()
+           g_WarehouseInfo.Warehouse = g_UserProfile.Warehouse
+           AssignMenus(g_DeviceInfo.MenuType)
+         End Sub)
+    Dim Menu As Form = OnUi(Function() OpenForm("frmMainMenu", True))
+    Begin(Sub() Menu.ShowDialog())
+    Return WaitForm(Function(f) f Is Menu)
+  End Function
 
 End Module

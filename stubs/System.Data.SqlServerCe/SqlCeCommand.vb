@@ -1,6 +1,7 @@
 ' Stand-in for System.Data.SqlServerCe.SqlCeCommand. It takes the SQL as SQL Server CE does and
 ' hands it to SQLite: "delete <table>" without FROM, "insert <table> (...)" without INTO,
-' INFORMATION_SCHEMA.TABLES, "?" parameters matched in order and "@name" parameters by name.
+' INFORMATION_SCHEMA.TABLES, "int identity(1,1) primary key" columns, "?" parameters matched
+' in order and "@name" parameters by name.
 Imports System.Data
 Imports System.Text
 Imports System.Text.RegularExpressions
@@ -9,7 +10,6 @@ Imports Mono.Data.Sqlite
 Namespace System.Data.SqlServerCe
 
   Public NotInheritable Class SqlCeCommand
-    Implements IDisposable
 
     Private m_CommandText As String = ""
     Private m_Connection As SqlCeConnection = Nothing
@@ -18,13 +18,6 @@ Namespace System.Data.SqlServerCe
     ' SQL Server CE's catalogue view of the tables, made from SQLite's.
     Private Const INFORMATION_SCHEMA_TABLES As String = _
       "(select name collate nocase as TABLE_NAME, 'TABLE' as TABLE_TYPE from sqlite_master where type = 'table')"
-
-    Public Sub New()
-    End Sub
-
-    Public Sub New(ByVal InCommandText As String)
-      m_CommandText = InCommandText
-    End Sub
 
     Public Sub New(ByVal InCommandText As String, ByVal InConnection As SqlCeConnection)
       m_CommandText = InCommandText
@@ -84,9 +77,6 @@ Namespace System.Data.SqlServerCe
         Throw New SqlCeException(ex.Message, ex)
       End Try
     End Function
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-    End Sub
 
     ' The SQLite command for CommandText, with the parameters bound.
     Private Function MakeCommand() As SqliteCommand
@@ -159,6 +149,8 @@ Namespace System.Data.SqlServerCe
         sSql = Regex.Replace(sSql, "^(\s*insert)\s+(?!into\b)", "$1 into ", RegexOptions.IgnoreCase)
       End If
       sSql = Regex.Replace(sSql, "\binformation_schema\.tables\b", INFORMATION_SCHEMA_TABLES, RegexOptions.IgnoreCase)
+      ' an identity key numbers its rows itself
+      sSql = Regex.Replace(sSql, "\bint\s+identity\s*\(\s*\d+\s*,\s*\d+\s*\)(\s+not\s+null)?\s+primary\s+key\b", "integer primary key autoincrement", RegexOptions.IgnoreCase)
       Return sSql
     End Function
 

@@ -6,43 +6,20 @@ Imports Mono.Data.Sqlite
 Namespace System.Data.SqlServerCe
 
   Public NotInheritable Class SqlCeConnection
-    Implements IDisposable
 
-    Private m_ConnectionString As String = ""
     Private m_DataSource As String = ""
     Private m_Connection As SqliteConnection = Nothing
 
-    Public Sub New()
-    End Sub
-
     ''' <summary>InConnectionString in SQL Server CE's form: "Data Source=path[;...]".</summary>
     Public Sub New(ByVal InConnectionString As String)
-      Me.ConnectionString = InConnectionString
+      Dim oBuilder As New Common.DbConnectionStringBuilder
+      oBuilder.ConnectionString = InConnectionString
+      Dim oValue As Object = Nothing
+      If oBuilder.TryGetValue("Data Source", oValue) AndAlso oValue IsNot Nothing Then
+        ' The program names its files with Windows back slashes.
+        m_DataSource = oValue.ToString.Replace("\"c, IO.Path.DirectorySeparatorChar)
+      End If
     End Sub
-
-    Public Property ConnectionString() As String
-      Get
-        Return m_ConnectionString
-      End Get
-      Set(ByVal value As String)
-        If value Is Nothing Then value = ""
-        m_ConnectionString = value
-        m_DataSource = ""
-        Dim oBuilder As New Common.DbConnectionStringBuilder
-        oBuilder.ConnectionString = value
-        Dim oValue As Object = Nothing
-        If oBuilder.TryGetValue("Data Source", oValue) AndAlso oValue IsNot Nothing Then
-          ' The program names its files with Windows back slashes.
-          m_DataSource = oValue.ToString.Replace("\"c, IO.Path.DirectorySeparatorChar)
-        End If
-      End Set
-    End Property
-
-    Public ReadOnly Property DataSource() As String
-      Get
-        Return m_DataSource
-      End Get
-    End Property
 
     Public ReadOnly Property State() As ConnectionState
       Get
@@ -79,10 +56,6 @@ Namespace System.Data.SqlServerCe
     Public Function CreateCommand() As SqlCeCommand
       Return New SqlCeCommand("", Me)
     End Function
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-      Close()
-    End Sub
 
     ' The open SQLite connection that commands run on.
     Friend ReadOnly Property Inner() As SqliteConnection

@@ -7,49 +7,22 @@ Namespace System.Data.SqlServerCe
   Public NotInheritable Class SqlCeParameter
 
     Private m_ParameterName As String = ""
-    Private m_SqlDbType As SqlDbType = SqlDbType.NVarChar
-    Private m_Size As Integer
     Private m_Value As Object = DBNull.Value
-
-    Public Sub New()
-    End Sub
 
     Public Sub New(ByVal InName As String, ByVal InValue As Object)
       m_ParameterName = InName
       m_Value = InValue
     End Sub
 
+    ' SQLite takes any value in any column, so type and size are not needed.
     Public Sub New(ByVal InName As String, ByVal InType As SqlDbType, ByVal InSize As Integer)
       m_ParameterName = InName
-      m_SqlDbType = InType
-      m_Size = InSize
     End Sub
 
-    Public Property ParameterName() As String
+    Public ReadOnly Property ParameterName() As String
       Get
         Return m_ParameterName
       End Get
-      Set(ByVal value As String)
-        m_ParameterName = value
-      End Set
-    End Property
-
-    Public Property SqlDbType() As SqlDbType
-      Get
-        Return m_SqlDbType
-      End Get
-      Set(ByVal value As SqlDbType)
-        m_SqlDbType = value
-      End Set
-    End Property
-
-    Public Property Size() As Integer
-      Get
-        Return m_Size
-      End Get
-      Set(ByVal value As Integer)
-        m_Size = value
-      End Set
     End Property
 
     Public Property Value() As Object
@@ -64,7 +37,6 @@ Namespace System.Data.SqlServerCe
   End Class
 
   Public NotInheritable Class SqlCeParameterCollection
-    Implements IEnumerable
 
     Private m_List As New List(Of SqlCeParameter)
 
@@ -72,18 +44,6 @@ Namespace System.Data.SqlServerCe
       m_List.Add(InParameter)
       Return InParameter
     End Function
-
-    Public Function Add(ByVal InName As String, ByVal InValue As Object) As SqlCeParameter
-      Return Add(New SqlCeParameter(InName, InValue))
-    End Function
-
-    Public Function AddWithValue(ByVal InName As String, ByVal InValue As Object) As SqlCeParameter
-      Return Add(New SqlCeParameter(InName, InValue))
-    End Function
-
-    Public Sub Clear()
-      m_List.Clear()
-    End Sub
 
     Public ReadOnly Property Count() As Integer
       Get
@@ -112,10 +72,6 @@ Namespace System.Data.SqlServerCe
         If String.Compare(BareName(m_List(i).ParameterName), sName, StringComparison.OrdinalIgnoreCase) = 0 Then Return i
       Next
       Return -1
-    End Function
-
-    Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-      Return m_List.GetEnumerator()
     End Function
 
     Private Shared Function BareName(ByVal InName As String) As String

@@ -1,0 +1,6 @@
+-- rf3_pick_create_so_header: writes a new sales order header (clsSOHeader.CreateSOHeader); an existing SO is refused.
+INSERT OR REPLACE INTO _out VALUES('@sqlstatus', CASE WHEN EXISTS(SELECT 1 FROM so_header WHERE client = coalesce(@client, '') AND so_no = coalesce(@so_no, '')) OR coalesce(@client, '') = '' OR coalesce(@so_no, '') = '' THEN '-1' ELSE '0' END);
+INSERT OR REPLACE INTO _out VALUES('@sqlmsg', CASE WHEN (SELECT value FROM _out WHERE name = '@sqlstatus') = '0' THEN 'Sales order ' || @so_no || ' created.' ELSE 'Sales order ' || coalesce(@so_no, '') || ' cannot be created for client ' || coalesce(@client, '') || '.' END);
+INSERT INTO so_header(client, so_no, doc_ref_no, customer, order_type, status, status2, full_pick_flag, back_order_flag, delivery_date, despatch_station, despatch_warehouse, picking_instructions, packing_instructions, delivery_instructions, maker)
+SELECT @client, @so_no, coalesce(@doc_ref_no, ''), coalesce(@customer, ''), coalesce(@order_type, ''), coalesce(@status, ''), coalesce(@status, ''), coalesce(@full_pick_flag, ''), coalesce(@back_order_flag, ''), @delivery_date, coalesce(@despatch_station, ''), coalesce(@despatch_warehouse, ''), '', '', '', coalesce(@operator, '')
+WHERE (SELECT value FROM _out WHERE name = '@sqlstatus') = '0';
