@@ -57,6 +57,74 @@ Partial Public Class frmPicking2
     End Sub
 #End Region
 
+#Region "Header and order items"
+    Private Sub btnH_Get_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnH_Get.Click
+        GetRecord()
+    End Sub
+
+    Private Sub btnH_Clear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnH_Clear.Click
+        ClearAll()
+        If rbH_PickBySO.Checked Then
+            SetFocusTextbox(txtH_SONo, False)
+        Else
+            SetFocusTextbox(txtH_WONo, False)
+        End If
+    End Sub
+
+    Private Sub btnOI_Refresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOI_Refresh.Click
+        RefreshDetailPage()
+    End Sub
+
+    ''' <summary>
+    ''' Picking by SO uses the SO number, picking by WO the pick order number; the other one is
+    ''' cleared and locked.
+    ''' </summary>
+    Private Sub rbH_PickBySO_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rbH_PickBySO.CheckedChanged, rbH_PickByWO.CheckedChanged
+        If rbH_PickBySO.Checked Then
+            txtH_SONo.Enabled = True
+            btnH_SONo.Enabled = True
+            txtH_WONo.Enabled = False
+            txtH_WONo.Text = ""
+            btnH_WONo.Enabled = False
+        Else
+            txtH_SONo.Enabled = False
+            txtH_SONo.Text = ""
+            btnH_SONo.Enabled = False
+            txtH_WONo.Enabled = True
+            btnH_WONo.Enabled = True
+        End If
+
+        'Remember last mode...
+        CE_USER_CONFIG_UpdateValue(g_UserProfile.UserID, "LAST_ACCESSED_PICK_BY_SO_MODE", CStr(IIf(rbH_PickBySO.Checked, "TRUE", "FALSE")))
+    End Sub
+
+    ''' <summary>
+    ''' Loads the chosen order item as the current pick line; the row is found in the full list
+    ''' by its task/activity (or SO line) number.
+    ''' </summary>
+    Private Sub lvwOI_Listview_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvwOI_Listview.SelectedIndexChanged
+        If lvwOI_Listview.SelectedIndices.Count = 0 Then Exit Sub
+
+        Dim sKey As String = lvwOI_Listview.Items(lvwOI_Listview.SelectedIndices(0)).SubItems(D_LV_TASK_ACTIVITY_NO).Text
+        For i As Integer = 0 To m_lvwD_ListviewPrivate.Items.Count - 1
+            If m_lvwD_ListviewPrivate.Items(i).SubItems(D_LV_TASK_ACTIVITY_NO).Text = sKey Then
+                GetPickLineByPointer(i)
+                Exit For
+            End If
+        Next
+    End Sub
+
+    Private Sub cboTQ_PackPalletNo_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cboTQ_PackPalletNo.KeyUp
+        If e.KeyCode = Keys.Enter Then
+            ProcessText2(cboTQ_PackPalletNo)
+            If cboTQ_PackPalletNo.Text = "" Then Exit Sub
+            m_LastPackedPallet = cboTQ_PackPalletNo.Text
+            SetFocusTextbox(txtTQ_ItemNo, False)
+        End If
+    End Sub
+#End Region
+
+
     Private Sub ClearAll()
         ClearHeaderPage()
         ClearDetailPage()

@@ -139,7 +139,7 @@ Public Module TestHost
 
   ''' <summary>The seeded RF user of the stand-in (seed.sql).</summary>
   Public Const RfUser As String = "RFUSER1"
-  Public Const RfPassword As String = "TEST"
+  Public Const RfPassword As String = "RF1"
 
   ''' <summary>
   ''' What Main does once the licence check is behind it: fresh data, the settings database, the
