@@ -246,7 +246,7 @@ Public Class clsCartonInfo
     ''' Named access to the carton's keys: "CARTON" reads or sets the carton number (setting it
     ''' reads the carton), "PALLET", "WAREHOUSE" and "LOCATION" read where it is.
     ''' </summary>
-    Public Property Item(ByVal InKey As String) As String
+    Default Public Property Item(ByVal InKey As String) As String
         Get
             Select Case UCase(InKey)
                 Case "CARTON" : Return m_CartonNo

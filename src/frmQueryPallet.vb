@@ -339,7 +339,7 @@ Public Class frmQueryPallet
 
         ShowWaitCursor()
 
-        m_PalletInfo.ListProcessingMode = clsPalletInfo.ListProcessingModes.LPM_All
+        m_PalletInfo.ListProcessingMode = clsPalletInfo.ListProcessingModes.All
 
         m_PalletInfo.Client = txtClient.Text
         m_PalletInfo.PalletNo = txtPalletNo.Text

@@ -16,6 +16,12 @@ Partial Public Class frmSetup
         Me.components = New System.ComponentModel.Container
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmSetup))
         Me.TabControl1 = New System.Windows.Forms.TabControl
+        Me.lblLabeled1 = New System.Windows.Forms.Label With {.Name = "lblLabeled1", .Text = "RECEIPT CARTON LABEL"}
+        Me.lblLabeled2 = New System.Windows.Forms.Label With {.Name = "lblLabeled2", .Text = "RECEIPT PALLET LABEL"}
+        Me.lblLabeled3 = New System.Windows.Forms.Label With {.Name = "lblLabeled3", .Text = "SERIALISED PALLET LABEL"}
+        Me.lblLabeled4 = New System.Windows.Forms.Label With {.Name = "lblLabeled4", .Text = "PICKING DESPATCH PALLET LABEL"}
+        Me.lblLabeled5 = New System.Windows.Forms.Label With {.Name = "lblLabeled5", .Text = "LOCATION LABEL"}
+        Me.lblLabeled6 = New System.Windows.Forms.Label With {.Name = "lblLabeled6", .Text = "ITEM LABEL"}
         Me.tabConnection = New System.Windows.Forms.TabPage
         Me.lblAppInfo = New WMS_RF3_ControlLibrary.CSLabel
         Me.txtSQLConnectTimeout = New WMS_RF3_ControlLibrary.CSTextBox

@@ -2,6 +2,12 @@ Partial Class frmSetup
     Inherits System.Windows.Forms.Form
 
     Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
+    Friend WithEvents lblLabeled1 As System.Windows.Forms.Label
+    Friend WithEvents lblLabeled2 As System.Windows.Forms.Label
+    Friend WithEvents lblLabeled3 As System.Windows.Forms.Label
+    Friend WithEvents lblLabeled4 As System.Windows.Forms.Label
+    Friend WithEvents lblLabeled5 As System.Windows.Forms.Label
+    Friend WithEvents lblLabeled6 As System.Windows.Forms.Label
     Friend WithEvents tabConnection As System.Windows.Forms.TabPage
     Friend WithEvents lblDateFormat As WMS_RF3_ControlLibrary.CSLabel
     Friend WithEvents cboDateFormat As System.Windows.Forms.ComboBox

@@ -137,6 +137,18 @@ Public Module TestHost
   End Sub
 
 
+  ''' <summary>The first value a query of the stand-in's data gives; @p0, @p1 … are the values.</summary>
+  Public Function Sql(Query As String, ParamArray Values As Object()) As Object
+    Using Connection As New SqlClient.SqlConnection("Data Source=127.0.0.1," & m_Server.Port & ";Initial Catalog=WMS;User ID=sa;Password=x")
+      Connection.Open()
+      Dim Command As New SqlClient.SqlCommand(Query, Connection)
+      For i As Integer = 0 To Values.Length - 1
+        Command.Parameters.AddWithValue("@p" & i, Values(i))
+      Next
+      Return Command.ExecuteScalar()
+    End Using
+  End Function
+
   ''' <summary>The seeded RF user of the stand-in (seed.sql).</summary>
   Public Const RfUser As String = "RFUSER1"
   Public Const RfPassword As String = "RF1"

@@ -1,0 +1,28 @@
+-- rf3_relocate_relocate_pallet2: moves a pallet to @dest_location as rf3_relocate_relocate_pallet (onto the mobile location on
+-- pick-up, merged into the mobile pallet there); when the operator's mobile pallet is dropped in a location that is not
+-- MOBILE, the operator's relocation ends. Row sqlstatus: <0 error, 0 moved.
+INSERT OR REPLACE INTO _out VALUES('v_wh', (SELECT warehouse FROM pallet WHERE pallet_no = coalesce(@pallet_no, '')));
+INSERT OR REPLACE INTO _out VALUES('v_merge', coalesce((SELECT r.pallet_no FROM relocate_mobile r JOIN pallet p ON p.pallet_no = r.pallet_no
+  WHERE r.warehouse = (SELECT value FROM _out WHERE name = 'v_wh') AND r.mobile_location = @dest_location AND r.pallet_no <> @pallet_no AND p.location = @dest_location),
+  (SELECT p.pallet_no FROM pallet p JOIN location l ON l.warehouse = p.warehouse AND l.location = p.location
+   WHERE p.warehouse = (SELECT value FROM _out WHERE name = 'v_wh') AND p.location = @dest_location AND p.pallet_no <> @pallet_no AND l.pallet_unit = 1 LIMIT 1)));
+INSERT OR REPLACE INTO _out VALUES('RETURN', CASE
+  WHEN (SELECT value FROM _out WHERE name = 'v_wh') IS NULL OR (coalesce(@client, '') <> '' AND NOT EXISTS(SELECT 1 FROM pallet WHERE pallet_no = @pallet_no AND client = @client)) THEN -1
+  WHEN NOT EXISTS(SELECT 1 FROM location WHERE warehouse = (SELECT value FROM _out WHERE name = 'v_wh') AND location = coalesce(@dest_location, '')) THEN -2
+  WHEN (SELECT status FROM location WHERE warehouse = (SELECT value FROM _out WHERE name = 'v_wh') AND location = @dest_location) <> 'AVAIL' THEN -3
+  ELSE 0 END);
+UPDATE stock SET grade = @grade WHERE pallet_no = @pallet_no AND coalesce(@grade, '') <> '' AND (SELECT value FROM _out WHERE name = 'RETURN') = 0;
+UPDATE pallet SET location = @dest_location WHERE pallet_no = @pallet_no AND (SELECT value FROM _out WHERE name = 'RETURN') = 0;
+UPDATE stock SET pallet_no = (SELECT value FROM _out WHERE name = 'v_merge') WHERE pallet_no = @pallet_no AND (SELECT value FROM _out WHERE name = 'v_merge') IS NOT NULL AND (SELECT value FROM _out WHERE name = 'RETURN') = 0;
+UPDATE serial SET pallet_no = (SELECT value FROM _out WHERE name = 'v_merge') WHERE pallet_no = @pallet_no AND (SELECT value FROM _out WHERE name = 'v_merge') IS NOT NULL AND (SELECT value FROM _out WHERE name = 'RETURN') = 0;
+UPDATE carton SET pallet_no = (SELECT value FROM _out WHERE name = 'v_merge') WHERE pallet_no = @pallet_no AND (SELECT value FROM _out WHERE name = 'v_merge') IS NOT NULL AND (SELECT value FROM _out WHERE name = 'RETURN') = 0;
+UPDATE pallet SET location = '', pl_status = 'MERGED' WHERE pallet_no = @pallet_no AND (SELECT value FROM _out WHERE name = 'v_merge') IS NOT NULL AND (SELECT value FROM _out WHERE name = 'RETURN') = 0;
+INSERT OR REPLACE INTO _out VALUES('@sqlstatus', (SELECT value FROM _out WHERE name = 'RETURN'));
+INSERT OR REPLACE INTO _out VALUES('@sqlmsg', CASE (SELECT value FROM _out WHERE name = 'RETURN')
+  WHEN -1 THEN 'Pallet ' || coalesce(@pallet_no, '') || ' not found.' WHEN -2 THEN 'Location ' || coalesce(@dest_location, '') || ' not found.'
+  WHEN -3 THEN 'Location ' || @dest_location || ' is not available.'
+  ELSE 'Pallet ' || @pallet_no || CASE WHEN (SELECT value FROM _out WHERE name = 'v_merge') IS NOT NULL THEN ' merged into pallet ' || (SELECT value FROM _out WHERE name = 'v_merge') ELSE ' relocated' END
+    || ' in location ' || @dest_location || '.' END);
+DELETE FROM relocate_mobile WHERE operator = coalesce(@operator, '') AND pallet_no = @pallet_no AND (SELECT value FROM _out WHERE name = 'RETURN') = 0
+  AND coalesce((SELECT zone_type FROM location WHERE warehouse = (SELECT value FROM _out WHERE name = 'v_wh') AND location = @dest_location), '') <> 'MOBILE';
+SELECT value AS sqlstatus, (SELECT value FROM _out WHERE name = '@sqlmsg') AS sqlmsg FROM _out WHERE name = 'RETURN';

@@ -1,0 +1,36 @@
+-- rf3_replenish_mobile_to_pickface_phase3: as rf3_replenish_qty_to_pickface, from the stock the task holds on the mobile location.
+INSERT OR REPLACE INTO _out VALUES('v_src', (SELECT rec_num FROM stock_movement WHERE row_id = coalesce(@smr_row_id, 0) AND client = coalesce(@client, '')));
+INSERT OR REPLACE INTO _out VALUES('v_qty', CAST(coalesce(@actual_qty, 0) AS REAL));
+INSERT OR REPLACE INTO _out SELECT 'v_dest', coalesce(nullif(m.pallet_to, ''), (SELECT p.pallet_no FROM pallet p WHERE p.warehouse = m.warehouse_to AND p.location = m.location_to LIMIT 1), m.location_to)
+FROM stock_movement m WHERE m.row_id = @smr_row_id;
+INSERT OR REPLACE INTO _out SELECT 'v_wh', warehouse_to FROM stock_movement WHERE row_id = @smr_row_id;
+INSERT OR REPLACE INTO _out SELECT 'v_loc', location_to FROM stock_movement WHERE row_id = @smr_row_id;
+INSERT OR REPLACE INTO _out VALUES('RETURN', CASE
+  WHEN NOT EXISTS(SELECT 1 FROM stock_movement WHERE row_id = coalesce(@smr_row_id, 0) AND client = coalesce(@client, '') AND movement_type = 'REPLENISH') THEN -1
+  WHEN EXISTS(SELECT 1 FROM stock_movement WHERE row_id = @smr_row_id AND status = 'CLOSED') THEN -2
+  WHEN coalesce((SELECT value FROM _out WHERE name = 'v_qty'), 0) <= 0 THEN -4
+  WHEN coalesce((SELECT qty FROM stock WHERE rec_num = (SELECT value FROM _out WHERE name = 'v_src')), 0) < (SELECT value FROM _out WHERE name = 'v_qty') THEN -5
+  ELSE 0 END);
+INSERT OR IGNORE INTO pallet(pallet_no, client, warehouse, location, pl_status)
+SELECT v.dest, s.client, (SELECT value FROM _out WHERE name = 'v_wh'), (SELECT value FROM _out WHERE name = 'v_loc'), 'PUTAWAY'
+FROM stock s, (SELECT max(CASE name WHEN 'v_src' THEN value END) AS src, max(CASE name WHEN 'v_dest' THEN value END) AS dest, max(CASE name WHEN 'RETURN' THEN value END) AS st FROM _out) v
+WHERE s.rec_num = v.src AND v.st = 0;
+INSERT INTO stock(client, item_no, pallet_no, carton_no, uom, qty, qty_booked, qty_rcvd, grade, batch_no, lot_no, custom_lot_no, item_size, item_color, item_class, expiry_date, mfg_date, country_origin, supplier, owner, receipt_no)
+SELECT s.client, s.item_no, v.dest, v.carton, s.uom, 0, 0, 0, coalesce(nullif(v.grade, ''), s.grade), s.batch_no, s.lot_no, s.custom_lot_no, s.item_size, s.item_color, s.item_class, s.expiry_date, s.mfg_date, s.country_origin, s.supplier, s.owner, s.receipt_no
+FROM stock s, (SELECT max(CASE name WHEN 'v_src' THEN value END) AS src, max(CASE name WHEN 'v_dest' THEN value END) AS dest, coalesce(max(CASE name WHEN 'v_carton' THEN value END), '') AS carton,
+  coalesce(max(CASE name WHEN 'v_grade' THEN value END), '') AS grade, max(CASE name WHEN 'RETURN' THEN value END) AS st FROM _out) v
+WHERE s.rec_num = v.src AND v.st = 0 AND NOT EXISTS(SELECT 1 FROM stock d WHERE d.client = s.client AND d.item_no = s.item_no AND d.pallet_no = v.dest AND coalesce(d.carton_no, '') = v.carton
+  AND d.uom IS s.uom AND d.grade IS coalesce(nullif(v.grade, ''), s.grade) AND d.batch_no IS s.batch_no AND d.lot_no IS s.lot_no AND d.custom_lot_no IS s.custom_lot_no AND d.expiry_date IS s.expiry_date AND d.rec_num <> s.rec_num);
+INSERT OR REPLACE INTO _out SELECT 'v_dst', (SELECT d.rec_num FROM stock d WHERE d.client = s.client AND d.item_no = s.item_no AND d.pallet_no = v.dest AND coalesce(d.carton_no, '') = v.carton
+  AND d.uom IS s.uom AND d.grade IS coalesce(nullif(v.grade, ''), s.grade) AND d.batch_no IS s.batch_no AND d.lot_no IS s.lot_no AND d.custom_lot_no IS s.custom_lot_no AND d.expiry_date IS s.expiry_date AND d.rec_num <> s.rec_num ORDER BY d.rec_num LIMIT 1)
+FROM stock s, (SELECT max(CASE name WHEN 'v_src' THEN value END) AS src, max(CASE name WHEN 'v_dest' THEN value END) AS dest, coalesce(max(CASE name WHEN 'v_carton' THEN value END), '') AS carton,
+  coalesce(max(CASE name WHEN 'v_grade' THEN value END), '') AS grade FROM _out) v
+WHERE s.rec_num = v.src;
+UPDATE stock SET qty = qty + (SELECT value FROM _out WHERE name = 'v_qty') WHERE rec_num = (SELECT value FROM _out WHERE name = 'v_dst') AND (SELECT value FROM _out WHERE name = 'RETURN') = 0;
+UPDATE stock SET qty = qty - (SELECT value FROM _out WHERE name = 'v_qty') WHERE rec_num = (SELECT value FROM _out WHERE name = 'v_src') AND (SELECT value FROM _out WHERE name = 'RETURN') = 0;
+UPDATE stock_movement SET qty_moved = coalesce(qty_moved, 0) + (SELECT value FROM _out WHERE name = 'v_qty'), pallet_to = (SELECT value FROM _out WHERE name = 'v_dest'), status = 'CLOSED'
+WHERE row_id = @smr_row_id AND (SELECT value FROM _out WHERE name = 'RETURN') = 0;
+INSERT OR REPLACE INTO _out VALUES('@sqlstatus', CAST((SELECT value FROM _out WHERE name = 'RETURN') AS TEXT));
+INSERT OR REPLACE INTO _out VALUES('@sqlmsg', CASE (SELECT value FROM _out WHERE name = 'RETURN') WHEN -1 THEN 'Replenishment task ' || coalesce(@smr_row_id, '') || ' not found.'
+  WHEN -2 THEN 'Replenishment task ' || @smr_row_id || ' is already closed.' WHEN -4 THEN 'Qty must be more than zero.'
+  WHEN -5 THEN 'Not enough stock on the source pallet.' ELSE 'Replenished to location ' || (SELECT value FROM _out WHERE name = 'v_loc') || '.' END);

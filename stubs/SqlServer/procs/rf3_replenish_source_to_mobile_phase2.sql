@@ -1,0 +1,34 @@
+-- rf3_replenish_source_to_mobile_phase2: moves a replenishment task's open qty from its source stock record onto a pallet at
+-- @mobile_location (the one there, else one named as the location); the task then starts from there. RETURN 0 done, <0 error.
+INSERT OR REPLACE INTO _out VALUES('v_src', (SELECT rec_num FROM stock_movement WHERE row_id = coalesce(@smr_row_id, 0) AND client = coalesce(@client, '')));
+INSERT OR REPLACE INTO _out VALUES('v_qty', (SELECT qty - coalesce(qty_moved, 0) FROM stock_movement WHERE row_id = @smr_row_id));
+INSERT OR REPLACE INTO _out SELECT 'v_wh', warehouse_from FROM stock_movement WHERE row_id = @smr_row_id;
+INSERT OR REPLACE INTO _out VALUES('v_loc', coalesce(@mobile_location, ''));
+INSERT OR REPLACE INTO _out VALUES('v_dest', coalesce((SELECT pallet_no FROM pallet WHERE warehouse = (SELECT value FROM _out WHERE name = 'v_wh') AND location = @mobile_location LIMIT 1), @mobile_location));
+INSERT OR REPLACE INTO _out VALUES('RETURN', CASE
+  WHEN NOT EXISTS(SELECT 1 FROM stock_movement WHERE row_id = coalesce(@smr_row_id, 0) AND client = coalesce(@client, '') AND movement_type = 'REPLENISH' AND status <> 'CLOSED') THEN -1
+  WHEN NOT EXISTS(SELECT 1 FROM location WHERE warehouse = (SELECT value FROM _out WHERE name = 'v_wh') AND location = coalesce(@mobile_location, '')) THEN -2
+  WHEN coalesce((SELECT qty FROM stock WHERE rec_num = (SELECT value FROM _out WHERE name = 'v_src')), 0) < (SELECT value FROM _out WHERE name = 'v_qty') THEN -5
+  ELSE 0 END);
+INSERT OR IGNORE INTO pallet(pallet_no, client, warehouse, location, pl_status)
+SELECT v.dest, s.client, (SELECT value FROM _out WHERE name = 'v_wh'), (SELECT value FROM _out WHERE name = 'v_loc'), 'PUTAWAY'
+FROM stock s, (SELECT max(CASE name WHEN 'v_src' THEN value END) AS src, max(CASE name WHEN 'v_dest' THEN value END) AS dest, max(CASE name WHEN 'RETURN' THEN value END) AS st FROM _out) v
+WHERE s.rec_num = v.src AND v.st = 0;
+INSERT INTO stock(client, item_no, pallet_no, carton_no, uom, qty, qty_booked, qty_rcvd, grade, batch_no, lot_no, custom_lot_no, item_size, item_color, item_class, expiry_date, mfg_date, country_origin, supplier, owner, receipt_no)
+SELECT s.client, s.item_no, v.dest, v.carton, s.uom, 0, 0, 0, coalesce(nullif(v.grade, ''), s.grade), s.batch_no, s.lot_no, s.custom_lot_no, s.item_size, s.item_color, s.item_class, s.expiry_date, s.mfg_date, s.country_origin, s.supplier, s.owner, s.receipt_no
+FROM stock s, (SELECT max(CASE name WHEN 'v_src' THEN value END) AS src, max(CASE name WHEN 'v_dest' THEN value END) AS dest, coalesce(max(CASE name WHEN 'v_carton' THEN value END), '') AS carton,
+  coalesce(max(CASE name WHEN 'v_grade' THEN value END), '') AS grade, max(CASE name WHEN 'RETURN' THEN value END) AS st FROM _out) v
+WHERE s.rec_num = v.src AND v.st = 0 AND NOT EXISTS(SELECT 1 FROM stock d WHERE d.client = s.client AND d.item_no = s.item_no AND d.pallet_no = v.dest AND coalesce(d.carton_no, '') = v.carton
+  AND d.uom IS s.uom AND d.grade IS coalesce(nullif(v.grade, ''), s.grade) AND d.batch_no IS s.batch_no AND d.lot_no IS s.lot_no AND d.custom_lot_no IS s.custom_lot_no AND d.expiry_date IS s.expiry_date AND d.rec_num <> s.rec_num);
+INSERT OR REPLACE INTO _out SELECT 'v_dst', (SELECT d.rec_num FROM stock d WHERE d.client = s.client AND d.item_no = s.item_no AND d.pallet_no = v.dest AND coalesce(d.carton_no, '') = v.carton
+  AND d.uom IS s.uom AND d.grade IS coalesce(nullif(v.grade, ''), s.grade) AND d.batch_no IS s.batch_no AND d.lot_no IS s.lot_no AND d.custom_lot_no IS s.custom_lot_no AND d.expiry_date IS s.expiry_date AND d.rec_num <> s.rec_num ORDER BY d.rec_num LIMIT 1)
+FROM stock s, (SELECT max(CASE name WHEN 'v_src' THEN value END) AS src, max(CASE name WHEN 'v_dest' THEN value END) AS dest, coalesce(max(CASE name WHEN 'v_carton' THEN value END), '') AS carton,
+  coalesce(max(CASE name WHEN 'v_grade' THEN value END), '') AS grade FROM _out) v
+WHERE s.rec_num = v.src;
+UPDATE stock SET qty = qty + (SELECT value FROM _out WHERE name = 'v_qty') WHERE rec_num = (SELECT value FROM _out WHERE name = 'v_dst') AND (SELECT value FROM _out WHERE name = 'RETURN') = 0;
+UPDATE stock SET qty = qty - (SELECT value FROM _out WHERE name = 'v_qty') WHERE rec_num = (SELECT value FROM _out WHERE name = 'v_src') AND (SELECT value FROM _out WHERE name = 'RETURN') = 0;
+UPDATE stock_movement SET rec_num = (SELECT value FROM _out WHERE name = 'v_dst'), pallet_from = (SELECT value FROM _out WHERE name = 'v_dest'), location_from = @mobile_location
+WHERE row_id = @smr_row_id AND (SELECT value FROM _out WHERE name = 'RETURN') = 0;
+INSERT OR REPLACE INTO _out VALUES('@sqlstatus', CAST((SELECT value FROM _out WHERE name = 'RETURN') AS TEXT));
+INSERT OR REPLACE INTO _out VALUES('@sqlmsg', CASE (SELECT value FROM _out WHERE name = 'RETURN') WHEN -1 THEN 'Replenishment task ' || coalesce(@smr_row_id, '') || ' not found or closed.'
+  WHEN -2 THEN 'Mobile location ' || coalesce(@mobile_location, '') || ' not found.' WHEN -5 THEN 'Not enough stock on the source pallet.' ELSE 'Moved to mobile location ' || @mobile_location || '.' END);
