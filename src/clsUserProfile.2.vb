@@ -1,7 +1,7 @@
 Option Strict On
 Option Explicit On
 
-Public Class clsUserProfile
+Partial Public Class clsUserProfile
 
     Public Structure WMSLanguagePack
         Dim ShortCode As String

@@ -35,7 +35,7 @@ Public Class frmMenuBase
 
     Private Sub Label_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label0.Click, Label1.Click, Label2.Click, Label3.Click, Label4.Click, Label5.Click, Label6.Click, Label7.Click, Label8.Click, Label9.Click, LabelA.Click, LabelB.Click
         ' The key is the last character of the label's name: Label0 is key 0, LabelA is key A.
-        ActivateForm(Me, Right(CType(sender, Control).Name, 1))
+        ActivateForm(Me, Strings.Right(CType(sender, Control).Name, 1))
     End Sub
 
     Private Sub MenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem1.Click

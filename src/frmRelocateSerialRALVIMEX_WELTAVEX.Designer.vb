@@ -35,7 +35,7 @@ Partial Class frmRelocateSerialRALVIMEX_WELTAVEX
         Me.lblDestPalletNo = New WMS_RF3_ControlLibrary.CSLabel()
         Me.txtDestPalletNo = New WMS_RF3_ControlLibrary.UpperCaseTextBox()
         Me.lblDestLocation = New WMS_RF3_ControlLibrary.CSLabel()
-        Me.txtDestLocation = New WMS_RF3_ControlLibrary.UpperCaseTextBox()
+        Me.txtDestLocation = New WMS_RF3_ControlLibrary.CSTextBox()
         Me.btnRelocate = New WMS_RF3_ControlLibrary.CSButton()
         Me.txtStatusMessage = New WMS_RF3_ControlLibrary.MultiLineTextBox()
         Me.PanelA = New System.Windows.Forms.Panel()
@@ -198,6 +198,7 @@ Partial Class frmRelocateSerialRALVIMEX_WELTAVEX
         Me.txtDestLocation.HelpURL = Nothing
         Me.txtDestLocation.EscCodeEnabled = False
         Me.txtDestLocation.Tag_Validating = ""
+        Me.txtDestLocation.ReadOnly = True
         Me.txtDestLocation.Location = New System.Drawing.Point(76, 126)
         Me.txtDestLocation.Name = "txtDestLocation"
         Me.txtDestLocation.Size = New System.Drawing.Size(160, 21)
@@ -283,7 +284,7 @@ Partial Class frmRelocateSerialRALVIMEX_WELTAVEX
     Friend WithEvents lblDestPalletNo As WMS_RF3_ControlLibrary.CSLabel
     Friend WithEvents txtDestPalletNo As WMS_RF3_ControlLibrary.UpperCaseTextBox
     Friend WithEvents lblDestLocation As WMS_RF3_ControlLibrary.CSLabel
-    Friend WithEvents txtDestLocation As WMS_RF3_ControlLibrary.UpperCaseTextBox
+    Friend WithEvents txtDestLocation As WMS_RF3_ControlLibrary.CSTextBox
     Friend WithEvents btnRelocate As WMS_RF3_ControlLibrary.CSButton
     Friend WithEvents txtStatusMessage As WMS_RF3_ControlLibrary.MultiLineTextBox
     Friend WithEvents PanelA As System.Windows.Forms.Panel

@@ -42,7 +42,7 @@ Partial Public Class frmStockAddDeleteRALVIMEX_WELTAVEX
 
     '#Region "Events"
 
-    Private Sub frmStockCount_Activated(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmStockCount_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
         Dim intNoOfLines As Integer
 
         ' Each case clears the name first, so a later activation does not apply the same popup
@@ -143,7 +143,7 @@ Partial Public Class frmStockAddDeleteRALVIMEX_WELTAVEX
 
     End Sub
 
-    Private Sub frmStockCountCartonCount_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmStockCountCartonCount_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         modUI.InitFormSize(Me)
         modUI.InitMainMenu1(mainMenu1, PanelA, PanelB)
 
@@ -178,7 +178,7 @@ Partial Public Class frmStockAddDeleteRALVIMEX_WELTAVEX
 
     End Sub
 
-    Private Sub frmPickingCarton_Closed(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmPickingCarton_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
 
         ' CloseForm is called only when the form has MinimizeBox turned off.
         If Me.MinimizeBox = False Then

@@ -77,10 +77,9 @@ Partial Public Class frmStockCountQtyRecording
 #End Region
 
     ''' <summary>
-    ''' There is no Handles clause, so this only runs if it is attached with AddHandler. Height
-    ''' example: YScaling 2.0 gives 370 with the SIP open and 530 with it closed.
+    ''' Height example: YScaling 2.0 gives 370 with the SIP open and 530 with it closed.
     ''' </summary>
-    Private Sub SIP_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SIP_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles SIP.EnabledChanged
         'Adjusts the TabControl size to compensate for the changes of the form size when the SIP is open
         If g_Platform <> "WINCE" Then
             ' At a scaling of 2.5 or more, and on WINCE, the height is left unchanged.

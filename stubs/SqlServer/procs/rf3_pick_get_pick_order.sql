@@ -1,8 +1,8 @@
 -- rf3_pick_get_pick_order: the tasks of a works (pick) order, one row each, with the order's header on every row; qty to move
--- vs moved, source pallet/location (pallet_no_from, also as pallet_from) and the stock record's attributes.
+-- vs moved, source pallet/location (pallet_no_from; pallet_from with one trailing blank, which its reader drops) and the stock record's attributes.
 SELECT w.status, w.customer, coalesce(c.customer_name, '') AS customer_name, coalesce(nullif(w.dlvr_date, ''), '1900-01-01 00:00:00') AS dlvr_date,
        m.item_no, m.qty, coalesce(m.qty_moved, 0) AS qty_moved, m.uom, m.grade, m.lot_no, m.batch_no, m.custom_lot_no,
-       m.pallet_from AS pallet_no_from, m.pallet_from, coalesce(l.zone, '') AS area_from, m.location_from, coalesce(p.item_description, '') AS item_description,
+       m.pallet_from AS pallet_no_from, m.pallet_from || ' ' AS pallet_from, coalesce(l.zone, '') AS area_from, m.location_from, coalesce(p.item_description, '') AS item_description,
        m.rec_num, m.despatch_station, coalesce(m.pallet_to, '') AS pallet_no_to, t.item_size, t.item_color, t.item_class, t.supplier, t.owner, t.country_origin,
        '' AS ppq_packing, 0 AS ppq_qty, '' AS udf1, '' AS udf2, '' AS udf3, '' AS udf4, '' AS udf5, t.expiry_date, t.mfg_date,
        m.task_no, m.activity AS activity_no, m.remark, m.sales_order AS so_no, m.so_line_no, 0 AS catch_weight

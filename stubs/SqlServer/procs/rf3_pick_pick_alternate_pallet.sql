@@ -19,7 +19,7 @@ INSERT INTO despatch_detail(client, pallet_no, so_no, so_line_no, wo_no, rec_num
 SELECT @client, @pack_pallet_no, m.sales_order, m.so_line_no, @wo_no, t.rec_num, t.item_no, t.qty, t.uom, ''
 FROM stock_movement m JOIN stock t ON t.client = m.client AND t.pallet_no = @pallet_no AND t.item_no = m.item_no AND t.qty > 0
 WHERE m.row_id = (SELECT value FROM _out WHERE name = 'v_row') AND (SELECT value FROM _out WHERE name = 'RETURN') = 0;
-UPDATE serial SET pallet_no = @pack_pallet_no, status = 'P', so_no = (SELECT sales_order FROM stock_movement WHERE row_id = (SELECT value FROM _out WHERE name = 'v_row'))
+UPDATE serial SET pallet_no = @pack_pallet_no, status = 'PICKED', amh_status = 'P', so_no = (SELECT sales_order FROM stock_movement WHERE row_id = (SELECT value FROM _out WHERE name = 'v_row'))
 WHERE client = @client AND pallet_no = @pallet_no AND item_no = (SELECT item_no FROM stock_movement WHERE row_id = (SELECT value FROM _out WHERE name = 'v_row'))
   AND (SELECT value FROM _out WHERE name = 'RETURN') = 0;
 UPDATE stock SET qty = 0 WHERE client = @client AND pallet_no = @pallet_no AND item_no = (SELECT item_no FROM stock_movement WHERE row_id = (SELECT value FROM _out WHERE name = 'v_row'))
@@ -33,6 +33,11 @@ UPDATE stock_movement SET qty_moved = coalesce(qty_moved, 0) + (SELECT value FRO
 WHERE row_id = (SELECT value FROM _out WHERE name = 'v_row') AND (SELECT value FROM _out WHERE name = 'RETURN') = 0;
 UPDATE works_order SET status = CASE WHEN EXISTS(SELECT 1 FROM stock_movement m WHERE m.works_order = works_order.wo_no AND m.status <> 'CLOSED') THEN 'PICKING' ELSE 'COMPLETED' END
 WHERE wo_no = @wo_no AND (SELECT value FROM _out WHERE name = 'RETURN') = 0;
+-- stock and serials carry their pallet's warehouse/location.
+UPDATE stock SET (warehouse, location) = (SELECT p.warehouse, p.location FROM pallet p WHERE p.pallet_no = stock.pallet_no)
+WHERE EXISTS(SELECT 1 FROM pallet p WHERE p.pallet_no = stock.pallet_no AND (p.warehouse IS NOT stock.warehouse OR p.location IS NOT stock.location));
+UPDATE serial SET (warehouse, location) = (SELECT p.warehouse, p.location FROM pallet p WHERE p.pallet_no = serial.pallet_no)
+WHERE EXISTS(SELECT 1 FROM pallet p WHERE p.pallet_no = serial.pallet_no AND (p.warehouse IS NOT serial.warehouse OR p.location IS NOT serial.location));
 SELECT CASE WHEN value = 0 AND EXISTS(SELECT 1 FROM works_order WHERE wo_no = @wo_no AND status = 'COMPLETED') THEN 1 ELSE value END AS sqlstatus, CASE value
   WHEN -1 THEN 'Pallet ' || coalesce(@pallet_no, '') || ' not found.'
   WHEN -3 THEN 'Pick order ' || coalesce(@wo_no, '') || ' is closed.'

@@ -18,7 +18,7 @@ WHERE rec_num = (SELECT rec_num FROM carton WHERE client = @client AND carton_no
 INSERT INTO despatch_detail(client, pallet_no, so_no, so_line_no, wo_no, rec_num, item_no, qty, uom, serial_no)
 SELECT @client, @pallet_no_to, @so_no, (SELECT value FROM _out WHERE name = 'v_line'), '', c.rec_num, c.item_no, (SELECT value FROM _out WHERE name = 'v_qty'), c.uom, ''
 FROM carton c WHERE c.client = @client AND c.carton_no = @carton_no AND (SELECT value FROM _out WHERE name = 'RETURN') = 0;
-UPDATE serial SET pallet_no = @pallet_no_to, status = 'P', so_no = @so_no WHERE client = @client AND carton_no = @carton_no AND (SELECT value FROM _out WHERE name = 'RETURN') = 0;
+UPDATE serial SET pallet_no = @pallet_no_to, status = 'PICKED', amh_status = 'P', so_no = @so_no WHERE client = @client AND carton_no = @carton_no AND (SELECT value FROM _out WHERE name = 'RETURN') = 0;
 UPDATE carton SET pallet_no = @pallet_no_to WHERE client = @client AND carton_no = @carton_no AND (SELECT value FROM _out WHERE name = 'RETURN') = 0;
 UPDATE so_detail SET qty_picked = coalesce(qty_picked, 0) + (SELECT value FROM _out WHERE name = 'v_qty'),
   status = CASE WHEN coalesce(qty_picked, 0) + (SELECT value FROM _out WHERE name = 'v_qty') >= qty THEN 'PICKED' ELSE 'PICKING' END
@@ -36,3 +36,8 @@ INSERT OR REPLACE INTO _out VALUES('@sqlmsg', CASE (SELECT value FROM _out WHERE
   WHEN -5 THEN 'Carton ' || @carton_no || ' is no longer in stock.'
   WHEN -6 THEN 'No pack pallet given.'
   WHEN 1 THEN 'Sales order ' || @so_no || ' closed.' ELSE 'Carton ' || @carton_no || ' picked.' END);
+-- stock and serials carry their pallet's warehouse/location.
+UPDATE stock SET (warehouse, location) = (SELECT p.warehouse, p.location FROM pallet p WHERE p.pallet_no = stock.pallet_no)
+WHERE EXISTS(SELECT 1 FROM pallet p WHERE p.pallet_no = stock.pallet_no AND (p.warehouse IS NOT stock.warehouse OR p.location IS NOT stock.location));
+UPDATE serial SET (warehouse, location) = (SELECT p.warehouse, p.location FROM pallet p WHERE p.pallet_no = serial.pallet_no)
+WHERE EXISTS(SELECT 1 FROM pallet p WHERE p.pallet_no = serial.pallet_no AND (p.warehouse IS NOT serial.warehouse OR p.location IS NOT serial.location));

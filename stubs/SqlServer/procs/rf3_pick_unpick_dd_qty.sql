@@ -12,9 +12,14 @@ UPDATE stock_movement SET qty_moved = max(coalesce(qty_moved, 0) - (SELECT d.qty
 WHERE row_id = (SELECT m.row_id FROM stock_movement m JOIN despatch_detail d ON d.wo_no = m.works_order AND d.so_no = m.sales_order AND d.so_line_no = m.so_line_no
   WHERE d.dd_row_id = @dd_row_id AND d.wo_no <> '' LIMIT 1) AND (SELECT value FROM _out WHERE name = 'RETURN') = 0;
 UPDATE works_order SET status = 'PICKING' WHERE wo_no = (SELECT d.wo_no FROM despatch_detail d WHERE d.dd_row_id = @dd_row_id) AND (SELECT value FROM _out WHERE name = 'RETURN') = 0;
-UPDATE serial SET so_no = '', status = 'M', pallet_no = (SELECT t.pallet_no FROM stock t WHERE t.rec_num = serial.rec_num)
+UPDATE serial SET so_no = '', status = 'IN STOCK', amh_status = 'M', pallet_no = (SELECT t.pallet_no FROM stock t WHERE t.rec_num = serial.rec_num)
 WHERE rowid IN (SELECT s.rowid FROM serial s JOIN despatch_detail d ON d.client = s.client AND d.pallet_no = s.pallet_no AND d.so_no = s.so_no AND d.rec_num = s.rec_num
-  WHERE d.dd_row_id = @dd_row_id LIMIT (SELECT CAST(qty AS INTEGER) FROM despatch_detail WHERE dd_row_id = @dd_row_id)) AND (SELECT value FROM _out WHERE name = 'RETURN') = 0;
+  WHERE d.dd_row_id = @dd_row_id LIMIT coalesce((SELECT CAST(qty AS INTEGER) FROM despatch_detail WHERE dd_row_id = @dd_row_id), 0)) AND (SELECT value FROM _out WHERE name = 'RETURN') = 0;
 DELETE FROM despatch_detail WHERE dd_row_id = @dd_row_id AND (SELECT value FROM _out WHERE name = 'RETURN') = 0;
 INSERT OR REPLACE INTO _out VALUES('@sqlstatus', CAST((SELECT value FROM _out WHERE name = 'RETURN') AS TEXT));
 INSERT OR REPLACE INTO _out VALUES('@sqlmsg', CASE (SELECT value FROM _out WHERE name = 'RETURN') WHEN 0 THEN 'Unpick completed.' ELSE 'Picked line ' || coalesce(@dd_row_id, '') || ' not found.' END);
+-- stock and serials carry their pallet's warehouse/location.
+UPDATE stock SET (warehouse, location) = (SELECT p.warehouse, p.location FROM pallet p WHERE p.pallet_no = stock.pallet_no)
+WHERE EXISTS(SELECT 1 FROM pallet p WHERE p.pallet_no = stock.pallet_no AND (p.warehouse IS NOT stock.warehouse OR p.location IS NOT stock.location));
+UPDATE serial SET (warehouse, location) = (SELECT p.warehouse, p.location FROM pallet p WHERE p.pallet_no = serial.pallet_no)
+WHERE EXISTS(SELECT 1 FROM pallet p WHERE p.pallet_no = serial.pallet_no AND (p.warehouse IS NOT serial.warehouse OR p.location IS NOT serial.location));

@@ -42,3 +42,8 @@ INSERT OR REPLACE INTO _out VALUES('@sqlmsg', CASE (SELECT value FROM _out WHERE
   WHEN -1 THEN 'Stock record ' || coalesce(@source_rec_num, '') || ' not found.' WHEN -3 THEN 'No destination pallet given.' WHEN -4 THEN 'Qty must be more than zero.'
   WHEN -5 THEN 'Not enough stock on pallet ' || coalesce(@source_pallet_no, '') || '.' WHEN -6 THEN 'Location ' || coalesce((SELECT value FROM _out WHERE name = 'v_loc'), '') || ' not found.'
   ELSE 'Relocated to pallet ' || @dest_pallet_no || '.' END);
+-- stock and serials carry their pallet's warehouse/location.
+UPDATE stock SET (warehouse, location) = (SELECT p.warehouse, p.location FROM pallet p WHERE p.pallet_no = stock.pallet_no)
+WHERE EXISTS(SELECT 1 FROM pallet p WHERE p.pallet_no = stock.pallet_no AND (p.warehouse IS NOT stock.warehouse OR p.location IS NOT stock.location));
+UPDATE serial SET (warehouse, location) = (SELECT p.warehouse, p.location FROM pallet p WHERE p.pallet_no = serial.pallet_no)
+WHERE EXISTS(SELECT 1 FROM pallet p WHERE p.pallet_no = serial.pallet_no AND (p.warehouse IS NOT serial.warehouse OR p.location IS NOT serial.location));

@@ -23,4 +23,9 @@ INSERT OR REPLACE INTO _out VALUES('@sqlmsg', CASE (SELECT value FROM _out WHERE
   WHEN -3 THEN 'Location ' || @dest_location || ' is not available.'
   ELSE 'Pallet ' || @pallet_no || CASE WHEN (SELECT value FROM _out WHERE name = 'v_merge') IS NOT NULL THEN ' merged into pallet ' || (SELECT value FROM _out WHERE name = 'v_merge') ELSE ' relocated' END
     || ' in location ' || @dest_location || '.' END);
+-- stock and serials carry their pallet's warehouse/location.
+UPDATE stock SET (warehouse, location) = (SELECT p.warehouse, p.location FROM pallet p WHERE p.pallet_no = stock.pallet_no)
+WHERE EXISTS(SELECT 1 FROM pallet p WHERE p.pallet_no = stock.pallet_no AND (p.warehouse IS NOT stock.warehouse OR p.location IS NOT stock.location));
+UPDATE serial SET (warehouse, location) = (SELECT p.warehouse, p.location FROM pallet p WHERE p.pallet_no = serial.pallet_no)
+WHERE EXISTS(SELECT 1 FROM pallet p WHERE p.pallet_no = serial.pallet_no AND (p.warehouse IS NOT serial.warehouse OR p.location IS NOT serial.location));
 SELECT value AS sqlstatus, (SELECT value FROM _out WHERE name = '@sqlmsg') AS sqlmsg FROM _out WHERE name = 'RETURN';

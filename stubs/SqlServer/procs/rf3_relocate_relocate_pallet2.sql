@@ -25,4 +25,9 @@ INSERT OR REPLACE INTO _out VALUES('@sqlmsg', CASE (SELECT value FROM _out WHERE
     || ' in location ' || @dest_location || '.' END);
 DELETE FROM relocate_mobile WHERE operator = coalesce(@operator, '') AND pallet_no = @pallet_no AND (SELECT value FROM _out WHERE name = 'RETURN') = 0
   AND coalesce((SELECT zone_type FROM location WHERE warehouse = (SELECT value FROM _out WHERE name = 'v_wh') AND location = @dest_location), '') <> 'MOBILE';
+-- stock and serials carry their pallet's warehouse/location.
+UPDATE stock SET (warehouse, location) = (SELECT p.warehouse, p.location FROM pallet p WHERE p.pallet_no = stock.pallet_no)
+WHERE EXISTS(SELECT 1 FROM pallet p WHERE p.pallet_no = stock.pallet_no AND (p.warehouse IS NOT stock.warehouse OR p.location IS NOT stock.location));
+UPDATE serial SET (warehouse, location) = (SELECT p.warehouse, p.location FROM pallet p WHERE p.pallet_no = serial.pallet_no)
+WHERE EXISTS(SELECT 1 FROM pallet p WHERE p.pallet_no = serial.pallet_no AND (p.warehouse IS NOT serial.warehouse OR p.location IS NOT serial.location));
 SELECT value AS sqlstatus, (SELECT value FROM _out WHERE name = '@sqlmsg') AS sqlmsg FROM _out WHERE name = 'RETURN';

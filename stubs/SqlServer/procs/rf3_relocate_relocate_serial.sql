@@ -39,4 +39,9 @@ INSERT OR REPLACE INTO _out VALUES('@sqlmsg', CASE (SELECT value FROM _out WHERE
   WHEN -3 THEN 'No destination pallet given.' WHEN -4 THEN 'Serial ' || @serial_no || ' is already on pallet ' || (SELECT value FROM _out WHERE name = 'v_dest') || '.'
   WHEN -5 THEN 'Location ' || coalesce((SELECT value FROM _out WHERE name = 'v_loc'), '') || ' not found.' WHEN -6 THEN 'Serial ' || @serial_no || ' has no stock.'
   ELSE 'Serial ' || @serial_no || ' relocated to pallet ' || (SELECT value FROM _out WHERE name = 'v_dest') || '.' END);
+-- stock and serials carry their pallet's warehouse/location.
+UPDATE stock SET (warehouse, location) = (SELECT p.warehouse, p.location FROM pallet p WHERE p.pallet_no = stock.pallet_no)
+WHERE EXISTS(SELECT 1 FROM pallet p WHERE p.pallet_no = stock.pallet_no AND (p.warehouse IS NOT stock.warehouse OR p.location IS NOT stock.location));
+UPDATE serial SET (warehouse, location) = (SELECT p.warehouse, p.location FROM pallet p WHERE p.pallet_no = serial.pallet_no)
+WHERE EXISTS(SELECT 1 FROM pallet p WHERE p.pallet_no = serial.pallet_no AND (p.warehouse IS NOT serial.warehouse OR p.location IS NOT serial.location));
 SELECT value AS sqlstatus, (SELECT value FROM _out WHERE name = '@sqlmsg') AS sqlmsg FROM _out WHERE name = 'RETURN';

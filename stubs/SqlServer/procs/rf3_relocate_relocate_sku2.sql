@@ -37,3 +37,8 @@ INSERT OR REPLACE INTO _out VALUES('@sqlmsg', CASE (SELECT value FROM _out WHERE
   WHEN -1 THEN 'SKU ' || coalesce(@sku_no, '') || ' not found.' WHEN -2 THEN 'There is no stock of SKU ' || @sku_no || ' on pallet ' || coalesce(@source_pallet_no, '') || '.'
   WHEN -3 THEN 'No mobile pallet given.' WHEN -4 THEN 'Qty must be more than zero.' WHEN -5 THEN 'Not enough stock of SKU ' || @sku_no || ' on pallet ' || @source_pallet_no || '.'
   ELSE 'SKU ' || @sku_no || ' relocated.' END);
+-- stock and serials carry their pallet's warehouse/location.
+UPDATE stock SET (warehouse, location) = (SELECT p.warehouse, p.location FROM pallet p WHERE p.pallet_no = stock.pallet_no)
+WHERE EXISTS(SELECT 1 FROM pallet p WHERE p.pallet_no = stock.pallet_no AND (p.warehouse IS NOT stock.warehouse OR p.location IS NOT stock.location));
+UPDATE serial SET (warehouse, location) = (SELECT p.warehouse, p.location FROM pallet p WHERE p.pallet_no = serial.pallet_no)
+WHERE EXISTS(SELECT 1 FROM pallet p WHERE p.pallet_no = serial.pallet_no AND (p.warehouse IS NOT serial.warehouse OR p.location IS NOT serial.location));

@@ -34,3 +34,8 @@ INSERT OR REPLACE INTO _out VALUES('@sqlstatus', CAST((SELECT value FROM _out WH
 INSERT OR REPLACE INTO _out VALUES('@sqlmsg', CASE (SELECT value FROM _out WHERE name = 'RETURN') WHEN -1 THEN 'Replenishment task ' || coalesce(@smr_row_id, '') || ' not found.'
   WHEN -2 THEN 'Replenishment task ' || @smr_row_id || ' is already closed.' WHEN -4 THEN 'Qty must be more than zero.'
   WHEN -5 THEN 'Not enough stock on the source pallet.' ELSE 'Replenished to location ' || (SELECT value FROM _out WHERE name = 'v_loc') || '.' END);
+-- stock and serials carry their pallet's warehouse/location.
+UPDATE stock SET (warehouse, location) = (SELECT p.warehouse, p.location FROM pallet p WHERE p.pallet_no = stock.pallet_no)
+WHERE EXISTS(SELECT 1 FROM pallet p WHERE p.pallet_no = stock.pallet_no AND (p.warehouse IS NOT stock.warehouse OR p.location IS NOT stock.location));
+UPDATE serial SET (warehouse, location) = (SELECT p.warehouse, p.location FROM pallet p WHERE p.pallet_no = serial.pallet_no)
+WHERE EXISTS(SELECT 1 FROM pallet p WHERE p.pallet_no = serial.pallet_no AND (p.warehouse IS NOT serial.warehouse OR p.location IS NOT serial.location));

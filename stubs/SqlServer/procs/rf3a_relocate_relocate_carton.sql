@@ -14,6 +14,11 @@ SELECT @dest_pallet_no, @client, (SELECT value FROM _out WHERE name = 'v_wh'), @
 UPDATE stock SET pallet_no = @dest_pallet_no, grade = coalesce(nullif(@grade, ''), grade) WHERE client = @client AND carton_no = @source_carton_no AND (SELECT value FROM _out WHERE name = 'RETURN') = 0;
 UPDATE serial SET pallet_no = @dest_pallet_no WHERE client = @client AND carton_no = @source_carton_no AND (SELECT value FROM _out WHERE name = 'RETURN') = 0;
 UPDATE carton SET pallet_no = @dest_pallet_no WHERE client = @client AND carton_no = @source_carton_no AND (SELECT value FROM _out WHERE name = 'RETURN') = 0;
+-- stock and serials carry their pallet's warehouse/location.
+UPDATE stock SET (warehouse, location) = (SELECT p.warehouse, p.location FROM pallet p WHERE p.pallet_no = stock.pallet_no)
+WHERE EXISTS(SELECT 1 FROM pallet p WHERE p.pallet_no = stock.pallet_no AND (p.warehouse IS NOT stock.warehouse OR p.location IS NOT stock.location));
+UPDATE serial SET (warehouse, location) = (SELECT p.warehouse, p.location FROM pallet p WHERE p.pallet_no = serial.pallet_no)
+WHERE EXISTS(SELECT 1 FROM pallet p WHERE p.pallet_no = serial.pallet_no AND (p.warehouse IS NOT serial.warehouse OR p.location IS NOT serial.location));
 SELECT value AS sqlstatus, CASE value WHEN -1 THEN 'Carton ' || coalesce(@source_carton_no, '') || ' not found.' WHEN -2 THEN 'Pallet ' || coalesce(@dest_pallet_no, '') || ' not found.'
   WHEN -3 THEN 'Location ' || coalesce(@dest_pallet_location, '') || ' not found.' WHEN -4 THEN 'No destination pallet given.'
   ELSE 'Carton ' || @source_carton_no || ' relocated to pallet ' || @dest_pallet_no || '.' END AS sqlmsg FROM _out WHERE name = 'RETURN';

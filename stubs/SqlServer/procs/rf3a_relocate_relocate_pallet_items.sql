@@ -13,3 +13,8 @@ UPDATE carton SET pallet_no = @dest_pallet_no WHERE client = @client AND pallet_
 INSERT OR REPLACE INTO _out VALUES('@sqlmsg', CASE (SELECT value FROM _out WHERE name = '@sqlstatus') WHEN -1 THEN 'Pallet ' || coalesce(@source_pallet_no, '') || ' holds no stock.'
   WHEN -2 THEN 'Give another destination pallet.' WHEN -3 THEN 'Location ' || coalesce(@dest_location, '') || ' not found.'
   ELSE 'Pallet ' || @source_pallet_no || ' moved onto pallet ' || @dest_pallet_no || '.' END);
+-- stock and serials carry their pallet's warehouse/location.
+UPDATE stock SET (warehouse, location) = (SELECT p.warehouse, p.location FROM pallet p WHERE p.pallet_no = stock.pallet_no)
+WHERE EXISTS(SELECT 1 FROM pallet p WHERE p.pallet_no = stock.pallet_no AND (p.warehouse IS NOT stock.warehouse OR p.location IS NOT stock.location));
+UPDATE serial SET (warehouse, location) = (SELECT p.warehouse, p.location FROM pallet p WHERE p.pallet_no = serial.pallet_no)
+WHERE EXISTS(SELECT 1 FROM pallet p WHERE p.pallet_no = serial.pallet_no AND (p.warehouse IS NOT serial.warehouse OR p.location IS NOT serial.location));
