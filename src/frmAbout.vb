@@ -23,7 +23,10 @@ Public Class frmAbout
     End Sub
 
     Private Sub frmAbout_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
-        ClosingForm(Me, e)
+        ' Shown as a dialog from the login screen it really closes.
+        If Not Me.Modal Then
+            ClosingForm(Me, e)
+        End If
     End Sub
 
     Private Sub frmAbout_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load

@@ -1,10 +1,10 @@
 Imports System.Data.SqlClient
 
 Public Class frmDespatchSerial
-    Private Const TAB_SOURCE As Integer = 0
-    Private Const TAB_DESTINATION As Integer = 1
-    Private Const TAB_OTHER As Integer = 2
-    Private Const TAB_LAST As Integer = 2
+    Private Const TAB_SOURCE As Integer = 1
+    Private Const TAB_DESTINATION As Integer = 2
+    Private Const TAB_OTHER As Integer = 3
+    Private Const TAB_LAST As Integer = 3
     ''' <summary>
     ''' Column indexes. InitListView builds both lists with the same two columns, and the list
     ''' helpers use the S_ indexes for either list, so each pair must stay equal.
@@ -107,8 +107,8 @@ Public Class frmDespatchSerial
     End Sub
 
     ''' <summary>
-    ''' li_count starts at -1 so the first page counts as 0; every page from index 2 on loses its
-    ''' caption.
+    ''' li_count starts at -1 so the first page counts as 0; every page after the Destination page
+    ''' loses its caption.
     ''' </summary>
     Private Sub InitTabCaptions()
         Dim li_count As Integer = -1
@@ -117,7 +117,7 @@ Public Class frmDespatchSerial
         '-- blank off page captions
         For Each td In TabControl1.TabPages
             li_count = li_count + 1
-            If li_count >= 2 Then
+            If li_count > TAB_DESTINATION Then
                 td.Text = ""
             End If
         Next
@@ -163,7 +163,7 @@ Public Class frmDespatchSerial
     End Function
 
     ''' <summary>
-    ''' Index 0 clears both pallets; index 1 removes the carton in the box from the destination
+    ''' The Source page clears both pallets; the Destination page removes the carton in the box from the destination
     ''' pallet.
     ''' </summary>
     Private Sub MenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem1.Click
@@ -229,7 +229,7 @@ Public Class frmDespatchSerial
             ErrorMsgBox("Client must be specified.", Me.Text)
             If m_CurrentTabControlPage <> 0 Then
                 m_PreviousTabControlPage = m_CurrentTabControlPage
-                SwitchTabPage(0)
+                SwitchTabPage(TAB_SOURCE)
             End If
             SetFocusTextbox(txtS_Client)
             Exit Sub
@@ -239,7 +239,7 @@ Public Class frmDespatchSerial
             ErrorMsgBox("Source Despatch Pallet No must be specified.", Me.Text)
             If m_CurrentTabControlPage <> 0 Then
                 m_PreviousTabControlPage = m_CurrentTabControlPage
-                SwitchTabPage(0)
+                SwitchTabPage(TAB_SOURCE)
             End If
             SetFocusTextbox(txtS_PalletNoFrom)
             Exit Sub
@@ -311,7 +311,7 @@ DONE:
             ErrorMsgBox("Client must be specified.", Me.Text)
             If m_CurrentTabControlPage <> 0 Then
                 m_PreviousTabControlPage = m_CurrentTabControlPage
-                SwitchTabPage(0)
+                SwitchTabPage(TAB_SOURCE)
             End If
             SetFocusTextbox(txtS_Client)
             Exit Sub
@@ -321,7 +321,7 @@ DONE:
             ErrorMsgBox("Destination Despatch Pallet No must be specified.", Me.Text)
             If m_CurrentTabControlPage <> 1 Then
                 m_PreviousTabControlPage = m_CurrentTabControlPage
-                SwitchTabPage(1)
+                SwitchTabPage(TAB_DESTINATION)
             End If
             SetFocusTextbox(txtD_PalletNoTo)
             Exit Sub
@@ -399,7 +399,7 @@ DONE:
             Call Sound_Error()
             ErrorMsgBox("Client must be specified.", Me.Text)
             m_PreviousTabControlPage = m_CurrentTabControlPage
-            SwitchTabPage(0)
+            SwitchTabPage(TAB_SOURCE)
             SetFocusTextbox(txtS_Client)
             Exit Sub
 
@@ -407,7 +407,7 @@ DONE:
             Call Sound_Error()
             ErrorMsgBox("Source Despatch Pallet No must be specified.", Me.Text)
             m_PreviousTabControlPage = m_CurrentTabControlPage
-            SwitchTabPage(0)
+            SwitchTabPage(TAB_SOURCE)
             SetFocusTextbox(txtS_PalletNoFrom)
             Exit Sub
         End If
@@ -429,7 +429,7 @@ DONE:
             Call Sound_Error()
             ErrorMsgBox("Client must be specified.", Me.Text)
             m_PreviousTabControlPage = m_CurrentTabControlPage
-            SwitchTabPage(0)
+            SwitchTabPage(TAB_SOURCE)
             SetFocusTextbox(txtS_Client)
             Exit Sub
         End If
@@ -480,7 +480,7 @@ DONE:
             ErrorMsgBox("Client must be specified.", Me.Text)
             If m_CurrentTabControlPage <> 0 Then
                 m_PreviousTabControlPage = m_CurrentTabControlPage
-                SwitchTabPage(0)
+                SwitchTabPage(TAB_SOURCE)
             End If
             SetFocusTextbox(txtS_Client)
             Exit Sub
@@ -490,7 +490,7 @@ DONE:
             ErrorMsgBox("Source Despatch Pallet No must be specified.", Me.Text)
             If m_CurrentTabControlPage <> 0 Then
                 m_PreviousTabControlPage = m_CurrentTabControlPage
-                SwitchTabPage(0)
+                SwitchTabPage(TAB_SOURCE)
             End If
             SetFocusTextbox(txtS_PalletNoFrom)
             Exit Sub
@@ -500,7 +500,7 @@ DONE:
             ErrorMsgBox("Destination Despatch Pallet No must be specified.", Me.Text)
             If m_CurrentTabControlPage <> 1 Then
                 m_PreviousTabControlPage = m_CurrentTabControlPage
-                SwitchTabPage(1)
+                SwitchTabPage(TAB_DESTINATION)
             End If
             SetFocusTextbox(txtD_PalletNoTo)
             Exit Sub
@@ -510,7 +510,7 @@ DONE:
             ErrorMsgBox("Carton No must be specified.", Me.Text)
             If m_CurrentTabControlPage <> 1 Then
                 m_PreviousTabControlPage = m_CurrentTabControlPage
-                SwitchTabPage(1)
+                SwitchTabPage(TAB_DESTINATION)
             End If
             SetFocusTextbox(txtD_CartonNo)
             Exit Sub
@@ -523,7 +523,7 @@ DONE:
             ErrorMsgBox("Carton No does not exist in the source despatch pallet " & txtS_PalletNoFrom.Text & ".", Me.Text)
             If m_CurrentTabControlPage <> 1 Then
                 m_PreviousTabControlPage = m_CurrentTabControlPage
-                SwitchTabPage(1)
+                SwitchTabPage(TAB_DESTINATION)
             End If
             SetFocusTextbox(txtD_CartonNo)
             Exit Sub
@@ -559,7 +559,7 @@ DONE:
             ErrorMsgBox("Client must be specified.", Me.Text)
             If m_CurrentTabControlPage <> 0 Then
                 m_PreviousTabControlPage = m_CurrentTabControlPage
-                SwitchTabPage(0)
+                SwitchTabPage(TAB_SOURCE)
             End If
             SetFocusTextbox(txtS_Client)
             Exit Sub
@@ -569,7 +569,7 @@ DONE:
             ErrorMsgBox("Source Despatch Pallet No must be specified.", Me.Text)
             If m_CurrentTabControlPage <> 0 Then
                 m_PreviousTabControlPage = m_CurrentTabControlPage
-                SwitchTabPage(0)
+                SwitchTabPage(TAB_SOURCE)
             End If
             SetFocusTextbox(txtS_PalletNoFrom)
             Exit Sub
@@ -579,7 +579,7 @@ DONE:
             ErrorMsgBox("Destination Despatch Pallet No must be specified.", Me.Text)
             If m_CurrentTabControlPage <> 1 Then
                 m_PreviousTabControlPage = m_CurrentTabControlPage
-                SwitchTabPage(1)
+                SwitchTabPage(TAB_DESTINATION)
             End If
             SetFocusTextbox(txtD_PalletNoTo)
             Exit Sub
@@ -589,7 +589,7 @@ DONE:
             ErrorMsgBox("Carton No must be specified.", Me.Text)
             If m_CurrentTabControlPage <> 1 Then
                 m_PreviousTabControlPage = m_CurrentTabControlPage
-                SwitchTabPage(1)
+                SwitchTabPage(TAB_DESTINATION)
             End If
             SetFocusTextbox(txtD_CartonNo)
             Exit Sub
@@ -600,7 +600,7 @@ DONE:
             ErrorMsgBox("Carton No does not exist in the despatch pallet " & txtD_PalletNoTo.Text & ".", Me.Text)
             If m_CurrentTabControlPage <> 1 Then
                 m_PreviousTabControlPage = m_CurrentTabControlPage
-                SwitchTabPage(1)
+                SwitchTabPage(TAB_DESTINATION)
             End If
             SetFocusTextbox(txtD_CartonNo)
             Exit Sub
@@ -782,18 +782,18 @@ CLOSE_CONNECTION:
 
     Private Sub btnD_CartonNo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnD_CartonNo.Click
         m_PreviousTabControlPage = m_CurrentTabControlPage
-        SwitchTabPage(0)
+        SwitchTabPage(TAB_SOURCE)
     End Sub
 
     Private Sub lvwS_Listview_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lvwS_Listview.SelectedIndexChanged
         Dim ind As Integer
 
-        ' Picking a source row only fills the carton box and moves to page 1; the move itself
+        ' Picking a source row only fills the carton box and moves to the Destination page; the move itself
         ' waits for Add or Enter. With several rows selected the last one wins.
         For Each ind In lvwS_Listview.SelectedIndices
             txtD_CartonNo.Text = lvwS_Listview.Items(ind).SubItems(S_LV_CARTON_NO).Text
             m_PreviousTabControlPage = m_CurrentTabControlPage
-            SwitchTabPage(1)
+            SwitchTabPage(TAB_DESTINATION)
             SetFocusTextbox(txtD_CartonNo)
         Next
     End Sub

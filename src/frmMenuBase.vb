@@ -25,7 +25,10 @@ Public Class frmMenuBase
     End Sub
 
     Private Sub frmMenuBase_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
-        ClosingForm(Me, e)
+        ' The main menu runs as a dialog: closing it ends the program, so it really closes.
+        If Not Me.Modal Then
+            ClosingForm(Me, e)
+        End If
     End Sub
 
     Private Sub frmMenuBase_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress

@@ -694,6 +694,7 @@ Partial Public Class frmReceiving
         '
         Me.cboD_ItemDisplayMode.Location = New System.Drawing.Point(3, 2)
         Me.cboD_ItemDisplayMode.Name = "cboD_ItemDisplayMode"
+        Me.cboD_ItemDisplayMode.Items.AddRange(New Object() {"Open Items", "Received Items", "All Items"})
         Me.cboD_ItemDisplayMode.Size = New System.Drawing.Size(164, 22)
         Me.cboD_ItemDisplayMode.TabIndex = 0
         '
@@ -2529,6 +2530,7 @@ Partial Public Class frmReceiving
         '
         Me.cboTSK_ActionMode.Location = New System.Drawing.Point(3, 2)
         Me.cboTSK_ActionMode.Name = "cboTSK_ActionMode"
+        Me.cboTSK_ActionMode.Items.AddRange(New Object() {"Add SKU", "Remove SKU"})
         Me.cboTSK_ActionMode.Size = New System.Drawing.Size(204, 22)
         Me.cboTSK_ActionMode.TabIndex = 0
         '
@@ -2681,6 +2683,7 @@ Partial Public Class frmReceiving
         '
         Me.cboTS_ActionMode.Location = New System.Drawing.Point(3, 2)
         Me.cboTS_ActionMode.Name = "cboTS_ActionMode"
+        Me.cboTS_ActionMode.Items.AddRange(New Object() {"Add Serial", "Remove Serial"})
         Me.cboTS_ActionMode.Size = New System.Drawing.Size(222, 22)
         Me.cboTS_ActionMode.TabIndex = 0
         '
@@ -2886,6 +2889,7 @@ Partial Public Class frmReceiving
         '
         Me.cboTPC_ActionMode.Location = New System.Drawing.Point(3, 2)
         Me.cboTPC_ActionMode.Name = "cboTPC_ActionMode"
+        Me.cboTPC_ActionMode.Items.AddRange(New Object() {"Add Carton", "Remove Carton"})
         Me.cboTPC_ActionMode.Size = New System.Drawing.Size(204, 22)
         Me.cboTPC_ActionMode.TabIndex = 0
         '

@@ -337,6 +337,7 @@ Partial Public Class frmStockCount
         '
         Me.cboD_ItemDisplayMode.Location = New System.Drawing.Point(3, 2)
         Me.cboD_ItemDisplayMode.Name = "cboD_ItemDisplayMode"
+        Me.cboD_ItemDisplayMode.Items.AddRange(New Object() {"Uncounted", "Counted with Variance", "Counted", "All"})
         Me.cboD_ItemDisplayMode.Size = New System.Drawing.Size(164, 22)
         Me.cboD_ItemDisplayMode.TabIndex = 0
         '
@@ -838,6 +839,7 @@ Partial Public Class frmStockCount
         '
         Me.cboTSK_ActionMode.Location = New System.Drawing.Point(3, 2)
         Me.cboTSK_ActionMode.Name = "cboTSK_ActionMode"
+        Me.cboTSK_ActionMode.Items.AddRange(New Object() {"ADD", "DEL"})
         Me.cboTSK_ActionMode.Size = New System.Drawing.Size(222, 22)
         Me.cboTSK_ActionMode.TabIndex = 0
         '
@@ -922,6 +924,7 @@ Partial Public Class frmStockCount
         '
         Me.cboTS_ActionMode.Location = New System.Drawing.Point(3, 2)
         Me.cboTS_ActionMode.Name = "cboTS_ActionMode"
+        Me.cboTS_ActionMode.Items.AddRange(New Object() {"ADD", "DEL"})
         Me.cboTS_ActionMode.Size = New System.Drawing.Size(222, 22)
         Me.cboTS_ActionMode.TabIndex = 0
         '

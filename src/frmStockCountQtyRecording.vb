@@ -139,12 +139,12 @@ Partial Public Class frmStockCountQtyRecording
     ''' </summary>
     Private Const D_LV_RECORD_NO As Integer = 28
 
-    Dim m_LastActiveControlName As String
+    Dim m_LastActiveControlName As String = ""
     Dim Grade As String
     Dim UOM As String
     Dim CurrentTabControlPage As Integer
     Dim PreviousTabControlPage As Integer
-    Dim CurrentPalletNo As String
+    Dim CurrentPalletNo As String = ""
     ''' <summary>
     ''' Integer, so the count number shares the 32 bit range limit of m_ListviewSN rather than the
     ''' Long range of m_ListviewRecordNo.
@@ -157,11 +157,11 @@ Partial Public Class frmStockCountQtyRecording
     ''' </summary>
     Dim m_ListviewRecordNo As Long
     Dim m_ListviewSelected As Integer
-    Dim m_ProductInfo As clsProductInfo
-    Dim m_ClientInfo As clsClientInfo
-    Dim m_StockCountLocation As clsLocation
-    Dim m_SKUInfo As clsSkuInfo
-    Dim m_Location As String
+    Dim m_ProductInfo As New clsProductInfo
+    Dim m_ClientInfo As New clsClientInfo
+    Dim m_StockCountLocation As New clsLocation
+    Dim m_SKUInfo As New clsSkuInfo
+    Dim m_Location As String = ""
 #End Region
 
 End Class

@@ -126,7 +126,7 @@ Module modUI
   ''' An enabled textbox takes input; a disabled one is read-only and greyed.
   ''' </summary>
   Public Sub EnableTextbox(ByVal InTextbox As TextBox, ByVal InEnabled As Boolean)
-    InTextbox.ReadOnly = Not InEnabled
+    InTextbox.Enabled = InEnabled
     If InEnabled Then
       InTextbox.BackColor = SystemColors.Window
     Else

@@ -5,11 +5,11 @@ Imports System.Reflection
 ''' The steps the picking and despatch tests share: open a job's form as the menus do, scan into a
 ''' box (Enter), and choose a row of the pick-list popup as the user does.
 ''' </summary>
-Friend Module PickingSteps
+Public MustInherit Class PickingSteps
 
   ''' <summary>Fresh data, the user logged in, and the job's form opened as its menu key does.</summary>
-  Public Function OpenJob(FormName As String, Optional UserID As String = RfUser, Optional Password As String = RfPassword) As Form
-    ConnectAsMain()
+  Protected Shared Function OpenJob(FormName As String, Optional UserID As String = RfUser, Optional Password As String = RfPassword, Optional MenuType As String = "STANDARD") As Form
+    ConnectAsMain(MenuType)
     Assert.Equal("", LogIn(UserID, Password))
     OnUi(Sub()
            g_WarehouseInfo.Warehouse = g_UserProfile.Warehouse
@@ -20,7 +20,7 @@ Friend Module PickingSteps
   End Function
 
   ''' <summary>Runs a call of the form as the user's action; returns the messages it gave, each answered with OK.</summary>
-  Public Function Act(Work As Action) As String
+  Protected Shared Function Act(Work As Action) As String
     Dim Call1 As Pending = Begin(Work)
     Dim Messages As String = ""
     Do Until Call1.Done.WaitOne(300)
@@ -31,23 +31,23 @@ Friend Module PickingSteps
   End Function
 
   ''' <summary>Scans a value into a box: the text, then the Enter key; returns the messages it gave.</summary>
-  Public Function Scan(Owner As Form, Box As String, Value As String) As String
+  Protected Shared Function Scan(Owner As Form, Box As String, Value As String) As String
     Dim Target As Control = Ctl(Owner, Box)
     OnUi(Sub() Target.Text = Value)
     Return Act(Sub() GetType(Control).GetMethod("OnKeyUp", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Target, New Object() {New KeyEventArgs(Keys.Enter)}))
   End Function
 
   ''' <summary>Lines of a list view: the texts of each row's cells, joined by "|".</summary>
-  Public Function Rows(Owner As Form, ListName As String) As String()
+  Protected Shared Function Rows(Owner As Form, ListName As String) As String()
     Dim List As ListView = CType(Ctl(Owner, ListName), ListView)
     Return OnUi(Function() List.Items.Cast(Of ListViewItem).Select(Function(r) String.Join("|", r.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text))).ToArray())
   End Function
 
   ''' <summary>
   ''' In the open pick-list popup, taps the first row with a cell equal to Cell and Select; the
-  ''' calling form comes back to the front. Returns the rows the popup listed.
+  ''' calling form comes back to the front and is activated. Returns the rows the popup listed.
   ''' </summary>
-  Public Function Choose(Caller As Form, Cell As String) As String()
+  Protected Shared Function Choose(Caller As Form, Cell As String) As String()
     Dim Popup As frmPopup = WaitForm(Of frmPopup)()
     Dim Listed As String() = Rows(Popup, "ListView1")
     OnUi(Sub()
@@ -59,14 +59,30 @@ Friend Module PickingSteps
            Next
          End Sub)
     Act(Sub() Popup.btnSelect.PerformClick())
-    Act(Sub() Caller.Activate())
+    Activated(Caller)
     Return Listed
   End Function
 
-End Module
+  ''' <summary>In the open option dialog, taps the button with the caption given; returns the messages the calling form then gave.</summary>
+  Protected Shared Function ChooseOption(Caller As Form, Caption As String) As String
+    Dim Options As frmOption = WaitForm(Of frmOption)()
+    Act(Sub() Options.Controls.Find("btnOption1", True).Concat(Options.Controls.Find("btnOption2", True)).Concat(Options.Controls.Find("btnOption3", True)).Cast(Of Button).First(Function(b) b.Visible AndAlso b.Text = Caption).PerformClick())
+    Return Activated(Caller)
+  End Function
+
+  ''' <summary>
+  ''' The calling form activated again, as the window system does once a popup hides (Xvfb without a
+  ''' window manager raises no Activated).
+  ''' </summary>
+  Private Shared Function Activated(Caller As Form) As String
+    Return Act(Sub() GetType(Form).GetMethod("OnActivated", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Caller, New Object() {EventArgs.Empty}))
+  End Function
+
+End Class
 
 ''' <summary>Picking: by sales order (J17), pick orders (J18), ad hoc (J19), Solvimex (J20), the pick-list popup (J59) and the option dialog (J60).</summary>
 Public Class PickingTests
+  Inherits PickingSteps
 
   <Fact>
   Public Sub PickBySO_ItemQtyFromMatchingPallet_BooksItOnThePackPallet()
@@ -88,6 +104,78 @@ Public Class PickingTests
     Assert.Equal(4.0, CDbl(Sql("select sum(qty) from despatch_detail where so_no = @p0 and pallet_no = @p1 and item_no = 'TN-100'", "SO0001", PackPallet)))
     Assert.Equal(4.0, CDbl(Sql("select qty_picked from so_detail where so_no = @p0 and line_no = 1", "SO0001")))
     Assert.Equal(20.0, CDbl(Sql("select sum(qty) from stock where pallet_no = 'P0000001'")))
+  End Sub
+
+  <Fact>
+  Public Sub PickAdhoc_NewSOForCustomer_CreatesTheADHOCHeader()
+    Dim Adhoc As Form = OpenJob("frmPickingAdhoc")
+    Assert.Equal("", Scan(Adhoc, "txtH_Client", "TOSHI-NEU"))
+    Assert.Equal("", Scan(Adhoc, "txtH_Customer", "CUST1"))
+    Tap(Ctl(Adhoc, "btnH_NewSONo"))
+    Dim SONo As String = Ctl(Adhoc, "txtH_SONo").Text
+    Assert.Equal("SO1001", SONo)
+    Assert.Contains("Sales Order SO1001 header initialised.", Tap(Ctl(Adhoc, "btnH_CreateSOHeader")))
+    Assert.Equal("ADHOC", Sql("select order_type from so_header where client = 'TOSHI-NEU' and so_no = @p0 and customer = 'CUST1'", SONo))
+    Assert.Contains("header has already been created", Tap(Ctl(Adhoc, "btnH_CreateSOHeader")))
+  End Sub
+
+  <Fact>
+  Public Sub Picking2_PickOrderOfTestUser_ListsTheOrderItems()
+    Dim Picking2 As Form = OpenJob("frmPicking2", "TESTUSER1", "TEST1")
+    OnUi(Sub() CType(Ctl(Picking2, "rbH_PickByWO"), RadioButton).Checked = True)
+    Assert.Equal("", Scan(Picking2, "txtH_Client", "TOSHI-NEU"))
+    Assert.Equal("", Scan(Picking2, "txtH_WONo", "WO0001"))
+    Assert.Equal("CUST1", Ctl(Picking2, "txtH_Customer").Text)
+    Assert.Contains(Rows(Picking2, "lvwOI_Listview"), Function(r) r.Contains("|TN-100|10|0|10|"))
+  End Sub
+
+  <Fact>
+  Public Sub PickingSolvimex_WholePalletOfTheOrder_IsPickedOntoThePackPallet()
+    Dim Picking As Form = OpenJob("frmPickingRALVIMEX_WELTAVEX")
+    Assert.Equal("", Enter(Picking, "btnH_Get", "txtH_Client", "TOSHI-NEU", "txtH_WONo", "WO0001"))
+    Assert.Equal("CUST1", Ctl(Picking, "txtH_Customer").Text)
+    Assert.Contains(Rows(Picking, "lvwD_Listview"), Function(r) r.Contains("|TN-100|10|0|10|"))
+
+    OnUi(Sub() CType(Ctl(Picking, "rbT_PalletNo"), RadioButton).Checked = True)
+    Assert.Contains("All items picked.", Enter(Picking, "btnT_Pick", "cboT_PackPalletNo", "P0000096", "txtT_ItemNo", "TN-100", "txtT_PalletNo", "P0000011"))
+    Assert.Equal(100.0, CDbl(Sql("select sum(qty) from despatch_detail where wo_no = 'WO0001' and pallet_no = 'P0000096'")))
+    Assert.Equal("CLOSED", Sql("select status from stock_movement where row_id = 1"))
+    Assert.Equal(0.0, CDbl(Sql("select sum(qty) from stock where pallet_no = 'P0000011'")))
+  End Sub
+
+  <Fact>
+  Public Sub PickingSolvimex_UnknownWorksOrder_SaysSo()
+    Dim Picking As Form = OpenJob("frmPickingRALVIMEX_WELTAVEX")
+    Assert.Contains("Work Order WO9999 does not exist.", Enter(Picking, "btnH_Get", "txtH_Client", "TOSHI-NEU", "txtH_WONo", "WO9999"))
+  End Sub
+
+  <Fact>
+  Public Sub ClosePick_BackOrderOption_SetsTheSOToBackorder()
+    Dim Picking As Form = OpenJob("frmPicking")
+    OnUi(Sub() CType(Ctl(Picking, "rbH_PickBySO"), RadioButton).Checked = True)
+    Scan(Picking, "txtH_Client", "TOSHI-NEU")
+    Scan(Picking, "txtH_SONo", "SO0001")
+    Assert.Equal("", Tap(Ctl(Picking, "btnH_ClosePick")))
+    Assert.Contains("Sales Order SO0001 set to Backorder.", ChooseOption(Picking, "Close Now/Resume Later"))
+    Assert.Equal("BACKORDER", Sql("select status2 from so_header where so_no = 'SO0001'"))
+    Assert.Equal("", Ctl(Picking, "txtH_Status").Text)
+  End Sub
+
+  <Fact>
+  Public Sub PickListPopups_ClientThenPickableSO_FillTheHeaderAndLoadTheOrder()
+    Dim Picking As Form = OpenJob("frmPicking")
+    OnUi(Sub() CType(Ctl(Picking, "rbH_PickBySO"), RadioButton).Checked = True)
+    Tap(Ctl(Picking, "btnH_Client"))
+    Dim Clients As String() = Choose(Picking, "TOSHI-NEU")
+    Assert.Contains(Clients, Function(r) r.Contains("|ACME|Acme Trading Ltd"))
+    Assert.Equal("TOSHI-NEU", Ctl(Picking, "txtH_Client").Text)
+
+    Tap(Ctl(Picking, "btnH_SONo"))
+    Dim Orders As String() = Choose(Picking, "SO0001")
+    Assert.Contains(Orders, Function(r) r.Contains("|SO0001|CREF-0001|CUST1|"))
+    Assert.Equal("SO0001", Ctl(Picking, "txtH_SONo").Text)
+    Assert.Equal("First Customer GmbH", Ctl(Picking, "txtH_CustomerName").Text)
+    Assert.Contains(Rows(Picking, "lvwD_Listview"), Function(r) r.Contains("|TN-200|2|0|2|"))
   End Sub
 
 End Class

@@ -32,7 +32,7 @@ Public Class StartTests
     ConnectAsMain()
     Assert.Contains("Invalid User ID/Password combination.", LogIn(RfUser, "WRONG"))
     Assert.Contains("User ID must be specified.", LogIn("", RfPassword))
-    Assert.Equal("", g_UserProfile.UserID)
+    Assert.True(g_UserProfile.UserID = "", "nobody is logged in")
   End Sub
 
   <Theory>

@@ -210,11 +210,11 @@ Public Module TestHost
 
   ''' <summary>Logs in through frmLogin; returns the messages it gave ("" for a login without one).</summary>
   Public Function LogIn(UserID As String, Password As String) As String
-    Dim Login As frmLogin = OnUi(Function() New frmLogin)
-    Dim Shown As Pending = Begin(Sub() Login.ShowDialog())
+    Dim LoginForm As frmLogin = OnUi(Function() New frmLogin)
+    Dim Shown As Pending = Begin(Sub() LoginForm.ShowDialog())
     WaitForm(Of frmLogin)()
-    Dim Messages As String = Enter(Login, "btnLogin", "txtUserID", UserID, "txtUserPassword", Password)
-    If Messages <> "" Then OnUi(AddressOf Login.Close)
+    Dim Messages As String = Enter(LoginForm, "btnLogin", "txtUserID", UserID, "txtUserPassword", Password)
+    If Messages <> "" Then OnUi(AddressOf LoginForm.Close)
     Shown.Finish()
     Return Messages
   End Function

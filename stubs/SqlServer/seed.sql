@@ -151,3 +151,11 @@ INSERT INTO stockcount(client, stockcount_no, warehouse, count_type, status, bli
 INSERT INTO stockcount_trx(record_no, client, stockcount_no, warehouse, location, pallet_no, item_no, uom, grade, batch_no, lot_no, expiry_date, mfg_date, item_size, item_color, item_class, rec_num, system_qty, count_qty, count_no, status, remark, owner, maker) VALUES (1, 'TOSHI-NEU', 'SC0001', 'WH1', 'B-01-01-1', 'P0000011', 'TN-100', 'EA', 'A', '', '', '', '', '', '', '', 11, 100, 0, 0, 'PENDING', '', '', 'SUPER1');
 INSERT INTO stockcount_trx(record_no, client, stockcount_no, warehouse, location, pallet_no, item_no, uom, grade, batch_no, lot_no, expiry_date, mfg_date, item_size, item_color, item_class, rec_num, system_qty, count_qty, count_no, status, remark, owner, maker) VALUES (2, 'TOSHI-NEU', 'SC0001', 'WH1', 'B-01-02-1', 'P0000012', 'TN-200', 'EA', 'A', '', '', '', '', '', '', '', 12, 2, 0, 0, 'PENDING', '', '', 'SUPER1');
 INSERT OR IGNORE INTO number_series(series, prefix, next_no) VALUES ('SO', 'SO', 1001);
+-- Location volumes in the unit of their dimensions (height x width x depth), as the pallet and item volumes are, so that
+-- the putaway and relocation size checks compare like with like.
+UPDATE location SET volume = height * width * depth, phy_volume = phy_height * phy_width * phy_depth;
+-- A stored delivery signature (rf3_get_db_image reads DELIVERY_POD record 1).
+INSERT INTO db_image(table_name, record_id, image_data) VALUES ('DELIVERY_POD', '1', X'424D1E000000000000001A0000000C0000000100010001001800FFFFFF00');
+-- Repack receiving (frmReceivingRALVIMEX_ELRONIX) packs inner cartons of TN-200 into OUTER cartons: 2 cartons of 4.
+INSERT INTO uom (uom, description, no_of_decimals) VALUES ('OUTER', 'Outer carton', 0);
+INSERT INTO product_uom (client, item_no, uom, uom_sequence, child_uom, child_uom_qty, luom_equivalent, item_height, item_width, item_depth, item_weight, item_volume) VALUES ('TOSHI-NEU', 'TN-200', 'OUTER', 3, 'CTN', 2, 8, 50, 50, 25, 6.4, 62500);

@@ -12,3 +12,4 @@ SELECT @client, @serial_no, coalesce(@item_no, ''), coalesce(@rec_num, 0), coale
   coalesce(@receipt_line_no, 0), coalesce(@pallet_no, ''), coalesce(@carton_no, '')
 FROM receipt_master r WHERE r.client = @client AND r.receipt_no = @receipt_no AND (SELECT value FROM _out WHERE name = 'RETURN') = 0;
 SELECT value AS sqlmsg FROM _out WHERE name = '@sqlmsg';
+INSERT OR REPLACE INTO _out VALUES('@sqlstatus', CAST((SELECT value FROM _out WHERE name = 'RETURN') AS TEXT));

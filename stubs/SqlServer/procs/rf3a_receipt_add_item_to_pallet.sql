@@ -64,3 +64,4 @@ INSERT OR REPLACE INTO _out SELECT 'RETURN', CASE
   WHEN EXISTS(SELECT 1 FROM receipt_asn WHERE client = @client AND receipt_no = @receipt_no AND line_no = (SELECT value FROM _out WHERE name = 'asn_line') AND qty_received >= qty_requested) THEN 1
   ELSE 0 END
 WHERE (SELECT value FROM _out WHERE name = 'RETURN') = 0 AND EXISTS(SELECT 1 FROM receipt_asn WHERE client = @client AND receipt_no = @receipt_no);
+INSERT OR REPLACE INTO _out VALUES('@sqlstatus', CAST((SELECT value FROM _out WHERE name = 'RETURN') AS TEXT));

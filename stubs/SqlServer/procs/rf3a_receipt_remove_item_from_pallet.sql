@@ -16,3 +16,4 @@ DELETE FROM receipt_detail WHERE client = @client AND receipt_no = @receipt_no A
 DELETE FROM serial WHERE client = @client AND rec_num = @rec_num AND receipt_no = @receipt_no AND amh_status = 'M' AND (SELECT value FROM _out WHERE name = 'RETURN') = 0;
 DELETE FROM carton WHERE rec_num = @rec_num AND (SELECT value FROM _out WHERE name = 'RETURN') = 0;
 DELETE FROM stock WHERE rec_num = @rec_num AND (SELECT value FROM _out WHERE name = 'RETURN') = 0;
+INSERT OR REPLACE INTO _out VALUES('@sqlstatus', CAST((SELECT value FROM _out WHERE name = 'RETURN') AS TEXT));

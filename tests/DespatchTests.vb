@@ -1,0 +1,134 @@
+''' <summary>Despatch (J21-J26), replenishment (J27) and the serial swap of a sales order (J54).</summary>
+Public Class DespatchTests
+  Inherits PickingSteps
+
+  ''' <summary>The menus' way to a despatch job: the main menu's Despatch key, then the job's key.</summary>
+  Private Function OpenDespatchJob(Key As String, FormName As String, Optional MenuType As String = "STANDARD") As Form
+    Dim MainMenu As Form = OpenJob("frmMainMenu", MenuType:=MenuType)
+    Tap(Ctl(MainMenu, "Label4"))
+    Dim DespatchMenu As Form = WaitForm(Function(f) f.Name = "frmDespatchMenu")
+    Tap(Ctl(DespatchMenu, "Label" & Key))
+    Return WaitForm(Function(f) f.Name = FormName)
+  End Function
+
+  ''' <summary>A packed despatch pallet P0000095 at the despatch station holding carton C0000095 (TN-100 x 12).</summary>
+  Private Sub PackDespatchPallet()
+    Sql("insert into pallet(pallet_no, client, warehouse, location, pl_status) values ('P0000095', 'TOSHI-NEU', 'WH1', 'DSP01', 'PACKED')")
+    Sql("insert into stock(rec_num, client, item_no, pallet_no, carton_no, uom, qty, grade, warehouse, location) values (95, 'TOSHI-NEU', 'TN-100', 'P0000095', 'C0000095', 'EA', 12, 'A', 'WH1', 'DSP01')")
+    Sql("insert into carton(carton_no, client, pallet_no, item_no, rec_num, uom, qty, outer_carton_no) values ('C0000095', 'TOSHI-NEU', 'P0000095', 'TN-100', 95, 'EA', 12, '')")
+  End Sub
+
+  ''' <summary>Whether a box lets the user type into it (enabled and not read-only).</summary>
+  Private Function TakesInput(Box As Control) As Boolean
+    Return OnUi(Function() Box.Enabled AndAlso Not CType(Box, TextBox).ReadOnly)
+  End Function
+
+  <Fact>
+  Public Sub Repack_CartonScannedOntoANewDespatchPallet_MovesThere()
+    Dim Repack As Form = OpenDespatchJob("8", "frmDespatchRepack", "RALVIMEX_EU")
+    PackDespatchPallet()
+    Assert.Equal("", Scan(Repack, "txtS_Client", "TOSHI-NEU"))
+    Assert.Equal("", Scan(Repack, "txtS_PalletNoFrom", "P0000095"))
+    Assert.Equal({"1|C0000095"}, Rows(Repack, "lvwS_Listview"))
+    Assert.Equal("", Tap(Ctl(Repack, "btnD_NewPalletNo")))
+    Dim NewPallet As String = Ctl(Repack, "txtD_PalletNoTo").Text
+    Assert.Equal("", Scan(Repack, "txtD_CartonNo", "C0000095"))
+    Assert.Equal(NewPallet, Sql("select pallet_no from carton where carton_no = 'C0000095'"))
+    Assert.Equal({"1|C0000095"}, Rows(Repack, "lvwD_Listview"))
+    Assert.Empty(Rows(Repack, "lvwS_Listview"))
+    Assert.Contains("Carton No does not exist in the source despatch pallet P0000095.", Scan(Repack, "txtD_CartonNo", "C0000001"))
+  End Sub
+
+  <Fact>
+  Public Sub DespatchSerial_CartonMovedAndRemovedAgain_IsBackOnItsPallet()
+    Dim Serial As Form = OpenDespatchJob("2", "frmDespatchSerial")
+    PackDespatchPallet()
+    Assert.Equal("", Scan(Serial, "txtS_Client", "TOSHI-NEU"))
+    Assert.Equal("", Scan(Serial, "txtS_PalletNoFrom", "P0000095"))
+    Assert.Equal("", Tap(Ctl(Serial, "btnD_NewPalletNo")))
+    Dim NewPallet As String = Ctl(Serial, "txtD_PalletNoTo").Text
+    Assert.Equal("", Scan(Serial, "txtD_CartonNo", "C0000095"))
+    Assert.Equal(NewPallet, Sql("select pallet_no from carton where carton_no = 'C0000095'"))
+
+    OnUi(Sub() CType(Ctl(Serial, "TabControl1"), TabControl).SelectedTab = CType(Ctl(Serial, "tabDestination"), TabPage))
+    Assert.Equal("Remove", CType(Serial, frmDespatchSerial).MenuItem1.Text)
+    OnUi(Sub() CType(Ctl(Serial, "lvwD_Listview"), ListView).Items(0).Selected = True)
+    Assert.Equal("", Act(Sub() CType(Serial, frmDespatchSerial).MenuItem1.PerformClick()))
+    Assert.Equal("P0000095", Sql("select pallet_no from carton where carton_no = 'C0000095'"))
+    Assert.Equal({"1|C0000095"}, Rows(Serial, "lvwS_Listview"))
+  End Sub
+
+  <Fact>
+  Public Sub SOPallet_OnAnOpenLoad_IsAddedToTheLoadSummary()
+    Dim SOPallet As Form = OpenDespatchJob("4", "frmDespatchSOPallet")
+    Sql("insert into despatch_detail(client, pallet_no, so_no, so_line_no, rec_num, item_no, qty, uom, serial_no) values ('TOSHI-NEU', 'P0000090', 'SO0001', 1, 1, 'TN-100', 4, 'EA', '')")
+    OnUi(Sub() Ctl(SOPallet, "txtH_LoadSummaryNo").Text = "LS0001")
+    Assert.Equal("", Act(Sub() CType(SOPallet, frmDespatchSOPallet).MenuItem2.PerformClick()))
+    Assert.Equal("MAX MUSTER", Ctl(SOPallet, "txtH_Driver").Text.ToUpper())
+    Assert.Equal("OPEN", Ctl(SOPallet, "txtH_Status").Text)
+    Assert.True(TakesInput(Ctl(SOPallet, "txtD_SOPalletNo")))
+
+    OnUi(Sub() CType(Ctl(SOPallet, "TabControl1"), TabControl).SelectedIndex = 1)
+    Assert.Equal("", Scan(SOPallet, "txtD_Client", "TOSHI-NEU"))
+    OnUi(Sub() CType(Ctl(SOPallet, "cboD_ActionMode"), ComboBox).SelectedIndex = 0)
+    Assert.Equal("", Scan(SOPallet, "txtD_SOPalletNo", "P0000090"))
+    Assert.Equal("SO_PALLET", Sql("select pallet_type from load_summary_pallet where load_summary_no = 'LS0001' and pallet_no = 'P0000090'"))
+  End Sub
+
+  <Fact>
+  Public Sub SOPallet_OfAClosedLoad_IsRefused()
+    Dim SOPallet As Form = OpenDespatchJob("4", "frmDespatchSOPallet")
+    Sql("update load_summary set status = 'CLOSED' where load_summary_no = 'LS0001'")
+    OnUi(Sub() Ctl(SOPallet, "txtH_LoadSummaryNo").Text = "LS0001")
+    Assert.Contains("Load Summary already closed", Act(Sub() CType(SOPallet, frmDespatchSOPallet).MenuItem2.PerformClick()))
+    Assert.False(TakesInput(Ctl(SOPallet, "txtD_SOPalletNo")))
+  End Sub
+
+  <Fact>
+  Public Sub SwapSerial_RecordedOnTheSO_IsReplacedByTheNewOne()
+    Dim Swap As Form = OpenJob("frmSwapRecordingSerial")
+    Sql("update serial set so_no = 'SO0001' where serial_no = 'SN201'")
+    Assert.Equal("", Scan(Swap, "txt_Client", "TOSHI-NEU"))
+    Assert.Equal("", Enter(Swap, "btn_Swap", "txt_SONo", "SO0001", "txt_ItemNo", "TN-200", "txt_OldSerialNo", "SN201", "txt_NewSerialNo", "SN202"))
+    Assert.Equal("Serial SN201 replaced by SN202.", Ctl(Swap, "txt_Status").Text)
+    Assert.Equal("SO0001", Sql("select so_no from serial where serial_no = 'SN202'"))
+    Assert.Equal("", Sql("select coalesce(so_no, '') from serial where serial_no = 'SN201'"))
+
+    Enter(Swap, "btn_Swap", "txt_OldSerialNo", "SN201", "txt_NewSerialNo", "SN203")
+    Assert.StartsWith("Error : -1", Ctl(Swap, "txt_Status").Text)
+  End Sub
+
+  <Fact>
+  Public Sub Replenish_TaskFromStorageToPickface_MovesTheQtyAndClosesTheTask()
+    Dim Replenish As Form = OpenJob("frmReplenishment")
+    Assert.Equal("", Scan(Replenish, "txtH_Client", "TOSHI-NEU"))
+    Assert.Equal("", Tap(Ctl(Replenish, "btnH_Start")))
+    Assert.Contains(Rows(Replenish, "lvwLFD_Listview"), Function(r) r.Contains("|B-01-01-1|TN-100|30|EA|A-01-02-1|"))
+    Assert.Equal(RfUser, Sql("select assigned_to from stock_movement where row_id = 2"))
+
+    Assert.Equal("", Scan(Replenish, "txtLF_LocationFrom", "B-01-01-1"))
+    Assert.Equal("", Scan(Replenish, "txtLF_InputText", "TN-100"))
+    Assert.Equal("", Scan(Replenish, "txtLT_LocationTo", "A-01-02-1"))
+    Assert.Equal("", Scan(Replenish, "txtLT_InputText", "TN-100"))
+    Scan(Replenish, "txtLT_ActualQty", "30")
+
+    Assert.Equal(35.0, CDbl(Sql("select sum(qty) from stock where location = 'A-01-02-1' and item_no = 'TN-100'")))
+    Assert.Equal(70.0, CDbl(Sql("select sum(qty) from stock where pallet_no = 'P0000011'")))
+    Assert.Equal("CLOSED", Sql("select status from stock_movement where row_id = 2"))
+  End Sub
+
+  <Fact>
+  Public Sub TruckLoading_ScansTheLoadsPalletsAndRefusesOthers()
+    Dim Loading As Form = OpenDespatchJob("5", "frmDespatchTruckLoading")
+    Sql("insert into load_summary_pallet(load_summary_no, pallet_no, pallet_type, client, maker) values ('LS0001', 'P0000091', 'DESPATCH_PALLET', 'TOSHI-NEU', 'SUPER1'), ('LS0001', 'P0000092', 'DESPATCH_PALLET', 'TOSHI-NEU', 'SUPER1')")
+    Assert.Equal("", Scan(Loading, "txtLoadSummaryNo", "LS0001"))
+    Assert.Equal("HH-AB-123", Ctl(Loading, "txtVehicleNo").Text)
+    Assert.Equal(2, Rows(Loading, "lvwPallets").Length)
+    Assert.Equal("", Scan(Loading, "txtPalletNo", "P0000092"))
+    Assert.Equal("1 of 2 pallets loaded", Ctl(Loading, "lblCount").Text)
+    Assert.Contains("is already loaded", Scan(Loading, "txtPalletNo", "P0000092"))
+    Assert.Contains("Pallet P0000001 is not on load LS0001!", Scan(Loading, "txtPalletNo", "P0000001"))
+    Assert.Contains("No such Load Summary Reference No.", Scan(Loading, "txtLoadSummaryNo", "LS9999"))
+  End Sub
+
+End Class

@@ -1,0 +1,233 @@
+Imports System.Linq
+Imports System.Reflection
+
+''' <summary>
+''' The receiving jobs (Receiving menu 1, 2, 7-9, Misc 7) and putaway (main menu 2), each opened as
+''' the menus open it, fed from the seeded receipts and checked against the data they write.
+''' </summary>
+Public Class ReceivingTests
+  Inherits JobSteps
+
+  Private Function OpenReceiving(Name As String) As Form
+    ConnectAsMain("")
+    Assert.Equal("", LogIn(RfUser, RfPassword))
+    Return OpenJob(Name)
+  End Function
+
+  <Fact>
+  Public Sub Receiving_QtyOntoANewPallet_StoresTheStockAndChecksThePalletIn()
+    Dim Receiving As Form = OpenReceiving("frmReceiving")
+    Assert.Equal("", Scan(Receiving, "txtH_Client", "TOSHI-NEU"))
+    Assert.Equal("", Scan(Receiving, "txtH_ReceiptNo", "R0000001"))
+    Assert.Equal("DATA ENTRY", Ctl(Receiving, "txtH_Status").Text)
+    Assert.Equal("", Tap(Ctl(Receiving, "btnTQ_NewPallet")))
+    Dim PalletNo As String = Ctl(Receiving, "cboTQ_PalletNo").Text
+    Assert.Equal("P1001", PalletNo)
+    Assert.Equal("", Scan(Receiving, "txtTQ_ItemNo", "TN-100"))
+    Assert.Equal("", Press(Ctl(Receiving, "btnTQ_Add"), "txtTQ_Qty", "5", "txtTQ_UOM", "EA", "txtTQ_Grade", "A"))
+    Assert.Equal(5.0, CDbl(Sql("SELECT sum(qty) FROM stock WHERE pallet_no = @p0 AND item_no = 'TN-100' AND receipt_no = 'R0000001'", PalletNo)))
+    Press(Ctl(Receiving, "btnTQ_ClosePallet"))
+    Assert.Equal("CHECK IN", Sql("SELECT pl_status FROM pallet WHERE pallet_no = @p0", PalletNo))
+    Assert.Equal("", Ctl(Receiving, "cboTQ_PalletNo").Text)
+  End Sub
+
+  <Fact>
+  Public Sub Receiving_ClosedOrUnknownReceipt_IsRefused()
+    Dim Receiving As Form = OpenReceiving("frmReceiving")
+    Assert.Equal("", Scan(Receiving, "txtH_Client", "ACME"))
+    Assert.Contains("Receipt already closed.", Scan(Receiving, "txtH_ReceiptNo", "R0000002"))
+    Assert.False(OnUi(Function() Ctl(Receiving, "btnTQ_Add").Enabled))
+    Assert.Contains("No such Receipt.", Scan(Receiving, "txtH_ReceiptNo", "R9999999"))
+  End Sub
+
+  <Fact>
+  Public Sub ReceivingPallet_ConfirmingEveryLine_ChecksThePalletIn()
+    Dim Confirm As Form = OpenReceiving("frmReceivingPallet")
+    Assert.Equal("", Scan(Confirm, "txtT_Client", "TOSHI-NEU"))
+    Assert.Equal("", Scan(Confirm, "txtT_PalletNo", "P0000004"))
+    Assert.Equal(2, Rows(Confirm, "lvwD_Listview"))
+    Assert.Equal("R0000004", Ctl(Confirm, "txtH_ReceiptNo").Text)
+    Assert.Equal("TN-100", Ctl(Confirm, "txtT_ItemNo").Text)
+    Assert.Contains("must be the same as the RECEIPT_DETAIL qty", Scan(Confirm, "txtT_Qty", "20"))
+    Assert.Equal("", Scan(Confirm, "txtT_Qty", "24"))
+    Assert.Equal("TN-200", Ctl(Confirm, "txtT_ItemNo").Text)
+    Assert.Equal("", Scan(Confirm, "txtT_Qty", "4"))
+    Assert.Equal(28.0, CDbl(Sql("SELECT sum(qty_confirmed) FROM receipt_detail WHERE receipt_no = 'R0000004'")))
+    Press(Ctl(Confirm, "btnT_Checkin"))
+    Assert.Equal("CHECK IN", Sql("SELECT pl_status FROM pallet WHERE pallet_no = 'P0000004'"))
+  End Sub
+
+  <Fact>
+  Public Sub ReceivingCarton_SerialCartonOfTheAsn_GoesOntoThePalletWithItsSerials()
+    Dim Receiving As Form = OpenCartonReceipt()
+    Dim PalletNo As String = Ctl(Receiving, "cboT_PalletNo").Text
+    Assert.Equal("", Scan(Receiving, "txtT_ItemNo", "TN-200"))
+    Assert.Equal("", LeaveBox(Receiving, "txtT_ItemNo"))
+    Assert.Equal("4", Ctl(Receiving, "txtT_ASNQtyReq").Text)
+    Scan(Receiving, "txtT_CartonNo", "C0000011")
+    Assert.Equal(PalletNo, Sql("SELECT pallet_no FROM carton WHERE carton_no = 'C0000011'"))
+    Assert.Equal(4.0, CDbl(Sql("SELECT sum(qty) FROM stock WHERE pallet_no = @p0 AND carton_no = 'C0000011'", PalletNo)))
+    Assert.Equal(4L, CLng(Sql("SELECT count(*) FROM serial WHERE pallet_no = @p0 AND carton_no = 'C0000011' AND amh_status = 'M'", PalletNo)))
+  End Sub
+
+  <Fact>
+  Public Sub ReceivingCarton_ItemWithoutSerials_IsRefused()
+    Dim Receiving As Form = OpenCartonReceipt()
+    Assert.Equal("", Scan(Receiving, "txtT_ItemNo", "TN-100"))
+    Assert.Equal("", LeaveBox(Receiving, "txtT_ItemNo"))
+    Assert.Contains("Item No TN-100 is not defined as a Serial No product.", Scan(Receiving, "txtT_CartonNo", "C0000010"))
+    Assert.Equal(0L, CLng(Sql("SELECT count(*) FROM stock WHERE carton_no = 'C0000010'")))
+  End Sub
+
+  <Fact>
+  Public Sub RecordSerialCarton_FromTheSerialsTab_CapturesTheSerialsAndReceivesTheCarton()
+    Dim Receiving As Form = OpenCartonReceipt()
+    Dim PalletNo As String = Ctl(Receiving, "cboT_PalletNo").Text
+    Dim Capture As Pending = Begin(Sub() CType(Ctl(Receiving, "TabControl1"), TabControl).SelectedIndex = 5)
+    Dim Serials As Form = WaitForm(Function(f) f.Name = "frmMiscRecordSerialCartonRALVIMEX_WELTAVEX")
+    Capture.Finish()
+    Assert.Equal("", Scan(Serials, "txtCartonNo", "C0000011"))
+    Assert.Equal("TN-200", Ctl(Serials, "txtItemNo").Text)
+    For Each SerialNo As String In New String() {"SN101", "SN102", "SN103", "SN104"}
+      Assert.Equal("", Scan(Serials, "txtSerialNo", SerialNo))
+    Next
+    Assert.Equal("4 of 4 serials", Ctl(Serials, "lblCount").Text)
+    Assert.Equal("", Tap(Ctl(Serials, "btnDone")))
+    Assert.Equal("", BackTo(Receiving))
+    Assert.Equal(PalletNo, Sql("SELECT pallet_no FROM carton WHERE carton_no = 'C0000011'"))
+    Assert.Equal(4L, CLng(Sql("SELECT count(*) FROM serial WHERE pallet_no = @p0 AND amh_status = 'M'", PalletNo)))
+  End Sub
+
+  <Fact>
+  Public Sub RecordSerialCarton_SerialOfAnotherCartonOrTwice_IsRefused()
+    ConnectAsMain("")
+    Assert.Equal("", LogIn(RfUser, RfPassword))
+    Dim Serials As Form = OpenJob("frmMiscRecordSerialCartonRALVIMEX_WELTAVEX")
+    Assert.Equal("", Scan(Serials, "txtClient", "TOSHI-NEU"))
+    Assert.Contains("Carton C0000099 is not on any ASN!", Scan(Serials, "txtCartonNo", "C0000099"))
+    Assert.Equal("", Scan(Serials, "txtCartonNo", "C0000011"))
+    Assert.Contains("Serial SN001 is not on any ASN!", Scan(Serials, "txtSerialNo", "SN001"))
+    Assert.Equal("", Scan(Serials, "txtSerialNo", "SN101"))
+    Assert.Contains("Serial SN101 is already scanned.", Scan(Serials, "txtSerialNo", "SN101"))
+    Assert.Equal("1 of 4 serials", Ctl(Serials, "lblCount").Text)
+  End Sub
+
+  ''' <summary>The Solvimex carton receiving of ASN receipt R0000003, on a new pallet.</summary>
+  Private Function OpenCartonReceipt() As Form
+    Dim Receiving As Form = OpenReceiving("frmReceivingRALVIMEX_WELTAVEX")
+    Assert.Equal("", Scan(Receiving, "txtH_Client", "TOSHI-NEU"))
+    Assert.Equal("", Press(Ctl(Receiving, "btnH_Get"), "txtH_ReceiptNo", "R0000003"))
+    Assert.Equal("", Act(Sub() CType(Ctl(Receiving, "TabControl1"), TabControl).SelectedIndex = 2))
+    Assert.Equal("", Press(Ctl(Receiving, "btnT_NewPallet")))
+    Assert.NotEqual("", Ctl(Receiving, "cboT_PalletNo").Text)
+    Return Receiving
+  End Function
+
+  <Fact>
+  Public Sub Putaway_ToAFreeRackInsteadOfTheSuggestion_MovesThePallet()
+    Dim Putaway As Form = OpenReceiving("frmPutaway")
+    Assert.Equal("", Scan(Putaway, "txtPalletNo", "P0000002"))
+    Assert.Equal("A-01-02-1", Ctl(Putaway, "txtSuggestedLocation").Text)
+    Assert.Equal("", Scan(Putaway, "txtLocation", "A-02-01-1"))
+    Assert.Equal("A-02-01-1|PUTAWAY", Sql("SELECT location || '|' || pl_status FROM pallet WHERE pallet_no = 'P0000002'"))
+    Assert.Equal("A-02-01-1", Sql("SELECT location FROM stock WHERE rec_num = 3"))
+    Assert.Equal("", Ctl(Putaway, "txtPalletNo").Text)
+  End Sub
+
+  <Fact>
+  Public Sub Putaway_IntoTheOccupiedPickface_MergesOntoThePalletThere()
+    Dim Putaway As Form = OpenReceiving("frmPutaway")
+    Assert.Equal("", Scan(Putaway, "txtPalletNo", "P0000002"))
+    Assert.Contains("Pallet Merged!: Pallet P0000002 merged into pallet P0000013", Scan(Putaway, "txtLocation", "A-01-02-1"))
+    Assert.Equal("P0000013", Sql("SELECT pallet_no FROM stock WHERE rec_num = 3"))
+  End Sub
+
+  <Fact>
+  Public Sub Putaway_UnverifiedPalletOrUnknownLocation_MovesNothing()
+    Dim Putaway As Form = OpenReceiving("frmPutaway")
+    Assert.Contains("Please click Find Location", Enter(Putaway, "btnPutaway", "txtPalletNo", "P0000002", "txtLocation", "A-01-02-1"))
+    Assert.Equal("", Scan(Putaway, "txtPalletNo", "P0000002"))
+    Assert.Contains("ZZ-99 is an invalid location.", Scan(Putaway, "txtLocation", "ZZ-99"))
+    Assert.Equal("RCV01", Sql("SELECT location FROM pallet WHERE pallet_no = 'P0000002'"))
+  End Sub
+
+End Class
+
+''' <summary>The user's steps the receiving and query tests share.</summary>
+Public MustInherit Class JobSteps
+
+  ''' <summary>Opens a job's form as the menus do (OpenForm) and waits until it is on the screen.</summary>
+  Protected Shared Function OpenJob(Name As String) As Form
+    Dim Opening As Pending = Begin(Sub() OpenForm(Name))
+    Dim Job As Form = WaitForm(Function(f) f.Name = Name)
+    Opening.Finish()
+    Return Job
+  End Function
+
+  ''' <summary>Scans a value into a box (text, then Enter); returns the messages it gave.</summary>
+  Protected Shared Function Scan(Owner As Form, Box As String, Value As String) As String
+    Dim Target As Control = Ctl(Owner, Box)
+    OnUi(Sub() Target.Text = Value)
+    Return Act(Sub() GetType(Control).GetMethod("OnKeyUp", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Target, New Object() {New KeyEventArgs(Keys.Enter)}))
+  End Function
+
+  ''' <summary>Leaves a box for the next one: it validates what was typed; returns the messages it gave.</summary>
+  Protected Shared Function LeaveBox(Owner As Form, Box As String) As String
+    Dim Target As Control = Ctl(Owner, Box)
+    Return Act(Sub() GetType(Control).GetMethod("OnValidating", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Target, New Object() {New System.ComponentModel.CancelEventArgs()}))
+  End Function
+
+  ''' <summary>
+  ''' The user is back on a form after a window over it closed; the form becomes active again (without a window
+  ''' manager under Xvfb nothing else tells it). Returns the messages it gave.
+  ''' </summary>
+  Protected Shared Function BackTo(Owner As Form) As String
+    Return Act(Sub() GetType(Form).GetMethod("OnActivated", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Owner, New Object() {EventArgs.Empty}))
+  End Function
+
+  ''' <summary>Types into the boxes named, then taps the control; returns the messages it gave.</summary>
+  Protected Shared Function Press(Target As Control, ParamArray NameValues As String()) As String
+    Dim Owner As Form = OnUi(Function() Target.FindForm())
+    OnUi(Sub()
+           For i As Integer = 0 To NameValues.Length - 2 Step 2
+             Owner.Controls.Find(NameValues(i), True)(0).Text = NameValues(i + 1)
+           Next
+         End Sub)
+    Return Act(Sub() GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Target, New Object() {EventArgs.Empty}))
+  End Function
+
+  ''' <summary>
+  ''' Runs a user action on the UI thread; every message box it shows is answered as the user goes
+  ''' on (OK, or Yes where it asks). Returns the boxes' titles and texts, one a line.
+  ''' </summary>
+  Protected Shared Function Act(Work As Action) As String
+    Dim Running As Pending = Begin(Work)
+    Dim Messages As String = ""
+    Do Until Running.Done.WaitOne(300)
+      Dim Box As Form = OnUi(Function() Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Visible AndAlso f.GetType().Name = "MessageBoxForm"))
+      If Box IsNot Nothing Then
+        Messages &= OnUi(Function()
+                           Dim Buttons As Button() = CType(Box.GetType().GetField("buttons", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(Box), Button())
+                           Dim Pressed As Button = Buttons.FirstOrDefault(Function(b) b IsNot Nothing AndAlso b.Text.Replace("&", "") = "OK")
+                           If Pressed Is Nothing Then Pressed = Buttons.FirstOrDefault(Function(b) b IsNot Nothing AndAlso b.Text.Replace("&", "") = "Yes")
+                           Dim Said As String = Box.Text & ": " & CStr(Box.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(Box))
+                           Pressed.PerformClick()
+                           Return Said
+                         End Function) & vbLf
+      End If
+    Loop
+    Running.Finish()
+    Return Messages
+  End Function
+
+  ''' <summary>The number of rows of a list.</summary>
+  Protected Shared Function Rows(Owner As Form, List As String) As Integer
+    Return OnUi(Function() CType(Owner.Controls.Find(List, True)(0), ListView).Items.Count)
+  End Function
+
+  ''' <summary>The text of one cell of a list (column 0 is the row's own text).</summary>
+  Protected Shared Function Cell(Owner As Form, List As String, Row As Integer, Column As Integer) As String
+    Return OnUi(Function() CType(Owner.Controls.Find(List, True)(0), ListView).Items(Row).SubItems(Column).Text)
+  End Function
+
+End Class
