@@ -243,8 +243,9 @@ Public Class clsCartonInfo
     End Property
 
     ''' <summary>
-    ''' Named access to the carton's keys: "CARTON" reads or sets the carton number (setting it
-    ''' reads the carton), "PALLET", "WAREHOUSE" and "LOCATION" read where it is.
+    ''' Named access to the carton's keys: "CARTON" reads or sets the carton number (setting it, or
+    ''' "SERIAL" for a carton looked up for its serials, reads the carton), "PALLET", "WAREHOUSE" and
+    ''' "LOCATION" read where it is.
     ''' </summary>
     Default Public Property Item(ByVal InKey As String) As String
         Get
@@ -257,7 +258,7 @@ Public Class clsCartonInfo
             Return ""
         End Get
         Set(ByVal Value As String)
-            If UCase(InKey) = "CARTON" Then CartonNo = Value
+            If UCase(InKey) = "CARTON" Or UCase(InKey) = "SERIAL" Then CartonNo = Value
         End Set
     End Property
 

@@ -131,4 +131,30 @@ Public Class DespatchTests
     Assert.Contains("No such Load Summary Reference No.", Scan(Loading, "txtLoadSummaryNo", "LS9999"))
   End Sub
 
+  <Fact>
+  Public Sub CartonSerialsTOS_OfAnASNCarton_AreCountedAndTheCartonKept()
+    Dim Serials As Form = OpenDespatchJob("7", "frmDespatchCartonRecordSerialRALVIMEX_WELTAVEX", "RALVIMEX_EU")
+    Assert.Equal("", Scan(Serials, "txtClient", "TOSHI-NEU"))
+    Assert.Equal("", Scan(Serials, "txtCartonNo", "C0000011"))
+    Assert.Equal("TN-200", Ctl(Serials, "txtItemNo").Text)
+    Assert.Equal("", Scan(Serials, "txtSerialNo", "SN101"))
+    Assert.Equal("1 of 4 serials", Ctl(Serials, "lblCount").Text)
+    Assert.Contains("Serial SN101 is already scanned.", Scan(Serials, "txtSerialNo", "SN101"))
+    Assert.Contains("Serial SN999 is not on any ASN!", Scan(Serials, "txtSerialNo", "SN999"))
+    Assert.Equal("", Tap(Ctl(Serials, "btnDone")))
+    Assert.Equal("C0000011", OnUi(Function() CE_USER_CONFIG_ReadOne(RfUser, "frmMiscRecordSerialCarton_CARTON_NO")))
+  End Sub
+
+  <Fact>
+  Public Sub DespatchPalletsSolvimex_FromTheMiscMenu_GetsTheOpenLoad()
+    Dim MainMenu As Form = OpenJob("frmMainMenu", MenuType:="RALVIMEX_EU")
+    Tap(Ctl(MainMenu, "Label9"))
+    Tap(Ctl(WaitForm(Function(f) f.Name = "frmMiscMenu"), "Label8"))
+    Dim Pallets As Form = WaitForm(Function(f) f.Name = "frmMiscRecordDespatchPalletRALVIMEX_WELTAVEX")
+    OnUi(Sub() Ctl(Pallets, "txtH_LoadSummaryNo").Text = "LS0001")
+    Assert.Equal("", Act(Sub() CType(Pallets, frmDespatchSOPallet).MenuItem2.PerformClick()))
+    Assert.Equal("HH-AB-123", Ctl(Pallets, "txtH_VehicleNo").Text.ToUpper())
+    Assert.True(TakesInput(Ctl(Pallets, "txtD_SOPalletNo")))
+  End Sub
+
 End Class

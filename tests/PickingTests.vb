@@ -84,26 +84,55 @@ End Class
 Public Class PickingTests
   Inherits PickingSteps
 
-  <Fact>
-  Public Sub PickBySO_ItemQtyFromMatchingPallet_BooksItOnThePackPallet()
+  ''' <summary>
+  ''' Picking by SO up to the quantity (after the SQL Arrange, if given): client TOSHI-NEU and sales order SO0001, a new pack pallet,
+  ''' item TN-100 with its stock on pallet P0000001 chosen from the matching pallets, location and pallet scanned.
+  ''' </summary>
+  Private Function PickBySOUpToQty(Optional Arrange As String = "") As Form
     Dim Picking As Form = OpenJob("frmPicking")
+    If Arrange <> "" Then Sql(Arrange)
     OnUi(Sub() CType(Ctl(Picking, "rbH_PickBySO"), RadioButton).Checked = True)
     Assert.Equal("", Scan(Picking, "txtH_Client", "TOSHI-NEU"))
     Assert.Equal("", Scan(Picking, "txtH_SONo", "SO0001"))
     Assert.Contains(Rows(Picking, "lvwD_Listview"), Function(r) r.Contains("|TN-100|20|0|20|"))
-
-    Tap(Ctl(Picking, "btnTQ_NewPallet"))
-    Dim PackPallet As String = Ctl(Picking, "cboTQ_PackPalletNo").Text
-    Assert.NotEqual("", PackPallet)
-    Scan(Picking, "txtTQ_ItemNo", "TN-100")
+    Assert.Equal("", Tap(Ctl(Picking, "btnTQ_NewPallet")))
+    Assert.Equal("", Scan(Picking, "txtTQ_ItemNo", "TN-100"))
     Assert.Contains(Choose(Picking, "P0000001"), Function(r) r.Contains("|A-01-01-1|P0000001|"))
     Assert.Equal("", Scan(Picking, "txtTQ_Location", "A-01-01-1"))
     Assert.Equal("", Scan(Picking, "txtTQ_PalletNo", "P0000001"))
+    Return Picking
+  End Function
+
+  <Fact>
+  Public Sub PickBySO_ItemQtyFromMatchingPallet_BooksItOnThePackPallet()
+    Dim Picking As Form = PickBySOUpToQty()
+    Dim PackPallet As String = Ctl(Picking, "cboTQ_PackPalletNo").Text
+    Assert.NotEqual("", PackPallet)
     Scan(Picking, "txtTQ_Qty", "4")
 
     Assert.Equal(4.0, CDbl(Sql("select sum(qty) from despatch_detail where so_no = @p0 and pallet_no = @p1 and item_no = 'TN-100'", "SO0001", PackPallet)))
     Assert.Equal(4.0, CDbl(Sql("select qty_picked from so_detail where so_no = @p0 and line_no = 1", "SO0001")))
     Assert.Equal(20.0, CDbl(Sql("select sum(qty) from stock where pallet_no = 'P0000001'")))
+    Assert.Contains(Rows(Picking, "lvwTH_Listview"), Function(r) r.StartsWith("1|TN-100|||4|SO0001|"))
+  End Sub
+
+  <Fact>
+  Public Sub PickBySO_MoreThanOpen_IsRefusedWhereTheClientForbidsOverpicking()
+    Dim Picking As Form = PickBySOUpToQty("update client set picking_allow_over_pick_flag = 'N' where client = 'TOSHI-NEU'")
+    Assert.Contains("Overpicking is not allowed for client TOSHI-NEU!", Scan(Picking, "txtTQ_Qty", "21"))
+    Assert.Equal(0, CInt(Sql("select count(*) from despatch_detail where so_no = 'SO0001'")))
+  End Sub
+
+  <Theory>
+  <InlineData("PT GEN", "Pick tasks have been created for sales order SO0001. Picking by WO is required for this sales order.")>
+  <InlineData("CLOSED", "Sales order SO0001 is currently in CLOSED status. Only sales orders in WAITING or PICKING status can be picked.")>
+  Public Sub PickBySO_OrderNotWaitingOrPicking_IsRefused(Status As String, Refusal As String)
+    Dim Picking As Form = OpenJob("frmPicking")
+    Sql("update so_header set status2 = @p0 where so_no = 'SO0001'", Status)
+    OnUi(Sub() CType(Ctl(Picking, "rbH_PickBySO"), RadioButton).Checked = True)
+    Scan(Picking, "txtH_Client", "TOSHI-NEU")
+    Assert.Contains(Refusal, Scan(Picking, "txtH_SONo", "SO0001"))
+    Assert.Contains("the Sales Order must be in WAITING or PICKING status", Enter(Picking, "btnTQ_Pick", "cboTQ_PackPalletNo", "P0000098", "txtTQ_ItemNo", "TN-100"))
   End Sub
 
   <Fact>
@@ -120,13 +149,23 @@ Public Class PickingTests
   End Sub
 
   <Fact>
-  Public Sub Picking2_PickOrderOfTestUser_ListsTheOrderItems()
+  Public Sub Picking2_PickOrderTaskQty_CompletesTheOrder()
     Dim Picking2 As Form = OpenJob("frmPicking2", "TESTUSER1", "TEST1")
     OnUi(Sub() CType(Ctl(Picking2, "rbH_PickByWO"), RadioButton).Checked = True)
     Assert.Equal("", Scan(Picking2, "txtH_Client", "TOSHI-NEU"))
     Assert.Equal("", Scan(Picking2, "txtH_WONo", "WO0001"))
     Assert.Equal("CUST1", Ctl(Picking2, "txtH_Customer").Text)
     Assert.Contains(Rows(Picking2, "lvwOI_Listview"), Function(r) r.Contains("|TN-100|10|0|10|"))
+
+    OnUi(Sub() Ctl(Picking2, "cboTQ_PackPalletNo").Text = "P0000097")
+    Assert.Equal("", Scan(Picking2, "txtTQ_ItemNo", "TN-100"))
+    Assert.Equal("B-01-01-1", Ctl(Picking2, "txtTQ_WOLocationFrom").Text)
+    Assert.Equal("P0000011", Ctl(Picking2, "txtTQ_WOPalletFrom").Text)
+    Assert.Equal("", Scan(Picking2, "txtTQ_Location", "B-01-01-1"))
+    Assert.Equal("", Scan(Picking2, "txtTQ_PalletNo", "P0000011"))
+    Assert.Contains("Pick Order WO0001 completed.", Scan(Picking2, "txtTQ_Qty", "10"))
+    Assert.Equal(10.0, CDbl(Sql("select sum(qty) from despatch_detail where wo_no = 'WO0001' and pallet_no = 'P0000097'")))
+    Assert.Equal("CLOSED", Sql("select status from stock_movement where row_id = 1"))
   End Sub
 
   <Fact>

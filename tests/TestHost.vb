@@ -41,7 +41,16 @@ Public Module TestHost
   ''' <summary>Runs a call on the UI thread and waits for it.</summary>
   Public Function OnUi(Of T)(Work As Func(Of T)) As T
     StartUi()
-    Return CType(m_Sync.Invoke(Work), T)
+    Dim Running As IAsyncResult = m_Sync.BeginInvoke(Work)
+    If Not Running.AsyncWaitHandle.WaitOne(30000) Then
+      ' The call waits for an answer the test did not give: answer it, so the next test starts clean.
+      Dim Unanswered As String = ""
+      Do Until Running.AsyncWaitHandle.WaitOne(500)
+        Unanswered &= Answer() & "; "
+      Loop
+      Throw New TimeoutException("the program's call waited for an answer: " & Unanswered)
+    End If
+    Return CType(m_Sync.EndInvoke(Running), T)
   End Function
 
   Public Sub OnUi(Work As Action)

@@ -1,10 +1,12 @@
 -- rf3_receipt_add_carton_to_pallet: receives a whole carton (item, qty, grade) onto an open pallet of a receipt: a new stock
 -- record in the carton, the carton, its ASN serials as serials in stock, and the qty counted against the item's ASN line.
--- First row sqlstatus/sqlmsg: -1 receipt not open, -2 pallet not an open pallet of the receipt, -3 carton already
+-- (An outer carton of repack receiving brings the ASN serials of the inner cartons packed into it.)
+-- First row sqlstatus/sqlmsg: -1 receipt not open, -2 pallet not an open pallet of the receipt (an open
+-- pallet on no receipt yet, as repack receiving starts it for an outer carton, joins the receipt), -3 carton already
 -- received, -4 item unknown/inactive, -5 qty not positive; 0 OK (sqlmsg = carton UOM), 10 ASN completed.
 INSERT OR REPLACE INTO _out VALUES('s', CASE
   WHEN NOT EXISTS(SELECT 1 FROM receipt_master WHERE client = coalesce(@client, '') AND receipt_no = coalesce(@receipt_no, '') AND status IN ('DATA ENTRY', 'WAITING')) THEN -1
-  WHEN coalesce(@pallet_no, '') = '' OR EXISTS(SELECT 1 FROM pallet WHERE pallet_no = @pallet_no AND (client <> @client OR coalesce(receipt_no, '') <> @receipt_no OR pl_status <> 'DATA ENTRY')) THEN -2
+  WHEN coalesce(@pallet_no, '') = '' OR EXISTS(SELECT 1 FROM pallet WHERE pallet_no = @pallet_no AND (client <> @client OR coalesce(receipt_no, '') NOT IN ('', @receipt_no) OR pl_status <> 'DATA ENTRY')) THEN -2
   WHEN coalesce(@carton_no, '') = '' OR EXISTS(SELECT 1 FROM stock WHERE client = @client AND carton_no = @carton_no AND qty > 0) THEN -3
   WHEN NOT EXISTS(SELECT 1 FROM product WHERE client = @client AND item_no = coalesce(@item_no, '') AND status = 'ACTIVE') THEN -4
   WHEN coalesce(@qty, 0) <= 0 THEN -5 ELSE 0 END);
@@ -14,6 +16,7 @@ UPDATE number_series SET next_no = (SELECT value FROM _out WHERE name = 'rec_num
 INSERT INTO pallet(pallet_no, client, warehouse, location, pl_status, assigned_putaway_location, receipt_no, pallet_height, pallet_width, pallet_depth, pallet_weight)
 SELECT @pallet_no, @client, coalesce(nullif(@warehouse, ''), warehouse), coalesce(nullif(@station, ''), receipt_station), 'DATA ENTRY', '', @receipt_no, 0, 0, 0, 0 FROM receipt_master
 WHERE client = @client AND receipt_no = @receipt_no AND (SELECT value FROM _out WHERE name = 's') = 0 AND NOT EXISTS(SELECT 1 FROM pallet WHERE pallet_no = @pallet_no);
+UPDATE pallet SET receipt_no = @receipt_no WHERE pallet_no = @pallet_no AND coalesce(receipt_no, '') = '' AND (SELECT value FROM _out WHERE name = 's') = 0;
 INSERT INTO stock(rec_num, client, item_no, pallet_no, carton_no, uom, qty, qty_booked, qty_rcvd, grade, batch_no, lot_no, custom_lot_no, item_size, item_color, item_class,
   expiry_date, mfg_date, country_origin, supplier, owner, receipt_no, warehouse, location)
 SELECT (SELECT value FROM _out WHERE name = 'rec_num'), @client, @item_no, @pallet_no, @carton_no, (SELECT value FROM _out WHERE name = 'uom'), @qty, 0, @qty, coalesce(@grade, ''),
@@ -27,7 +30,8 @@ UPDATE carton_asn SET pallet_no = @pallet_no, rec_num = (SELECT value FROM _out 
 INSERT INTO serial(client, serial_no, item_no, rec_num, pallet_no, carton_no, status, receipt_no, receipt_date, warehouse, location, amh_status, receipt_line_no, pallet_no_receipt, carton_no_receipt)
 SELECT @client, a.serial_no, a.item_no, (SELECT value FROM _out WHERE name = 'rec_num'), @pallet_no, @carton_no, 'IN STOCK', @receipt_no, datetime('now', 'localtime'), p.warehouse, p.location, 'M',
   0, @pallet_no, @carton_no
-FROM serial_asn a, pallet p WHERE a.client = @client AND a.carton_no = @carton_no AND p.pallet_no = @pallet_no AND (SELECT value FROM _out WHERE name = 's') = 0
+FROM serial_asn a LEFT JOIN carton c ON c.carton_no = a.carton_no AND c.carton_no <> @carton_no, pallet p
+WHERE a.client = @client AND coalesce(nullif(c.outer_carton_no, ''), a.carton_no) = @carton_no AND p.pallet_no = @pallet_no AND (SELECT value FROM _out WHERE name = 's') = 0
   AND NOT EXISTS(SELECT 1 FROM serial s WHERE s.client = @client AND s.serial_no = a.serial_no AND s.amh_status = 'M');
 INSERT INTO receipt_detail(client, receipt_no, line_no, status, pallet_no, carton_no, rec_num, item_no, item_description, uom, qty, qty_confirmed, grade, lot_no, batch_no, supplier, po_no, maker)
 SELECT @client, @receipt_no, (SELECT coalesce(max(line_no), 0) + 1 FROM receipt_detail WHERE client = @client AND receipt_no = @receipt_no), 'RECEIVED', @pallet_no, @carton_no, t.rec_num, t.item_no,
