@@ -112,11 +112,62 @@ Public Class ReceivingTests
     Assert.Equal("1 of 4 serials", Ctl(Serials, "lblCount").Text)
   End Sub
 
-  ''' <summary>The Solvimex carton receiving of ASN receipt R0000003, on a new pallet.</summary>
-  Private Function OpenCartonReceipt() As Form
-    Dim Receiving As Form = OpenReceiving("frmReceivingRALVIMEX_WELTAVEX")
+  <Fact>
+  Public Sub ReceivingReturns_DespatchedCarton_ComesBackIntoStockAndClosesTheReceipt()
+    Dim Returns As Form = OpenCartonReceipt("frmReceivingReturnsRALVIMEX_WELTAVEX", "R0000005")
+    Dim PalletNo As String = Ctl(Returns, "cboT_PalletNo").Text
+    Assert.Equal("", Scan(Returns, "txtT_ItemNo", "TN-200"))
+    Assert.Equal("", LeaveBox(Returns, "txtT_ItemNo"))
+    Assert.Contains("ASN completed! Please Close Pallet.", Scan(Returns, "txtT_CartonNo", "C0000040"))
+    Assert.Equal(4L, CLng(Sql("SELECT count(*) FROM serial WHERE carton_no_despatch = 'C0000040' AND amh_status = 'M' AND pallet_no = @p0", PalletNo)))
+    Assert.Contains("have been checked in. Receipt closed.", Press(Ctl(Returns, "btnT_ClosePallet")))
+    Assert.Equal("CHECK IN", Sql("SELECT pl_status FROM pallet WHERE pallet_no = @p0", PalletNo))
+  End Sub
+
+  <Fact>
+  Public Sub ReceivingReturns_ReceiptOfAnotherType_IsRefused()
+    Dim Returns As Form = OpenReceiving("frmReceivingReturnsRALVIMEX_WELTAVEX")
+    Assert.Equal("", Scan(Returns, "txtH_Client", "TOSHI-NEU"))
+    Assert.Contains("can only be used to check in receipts with type RETURNS", Press(Ctl(Returns, "btnH_Get"), "txtH_ReceiptNo", "R0000003"))
+  End Sub
+
+  <Fact>
+  Public Sub ReceivingRepack_InnerCartonIntoANewOuterCarton_ReceivesTheOuterCarton()
+    Dim Repack As Form = OpenCartonReceipt("frmReceivingRALVIMEX_ELRONIX")
+    Dim PalletNo As String = Ctl(Repack, "cboT_PalletNo").Text
+    Assert.Equal("", Scan(Repack, "txtT_ItemNo", "TN-200"))
+    Assert.Equal("", LeaveBox(Repack, "txtT_ItemNo"))
+    Assert.Equal("", Press(Ctl(Repack, "btnT_CreateOuterCarton"), "txtT_Grade", "A"))
+    Dim OuterCartonNo As String = Ctl(Repack, "txtR_OuterCartonNo").Text
+    Assert.Equal("OC1001", OuterCartonNo)
+    Assert.Contains("Qty required reached (4).", Scan(Repack, "txtR_InnerCartonNo", "C0000011"))
+    Assert.Equal("4", Ctl(Repack, "txtR_OuterCartonQty").Text)
+    Press(Ctl(Repack, "btnR_CloseOuterCarton"))
+    Assert.Equal(OuterCartonNo, Sql("SELECT outer_carton_no FROM carton WHERE carton_no = 'C0000011'"))
+    Assert.Equal(4.0, CDbl(Sql("SELECT sum(qty) FROM stock WHERE pallet_no = @p0 AND carton_no = @p1", PalletNo, OuterCartonNo)))
+    Assert.Equal(4L, CLng(Sql("SELECT count(*) FROM serial WHERE carton_no = @p0 AND amh_status = 'M'", OuterCartonNo)))
+    Assert.Contains("has already been repacked into Outer Carton OC1001", Scan(Repack, "txtT_CartonNo", "C0000011"))
+  End Sub
+
+  <Fact>
+  Public Sub PutawaySolvimex_FromThePutawayMenu_PutsThePalletAway()
+    ConnectAsMain("")
+    Assert.Equal("", LogIn(RfUser, RfPassword))
+    Dim MainMenu As Form = OpenMainMenu()
+    Assert.Equal("", Tap(Ctl(MainMenu, "Label2")))
+    Dim PutawayMenu As Form = WaitForm(Function(f) f.Name = "frmPutawayMenu")
+    Assert.Equal("", Tap(Ctl(PutawayMenu, "Label7")))
+    Dim Putaway As Form = WaitForm(Function(f) f.Name = "frmPutawayRALVIMEX_WELTAVEX")
+    Assert.Equal("", Scan(Putaway, "txtPalletNo", "P0000002"))
+    Assert.Equal("", Scan(Putaway, "txtLocation", "A-02-01-1"))
+    Assert.Equal("A-02-01-1|PUTAWAY", Sql("SELECT location || '|' || pl_status FROM pallet WHERE pallet_no = 'P0000002'"))
+  End Sub
+
+  ''' <summary>A Solvimex carton receiving (ASN receipt R0000003 unless named) on the Trx tab, with a new pallet.</summary>
+  Private Function OpenCartonReceipt(Optional Name As String = "frmReceivingRALVIMEX_WELTAVEX", Optional ReceiptNo As String = "R0000003") As Form
+    Dim Receiving As Form = OpenReceiving(Name)
     Assert.Equal("", Scan(Receiving, "txtH_Client", "TOSHI-NEU"))
-    Assert.Equal("", Press(Ctl(Receiving, "btnH_Get"), "txtH_ReceiptNo", "R0000003"))
+    Assert.Equal("", Press(Ctl(Receiving, "btnH_Get"), "txtH_ReceiptNo", ReceiptNo))
     Assert.Equal("", Act(Sub() CType(Ctl(Receiving, "TabControl1"), TabControl).SelectedIndex = 2))
     Assert.Equal("", Press(Ctl(Receiving, "btnT_NewPallet")))
     Assert.NotEqual("", Ctl(Receiving, "cboT_PalletNo").Text)
