@@ -4,7 +4,8 @@ set -uo pipefail
 cd "$(dirname "$0")"
 export MONO_IOMAP=all
 dotnet build tests/WMSRF3.Tests.vbproj -nologo -v q || exit 1
-XUNIT=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe)
+PACKAGES=$(dotnet nuget locals global-packages -l | sed -E 's/^global-packages: //')
+XUNIT="$PACKAGES/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe"
 OUT=$(ls -d tests/bin/Debug/net48)
 timeout 2400 xvfb-run -a mono "$XUNIT" "$OUT/WMSRF3.Tests.dll" -noshadow -appdomains denied -parallel none 2>&1 | tee /tmp/wmsrf3-tests.log
 LINE=$(grep -E 'Total: [0-9]+, Errors: [0-9]+, Failed: [0-9]+' /tmp/wmsrf3-tests.log | tail -1)
