@@ -683,11 +683,13 @@ Partial Public Class frmPicking2
             Exit Sub
         End If
 
-        ' The new number is kept in m_CurrentPalletNo for every caller, including btnTQ_NewPallet,
-        ' which falls to Case Else and fills no combo box.
+        ' The new number is kept in m_CurrentPalletNo for every caller.
         m_CurrentPalletNo = SP_RF3_GET_NEW_PALLET_NO(txtH_Client.Text, "")
 
         Select Case CType(sender, System.Windows.Forms.Button).Name
+            Case "btnTQ_NewPallet"
+                cboTQ_PackPalletNo.Text = m_CurrentPalletNo
+
             Case "btnTIS_NewPallet"
                 cboTIS_PackPalletNo.Text = m_CurrentPalletNo
                 ' Focus moves to the first empty field, in this order: location, then pallet

@@ -508,4 +508,8 @@ Partial Public Class frmStockAddDeleteRALVIMEX_WELTAVEX
 
 #End Region
 
+    Private Sub frmStockAddDelete_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
+        ClosingForm(Me, e)
+    End Sub
+
 End Class

@@ -21,12 +21,12 @@ Public MustInherit Class PickingSteps
 
   ''' <summary>Runs a call of the form as the user's action; returns the messages it gave, each answered with OK.</summary>
   Protected Shared Function Act(Work As Action) As String
-    Dim Call1 As Pending = Begin(Work)
+    Dim Running As Pending = Begin(Work)
     Dim Messages As String = ""
-    Do Until Call1.Done.WaitOne(300)
+    Do Until Running.Done.WaitOne(300)
       If OnUi(Function() Application.OpenForms.Cast(Of Form).Any(Function(f) f.GetType().Name = "MessageBoxForm")) Then Messages &= Answer() & vbLf
     Loop
-    Call1.Finish()
+    Running.Finish()
     Return Messages
   End Function
 
@@ -36,6 +36,18 @@ Public MustInherit Class PickingSteps
     OnUi(Sub() Target.Text = Value)
     Return Act(Sub() GetType(Control).GetMethod("OnKeyUp", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Target, New Object() {New KeyEventArgs(Keys.Enter)}))
   End Function
+
+  ''' <summary>Ticks a radio button or check box.</summary>
+  Protected Shared Sub Tick(Owner As Form, Name As String)
+    Dim Box As Control = Ctl(Owner, Name)
+    OnUi(Sub() CallByName(Box, "Checked", CallType.Let, True))
+  End Sub
+
+  ''' <summary>Types a value into a box without pressing Enter.</summary>
+  Protected Shared Sub TypeIn(Owner As Form, Name As String, Value As String)
+    Dim Box As Control = Ctl(Owner, Name)
+    OnUi(Sub() Box.Text = Value)
+  End Sub
 
   ''' <summary>Lines of a list view: the texts of each row's cells, joined by "|".</summary>
   Protected Shared Function Rows(Owner As Form, ListName As String) As String()
@@ -91,7 +103,7 @@ Public Class PickingTests
   Private Function PickBySOUpToQty(Optional Arrange As String = "") As Form
     Dim Picking As Form = OpenJob("frmPicking")
     If Arrange <> "" Then Sql(Arrange)
-    OnUi(Sub() CType(Ctl(Picking, "rbH_PickBySO"), RadioButton).Checked = True)
+    Tick(Picking, "rbH_PickBySO")
     Assert.Equal("", Scan(Picking, "txtH_Client", "TOSHI-NEU"))
     Assert.Equal("", Scan(Picking, "txtH_SONo", "SO0001"))
     Assert.Contains(Rows(Picking, "lvwD_Listview"), Function(r) r.Contains("|TN-100|20|0|20|"))
@@ -129,7 +141,7 @@ Public Class PickingTests
   Public Sub PickBySO_OrderNotWaitingOrPicking_IsRefused(Status As String, Refusal As String)
     Dim Picking As Form = OpenJob("frmPicking")
     Sql("update so_header set status2 = @p0 where so_no = 'SO0001'", Status)
-    OnUi(Sub() CType(Ctl(Picking, "rbH_PickBySO"), RadioButton).Checked = True)
+    Tick(Picking, "rbH_PickBySO")
     Scan(Picking, "txtH_Client", "TOSHI-NEU")
     Assert.Contains(Refusal, Scan(Picking, "txtH_SONo", "SO0001"))
     Assert.Contains("the Sales Order must be in WAITING or PICKING status", Enter(Picking, "btnTQ_Pick", "cboTQ_PackPalletNo", "P0000098", "txtTQ_ItemNo", "TN-100"))
@@ -151,13 +163,13 @@ Public Class PickingTests
   <Fact>
   Public Sub Picking2_PickOrderTaskQty_CompletesTheOrder()
     Dim Picking2 As Form = OpenJob("frmPicking2", "TESTUSER1", "TEST1")
-    OnUi(Sub() CType(Ctl(Picking2, "rbH_PickByWO"), RadioButton).Checked = True)
+    Tick(Picking2, "rbH_PickByWO")
     Assert.Equal("", Scan(Picking2, "txtH_Client", "TOSHI-NEU"))
     Assert.Equal("", Scan(Picking2, "txtH_WONo", "WO0001"))
     Assert.Equal("CUST1", Ctl(Picking2, "txtH_Customer").Text)
     Assert.Contains(Rows(Picking2, "lvwOI_Listview"), Function(r) r.Contains("|TN-100|10|0|10|"))
 
-    OnUi(Sub() Ctl(Picking2, "cboTQ_PackPalletNo").Text = "P0000097")
+    TypeIn(Picking2, "cboTQ_PackPalletNo", "P0000097")
     Assert.Equal("", Scan(Picking2, "txtTQ_ItemNo", "TN-100"))
     Assert.Equal("B-01-01-1", Ctl(Picking2, "txtTQ_WOLocationFrom").Text)
     Assert.Equal("P0000011", Ctl(Picking2, "txtTQ_WOPalletFrom").Text)
@@ -175,7 +187,7 @@ Public Class PickingTests
     Assert.Equal("CUST1", Ctl(Picking, "txtH_Customer").Text)
     Assert.Contains(Rows(Picking, "lvwD_Listview"), Function(r) r.Contains("|TN-100|10|0|10|"))
 
-    OnUi(Sub() CType(Ctl(Picking, "rbT_PalletNo"), RadioButton).Checked = True)
+    Tick(Picking, "rbT_PalletNo")
     Assert.Contains("All items picked.", Enter(Picking, "btnT_Pick", "cboT_PackPalletNo", "P0000096", "txtT_ItemNo", "TN-100", "txtT_PalletNo", "P0000011"))
     Assert.Equal(100.0, CDbl(Sql("select sum(qty) from despatch_detail where wo_no = 'WO0001' and pallet_no = 'P0000096'")))
     Assert.Equal("CLOSED", Sql("select status from stock_movement where row_id = 1"))
@@ -191,7 +203,7 @@ Public Class PickingTests
   <Fact>
   Public Sub ClosePick_BackOrderOption_SetsTheSOToBackorder()
     Dim Picking As Form = OpenJob("frmPicking")
-    OnUi(Sub() CType(Ctl(Picking, "rbH_PickBySO"), RadioButton).Checked = True)
+    Tick(Picking, "rbH_PickBySO")
     Scan(Picking, "txtH_Client", "TOSHI-NEU")
     Scan(Picking, "txtH_SONo", "SO0001")
     Assert.Equal("", Tap(Ctl(Picking, "btnH_ClosePick")))
@@ -203,7 +215,7 @@ Public Class PickingTests
   <Fact>
   Public Sub PickListPopups_ClientThenPickableSO_FillTheHeaderAndLoadTheOrder()
     Dim Picking As Form = OpenJob("frmPicking")
-    OnUi(Sub() CType(Ctl(Picking, "rbH_PickBySO"), RadioButton).Checked = True)
+    Tick(Picking, "rbH_PickBySO")
     Tap(Ctl(Picking, "btnH_Client"))
     Dim Clients As String() = Choose(Picking, "TOSHI-NEU")
     Assert.Contains(Clients, Function(r) r.Contains("|ACME|Acme Trading Ltd"))

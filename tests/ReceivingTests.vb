@@ -36,7 +36,8 @@ Public Class ReceivingTests
     Dim Receiving As Form = OpenReceiving("frmReceiving")
     Assert.Equal("", Scan(Receiving, "txtH_Client", "ACME"))
     Assert.Contains("Receipt already closed.", Scan(Receiving, "txtH_ReceiptNo", "R0000002"))
-    Assert.False(OnUi(Function() Ctl(Receiving, "btnTQ_Add").Enabled))
+    Dim Add As Control = Ctl(Receiving, "btnTQ_Add")
+    Assert.False(OnUi(Function() Add.Enabled))
     Assert.Contains("No such Receipt.", Scan(Receiving, "txtH_ReceiptNo", "R9999999"))
   End Sub
 
@@ -83,9 +84,8 @@ Public Class ReceivingTests
   Public Sub RecordSerialCarton_FromTheSerialsTab_CapturesTheSerialsAndReceivesTheCarton()
     Dim Receiving As Form = OpenCartonReceipt()
     Dim PalletNo As String = Ctl(Receiving, "cboT_PalletNo").Text
-    Dim Capture As Pending = Begin(Sub() CType(Ctl(Receiving, "TabControl1"), TabControl).SelectedIndex = 5)
+    Assert.Equal("", ShowTab(Receiving, 5))
     Dim Serials As Form = WaitForm(Function(f) f.Name = "frmMiscRecordSerialCartonRALVIMEX_WELTAVEX")
-    Capture.Finish()
     Assert.Equal("", Scan(Serials, "txtCartonNo", "C0000011"))
     Assert.Equal("TN-200", Ctl(Serials, "txtItemNo").Text)
     For Each SerialNo As String In New String() {"SN101", "SN102", "SN103", "SN104"}
@@ -168,7 +168,7 @@ Public Class ReceivingTests
     Dim Receiving As Form = OpenReceiving(Name)
     Assert.Equal("", Scan(Receiving, "txtH_Client", "TOSHI-NEU"))
     Assert.Equal("", Press(Ctl(Receiving, "btnH_Get"), "txtH_ReceiptNo", ReceiptNo))
-    Assert.Equal("", Act(Sub() CType(Ctl(Receiving, "TabControl1"), TabControl).SelectedIndex = 2))
+    Assert.Equal("", ShowTab(Receiving, 2))
     Assert.Equal("", Press(Ctl(Receiving, "btnT_NewPallet")))
     Assert.NotEqual("", Ctl(Receiving, "cboT_PalletNo").Text)
     Return Receiving
@@ -236,6 +236,12 @@ Public MustInherit Class JobSteps
     Return Act(Sub() GetType(Form).GetMethod("OnActivated", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Owner, New Object() {EventArgs.Empty}))
   End Function
 
+  ''' <summary>Shows a page of the form's tab control (TabControl1) as the user taps its tab; returns the messages it gave.</summary>
+  Protected Shared Function ShowTab(Owner As Form, Index As Integer) As String
+    Dim Tabs As TabControl = CType(Ctl(Owner, "TabControl1"), TabControl)
+    Return Act(Sub() Tabs.SelectedIndex = Index)
+  End Function
+
   ''' <summary>Types into the boxes named, then taps the control; returns the messages it gave.</summary>
   Protected Shared Function Press(Target As Control, ParamArray NameValues As String()) As String
     Dim Owner As Form = OnUi(Function() Target.FindForm())
@@ -254,7 +260,9 @@ Public MustInherit Class JobSteps
   Protected Shared Function Act(Work As Action) As String
     Dim Running As Pending = Begin(Work)
     Dim Messages As String = ""
+    Dim Until As Date = Now.AddSeconds(60)
     Do Until Running.Done.WaitOne(300)
+      If Now > Until Then Throw New TimeoutException("the action did not end; open: " & OnUi(Function() String.Join(", ", Application.OpenForms.Cast(Of Form).Where(Function(f) f.Visible).Select(Function(f) f.Name & " """ & f.Text & """"))))
       Dim Box As Form = OnUi(Function() Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Visible AndAlso f.GetType().Name = "MessageBoxForm"))
       If Box IsNot Nothing Then
         Messages &= OnUi(Function()

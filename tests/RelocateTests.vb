@@ -1,5 +1,6 @@
 ''' <summary>The relocation jobs (Relocate menu) and their pick-by-location / pick-by-item dialogs.</summary>
 Public Class RelocateTests
+  Inherits MiscSteps
 
   <Fact>
   Public Sub Relocate1_Location_MovesEveryPalletOfTheSourceLocation()
@@ -46,7 +47,7 @@ Public Class RelocateTests
     Assert.NotEqual("", NewPallet)
     ShowTab(F, "tpgSourceItems")
     PickRow(F, "lvwI_Source", 0)
-    OnUi(Sub() Ctl(F, "txtS_QtyToMove").Text = "40")
+    Fill(F, "txtS_QtyToMove", "40")
     Assert.Equal("", Press(F, "btnS_MoveToDest"))
     Assert.Equal(60.0, CDbl(Sql("select qty from stock where rec_num = 4")))
     Assert.Equal(40.0, CDbl(Sql("select sum(qty) from stock where pallet_no = @p0 and item_no = 'AC-100'", NewPallet)))
@@ -61,7 +62,7 @@ Public Class RelocateTests
     Press(F, "btnM_DestNew")
     ShowTab(F, "tpgSourceItems")
     PickRow(F, "lvwI_Source", 0)
-    OnUi(Sub() Ctl(F, "txtS_QtyToMove").Text = "101")
+    Fill(F, "txtS_QtyToMove", "101")
     Assert.Contains("Qty to move must be equal or less than 100!", Press(F, "btnS_MoveToDest"))
     Assert.Equal(100.0, CDbl(Sql("select qty from stock where rec_num = 4")))
   End Sub
@@ -89,11 +90,10 @@ Public Class RelocateTests
     Dim F As Form = Open("frmRelocateQtyRALVIMEX_WELTAVEX")
     Scan(F, "txtClient", "TOSHI-NEU")
     Scan(F, "txtPalletNo", "P0000001")
-    OnUi(Sub()
-           CType(Ctl(F, "chkGrade"), CheckBox).Checked = True
-           Ctl(F, "txtGrade").Text = "B"
-           Ctl(F, "txtNewLocation").Text = "A-02-01-1"
-         End Sub)
+    Dim Regrade As CheckBox = CType(Ctl(F, "chkGrade"), CheckBox)
+    Act(Sub() Regrade.Checked = True)
+    Fill(F, "txtGrade", "B")
+    Fill(F, "txtNewLocation", "A-02-01-1")
     Assert.Equal("", Press(F, "btnRelocate"))
     Assert.Equal("A-02-01-1", Sql("select location from pallet where pallet_no = @p0", "P0000001"))
     Assert.Equal("B", Sql("select grade from stock where rec_num = 1"))

@@ -2,6 +2,7 @@ Imports System.Linq
 
 ''' <summary>Stock count: counting the lines of a cycle count, recording a stock take, the stock add/delete screens.</summary>
 Public Class StockCountTests
+  Inherits MiscSteps
 
   ''' <summary>An open stock take of client ACME (the seed has a cycle count of TOSHI-NEU only).</summary>
   Private Sub OpenStockTake()
@@ -21,7 +22,7 @@ Public Class StockCountTests
     PickRow(F, "lvwD_Listview", Row)
     Assert.Equal("", Press(F, "btnD_Select"))
     Assert.Equal("P0000011", Text(F, "txtTC_PalletNo"))
-    OnUi(Sub() Ctl(F, "txtTC_CountQty").Text = "98")
+    Fill(F, "txtTC_CountQty", "98")
     Assert.Equal("", Press(F, "btnTC_Update"))
     Assert.Equal(98.0, CDbl(Sql("select count_qty from stockcount_trx where record_no = 1")))
     Assert.Equal(1L, CLng(Sql("select count_no from stockcount_trx where record_no = 1")))
@@ -46,9 +47,7 @@ Public Class StockCountTests
     Assert.Equal("", Scan(F, "txtH_Location", "PP01"))
     Assert.Equal("", Press(F, "btnH_StartRecording"))
     Scan(F, "txtTQ_ItemNo", "AC-100")
-    OnUi(Sub()
-           If Ctl(F, "txtTQ_UOM").Text = "" Then Ctl(F, "txtTQ_UOM").Text = "EA"
-         End Sub)
+    If Text(F, "txtTQ_UOM") = "" Then Fill(F, "txtTQ_UOM", "EA")
     Assert.Equal("", Scan(F, "txtTQ_Qty", "25"))
     Assert.Equal(25.0, CDbl(Sql("select count_qty from stockcount_trx where stockcount_no = 'ST0001' and item_no = 'AC-100' and location = 'PP01'")))
   End Sub

@@ -15,6 +15,7 @@ Public Module TestHost
 
   Private m_Sync As Form
   Private m_Server As SqlServer.TdsServer
+  Private m_Answering As Boolean
 
   ''' <summary>The folder of the program (WMSRF3.exe, WMSCE.SDF, Sounds).</summary>
   Public ReadOnly Property AppDir As String
@@ -41,13 +42,20 @@ Public Module TestHost
   ''' <summary>Runs a call on the UI thread and waits for it.</summary>
   Public Function OnUi(Of T)(Work As Func(Of T)) As T
     StartUi()
+    If Not m_Sync.InvokeRequired Then Return Work()
     Dim Running As IAsyncResult = m_Sync.BeginInvoke(Work)
     If Not Running.AsyncWaitHandle.WaitOne(30000) Then
       ' The call waits for an answer the test did not give: answer it, so the next test starts clean.
+      If m_Answering Then Throw New TimeoutException("the program's window does not answer")
       Dim Unanswered As String = ""
-      Do Until Running.AsyncWaitHandle.WaitOne(500)
-        Unanswered &= Answer() & "; "
-      Loop
+      m_Answering = True
+      Try
+        Do Until Running.AsyncWaitHandle.WaitOne(500)
+          Unanswered &= Answer() & "; "
+        Loop
+      Finally
+        m_Answering = False
+      End Try
       Throw New TimeoutException("the program's call waited for an answer: " & Unanswered)
     End If
     Return CType(m_Sync.EndInvoke(Running), T)
