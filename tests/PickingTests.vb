@@ -6,6 +6,7 @@ Imports System.Reflection
 ''' box (Enter), and choose a row of the pick-list popup as the user does.
 ''' </summary>
 Public MustInherit Class PickingSteps
+  Inherits MiscSteps
 
   ''' <summary>Fresh data, the user logged in, and the job's form opened as its menu key does.</summary>
   Protected Shared Function OpenJob(FormName As String, Optional UserID As String = RfUser, Optional Password As String = RfPassword, Optional MenuType As String = "STANDARD") As Form
@@ -19,34 +20,10 @@ Public MustInherit Class PickingSteps
     Return WaitForm(Function(f) f Is Job)
   End Function
 
-  ''' <summary>Runs a call of the form as the user's action; returns the messages it gave, each answered with OK.</summary>
-  Protected Shared Function Act(Work As Action) As String
-    Dim Running As Pending = Begin(Work)
-    Dim Messages As String = ""
-    Do Until Running.Done.WaitOne(300)
-      If OnUi(Function() Application.OpenForms.Cast(Of Form).Any(Function(f) f.GetType().Name = "MessageBoxForm")) Then Messages &= Answer() & vbLf
-    Loop
-    Running.Finish()
-    Return Messages
-  End Function
-
-  ''' <summary>Scans a value into a box: the text, then the Enter key; returns the messages it gave.</summary>
-  Protected Shared Function Scan(Owner As Form, Box As String, Value As String) As String
-    Dim Target As Control = Ctl(Owner, Box)
-    OnUi(Sub() Target.Text = Value)
-    Return Act(Sub() GetType(Control).GetMethod("OnKeyUp", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Target, New Object() {New KeyEventArgs(Keys.Enter)}))
-  End Function
-
   ''' <summary>Ticks a radio button or check box.</summary>
   Protected Shared Sub Tick(Owner As Form, Name As String)
     Dim Box As Control = Ctl(Owner, Name)
     OnUi(Sub() CallByName(Box, "Checked", CallType.Let, True))
-  End Sub
-
-  ''' <summary>Types a value into a box without pressing Enter.</summary>
-  Protected Shared Sub TypeIn(Owner As Form, Name As String, Value As String)
-    Dim Box As Control = Ctl(Owner, Name)
-    OnUi(Sub() Box.Text = Value)
   End Sub
 
   ''' <summary>Lines of a list view: the texts of each row's cells, joined by "|".</summary>
@@ -169,7 +146,7 @@ Public Class PickingTests
     Assert.Equal("CUST1", Ctl(Picking2, "txtH_Customer").Text)
     Assert.Contains(Rows(Picking2, "lvwOI_Listview"), Function(r) r.Contains("|TN-100|10|0|10|"))
 
-    TypeIn(Picking2, "cboTQ_PackPalletNo", "P0000097")
+    Fill(Picking2, "cboTQ_PackPalletNo", "P0000097")
     Assert.Equal("", Scan(Picking2, "txtTQ_ItemNo", "TN-100"))
     Assert.Equal("B-01-01-1", Ctl(Picking2, "txtTQ_WOLocationFrom").Text)
     Assert.Equal("P0000011", Ctl(Picking2, "txtTQ_WOPalletFrom").Text)
