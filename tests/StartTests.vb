@@ -36,12 +36,13 @@ Public Class StartTests
   End Sub
 
   <Theory>
-  <InlineData("STANDARD", "frmStockCount")>
-  <InlineData("", "frmStockCountMenu")>
-  Public Sub Menus_OfEachTemplate_CaptionTheKeysAndOpenTheirForms(MenuType As String, Key7Opens As String)
+  <InlineData("STANDARD", RfUser, RfPassword, "frmStockCount")>
+  <InlineData("", "SUPER1", "SUPER1", "frmStockCountMenu")>
+  Public Sub Menus_AfterTheUserDefaults_CaptionTheKeysOfEachTemplateAndOpenTheirForms(MenuType As String, User As String, Password As String, Key7Opens As String)
     ConnectAsMain(MenuType)
-    Assert.Equal("", LogIn(RfUser, RfPassword))
+    Assert.Equal("", LogIn(User, Password))
     Dim MainMenu As Form = OpenMainMenu()
+    Assert.NotEqual("", g_UserProfile.ReceiptStation)
     Assert.Equal("7" & vbNewLine & "Stock Count", Ctl(MainMenu, "Label7").Text)
     Assert.Equal("8" & vbNewLine & "Query", Ctl(MainMenu, "Label8").Text)
     Tap(Ctl(MainMenu, "Label7"))

@@ -236,12 +236,19 @@ Public Module TestHost
     Return Messages
   End Function
 
-  ''' <summary>After the login: the user defaults, the menus, and the main menu on the screen.</summary>
+  ''' <summary>After the login, as Main: the user defaults where the user has a choice, the menus, and the main menu on the screen.</summary>
   Public Function OpenMainMenu() As Form
-    OnUi(Sub()
-           g_WarehouseInfo.Warehouse = g_UserProfile.Warehouse
-           AssignMenus(g_DeviceInfo.MenuType)
-         End Sub)
+    OnUi(Sub() g_WarehouseInfo.Warehouse = g_UserProfile.Warehouse)
+    If OnUi(Function() g_UserProfile.ReceiptStationAllowedList.Count > 1 Or g_UserProfile.DespatchStationAllowedList.Count > 1 Or g_UserProfile.Warehouse = "") Then
+      Dim Defaults As frmUserDefaults = OnUi(Function() New frmUserDefaults With {.CalledFromInit = True})
+      Dim Shown As Pending = Begin(Sub() Defaults.ShowDialog())
+      WaitForm(Of frmUserDefaults)()
+      ' Without a window manager the dialog is never activated, so the test activates it.
+      OnUi(Sub() GetType(Form).GetMethod("OnActivated", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Defaults, New Object() {EventArgs.Empty}))
+      Tap(Ctl(Defaults, "btnSave"))
+      Shown.Finish()
+    End If
+    OnUi(Sub() AssignMenus(g_DeviceInfo.MenuType))
     Dim Menu As Form = OnUi(Function() OpenForm("frmMainMenu", True))
     Begin(Sub() Menu.ShowDialog())
     Return WaitForm(Function(f) f Is Menu)
