@@ -23,4 +23,19 @@ Public Class CSButton
     End Set
   End Property
 
+  ''' <summary>
+  ''' Mono lays a button's caption out 4 pixels inside each edge and draws no line that does not fit
+  ''' there in full, so a button 20-22 pixels high shows none; such a caption is drawn over the whole face.
+  ''' </summary>
+  Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
+    MyBase.OnPaint(e)
+    If ClientSize.Height - 8 >= TextRenderer.MeasureText(Text, Font).Height Then Exit Sub
+    Dim Flags As TextFormatFlags = TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter Or TextFormatFlags.SingleLine
+    If Enabled Then
+      TextRenderer.DrawText(e.Graphics, Text, Font, ClientRectangle, ForeColor, Flags)
+    Else
+      ControlPaint.DrawStringDisabled(e.Graphics, Text, Font, BackColor, ClientRectangle, Flags)
+    End If
+  End Sub
+
 End Class
