@@ -141,7 +141,7 @@ Partial Public Class frmPopup
                         Me.MenuItem1.Enabled = False
                     End If
                 End If
-            Case "PARAMETER_ITEM_SIZE", "PARAMETER_ITEM_CLASS", "PARAMETER_ITEM_COLOR"
+            Case "PARAMETER_ITEM_SIZE", "PARAMETER_ITEM_CLASS", "PARAMETER_ITEM_COLOR", "PARAMETER_COUNTRY_ORIGIN"
                 For Each index In Me.ListView1.SelectedIndices
                     m_SelectedResult = ListView1.Items(index).SubItems(1).Text
                 Next

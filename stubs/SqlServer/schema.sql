@@ -132,3 +132,5 @@ ALTER TABLE client ADD COLUMN stkcount_recount_confirmation_flag TEXT;
 ALTER TABLE client ADD COLUMN stkcount_stocktake_flag TEXT;
 CREATE TABLE IF NOT EXISTS client_grade (client TEXT, grade TEXT, description TEXT, bonded_flag TEXT);
 CREATE TABLE IF NOT EXISTS client_data_identifier (client TEXT, seq INTEGER, di_type TEXT, data_identifier TEXT);
+-- code lists of the item attributes by reference (ITEM_SIZE, COLOR, ITEM_CLASS, COUNTRY)
+CREATE TABLE IF NOT EXISTS parameter (reference TEXT, param_code TEXT, param_desc TEXT);
