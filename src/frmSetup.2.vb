@@ -533,7 +533,7 @@ Partial Public Class frmSetup
         Me.cboMenuType.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboMenuType.Items.Add("STANDARD")
         Me.cboMenuType.Items.Add("")
-        Me.cboMenuType.Items.Add("RALVIMEX-EU")
+        Me.cboMenuType.Items.Add("RALVIMEX_EU")
         Me.cboMenuType.Location = New System.Drawing.Point(99, 11)
         Me.cboMenuType.Name = "cboMenuType"
         Me.cboMenuType.Size = New System.Drawing.Size(123, 22)
