@@ -6,19 +6,19 @@ Partial Public Class frmPicking
 	
 	'================================ GLOBAL VARIABLES ================================
 	
-	Private Sub btnA1_Back_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnA1_Back.Click, btnA2_Back.Click, btnTQ_Back.Click, btnTHB_Back.Click, btnA3_Back.Click, btnTSK_Back.Click, btnA4_Back.Click
+	Private Sub btnA1_Back_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnA1_Back.Click, btnA2_Back.Click, btnTQ_Back.Click, btnTHB_Back.Click, btnA3_Back.Click, btnTSK_Back.Click, btnA4_Back.Click, CsButton11.Click, CsButton6.Click
 		' Back does not update m_PreviousTabControlPage, so only one page of history is kept and
 		' pressing Back again returns to the same page.
 		SwitchTabPage(m_PreviousTabControlPage, True)
 	End Sub
 	
-	Private Sub btnA1_Header_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnA1_Header.Click, btnA2_Header.Click, btnTQ_Header.Click, btnTHB_Header.Click, btnA3_Header.Click, btnTSK_Header.Click, btnA4_Header.Click
+	Private Sub btnA1_Header_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnA1_Header.Click, btnA2_Header.Click, btnTQ_Header.Click, btnTHB_Header.Click, btnA3_Header.Click, btnTSK_Header.Click, btnA4_Header.Click, CsButton10.Click, CsButton5.Click
 		' Record the current page before switching so Back can return to it.
 		m_PreviousTabControlPage = m_CurrentTabControlPage
 		SwitchTabPage(0, True)
 	End Sub
 	
-	Private Sub btnA2_Details_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnA2_Details.Click, btnA1_Details.Click, btnTQ_Details.Click, btnTHB_Details.Click, btnA3_Details.Click, btnTSK_Details.Click, btnA4_Details.Click
+	Private Sub btnA2_Details_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnA2_Details.Click, btnA1_Details.Click, btnTQ_Details.Click, btnTHB_Details.Click, btnA3_Details.Click, btnTSK_Details.Click, btnA4_Details.Click, CsButton9.Click, CsButton3.Click
 		m_PreviousTabControlPage = m_CurrentTabControlPage
 		SwitchTabPage(1, True)
 	End Sub
@@ -28,7 +28,7 @@ Partial Public Class frmPicking
 		SwitchTabPage(2, True)
 	End Sub
 	
-	Private Sub btnTQ_Attr_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTQ_Attr.Click, btnTHB_Attr.Click, btnTSK_Attr.Click
+	Private Sub btnTQ_Attr_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTQ_Attr.Click, btnTHB_Attr.Click, btnTSK_Attr.Click, CsButton8.Click, CsButton2.Click
 		m_PreviousTabControlPage = m_CurrentTabControlPage
 		SwitchTabPage(3, True)
 	End Sub

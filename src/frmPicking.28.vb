@@ -944,6 +944,9 @@ Partial Public Class frmPicking
                         If cboTQ_PackPalletNo.Text = "" Then
                             cboTQ_PackPalletNo.Text = .PalletNoTo
                         End If
+                        txtTQ_WOPalletFrom.Text = .PalletNoFrom
+                        txtTQ_WOLocationFrom.Text = .LocationFrom
+                        txtTQ_WOZoneFrom.Text = .ZoneFrom
 
                         ' This tests the first character of the serial flag against Y, T or R. An
                         ' empty flag also passes, because InStr returns 1 for an empty search

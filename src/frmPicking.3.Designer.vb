@@ -167,7 +167,7 @@ Partial Public Class frmPicking
         'frmPicking
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
         Me.ClientSize = New System.Drawing.Size(240, 268)
         Me.Controls.Add(Me.TabControl1)
         Me.Menu = Me.mainMenu1
