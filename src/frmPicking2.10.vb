@@ -3,7 +3,7 @@ Partial Public Class frmPicking2
     Inherits WMS_RF3_ControlLibrary.CSForm
 #Region "Windows Form Designer generated code"
 
-    Private Sub btnD_Select_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) 
+    Private Sub btnD_Select_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lvwOI_Listview.ItemActivate
         ' Copy the staged line into the active line before the staged copy is cleared below,
         ' otherwise the values are lost.
         With m_PickLine

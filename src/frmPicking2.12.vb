@@ -426,7 +426,7 @@ Partial Public Class frmPicking2
   End Sub
 #End Region
 
-  Private Sub btnT_UOM_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnTQ_UOM.Click
+  Private Sub btnT_UOM_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnTQ_UOM.Click, btnTSK_UOM.Click
 
     m_LastActiveControlName = CType(sender, Button).Name
 
@@ -434,6 +434,8 @@ Partial Public Class frmPicking2
       Case "btnTQ_UOM"
         'Pick and Pack3 for Target Pallet
         g_frmPopup.PopupItemUOM(Me, Me.txtTQ_UOM, txtH_Client.Text, txtTQ_ItemNo.Text)
+      Case "btnTSK_UOM"
+        g_frmPopup.PopupItemUOM(Me, Me.txtTSK_UOM, txtH_Client.Text, txtTSK_ItemNo.Text)
       Case Else
 
     End Select

@@ -413,6 +413,10 @@ Partial Public Class frmPicking2
 
     End Sub
 
+    Private Sub btnTQ_Param_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnTQ_Param.Click
+        ProcessInput(txtTQ_Value, lvwTQ_ListView)
+    End Sub
+
     ''' <summary>
     ''' Splits a scanned value by the client's data identifiers. The value is written into the Qty
     ''' column of the first row whose column 3 holds the same identifier type. If the input is
@@ -432,9 +436,8 @@ Partial Public Class frmPicking2
         If bOK Then
             ' replace the TQ Qty field with the scanned value
             For Each li In InListView.Items
-                ' Column 3 must hold numeric text. CType throws InvalidCastException for any other
-                ' text, such as an empty cell.
-                If CType(li.SubItems.Item(3).Text, Double) = iDI Then
+                ' Column 3 holds the DI type as text, empty for rows without one.
+                If li.SubItems.Item(3).Text = CStr(iDI) Then
                     li.SubItems.Item(2).Text = sInput
                     Exit For
                 End If

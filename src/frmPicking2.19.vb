@@ -99,8 +99,9 @@ Partial Public Class frmPicking2
     End Sub
 
     ''' <summary>
-    ''' Loads the chosen order item as the current pick line; the row is found in the full list
-    ''' by its task/activity (or SO line) number.
+    ''' Shows the chosen order item (its pages and Item Details) and proposes it to Select
+    ''' (activating the row), which takes it from m_PickLinePrivate as the current pick line; the
+    ''' row is found in the full list by its task/activity (or SO line) number.
     ''' </summary>
     Private Sub lvwOI_Listview_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvwOI_Listview.SelectedIndexChanged
         If lvwOI_Listview.SelectedIndices.Count = 0 Then Exit Sub
@@ -109,6 +110,11 @@ Partial Public Class frmPicking2
         For i As Integer = 0 To m_lvwD_ListviewPrivate.Items.Count - 1
             If m_lvwD_ListviewPrivate.Items(i).SubItems(D_LV_TASK_ACTIVITY_NO).Text = sKey Then
                 GetPickLineByPointer(i)
+                m_PickLinePrivate = m_PickLine
+                m_PickLine = New clsPickLine
+                m_PickLinePrivateItemInfo.Client = txtH_Client.Text
+                m_PickLinePrivateItemInfo.ItemNo = m_PickLinePrivate.ItemNo
+                Populate_lvwID_Listview()
                 Exit For
             End If
         Next
@@ -662,6 +668,16 @@ Partial Public Class frmPicking2
                     Exit Sub
                 Else
                     g_frmPopup.PopupPackPalletItemStandard(Me, CType(txtTSK_ItemNo, System.Windows.Forms.TextBox), txtH_Client.Text, cboTSK_PackPalletNo.Text)
+                End If
+
+            Case "btnTQ_ViewPallet"
+                If cboTQ_PackPalletNo.Text = "" Then
+                    Sound_Error()
+                    ErrorMsgBox("Pallet No must be specified.", Me.Text)
+                    cboTQ_PackPalletNo.Focus()
+                    Exit Sub
+                Else
+                    g_frmPopup.PopupPackPalletItemStandard(Me, CType(txtTQ_ItemNo, System.Windows.Forms.TextBox), txtH_Client.Text, cboTQ_PackPalletNo.Text)
                 End If
         End Select
 

@@ -105,6 +105,10 @@ Partial Public Class frmPicking2
                     End If
 
                     g_FocusControl = txtTQ_UOM
+                Case Is = "btnTSK_UOM"
+                    m_LastActiveControlName = ""
+                    If g_frmPopup.IsSelected Then txtTSK_UOM.Text = g_frmPopup.SelectedResult
+                    g_FocusControl = txtTSK_UOM
                 Case Is = "btnTQ_Location"
                     m_LastActiveControlName = ""
                     If g_frmPopup.IsSelected Then
@@ -284,6 +288,7 @@ Partial Public Class frmPicking2
 
         ' Init List View
         InitListView()
+        InitDIListview(lvwTQ_ListView)
 
         ' Init tab captions
         InitTabCaptions()
