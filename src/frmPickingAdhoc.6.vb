@@ -88,9 +88,9 @@ Partial Public Class frmPickingAdhoc
             ' index of the matched row used by the list update after the pick.
             iToLocSeq = iToLocSeq + 1
 
-            ' Builds the same item~class~colour~size key as SKUICCS, so the scanned SKU only
-            ' matches a row whose four parts are equal, e.g. "A~B~C~D".
-            sExistingICCS = eachLvi.SubItems(2).Text & "~" & eachLvi.SubItems(D_LV_ITEM_CLASS).Text & "~" & eachLvi.SubItems(D_LV_ITEM_COLOR).Text & "~" & eachLvi.SubItems(D_LV_ITEM_SIZE).Text
+            ' Builds the same item~class~colour~size~origin key as SKUICCS, so the scanned SKU only
+            ' matches a row whose five parts are equal, e.g. "A~B~C~D~E".
+            sExistingICCS = eachLvi.SubItems(2).Text & "~" & eachLvi.SubItems(D_LV_ITEM_CLASS).Text & "~" & eachLvi.SubItems(D_LV_ITEM_COLOR).Text & "~" & eachLvi.SubItems(D_LV_ITEM_SIZE).Text & "~" & eachLvi.SubItems(D_LV_COUNTRY_ORIGIN).Text
 
             ' The first row with a matching key that holds at least one LUOM qty wins. Rows
             ' holding less are skipped even if together they would cover the qty.
