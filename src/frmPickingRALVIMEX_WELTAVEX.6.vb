@@ -262,6 +262,71 @@ Partial Public Class frmPickingRALVIMEX_WELTAVEX
     Private Sub btnT_Pick_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnT_Pick.Click
         PickItem()
     End Sub
+
+    Private Sub btnT_NewPallet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnT_NewPallet.Click
+        If txtH_Client.Text = "" Then
+            Sound_Error()
+            ErrorMsgBox("Client must be specified!", "New Pallet No")
+            TabControl1.SelectedIndex = 0
+            SetFocusTextbox(txtH_Client)
+            Exit Sub
+        End If
+        cboT_PackPalletNo.Text = SP_RF3_GET_NEW_PALLET_NO(txtH_Client.Text, "")
+        txtT_PackPalletQty.Text = "0"
+        SetFocusTextbox(txtT_ItemNo)
+    End Sub
+
+    ''' <summary>
+    ''' Closes the work order; one not fully picked (-1, whose error box the call has shown) is
+    ''' closed as uncompleted once the user confirms.
+    ''' </summary>
+    Private Sub btnT_CloseWO_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnT_CloseWO.Click
+        Dim nResult As Integer = RF3_PICK_CLOSE_PICK_ORDER()
+        If nResult = -1 Then
+            If YesNoMsgBox("Do you still want to close the uncompleted " & txtH_WONo.Text & " work order?", "Close WO") = MsgBoxResult.Yes Then
+                nResult = RF3_PICK_CLOSE_UNCOMPLETED_PICK_ORDER()
+            End If
+        End If
+        If nResult >= 0 Then
+            Sound_OK()
+            InfoMsgBox("Work Order " & txtH_WONo.Text & " closed.", Me.Text)
+            ClearAll()
+            TabControl1.SelectedIndex = 0
+            SetFocusTextbox(txtH_WONo)
+        End If
+    End Sub
+
+    Private Sub btnT_Reprint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnT_Reprint.Click
+        If cboT_PackPalletNo.Text = "" Then
+            Sound_Error()
+            ErrorMsgBox("Packing (Shipping) Pallet No must be specified.", "Error!")
+            cboT_PackPalletNo.Focus()
+            Exit Sub
+        End If
+        PrintPackPalletLabel(cboT_PackPalletNo.Text, PackPalletPrintCopies)
+    End Sub
+
+    Private Sub btnU_UnPick_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnU_UnPick.Click
+        RF3_PICK_UNPICK_SERIAL()
+    End Sub
+
+    ''' <summary>
+    ''' Takes the item of the detail line shown to the pick page, as if it were scanned there.
+    ''' </summary>
+    Private Sub btnD_Select_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnD_Select.Click
+        If txtD_ItemNo.Text = "" Then Exit Sub
+        TabControl1.SelectedIndex = 2
+        txtT_ItemNo.Text = txtD_ItemNo.Text
+        txtT_ItemNo_KeyUp(txtT_ItemNo, New KeyEventArgs(Keys.Enter))
+    End Sub
+
+    Private Sub btnCartonDetails_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCartonDetails.Click
+        txtT_CartonQty.Text = SP_RF3_QUERY_CARTON_SERIAL_COUNT(txtH_Client.Text, txtT_CartonNo.Text)
+    End Sub
+
+    Private Sub btnPalletDetails_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPalletDetails.Click
+        txtT_PalletQty.Text = SP_RF3_QUERY_PALLET_SERIAL_COUNT(txtH_Client.Text, txtT_PalletNo.Text)
+    End Sub
 #End Region
 
 End Class

@@ -230,8 +230,10 @@ Partial Public Class frmPickingRALVIMEX_WELTAVEX
         ' 6-serial carton, gives pack 10 and open 4.
         If nResult >= 0 Then
 
-            ' Set after any pick the procedure accepted.
+            ' Set after any pick the procedure accepted; the pallet picked onto is the one whose
+            ' label prints once the order is complete.
             btabDetail_Dirty = True
+            CurrentPalletNo = cboT_PackPalletNo.Text
 
             If rbT_SerialNo.Checked Then
 
