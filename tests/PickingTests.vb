@@ -206,4 +206,136 @@ Public Class PickingTests
     Assert.Contains(Rows(Picking, "lvwD_Listview"), Function(r) r.Contains("|TN-200|2|0|2|"))
   End Sub
 
+  ''' <summary>The line of row Row chosen on the Details page and taken with Select; returns the messages.</summary>
+  Private Function SelectDetailLine(Picking As Form, Row As Integer) As String
+    ShowTab(Picking, "tabDetails")
+    PickRow(Picking, "lvwD_Listview", Row)
+    Return Tap(Ctl(Picking, "btnD_Select"))
+  End Function
+
+  <Fact>
+  Public Sub PickBySO_SerialOfTheSelectedLine_IsListedOnTheSerialPage()
+    Dim Picking As Form = OpenJob("frmPicking")
+    Assert.Equal(New Drawing.Size(240, 268), OnUi(Function() Ctl(Picking, "TabControl1").Size))
+    Tick(Picking, "rbH_PickBySO")
+    Scan(Picking, "txtH_Client", "TOSHI-NEU")
+    Scan(Picking, "txtH_SONo", "SO0001")
+    Assert.Equal("", SelectDetailLine(Picking, 1))
+    Tap(Ctl(Picking, "btnTQ_Serial"))
+    Assert.Equal("", Scan(Picking, "txtTS_SerialNo", "SN001"))
+    Assert.Equal({"SN001"}, Rows(Picking, "lvwTS_Listview"))
+  End Sub
+
+  <Fact>
+  Public Sub TrxPageButtons_OfTheItemSerialAndPPQCartonPages_SwitchPages()
+    Dim Picking As Form = OpenJob("frmPicking")
+    Dim Tabs As TabControl = CType(Ctl(Picking, "TabControl1"), TabControl)
+    Tap(Ctl(Picking, "CsButton9"))
+    Assert.Equal("tabDetails", OnUi(Function() Tabs.SelectedTab.Name))
+    Tap(Ctl(Picking, "CsButton5"))
+    Assert.Equal("tabHeader", OnUi(Function() Tabs.SelectedTab.Name))
+  End Sub
+
+  <Fact>
+  Public Sub PickByWO_SelectedTask_IsPickedOntoThePackPallet()
+    Dim Picking As Form = OpenJob("frmPicking")
+    Tick(Picking, "rbH_PickByWO")
+    Scan(Picking, "txtH_Client", "TOSHI-NEU")
+    Assert.Equal("", Scan(Picking, "txtH_WONo", "WO0001"))
+    Assert.Contains(Rows(Picking, "lvwD_Listview"), Function(r) r.StartsWith("1|TN-100|10|0|10|"))
+    Assert.Equal("", SelectDetailLine(Picking, 0))
+    Fill(Picking, "cboTQ_PackPalletNo", "P0000097")
+    Scan(Picking, "txtTQ_ItemNo", "TN-100")
+    Assert.Equal("", Scan(Picking, "txtTQ_Location", "B-01-01-1"))
+    Assert.Equal("", Scan(Picking, "txtTQ_PalletNo", "P0000011"))
+    Assert.Contains("Pick Order WO0001 completed.", Scan(Picking, "txtTQ_Qty", "10"))
+    Assert.Equal(10.0, CDbl(Sql("select sum(qty) from despatch_detail where wo_no = 'WO0001' and pallet_no = 'P0000097'")))
+  End Sub
+
+  <Fact>
+  Public Sub Picking2_SOLineActivated_FindsItsPalletPicksAndTakesDataIdentifiers()
+    Dim Picking2 As Form = OpenJob("frmPicking2", "TESTUSER1", "TEST1")
+    Tick(Picking2, "rbH_PickBySO")
+    Scan(Picking2, "txtH_Client", "TOSHI-NEU")
+    Scan(Picking2, "txtH_SONo", "SO0001")
+    ShowTab(Picking2, "tabOrderItems")
+    PickRow(Picking2, "lvwOI_Listview", 0)
+    Assert.Contains("8|Qty Open|20", Rows(Picking2, "lvwID_Listview"))
+    Dim Items As Control = Ctl(Picking2, "lvwOI_Listview")
+    Assert.Equal("", Act(Sub() GetType(ListView).GetMethod("OnItemActivate", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Items, New Object() {EventArgs.Empty})))
+    Assert.Equal("P0000001", Text(Picking2, "txtTQ_WOPalletFrom"))
+
+    Fill(Picking2, "cboTQ_PackPalletNo", "P0000097")
+    Scan(Picking2, "txtTQ_ItemNo", "TN-100")
+    Scan(Picking2, "txtTQ_Location", "A-01-01-1")
+    Assert.Equal("", Scan(Picking2, "txtTQ_PalletNo", "P0000001"))
+    Assert.Contains("Picked OK", Scan(Picking2, "txtTQ_Qty", "4"))
+    Tap(Ctl(Picking2, "btnTQ_ViewPallet"))
+    Assert.Contains(Choose(Picking2, "TN-100"), Function(r) r.StartsWith("1|TN-100|Widget 100|4|EA|"))
+
+    Scan(Picking2, "txtTQ_Value", "Q5")
+    Assert.Contains("5|Qty|5|2", Rows(Picking2, "lvwTQ_ListView"))
+    Fill(Picking2, "txtTQ_Value", "Q7")
+    Tap(Ctl(Picking2, "btnTQ_Param"))
+    Assert.Contains("5|Qty|7|2", Rows(Picking2, "lvwTQ_ListView"))
+    Fill(Picking2, "txtTSK_ItemNo", "TN-100")
+    Tap(Ctl(Picking2, "btnTSK_UOM"))
+    Choose(Picking2, "CTN")
+    Assert.Equal("CTN", Text(Picking2, "txtTSK_UOM"))
+  End Sub
+
+  <Fact>
+  Public Sub PickAdhoc_SKUOfTheSourcePallet_MovesItsQtyToTheMobilePallet()
+    Dim Adhoc As Form = OpenJob("frmPickingAdhoc")
+    Scan(Adhoc, "txtH_Client", "TOSHI-NEU")
+    Scan(Adhoc, "txtH_MobileLocation", "MOB01")
+    Scan(Adhoc, "txtH_Customer", "CUST1")
+    Tap(Ctl(Adhoc, "btnH_NewSONo"))
+    Tap(Ctl(Adhoc, "btnH_Get"))
+    Scan(Adhoc, "txtTL_SourceLocation", "B-01-01-1")
+    Scan(Adhoc, "txtTL_SourcePalletNo", "P0000011")
+    Assert.Equal("", Scan(Adhoc, "txtT3_SKUNo", "4900000001002"))
+    Assert.Equal(12.0, CDbl(Sql("select qty from stock where pallet_no = 'TOSHI-NEU*SO1001' and item_no = 'TN-100'")))
+    Assert.Equal(88.0, CDbl(Sql("select qty from stock where pallet_no = 'P0000011'")))
+  End Sub
+
+  ''' <summary>Pick order WO0002 of SO0001's serial item TN-200: one task of Qty from stock record RecNum on pallet PalletFrom.</summary>
+  Private Sub AddSerialPickOrder(RecNum As Integer, Qty As Integer, PalletFrom As String)
+    Sql("insert into works_order(client, wo_no, status, movement, customer, so_no, dlvr_date) values ('TOSHI-NEU', 'WO0002', 'RELEASED', 'PICK', 'CUST1', 'SO0001', '2024-04-01 00:00:00')")
+    Sql("insert into stock_movement(row_id, client, works_order, task_no, activity, movement_type, sales_order, so_line_no, rec_num, item_no, uom, qty, qty_moved, grade, carton_no, pallet_from, warehouse_from, location_from, despatch_station, status) " &
+        "values (3, 'TOSHI-NEU', 'WO0002', 1, 1, 'PICK', 'SO0001', 2, @p0, 'TN-200', 'EA', @p1, 0, 'A', '', @p2, 'WH1', 'B-01-02-1', 'DSP01', 'OPEN')", RecNum, Qty, PalletFrom)
+  End Sub
+
+  ''' <summary>Solvimex by serial: WO0002 loaded, a new pack pallet, item TN-200 and serial SN001 scanned; each box answered as named.</summary>
+  Private Function PickSerialSN001(Picking As Form, ParamArray Buttons As String()) As String
+    Enter(Picking, "btnH_Get", "txtH_Client", "TOSHI-NEU", "txtH_WONo", "WO0002")
+    Tick(Picking, "rbT_SerialNo")
+    Tap(Ctl(Picking, "btnT_NewPallet"))
+    Scan(Picking, "txtT_ItemNo", "TN-200")
+    Return Scan(Picking, "txtT_SerialNo", "SN001", Buttons)
+  End Function
+
+  <Fact>
+  Public Sub PickingSolvimex_AssignedSerial_PrintsThePackPalletAndClosesTheOrder()
+    Dim Picking As Form = OpenJob("frmPickingRALVIMEX_WELTAVEX")
+    AddSerialPickOrder(3, 1, "P0000002")
+    Assert.Contains("All items picked.", PickSerialSN001(Picking))
+    Dim PackPallet As String = Text(Picking, "cboT_PackPalletNo")
+    Assert.Equal(PackPallet, Sql("select pallet_no from despatch_detail where wo_no = 'WO0002' and serial_no = 'SN001'"))
+    Assert.Equal(PackPallet, Sql("select param1 from print_queue where report_name = 'SYSRPT - RF PICKING DESPATCH PALLET LABEL'"))
+    Assert.Contains("Work Order WO0002 closed.", Tap(Ctl(Picking, "btnT_CloseWO")))
+    Assert.Equal("CLOSED", Sql("select status from works_order where wo_no = 'WO0002'"))
+  End Sub
+
+  <Fact>
+  Public Sub PickingSolvimex_AlternateSerial_LeavesTheOrderToCloseUncompleted()
+    Dim Picking As Form = OpenJob("frmPickingRALVIMEX_WELTAVEX")
+    AddSerialPickOrder(12, 2, "P0000012")
+    Assert.Contains("is not assigned to pick order WO0002", PickSerialSN001(Picking, "OK", "Yes"))
+    Assert.Equal(1.0, CDbl(Sql("select qty_moved from stock_movement where row_id = 3")))
+    Assert.Equal(1.0, CDbl(Sql("select qty from stock where rec_num = 3")))
+    Assert.Contains("is not fully picked", Press(Picking, "btnT_CloseWO", "OK", "Yes"))
+    Assert.Equal("CLOSED", Sql("select status from works_order where wo_no = 'WO0002'"))
+  End Sub
+
 End Class
