@@ -821,9 +821,9 @@ Partial Public Class frmQueryLocation
                 Frm.Client = g_Client
                 Frm.PalletNo = Text
 
-                ' Pallet info is loaded before Show, so the pallet screen opens already filled.
-                Frm.GetPalletInfo()
+                ' Pallet info is loaded after Show, as the screen's Load empties its lists.
                 Frm.Show()
+                Frm.GetPalletInfo()
                 Frm.BringToFront()
             End If
         End If

@@ -596,7 +596,7 @@ Public Class frmQueryPallet
                 AddListviewCD("Qty", CStr(m_CartonPHInfo.Qty))
                 AddListviewCD("UOM", m_CartonPHInfo.UOM)
                 AddListviewCD("Grade", m_CartonPHInfo.Grade)
-                AddListviewCD("Batch No", m_CartonInfo.BatchNo)
+                AddListviewCD("Batch No", m_CartonPHInfo.BatchNo)
                 AddListviewCD("Lot No", m_CartonPHInfo.LotNo)
                 AddListviewCD("Item Size", m_CartonPHInfo.ItemSize)
                 AddListviewCD("Item Color", m_CartonPHInfo.ItemColor)
@@ -648,6 +648,7 @@ Public Class frmQueryPallet
             txtPalletNo.Text = ""
             m_PalletInfo.PalletNo = ""
         End If
+        m_SelectedCartonNo = ""
 
         txtWarehouse.Text = ""
         txtLocation.Text = ""

@@ -25,6 +25,24 @@ Public Class QueryTests
   End Sub
 
   <Fact>
+  Public Sub QueryPallet_CartonDetails_ShowTheCartonEachTimeItIsChosen()
+    Dim Query As Form = OpenQuery("frmQueryPallet")
+    Sql("UPDATE stock SET batch_no = 'B0701' WHERE carton_no = 'C0000002'")
+    For Each Round As Integer In {1, 2}
+      Assert.Equal("", Scan(Query, "txtPalletNo", "P0000001"))
+      ShowTab(Query, 2)
+      OnUi(Sub()
+             For Each Row As ListViewItem In CType(Query.Controls.Find("ListView_PC", True)(0), ListView).Items
+               Row.Selected = Row.SubItems(1).Text = "C0000002"
+             Next
+           End Sub)
+      Assert.Equal("", Press(Ctl(Query, "btnSelect_PC")))
+      Assert.Equal("TN-100", Detail(Query, "Item No", "Listview_CD"))
+      Assert.Equal("B0701", Detail(Query, "Batch No", "Listview_CD"))
+    Next
+  End Sub
+
+  <Fact>
   Public Sub QueryPallet_UnknownOrBlankPallet_SaysSoAndShowsNothing()
     Dim Query As Form = OpenQuery("frmQueryPallet")
     Assert.Contains("Pallet P9999999 does not exist!", Scan(Query, "txtPalletNo", "P9999999"))
@@ -63,12 +81,20 @@ Public Class QueryTests
   <Fact>
   Public Sub QueryLocation_ListsItsPalletsAndItemQuantities()
     Dim Query As Form = OpenQuery("frmQueryLocation", "")
+    Sql("UPDATE location SET multi_sku = 'Y' WHERE location = 'A-01-01-1'")
     Assert.Equal("", Enter(Query, "btnQuery", "txtWarehouse", "WH1", "txtLocation", "A-01-01-1"))
     Assert.Equal("A", Ctl(Query, "txtZone").Text)
+    Assert.Equal("2 SKUs", Detail(Query, "Allow Mixed Items?", "ListView_LD"))
     Assert.Equal(1, Rows(Query, "ListView_PL"))
     Assert.Equal("P0000001", Cell(Query, "ListView_PL", 0, 1))
     Assert.Equal("TN-100", Cell(Query, "ListView_PI", 0, 2))
     Assert.Equal("24", Cell(Query, "ListView_PI", 0, 4))
+    OnUi(Sub() CType(Query.Controls.Find("ListView_PL", True)(0), ListView).Items(0).Selected = True)
+    Assert.Equal("", Press(Ctl(Query, "btnPalletDetails")))
+    Dim Pallet As Form = WaitForm(Of frmQueryPallet)()
+    Assert.Equal("P0000001", Ctl(Pallet, "txtPalletNo").Text)
+    Assert.Equal(2, Rows(Pallet, "ListView_PI"))
+    Assert.Equal(2, Rows(Pallet, "ListView_PC"))
     Assert.Contains("Location must be specified!", Enter(Query, "btnQuery", "txtLocation", ""))
   End Sub
 
@@ -104,9 +130,9 @@ Public Class QueryTests
   End Sub
 
   ''' <summary>The value of the attribute row named in a query's details list.</summary>
-  Private Function Detail(Query As Form, Attr As String) As String
+  Private Function Detail(Query As Form, Attr As String, Optional List As String = "lvwDetails") As String
     Return OnUi(Function()
-                  For Each Row As ListViewItem In CType(Query.Controls.Find("lvwDetails", True)(0), ListView).Items
+                  For Each Row As ListViewItem In CType(Query.Controls.Find(List, True)(0), ListView).Items
                     If Row.Text = Attr Then Return Row.SubItems(1).Text
                   Next
                   Return "(no row " & Attr & ")"

@@ -1,5 +1,5 @@
 -- rf3_query_carton: carton facts by @mode, one result set (columns a mode does not fill are NULL).
--- LOCATION: where the carton is; ITEM: its item; ITEM_STD: its stock lines; SERIAL / SERIAL_ASN: serials in it /
+-- LOCATION: where the carton is; ITEM: its item; ITEM_STD / CARTON_PH: its stock lines, with where they are; SERIAL / SERIAL_ASN: serials in it /
 -- expected in it (an inner carton's ASN serials count under its outer carton once packed), SERIAL_COUNT / SERIAL_ASN_COUNT
 -- their counts; INNER_CARTON: the cartons packed into an outer carton; OUTER_CARTON: the outer carton a carton is packed in; SERIAL_HISTORY_COUNT: the serials despatched in it; CARTON_ASN: the ASN carton with the stock record it was
 -- checked in to (rec_num, 0 if not yet) and that record's qty (qty_rec_num).
@@ -11,9 +11,9 @@ SELECT * FROM (SELECT NULL AS warehouse, NULL AS location, NULL AS pallet_no, NU
   FROM stock t LEFT JOIN product p ON p.client = t.client AND p.item_no = t.item_no
   WHERE upper(coalesce(@mode, '')) = 'ITEM' AND t.client = coalesce(@client, '') AND t.carton_no = coalesce(@carton_no, '') ORDER BY t.qty > 0 DESC, t.rec_num LIMIT 1)
 UNION ALL
-SELECT * FROM (SELECT NULL AS warehouse, NULL AS location, NULL AS pallet_no, t.client AS client, t.item_no AS item_no, coalesce(p.item_description, '') AS item_description, t.uom AS uom, t.grade AS grade, t.batch_no AS batch_no, t.lot_no AS lot_no, t.rec_num AS rec_num, t.custom_lot_no AS custom_lot_no, t.item_size AS item_size, t.item_color AS item_color, t.item_class AS item_class, t.qty AS qty, t.qty_booked AS qty_booked, t.qty_rcvd AS qty_rcvd, t.expiry_date AS expiry_date, t.mfg_date AS mfg_date, NULL AS serial_no, NULL AS serial_count, NULL AS serial_asn_count, NULL AS qty_rec_num, NULL AS inner_carton_no, NULL AS outer_carton_no, NULL AS serial_history_count
+SELECT * FROM (SELECT t.warehouse AS warehouse, t.location AS location, t.pallet_no AS pallet_no, t.client AS client, t.item_no AS item_no, coalesce(p.item_description, '') AS item_description, t.uom AS uom, t.grade AS grade, t.batch_no AS batch_no, t.lot_no AS lot_no, t.rec_num AS rec_num, t.custom_lot_no AS custom_lot_no, t.item_size AS item_size, t.item_color AS item_color, t.item_class AS item_class, t.qty AS qty, t.qty_booked AS qty_booked, t.qty_rcvd AS qty_rcvd, t.expiry_date AS expiry_date, t.mfg_date AS mfg_date, NULL AS serial_no, NULL AS serial_count, NULL AS serial_asn_count, NULL AS qty_rec_num, NULL AS inner_carton_no, NULL AS outer_carton_no, NULL AS serial_history_count
   FROM stock t LEFT JOIN product p ON p.client = t.client AND p.item_no = t.item_no
-  WHERE upper(coalesce(@mode, '')) = 'ITEM_STD' AND t.client = coalesce(@client, '') AND t.carton_no = coalesce(@carton_no, '') AND t.qty > 0 ORDER BY t.rec_num)
+  WHERE upper(coalesce(@mode, '')) IN ('ITEM_STD', 'CARTON_PH') AND t.client = coalesce(@client, '') AND t.carton_no = coalesce(@carton_no, '') AND t.qty > 0 ORDER BY t.rec_num)
 UNION ALL
 SELECT * FROM (SELECT NULL AS warehouse, NULL AS location, NULL AS pallet_no, NULL AS client, item_no AS item_no, NULL AS item_description, NULL AS uom, NULL AS grade, NULL AS batch_no, NULL AS lot_no, NULL AS rec_num, NULL AS custom_lot_no, NULL AS item_size, NULL AS item_color, NULL AS item_class, NULL AS qty, NULL AS qty_booked, NULL AS qty_rcvd, NULL AS expiry_date, NULL AS mfg_date, serial_no AS serial_no, NULL AS serial_count, NULL AS serial_asn_count, NULL AS qty_rec_num, NULL AS inner_carton_no, NULL AS outer_carton_no, NULL AS serial_history_count
   FROM serial

@@ -2,6 +2,8 @@
 -- where a mode does not use them; blank @client: any client). One row: LOCATION_INFO, LOCATION_INFO_CHECKDIGIT (@location =
 -- location followed by its check digit), LADEN_WEIGHT, PALLET_COUNT. Rows: PALLET / STKCOUNT_PALLET (pallets holding stock
 -- there), ITEM (stock per client/item/UOM), CARTON (cartons holding stock there).
+-- multi_sku as the client reads it, the number of items the location may hold: one a pallet place (at least 2) where
+-- it allows mixed items ('Y'), else 1.
 WITH md AS (SELECT upper(coalesce(@mode, '')) AS mode),
 l AS (SELECT * FROM location WHERE warehouse = coalesce(@warehouse, '') AND CASE WHEN (SELECT mode FROM md) = 'LOCATION_INFO_CHECKDIGIT'
   THEN location || coalesce(checkdigit, '') = coalesce(@location, '') ELSE location = coalesce(@location, '') END),
@@ -16,7 +18,7 @@ d AS (
   UNION ALL SELECT DISTINCT NULL, t.client, t.item_no, NULL, NULL, NULL, t.carton_no FROM stock t JOIN pl ON pl.pallet_no = t.pallet_no
     WHERE t.qty > 0 AND coalesce(t.carton_no, '') <> '' AND (SELECT mode FROM md) = 'CARTON')
 SELECT l.location, l.zone, l.aisle, l.bay, l.level, l.slot, l.checkdigit, l.zone_type, l.storage, l.pick_hold, l.status, l.bonded, l.allocated, l.phy_height, l.phy_width,
-  l.phy_depth, l.phy_volume, l.height, l.width, l.depth, l.volume, l.weight, l.multi_sku, l.pallet_unit, l.sku_pallet_unit,
+  l.phy_depth, l.phy_volume, l.height, l.width, l.depth, l.volume, l.weight, CASE l.multi_sku WHEN 'Y' THEN max(2, l.pallet_unit) ELSE 1 END AS multi_sku, l.pallet_unit, l.sku_pallet_unit,
   (SELECT coalesce(sum(coalesce(p.pallet_weight, 0)), 0) FROM pl p) + (SELECT coalesce(sum(t.qty * coalesce(u.item_weight, 0)), 0) FROM stock t JOIN pl ON pl.pallet_no = t.pallet_no
     LEFT JOIN product_uom u ON u.client = t.client AND u.item_no = t.item_no AND u.uom = t.uom WHERE t.qty > 0) AS laden_weight,
   (SELECT count(*) FROM pl) AS pallet_count, d.pallet_no, d.client, d.item_no, d.uom, coalesce(pr.item_description, '') AS item_description, d.qty_avail, d.qty_booked, d.carton_no
