@@ -520,6 +520,7 @@ PROC_CLOSE_READER:
         txtG_ItemSize.Text = ""
         txtG_ItemColor.Text = ""
         txtG_ItemClass.Text = ""
+        m_ProductInfo.ItemNo = ""
 
         ListView_B.Items.Clear()
         ' With the list emptied there is nothing to unmap.
@@ -739,6 +740,7 @@ PROC_CLOSE_READER:
                 .SubItems.Add(m_ProductInfo.BarcodeList(i).ItemSize)
                 .SubItems.Add(m_ProductInfo.BarcodeList(i).ItemColor)
                 .SubItems.Add(m_ProductInfo.BarcodeList(i).ItemClass)
+                .SubItems.Add(m_ProductInfo.BarcodeList(i).CountryOrigin)
             End With
             ListView_B.Items.Add(lvItm)
         Next
@@ -1043,6 +1045,7 @@ PROC_CLOSE_READER:
             Exit Sub
         End If
 
+        m_ProductInfo.Refresh()
         LoadBarcode()
 
     End Sub

@@ -112,6 +112,7 @@ Partial Public Class frmSignature
             cmd.ExecuteNonQuery()
             data = CType(cmd.Parameters("@image_data").Value, Byte())
             If Not (data Is Nothing) Then
+                picSignature.Image = New Bitmap(New IO.MemoryStream(data))
                 bFound = True
             End If
 

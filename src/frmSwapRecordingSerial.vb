@@ -191,7 +191,7 @@ Finish:
     End Function
 
 
-    Private Sub btn_Swap_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Swap.Click
+    Private Sub btn_Swap_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Swap.Click, MenuItem2.Click
         Dim intResult As Integer
 
         ' Only the client is checked here. Blank order, item or serial values are passed on to the

@@ -49,12 +49,12 @@ Partial Public Class frmTest
 
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         TextBox1.Text = ""
         TextBox1.Text = txt_DateTextBox.DateValue.ToString
     End Sub
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         ' The picker is created on first use and then reused, so its settings are reapplied on
         ' every click.
         If m_frmSelectByLocation Is Nothing Then

@@ -176,12 +176,45 @@ Public Class MiscTests
     Dim F As Form = Open("frmMapProductBarcode")
     Scan(F, "txtG_Client", "TOSHI-NEU")
     Scan(F, "txtG_ItemNo", "TN-200")
-    Fill(F, "txtG_SKUUom", "CTN")
-    Fill(F, "txtG_LuomQty", "4")
-    Fill(F, "txtG_SKUNo", "4900000002999")
-    Assert.Equal("", Press(F, "btnG_Map"))
+    Assert.Equal("", Map(F, "CTN", "4", "4900000002999"))
     Assert.Equal("TN-200", Sql("select item_no from product_barcode where client = 'TOSHI-NEU' and barcode_no = '4900000002999'"))
     Assert.Equal(4.0, CDbl(Sql("select luom_qty from product_barcode where barcode_no = '4900000002999'")))
+    Press(F, "btnB_Refresh")
+    Assert.Equal({"4900000002001", "4900000002999"}, Barcodes(F))
+    Press(F, "btnG_Clear")
+    Scan(F, "txtG_ItemNo", "TN-200")
+    Assert.Equal({"4900000002001", "4900000002999"}, Barcodes(F))
+    Assert.Equal("", Map(F, "CTN", "4", "4900000002001"))
+    Assert.Equal("CTN", Sql("select uom from product_barcode where barcode_no = '4900000002001'"))
+  End Sub
+
+  ''' <summary>Maps a SKU/Barcode to the item shown; returns the messages it gave.</summary>
+  Private Function Map(F As Form, Uom As String, LuomQty As String, SkuNo As String) As String
+    Fill(F, "txtG_SKUUom", Uom)
+    Fill(F, "txtG_LuomQty", LuomQty)
+    Fill(F, "txtG_SKUNo", SkuNo)
+    Return Press(F, "btnG_Map")
+  End Function
+
+  ''' <summary>The SKU/Barcodes Map SKU lists for the item.</summary>
+  Private Function Barcodes(F As Form) As String()
+    Dim List As ListView = CType(Ctl(F, "ListView_B"), ListView)
+    Return OnUi(Function() List.Items.Cast(Of ListViewItem).Select(Function(r) r.Text).ToArray())
+  End Function
+
+  <Fact>
+  Public Sub SwapRecordedSerial_SwapSoftKey_ReplacesTheSerial()
+    StartAs(RfUser, RfPassword)
+    Sql("UPDATE serial SET so_no = 'SO0001' WHERE serial_no = 'SN001'")
+    Dim F As Form = Open("frmSwapRecordingSerial")
+    Fill(F, "txt_Client", "TOSHI-NEU")
+    Fill(F, "txt_SONo", "SO0001")
+    Fill(F, "txt_ItemNo", "TN-200")
+    Fill(F, "txt_OldSerialNo", "SN001")
+    Fill(F, "txt_NewSerialNo", "SN009")
+    Act(Sub() CType(F, frmSwapRecordingSerial).MenuItem2.PerformClick())
+    Assert.Equal("Serial SN001 replaced by SN009.", Text(F, "txt_Status"))
+    Assert.Equal("SO0001", Sql("select so_no from serial where serial_no = 'SN009'"))
   End Sub
 
   <Fact>
@@ -231,6 +264,20 @@ Public Class MiscTests
   End Sub
 
   <Fact>
+  Public Sub TestScreen_DateAndSelectByLocationButtons_Answer()
+    StartAs("TESTUSER1", "TEST1")
+    Dim F As Form = Open("frmTest")
+    Dim Day As New Date(2024, 3, 1)
+    Fill(F, "txt_DateTextBox", Day.ToString("d"))
+    Assert.Equal("", Press(F, "Button1"))
+    Assert.Equal(Day.ToString, Text(F, "TextBox1"))
+    Press(F, "Button2")
+    Dim Picker As Form = WaitForm(Function(w) w.GetType().Name = "frmSelectByLocation")
+    Assert.Equal("Pallets by Location", OnUi(Function() Picker.Text))
+    Press(Picker, "btnCancel")
+  End Sub
+
+  <Fact>
   Public Sub Signature_BeginAndEnd_TogglesCapture()
     StartAs("TESTUSER1", "TEST1", "RALVIMEX_EU")
     Dim F As Form = Open("frmSignature")
@@ -246,6 +293,7 @@ Public Class MiscTests
     Press(F, "btnSign")
     Assert.Equal("Begin", Text(F, "btnSign"))
     Assert.Equal("", Press(F, "btnLoad"))
+    Assert.Equal(New Drawing.Size(212, 221), OnUi(Function() CType(Pad, PictureBox).Image.Size))
   End Sub
 
 End Class

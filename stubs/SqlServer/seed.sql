@@ -155,7 +155,7 @@ INSERT OR IGNORE INTO number_series(series, prefix, next_no) VALUES ('SO', 'SO',
 -- the putaway and relocation size checks compare like with like.
 UPDATE location SET volume = height * width * depth, phy_volume = phy_height * phy_width * phy_depth;
 -- A stored delivery signature (rf3_get_db_image reads DELIVERY_POD record 1).
-INSERT INTO db_image(table_name, record_id, image_data) VALUES ('DELIVERY_POD', '1', X'424D1E000000000000001A0000000C0000000100010001001800FFFFFF00');
+INSERT INTO db_image(table_name, record_id, image_data) VALUES ('DELIVERY_POD', '1', X'89504E470D0A1A0A0000000D49484452000000D4000000DD0100000000EBAA617D0000002A4944415478DAEDC9411100000C0220FB97D6042BB0832FE92DCE39E79C73CE39E79C73CE39E79C7B7F039F67390BF46FD6A80000000049454E44AE426082');
 -- Repack receiving (frmReceivingRALVIMEX_ELRONIX) packs inner cartons of TN-200 into OUTER cartons: 2 cartons of 4.
 INSERT INTO uom (uom, description, no_of_decimals) VALUES ('OUTER', 'Outer carton', 0);
 INSERT INTO product_uom (client, item_no, uom, uom_sequence, child_uom, child_uom_qty, luom_equivalent, item_height, item_width, item_depth, item_weight, item_volume) VALUES ('TOSHI-NEU', 'TN-200', 'OUTER', 3, 'CTN', 2, 8, 50, 50, 25, 6.4, 62500);
