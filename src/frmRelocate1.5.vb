@@ -53,8 +53,8 @@ Partial Public Class frmRelocate1
             Exit Sub
         End If
 
-        ' Check whether the serial is available in the destination WH
-        If m_SerialInfo.Warehouse <> m_DestinationPalletInfo_S.Warehouse Then
+        ' Check whether the serial is available in the destination WH (a new pallet has none yet)
+        If m_DestinationPalletInfo_S.PalletExists And m_SerialInfo.Warehouse <> m_DestinationPalletInfo_S.Warehouse Then
             modSound.Sound_Error()
             modUI.ErrorMsgBox("Serial No " & m_SerialInfo.SerialNo & " is in the " & _
                               m_SerialInfo.Warehouse & " warehouse, and cannot be relocated to pallet " & _

@@ -28,11 +28,18 @@ Partial Public Class frmRelocate1
   End Sub
 
   '-----------------------------------------------------------------------
-  '   The two radio buttons choose which side of the carton tab takes input.
+  '   The two radio buttons choose which side of the carton tab is in front.
   '-----------------------------------------------------------------------
   Private Sub rbC_Source_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rbC_Source.CheckedChanged, rbC_Destination.CheckedChanged
-    pnlC_Source.Enabled = rbC_Source.Checked
-    pnlC_Destination.Enabled = rbC_Destination.Checked
+    If rbC_Source.Checked Then
+      tabCarton.BackColor = pnlC_Source.BackColor
+      pnlC_Source.BringToFront()
+      pnlC_Destination.SendToBack()
+    Else
+      tabCarton.BackColor = pnlC_Destination.BackColor
+      pnlC_Destination.BringToFront()
+      pnlC_Source.SendToBack()
+    End If
   End Sub
 
   Private Sub txtC_SourcePalletNo_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtC_SourcePalletNo.KeyUp

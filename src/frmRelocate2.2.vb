@@ -236,6 +236,7 @@ Partial Public Class frmRelocate2
                         ' Quantities are converted to Decimal and formatted according to the
                         ' item's own unit of measure.
                         .SubItems.Add(clsUOM.FormatQty(sUOM, CDec(m_MobilePalletInfo.Item(iIndex).QtyAvail))) 'AvailQty 
+                        .SubItems.Add(clsUOM.FormatQty(sUOM, CDec(m_MobilePalletInfo.Item(iIndex).QtyBooked))) 'BookedQty
                         .SubItems.Add(clsUOM.FormatQty(sUOM, CDec(m_MobilePalletInfo.Item(iIndex).QtyRcvd))) 'StockQty 
                         .SubItems.Add(sUOM)
                         .SubItems.Add(m_MobilePalletInfo.Item(iIndex).Grade) 'Grade

@@ -381,9 +381,9 @@ Continue_i:
             ErrorMsgBox("No relocation is in progress.", Me.Text)
             Return -1
         End If
-        ' The destination is validated here only when none has been set yet. A location already
-        ' validated on Enter is reused.
-        If m_DestinationLocation.Location = "" Then
+        ' The destination is validated here unless the location in the box was already validated
+        ' on Enter; a drop clears it for the next relocation.
+        If m_DestinationLocation.Location = "" Or m_DestinationLocation.Location <> txtSp_DestLocation.Text Then
             Call ValidateDestLocation(txtSp_DestLocation)
         End If
         If Not m_DestinationLocation.LocationExists Then
@@ -426,6 +426,7 @@ Continue_i:
             m_InProgressFlag = False
             m_MobilePalletNo = ""
             m_MobileLocation.Location = ""
+            m_DestinationLocation.Location = ""
             ClearPalletText_AP()
             ClearPalletText_ASK()
             ClearPalletText_AS()

@@ -294,7 +294,7 @@ Partial Class frmRelocateQtyRALVIMEX_WELTAVEX
         Me.Controls.Add(Me.PanelB)
         Me.Controls.Add(Me.PanelA)
         Me.Menu = Me.mainMenu1
-        Me.Name = "frmRelocateQty"
+        Me.Name = "frmRelocateQtyRALVIMEX_WELTAVEX"
         Me.Text = "Relocate Qty"
         Me.PanelA.ResumeLayout(False)
         Me.PanelB.ResumeLayout(False)

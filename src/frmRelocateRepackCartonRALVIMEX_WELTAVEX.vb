@@ -250,7 +250,7 @@ Public Class frmRelocateRepackCartonRALVIMEX_WELTAVEX
 
     End Sub
 
-    Private Sub btnDetails_Click1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnDetails_Click1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnO_Details.Click
         DisplayDestPalletContents()
 
     End Sub

@@ -1,9 +1,8 @@
 Imports WMS_RF3_ControlLibrary
 
 ''' <summary>
-''' Lists the pallets (or cartons) holding an item in the item's pick-face locations of the user's
-''' warehouse (rf3_wrapper_get_item_pickarea, then clsLocationStockInfo for each location) and
-''' hands the one chosen back, with the same contract as frmSelectByLocation. A caller that has
+''' Lists the client's pallets (or cartons) holding an item in the user's warehouse, with their
+''' locations, and hands the one chosen back, with the same contract as frmSelectByLocation. A caller that has
 ''' already placed the focus sets CallingFormFocusControlHandled on its Activated, and then
 ''' CallingFormAlternateFocusControl, if given, receives the focus.
 ''' </summary>
@@ -23,7 +22,6 @@ Public Class frmSelectByItem
     Private m_CallingFormAlternateFocusControl As Control = Nothing
     Private m_Selected As Boolean = False
     Private m_SelectedResult As String = ""
-    Private m_LocationStockInfo As New clsLocationStockInfo
 
     Public Property BinType() As BinTypeEnum
         Get
@@ -154,12 +152,15 @@ Public Class frmSelectByItem
 
 #End Region
 
+    ''' <summary>
+    ''' Lists the client's pallets (or cartons) holding the item in the user's warehouse, with
+    ''' their locations.
+    ''' </summary>
     Private Sub GetList()
-        Dim Locations As New ArrayList
-        Dim Location As String = ""
-        Dim i As Integer
+        Dim cmd As New SqlClient.SqlCommand
+        Dim rdr As SqlClient.SqlDataReader = Nothing
+        Dim BinColumn As String = "t.pallet_no"
         Dim Counter As Integer = 0
-        Dim HoldsItem As Boolean = False
 
         lvwList.Items.Clear()
         btnSelect.Enabled = False
@@ -170,63 +171,21 @@ Public Class frmSelectByItem
             Exit Sub
         End If
 
+        If m_BinType = BinTypeEnum.CARTON Then BinColumn = "t.carton_no"
         ShowWaitCursor()
-        Locations = GetItemPickAreas(m_Client, txtItemNo.Text)
-        For Each Location In Locations
-            m_LocationStockInfo.Warehouse = g_UserProfile.Warehouse
-            m_LocationStockInfo.Client = m_Client
-            m_LocationStockInfo.Location = Location
-            ' Only locations that hold the item now are listed.
-            HoldsItem = False
-            For i = 0 To m_LocationStockInfo.ItemQtyListCount - 1
-                If m_LocationStockInfo.ItemQtyList(i).ItemNo = txtItemNo.Text Then HoldsItem = True
-            Next
-            If HoldsItem Then
-                If m_BinType = BinTypeEnum.PALLET Then
-                    For i = 0 To m_LocationStockInfo.PalletListCount - 1
-                        Counter = Counter + 1
-                        lvwList.Items.Add(New ListViewItem(New String() {CStr(Counter), m_LocationStockInfo.PalletList(i), Location}))
-                    Next
-                Else
-                    m_LocationStockInfo.GetLocationCartonInfo(m_CartonMethod)
-                    For i = 0 To m_LocationStockInfo.CartonListCount - 1
-                        Counter = Counter + 1
-                        lvwList.Items.Add(New ListViewItem(New String() {CStr(Counter), m_LocationStockInfo.CartonList(i), Location}))
-                    Next
-                End If
-            End If
-        Next
-        HideWaitCursor()
-
-        If lvwList.Items.Count = 0 Then
-            Sound_Attention()
-            ErrorMsgBox("No stock of item " & txtItemNo.Text & " found.", Me.Text)
-            SetFocusTextbox(txtItemNo, False)
-        Else
-            lvwList.Items(0).Selected = True
-            lvwList.Focus()
-        End If
-    End Sub
-
-    ''' <summary>
-    ''' The item's pick-face locations in the user's warehouse.
-    ''' </summary>
-    Private Function GetItemPickAreas(ByVal InClient As String, ByVal InItemNo As String) As ArrayList
-        Dim Locations As New ArrayList
-        Dim cmd As New SqlClient.SqlCommand
-        Dim rdr As SqlClient.SqlDataReader = Nothing
-
         TestConnection(cmd)
-        cmd.CommandType = CommandType.StoredProcedure
-        cmd.CommandText = "rf3_wrapper_get_item_pickarea"
-        cmd.Parameters.Add(New SqlClient.SqlParameter("@client", InClient))
-        cmd.Parameters.Add(New SqlClient.SqlParameter("@item_no", InItemNo))
+        cmd.CommandType = CommandType.Text
+        cmd.CommandText = "SELECT DISTINCT " & BinColumn & " AS bin_no, p.location FROM stock t JOIN pallet p ON p.pallet_no = t.pallet_no" & _
+            " WHERE t.client = @client AND t.item_no = @item_no AND p.warehouse = @warehouse AND t.qty > 0 AND coalesce(" & BinColumn & ", '') <> ''" & _
+            " ORDER BY p.location, bin_no"
+        cmd.Parameters.Add(New SqlClient.SqlParameter("@client", m_Client))
+        cmd.Parameters.Add(New SqlClient.SqlParameter("@item_no", txtItemNo.Text))
+        cmd.Parameters.Add(New SqlClient.SqlParameter("@warehouse", g_UserProfile.Warehouse))
         Try
             rdr = cmd.ExecuteReader()
             While rdr.Read()
-                If rdr("warehouse").ToString = g_UserProfile.Warehouse And Locations.IndexOf(rdr("location").ToString) < 0 Then
-                    Locations.Add(rdr("location").ToString)
-                End If
+                Counter = Counter + 1
+                lvwList.Items.Add(New ListViewItem(New String() {CStr(Counter), rdr("bin_no").ToString, rdr("location").ToString}))
             End While
         Catch sqlEx As SqlClient.SqlException
             Sound_Error()
@@ -239,8 +198,17 @@ Public Class frmSelectByItem
             If rdr IsNot Nothing Then rdr.Close()
         Catch sqlEx As SqlClient.SqlException
         End Try
-        Return Locations
-    End Function
+        HideWaitCursor()
+
+        If lvwList.Items.Count = 0 Then
+            Sound_Attention()
+            ErrorMsgBox("No stock of item " & txtItemNo.Text & " found.", Me.Text)
+            SetFocusTextbox(txtItemNo, False)
+        Else
+            lvwList.Items(0).Selected = True
+            lvwList.Focus()
+        End If
+    End Sub
 
     Private Sub SelectItem()
         If lvwList.SelectedIndices.Count = 0 Then

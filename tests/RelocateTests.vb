@@ -1,6 +1,6 @@
 ''' <summary>The relocation jobs (Relocate menu) and their pick-by-location / pick-by-item dialogs.</summary>
 Public Class RelocateTests
-  Inherits MiscSteps
+  Inherits PickingSteps
 
   <Fact>
   Public Sub Relocate1_Location_MovesEveryPalletOfTheSourceLocation()
@@ -10,6 +10,44 @@ Public Class RelocateTests
     Assert.Contains("have been relocated to destination location A-02-01-1", Press(F, "btnL_RelocateLocation"))
     Assert.Equal("A-02-01-1", Sql("select location from pallet where pallet_no = @p0", "P0000001"))
     Assert.Equal("A-02-01-1", Sql("select location from stock where rec_num = 1"))
+  End Sub
+
+  ''' <summary>Relocate1 with client TOSHI-NEU, from A-01-01-1 to A-02-01-1, on the tab named.</summary>
+  Private Function Relocate1Tab(Page As String) As Form
+    StartAs(RfUser, RfPassword)
+    Dim F As Form = Open("frmRelocate1")
+    Assert.Equal("", Scan(F, "txtL_Client", "TOSHI-NEU") & Scan(F, "txtL_SourceLocation", "A-01-01-1") & Scan(F, "txtL_DestinationLocation", "A-02-01-1"))
+    ShowTab(F, Page)
+    Return F
+  End Function
+
+  <Fact>
+  Public Sub Relocate1_Carton_DestItemsInFront_MovesTheCartonOntoANewPallet()
+    Dim F As Form = Relocate1Tab("tabCarton")
+    Fill(F, "txtC_SourcePalletNo", "P0000001")
+    Press(F, "btnC_SourceGetPalletCartons")
+    PickRow(F, "lvwC_Source", 0)
+    Dim Carton As String = Rows(F, "lvwC_Source")(0).Split("|"c)(1)
+    Tick(F, "rbC_Destination")
+    Dim Source As Control = Ctl(F, "pnlC_Source"), Dest As Control = Ctl(F, "pnlC_Destination")
+    Assert.True(OnUi(Function() Dest.Parent.Controls.GetChildIndex(Dest) < Dest.Parent.Controls.GetChildIndex(Source)))
+    Press(F, "btnC_DestinationNewPalletNo")
+    Dim NewPallet As String = Text(F, "txtC_DestinationPalletNo")
+    Tick(F, "rbC_Source")
+    Assert.True(OnUi(Function() Source.Parent.Controls.GetChildIndex(Source) < Source.Parent.Controls.GetChildIndex(Dest)))
+    Assert.Equal("", Press(F, "btnC_SourceMoveToDestination"))
+    Assert.Equal(NewPallet, Sql("select pallet_no from carton where carton_no = @p0", Carton))
+    Assert.Equal("A-02-01-1", Sql("select location from pallet where pallet_no = @p0", NewPallet))
+  End Sub
+
+  <Fact>
+  Public Sub Relocate1_Serial_ScannedOntoANewPallet_IsMoved()
+    Dim F As Form = Relocate1Tab("tabSerial")
+    Press(F, "btnS_DestinationNewPalletNo")
+    Dim NewPallet As String = Text(F, "txtS_DestinationPalletNo")
+    Assert.Equal("", Scan(F, "txtS_DestinationSerialNo", "SN001"))
+    Assert.Equal(NewPallet, Sql("select pallet_no from serial where serial_no = @p0", "SN001"))
+    Assert.Equal("A-02-01-1", Sql("select location from pallet where pallet_no = @p0", NewPallet))
   End Sub
 
   <Fact>
@@ -82,6 +120,19 @@ Public Class RelocateTests
     Scan(F, "txtSp_DestLocation", "A-02-01-1")
     Assert.Equal("", Press(F, "btnSp_EndRelocate"))
     Assert.Equal("A-02-01-1", Sql("select location from stock where rec_num = 4"))
+    ' A second round: the destination typed without Enter is checked and used.
+    Sql("update stock set qty_booked = 30 where rec_num = 11")
+    Press(F, "btnSt_BeginRelocate")
+    ShowTab(F, "tabAddPallet")
+    Scan(F, "txtAP_SourceLocation", "B-01-01-1")
+    Scan(F, "txtAP_SourcePalletNo", "P0000011")
+    Assert.Equal("", Press(F, "btnAP_PickPallet"))
+    ShowTab(F, "tabPickedItems")
+    Assert.StartsWith("1|11|TN-100|70|30|100|EA|A|", Rows(F, "lvwPI_Listview")(0))
+    ShowTab(F, "tabStopRelocate")
+    Fill(F, "txtSp_DestLocation", "PP01")
+    Assert.Equal("", Press(F, "btnSp_EndRelocate"))
+    Assert.Equal("PP01", Sql("select location from stock where rec_num = 11"))
   End Sub
 
   <Fact>
@@ -97,6 +148,9 @@ Public Class RelocateTests
     Assert.Equal("", Press(F, "btnRelocate"))
     Assert.Equal("A-02-01-1", Sql("select location from pallet where pallet_no = @p0", "P0000001"))
     Assert.Equal("B", Sql("select grade from stock where rec_num = 1"))
+    ' Keys 6-3 and 6-5 reach their own forms.
+    Assert.IsType(Of frmRelocateQty)(Open("frmRelocateQty"))
+    Assert.Same(F, Open("frmRelocateQtyRALVIMEX_WELTAVEX"))
   End Sub
 
   <Fact>
@@ -135,6 +189,18 @@ Public Class RelocateTests
     Press(F, "btnO_CreateOuterCarton")
     Scan(F, "txtI_InnerCartonNo", "C0000003")
     Assert.Equal(Outer, Sql("select outer_carton_no from carton where carton_no = @p0", "C0000003"))
+    Assert.Equal(Outer, Sql("select carton_no from serial where serial_no = @p0", "SN001"))
+    ShowTab(F, "tabUnpack")
+    Assert.Equal("", Scan(F, "txtU_UnpackCartonNo", "C0000003"))
+    Assert.Equal("", Sql("select outer_carton_no from carton where carton_no = @p0", "C0000003"))
+    Assert.Equal("C0000003", Sql("select carton_no from serial where serial_no = @p0", "SN001"))
+    ShowTab(F, "tabOuter")
+    Press(F, "btnO_Details")
+    Dim Popup As frmPopup = WaitForm(Of frmPopup)()
+    Assert.StartsWith("1|TN-200|", Rows(Popup, "ListView1")(0))
+    Act(Sub() Popup.btnCancel.PerformClick())
+    ' The next test's main menu (modal) would leave the hidden popup disabled under Mono.
+    OnUi(AddressOf Popup.Dispose)
   End Sub
 
   <Fact>
@@ -153,16 +219,18 @@ Public Class RelocateTests
   <Fact>
   Public Sub SelectByItem_FromRelocatePallet_HandsThePalletHoldingTheItemBack()
     StartAs(RfUser, RfPassword)
-    Sql("insert into item_pickarea (client, item_no, warehouse, location, grade, max_qty, pick_unit) values ('TOSHI-NEU', 'TN-100', 'WH1', 'A-01-01-1', 'A', 240, 'EA')")
+    Sql("update pallet set location = 'A-01-01-1' where pallet_no = 'P0000012'")
     Dim F As Form = Open("frmRelocatePallet")
     Scan(F, "txtClient", "TOSHI-NEU")
     Press(F, "btnFindByItem")
     Dim Dialog As Form = WaitForm(Function(w) w.GetType().Name = "frmSelectByItem")
     Assert.Equal("", Scan(Dialog, "txtItemNo", "TN-100"))
+    Assert.Equal({"1|P0000001|A-01-01-1", "2|P0000013|A-01-02-1", "3|P0000011|B-01-01-1"}, Rows(Dialog, "lvwList"))
+    PickRow(Dialog, "lvwList", 2)
     Press(Dialog, "btnSelect")
     BackTo(F)
-    Assert.Equal("P0000001", Text(F, "txtPalletNo"))
-    Assert.Equal("A-01-01-1", Text(F, "txtCurrentLocation"))
+    Assert.Equal("P0000011", Text(F, "txtPalletNo"))
+    Assert.Equal("B-01-01-1", Text(F, "txtCurrentLocation"))
   End Sub
 
 End Class
