@@ -132,3 +132,8 @@ ALTER TABLE client ADD COLUMN stkcount_recount_confirmation_flag TEXT;
 ALTER TABLE client ADD COLUMN stkcount_stocktake_flag TEXT;
 CREATE TABLE IF NOT EXISTS client_grade (client TEXT, grade TEXT, description TEXT, bonded_flag TEXT);
 CREATE TABLE IF NOT EXISTS client_data_identifier (client TEXT, seq INTEGER, di_type TEXT, data_identifier TEXT);
+ALTER TABLE stockcount_serial ADD COLUMN item_no TEXT;
+ALTER TABLE stockcount_serial ADD COLUMN grade TEXT;
+ALTER TABLE stockcount_serial ADD COLUMN udf1 TEXT;
+ALTER TABLE stockcount_serial ADD COLUMN udf2 TEXT;
+ALTER TABLE stockcount_serial ADD COLUMN udf3 TEXT;

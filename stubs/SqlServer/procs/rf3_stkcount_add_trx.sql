@@ -5,7 +5,7 @@ INSERT OR REPLACE INTO _out VALUES('RETURN', CASE WHEN coalesce(@client, '') = '
 INSERT INTO stockcount_trx(client, stockcount_no, warehouse, location, pallet_no, item_no, uom, grade, batch_no, lot_no, expiry_date, mfg_date, item_size, item_color, item_class, rec_num, system_qty, count_qty, count_no, status, remark, owner, maker)
 SELECT @client, @stocktake_no, coalesce(@warehouse, ''), coalesce(@location, ''), coalesce(@pallet_no, ''), @item_no, coalesce(@uom, ''), coalesce(@grade, ''), coalesce(@batch_no, ''), coalesce(@lot_no, ''),
   CASE WHEN @expiry_date LIKE '1900-01-01%' THEN '' ELSE coalesce(@expiry_date, '') END, CASE WHEN @mfg_date LIKE '1900-01-01%' THEN '' ELSE coalesce(@mfg_date, '') END,
-  coalesce(@item_size, ''), coalesce(@item_color, ''), coalesce(@item_class, ''), 0, 0, coalesce(@qty, 0), 1, 'PENDING', coalesce(@line_remark, ''), coalesce(@owner, ''), @operator
+  coalesce(@item_size, ''), coalesce(@item_color, ''), coalesce(@item_class, ''), 0, 0, coalesce(@qty, 0), coalesce(@count_no, 1), 'PENDING', coalesce(@line_remark, ''), coalesce(@owner, ''), @operator
 WHERE (SELECT value FROM _out WHERE name = 'RETURN') = 0;
 INSERT OR REPLACE INTO _out VALUES('@sqlstatus', CAST((SELECT value FROM _out WHERE name = 'RETURN') AS TEXT));
 INSERT OR REPLACE INTO _out VALUES('@sqlmsg', CASE (SELECT value FROM _out WHERE name = 'RETURN') WHEN 0 THEN CAST((SELECT max(record_no) FROM stockcount_trx) AS TEXT)

@@ -7,7 +7,7 @@ INSERT OR REPLACE INTO _out VALUES('RETURN', CASE WHEN (SELECT value FROM _out W
   ELSE 0 END);
 INSERT INTO stockcount_serial(client, stockcount_no, warehouse, location, pallet_no, carton_no, serial_no, count_no, maker)
 SELECT @client, @stockcount_no, coalesce(@warehouse, ''), coalesce(@location, ''), coalesce(@pallet_no, ''), coalesce(carton_no, ''), @serial_no, 0, @operator
-FROM serial WHERE client = @client AND serial_no = @serial_no AND (SELECT value FROM _out WHERE name = 'RETURN') = 0;
+FROM (SELECT carton_no FROM serial WHERE client = @client AND serial_no = @serial_no ORDER BY status = 'DESPATCHED' LIMIT 1) WHERE (SELECT value FROM _out WHERE name = 'RETURN') = 0;
 INSERT INTO stockcount_trx(client, stockcount_no, warehouse, location, pallet_no, item_no, uom, grade, batch_no, lot_no, expiry_date, mfg_date, item_size, item_color, item_class, rec_num, system_qty, count_qty, count_no, status, remark, owner, maker)
 SELECT @client, @stockcount_no, coalesce(@warehouse, ''), coalesce(@location, ''), coalesce(@pallet_no, ''), p.item_no, p.lowest_uom, '', '', '', '', '', '', '', '', 0, 0, 0, 0, 'PENDING', 'Not expected', '', @operator
 FROM product p WHERE p.client = @client AND p.item_no = (SELECT value FROM _out WHERE name = 'v_item') AND (SELECT value FROM _out WHERE name = 'RETURN') = 0
