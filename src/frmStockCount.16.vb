@@ -16,10 +16,52 @@ Partial Public Class frmStockCount
     End Function
 
     ''' <summary>
-    ''' Records the counted qty of the item on the Qty page (rf3_stkcount_update_qty creates or
-    ''' updates the count line) and reloads the detail list.
+    ''' Go: starts recording the stock count (rf3_stkcount_start_recording) and opens the Qty page;
+    ''' from then on each qty posted there is added as a found line (rf3_stkcount_add_trx).
+    ''' </summary>
+    Private Sub btnN_Go_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnN_Go.Click
+        If txtN_StockCountNo.Text = "" Then
+            Sound_Error()
+            ErrorMsgBox("There is currently no active " & m_CountType & " exercise for client " & txtN_Client.Text & ".", Me.Text)
+            SetFocusTextbox(txtN_Client, False)
+            Exit Sub
+        End If
+        If RF3_STKCOUNT_START_RECORDING() <> 0 Then Exit Sub
+
+        Sound_OK()
+        m_ExerciseStarted = True
+        SwitchTabPage(TAB_TRX_QTY, True)
+    End Sub
+
+    ''' <summary>
+    ''' Stop: closes the recording of the stock count (rf3_stkcount_recording_stop_exercise) and
+    ''' empties what was recorded on the Qty page.
+    ''' </summary>
+    Private Sub btnN_Stop_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnN_Stop.Click
+        If YesNoMsgBox("Stop recording stock count " & txtN_StockCountNo.Text & "?", "Confirm", 1) <> MsgBoxResult.Yes Then Exit Sub
+
+        If RF3_STKCOUNT_RECORDING_STOP_EXERCISE() < 0 Then Exit Sub
+
+        Sound_OK()
+        m_ExerciseStarted = False
+        m_CountNo = 0
+        lvwTQ_Listview.Items.Clear()
+        cboT_CartonNo.Items.Clear()
+        cboT_SerialNo.Items.Clear()
+        txtT_CartonCount.Text = ""
+        txtT_SerialCount.Text = ""
+        ClearTrxQtyPage(True)
+    End Sub
+
+    ''' <summary>
+    ''' Records the counted qty of the item on the Qty page: while recording (Go) it is added as a
+    ''' found line (rf3_stkcount_add_trx), otherwise rf3_stkcount_update_qty creates or updates the
+    ''' count line. The posted line is listed with its record number, so Remove can take it back.
     ''' </summary>
     Private Sub StockCountQty_Update()
+        Dim lRecordNo As Long
+        Dim LV As ListViewItem
+
         If txtTQ_Location.Text = "" Then
             Sound_Error()
             ErrorMsgBox("Location being stock counted must be specified.", Me.Text)
@@ -51,8 +93,23 @@ Partial Public Class frmStockCount
             Exit Sub
         End If
 
-        If RF3_STKCOUNT_UPDATE_QTY() > 0 Then
+        If m_ExerciseStarted Then
+            lRecordNo = RF3_STKCOUNT_ADD_TRX()
+        Else
+            lRecordNo = RF3_STKCOUNT_UPDATE_QTY()
+        End If
+        If lRecordNo > 0 Then
             Sound_OK()
+            m_ListviewSN = m_ListviewSN + 1
+            LV = New ListViewItem(m_ListviewSN.ToString)
+            For Each strValue As String In New String() {txtTQ_ItemNo.Text, txtTQ_Qty.Text, txtTQ_UOM.Text, txtTQ_Grade.Text, txtA1_BatchNo.Text, txtA1_LotNo.Text, _
+                    txtA1_ExpiryDate.Text, txtA1_MfgDate.Text, txtA1_ItemSize.Text, txtA1_ItemColor.Text, txtA1_ItemClass.Text, txtA1_CountryOrigin.Text, _
+                    txtA1_CustomLotNo.Text, txtA2_CatchWeight.Text, txtA2_ItemHeight.Text, txtA2_ItemWidth.Text, txtA2_ItemDepth.Text, txtA2_ItemWeight.Text, _
+                    txtA2_PPQPacking.Text, txtA2_PPQQty.Text, txtA2_Supplier.Text, txtA2_Owner.Text, txtA3_UDF1.Text, txtA3_UDF2.Text, txtA3_UDF3.Text, _
+                    txtA3_UDF4.Text, txtA3_UDF5.Text, lRecordNo.ToString}
+                LV.SubItems.Add(strValue)
+            Next
+            lvwTQ_Listview.Items.Insert(0, LV)
             RefreshDetailPage()
             ClearFields_TQ()
         End If

@@ -297,10 +297,10 @@ Partial Public Class frmStockCount
     End Function
 
     ''' <summary>
-    ''' This handler and btnT_Remove_Click1 both run on the same click. RemoveItem blanks
-    ''' cboT_CartonNo.Text, so whichever handler runs second sees an empty carton number.
+    ''' Takes the carton off the list only; the Remove button runs btnT_Remove_Click1, which also
+    ''' takes it off the count.
     ''' </summary>
-    Private Sub btnT_Remove_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnT_Remove.Click
+    Private Sub btnT_Remove_Click(ByVal sender As Object, ByVal e As EventArgs)
         RemoveItem()
     End Sub
     Private Sub RemoveItem()

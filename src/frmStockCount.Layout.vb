@@ -79,6 +79,24 @@ Partial Public Class frmStockCount
         Me.btnTQ_Update = New WMS_RF3_ControlLibrary.CSButton
         Me.btnTQ_Remove = New WMS_RF3_ControlLibrary.CSButton
         Me.lvwTQ_Listview = New System.Windows.Forms.ListView
+        Me.cboT_CartonNo = New WMS_RF3_ControlLibrary.UpperCaseComboBox
+        Me.btnT_CartonDetails = New WMS_RF3_ControlLibrary.CSButton
+        Me.txtT_CartonQty = New WMS_RF3_ControlLibrary.CSTextBox
+        Me.txtT_LastCartonNo = New WMS_RF3_ControlLibrary.UpperCaseTextBox
+        Me.txtT_CartonCount = New WMS_RF3_ControlLibrary.CSTextBox
+        Me.cboT_SerialNo = New WMS_RF3_ControlLibrary.UpperCaseComboBox
+        Me.btnT_Add = New WMS_RF3_ControlLibrary.CSButton
+        Me.txtT_LastSerialNo = New WMS_RF3_ControlLibrary.UpperCaseTextBox
+        Me.txtT_SerialCount = New WMS_RF3_ControlLibrary.CSTextBox
+        Me.txtT_Location = New WMS_RF3_ControlLibrary.UpperCaseTextBox
+        Me.btnT_Remove = New WMS_RF3_ControlLibrary.CSButton
+        Me.lvwS_Listview = New System.Windows.Forms.ListView
+        Me.txtS_SerialNo = New WMS_RF3_ControlLibrary.UpperCaseTextBox
+        Me.txtS_CartonNo = New WMS_RF3_ControlLibrary.UpperCaseTextBox
+        Me.txtS_PalletNo = New WMS_RF3_ControlLibrary.UpperCaseTextBox
+        Me.btnC_Back = New WMS_RF3_ControlLibrary.CSButton
+        Me.btnS_Back = New WMS_RF3_ControlLibrary.CSButton
+        Me.btnP_Back = New WMS_RF3_ControlLibrary.CSButton
         Me.tabTrxSKU = New System.Windows.Forms.TabPage
         Me.Panel_TSK = New System.Windows.Forms.Panel
         Me.cboTSK_ActionMode = New WMS_RF3_ControlLibrary.CSComboBox
@@ -660,6 +678,24 @@ Partial Public Class frmStockCount
         Me.tabTrxQty.Controls.Add(Me.btnTQ_Update)
         Me.tabTrxQty.Controls.Add(Me.btnTQ_Remove)
         Me.tabTrxQty.Controls.Add(Me.lvwTQ_Listview)
+        Me.tabTrxQty.Controls.Add(Me.cboT_CartonNo)
+        Me.tabTrxQty.Controls.Add(Me.btnT_CartonDetails)
+        Me.tabTrxQty.Controls.Add(Me.txtT_CartonQty)
+        Me.tabTrxQty.Controls.Add(Me.txtT_LastCartonNo)
+        Me.tabTrxQty.Controls.Add(Me.txtT_CartonCount)
+        Me.tabTrxQty.Controls.Add(Me.cboT_SerialNo)
+        Me.tabTrxQty.Controls.Add(Me.btnT_Add)
+        Me.tabTrxQty.Controls.Add(Me.txtT_LastSerialNo)
+        Me.tabTrxQty.Controls.Add(Me.txtT_SerialCount)
+        Me.tabTrxQty.Controls.Add(Me.txtT_Location)
+        Me.tabTrxQty.Controls.Add(Me.btnT_Remove)
+        Me.tabTrxQty.Controls.Add(Me.lvwS_Listview)
+        Me.tabTrxQty.Controls.Add(Me.txtS_SerialNo)
+        Me.tabTrxQty.Controls.Add(Me.txtS_CartonNo)
+        Me.tabTrxQty.Controls.Add(Me.txtS_PalletNo)
+        Me.tabTrxQty.Controls.Add(Me.btnC_Back)
+        Me.tabTrxQty.Controls.Add(Me.btnS_Back)
+        Me.tabTrxQty.Controls.Add(Me.btnP_Back)
         Me.tabTrxQty.AutoScroll = True
         Me.tabTrxQty.Location = New System.Drawing.Point(0, 0)
         Me.tabTrxQty.Name = "tabTrxQty"
@@ -811,6 +847,149 @@ Partial Public Class frmStockCount
         Me.lvwTQ_Listview.TabIndex = 17
         Me.lvwTQ_Listview.FullRowSelect = True
         Me.lvwTQ_Listview.View = System.Windows.Forms.View.Details
+        '
+        'cboT_CartonNo
+        '
+        Me.cboT_CartonNo.Location = New System.Drawing.Point(3, 290)
+        Me.cboT_CartonNo.Name = "cboT_CartonNo"
+        Me.cboT_CartonNo.Size = New System.Drawing.Size(140, 22)
+        Me.cboT_CartonNo.TabIndex = 18
+        '
+        'btnT_CartonDetails
+        '
+        Me.btnT_CartonDetails.Location = New System.Drawing.Point(145, 290)
+        Me.btnT_CartonDetails.Name = "btnT_CartonDetails"
+        Me.btnT_CartonDetails.Size = New System.Drawing.Size(28, 22)
+        Me.btnT_CartonDetails.TabIndex = 19
+        Me.btnT_CartonDetails.Text = "?"
+        '
+        'txtT_CartonQty
+        '
+        Me.txtT_CartonQty.Location = New System.Drawing.Point(175, 290)
+        Me.txtT_CartonQty.Name = "txtT_CartonQty"
+        Me.txtT_CartonQty.Size = New System.Drawing.Size(32, 22)
+        Me.txtT_CartonQty.TabIndex = 20
+        Me.txtT_CartonQty.ReadOnly = True
+        '
+        'txtT_LastCartonNo
+        '
+        Me.txtT_LastCartonNo.Location = New System.Drawing.Point(3, 314)
+        Me.txtT_LastCartonNo.Name = "txtT_LastCartonNo"
+        Me.txtT_LastCartonNo.Size = New System.Drawing.Size(140, 22)
+        Me.txtT_LastCartonNo.TabIndex = 21
+        Me.txtT_LastCartonNo.ReadOnly = True
+        '
+        'txtT_CartonCount
+        '
+        Me.txtT_CartonCount.Location = New System.Drawing.Point(145, 314)
+        Me.txtT_CartonCount.Name = "txtT_CartonCount"
+        Me.txtT_CartonCount.Size = New System.Drawing.Size(62, 22)
+        Me.txtT_CartonCount.TabIndex = 22
+        Me.txtT_CartonCount.ReadOnly = True
+        '
+        'cboT_SerialNo
+        '
+        Me.cboT_SerialNo.Location = New System.Drawing.Point(3, 338)
+        Me.cboT_SerialNo.Name = "cboT_SerialNo"
+        Me.cboT_SerialNo.Size = New System.Drawing.Size(140, 22)
+        Me.cboT_SerialNo.TabIndex = 23
+        '
+        'btnT_Add
+        '
+        Me.btnT_Add.Location = New System.Drawing.Point(145, 338)
+        Me.btnT_Add.Name = "btnT_Add"
+        Me.btnT_Add.Size = New System.Drawing.Size(62, 22)
+        Me.btnT_Add.TabIndex = 24
+        Me.btnT_Add.Text = "Add"
+        '
+        'txtT_LastSerialNo
+        '
+        Me.txtT_LastSerialNo.Location = New System.Drawing.Point(3, 362)
+        Me.txtT_LastSerialNo.Name = "txtT_LastSerialNo"
+        Me.txtT_LastSerialNo.Size = New System.Drawing.Size(140, 22)
+        Me.txtT_LastSerialNo.TabIndex = 25
+        Me.txtT_LastSerialNo.ReadOnly = True
+        '
+        'txtT_SerialCount
+        '
+        Me.txtT_SerialCount.Location = New System.Drawing.Point(145, 362)
+        Me.txtT_SerialCount.Name = "txtT_SerialCount"
+        Me.txtT_SerialCount.Size = New System.Drawing.Size(62, 22)
+        Me.txtT_SerialCount.TabIndex = 26
+        Me.txtT_SerialCount.ReadOnly = True
+        '
+        'txtT_Location
+        '
+        Me.txtT_Location.Location = New System.Drawing.Point(3, 386)
+        Me.txtT_Location.Name = "txtT_Location"
+        Me.txtT_Location.Size = New System.Drawing.Size(140, 22)
+        Me.txtT_Location.TabIndex = 27
+        Me.txtT_Location.ReadOnly = True
+        '
+        'btnT_Remove
+        '
+        Me.btnT_Remove.Location = New System.Drawing.Point(145, 386)
+        Me.btnT_Remove.Name = "btnT_Remove"
+        Me.btnT_Remove.Size = New System.Drawing.Size(62, 22)
+        Me.btnT_Remove.TabIndex = 28
+        Me.btnT_Remove.Text = "Remove"
+        '
+        'lvwS_Listview
+        '
+        Me.lvwS_Listview.Location = New System.Drawing.Point(3, 410)
+        Me.lvwS_Listview.Name = "lvwS_Listview"
+        Me.lvwS_Listview.Size = New System.Drawing.Size(204, 60)
+        Me.lvwS_Listview.TabIndex = 29
+        Me.lvwS_Listview.FullRowSelect = True
+        Me.lvwS_Listview.View = System.Windows.Forms.View.Details
+        '
+        'txtS_SerialNo
+        '
+        Me.txtS_SerialNo.Location = New System.Drawing.Point(3, 472)
+        Me.txtS_SerialNo.Name = "txtS_SerialNo"
+        Me.txtS_SerialNo.Size = New System.Drawing.Size(204, 22)
+        Me.txtS_SerialNo.TabIndex = 30
+        Me.txtS_SerialNo.ReadOnly = True
+        '
+        'txtS_CartonNo
+        '
+        Me.txtS_CartonNo.Location = New System.Drawing.Point(3, 496)
+        Me.txtS_CartonNo.Name = "txtS_CartonNo"
+        Me.txtS_CartonNo.Size = New System.Drawing.Size(204, 22)
+        Me.txtS_CartonNo.TabIndex = 31
+        Me.txtS_CartonNo.ReadOnly = True
+        '
+        'txtS_PalletNo
+        '
+        Me.txtS_PalletNo.Location = New System.Drawing.Point(3, 520)
+        Me.txtS_PalletNo.Name = "txtS_PalletNo"
+        Me.txtS_PalletNo.Size = New System.Drawing.Size(204, 22)
+        Me.txtS_PalletNo.TabIndex = 32
+        Me.txtS_PalletNo.ReadOnly = True
+        '
+        'btnC_Back
+        '
+        Me.btnC_Back.Location = New System.Drawing.Point(3, 544)
+        Me.btnC_Back.Name = "btnC_Back"
+        Me.btnC_Back.Size = New System.Drawing.Size(62, 22)
+        Me.btnC_Back.TabIndex = 33
+        Me.btnC_Back.Text = "Back"
+        '
+        'btnS_Back
+        '
+        Me.btnS_Back.Location = New System.Drawing.Point(67, 544)
+        Me.btnS_Back.Name = "btnS_Back"
+        Me.btnS_Back.Size = New System.Drawing.Size(62, 22)
+        Me.btnS_Back.TabIndex = 34
+        Me.btnS_Back.Text = "Back"
+        '
+        'btnP_Back
+        '
+        Me.btnP_Back.Location = New System.Drawing.Point(131, 544)
+        Me.btnP_Back.Name = "btnP_Back"
+        Me.btnP_Back.Size = New System.Drawing.Size(62, 22)
+        Me.btnP_Back.TabIndex = 35
+        Me.btnP_Back.Text = "Back"
         '
         'tabTrxSKU
         '
