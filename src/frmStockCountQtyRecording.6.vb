@@ -19,6 +19,10 @@ Partial Public Class frmStockCountQtyRecording
             TabControl1.SelectedIndex = InTargetTabPage
         End If
         m_CurrentTabControlPage = TabControl1.SelectedIndex
+        Select Case TabControl1.SelectedTab.Name
+            Case "tabCartonList", "tabSerialList", "tabPalletList"
+                FillRecordedLists()
+        End Select
         Return m_CurrentTabControlPage
     End Function
 

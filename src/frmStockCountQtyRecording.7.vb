@@ -27,6 +27,10 @@ Partial Public Class frmStockCountQtyRecording
             .View = View.Details
         End With
 
+        InitRecordedList(lvwC_Listview, "Carton No", "Qty")
+        InitRecordedList(lvwS_Listview, "Serial No", "Carton No", "Pallet No")
+        InitRecordedList(lvwP_Listview, "Pallet No")
+
         EnableRecording(False)
         Process_frm_Load_ClientValidation(txtN_Client, m_ClientInfo)
         If txtN_Client.Text <> "" Then RF3_STKCOUNT_GET_STOCKTAKE_NO()
@@ -737,6 +741,51 @@ Partial Public Class frmStockCountQtyRecording
             txtS_CartonNo.Text = lvwS_Listview.Items(intCurrentRow).SubItems(2).Text
             txtS_PalletNo.Text = lvwS_Listview.Items(intCurrentRow).SubItems(3).Text
         Next
+    End Sub
+
+    ''' <summary>
+    ''' Fills the carton, serial and pallet lists from what is recorded: each recorded carton with
+    ''' its number of serials, each recorded serial (on its own or in a recorded carton) with its
+    ''' carton and pallet, and the pallets they are on.
+    ''' </summary>
+    Private Sub FillRecordedLists()
+        Dim oPallets As New ArrayList
+
+        lvwC_Listview.Items.Clear()
+        lvwS_Listview.Items.Clear()
+        lvwP_Listview.Items.Clear()
+        For Each strCartonNo As String In cboT_CartonNo.Items
+            Dim oCarton As New clsCartonInfo(txtN_Client.Text, strCartonNo)
+            ListRecorded(lvwC_Listview, strCartonNo, oCarton.SerialNoList.Count.ToString)
+            For Each strSerialNo As String In oCarton.SerialNoList
+                ListRecorded(lvwS_Listview, strSerialNo, strCartonNo, oCarton.PalletNo)
+            Next
+            If oCarton.PalletNo <> "" And Not oPallets.Contains(oCarton.PalletNo) Then oPallets.Add(oCarton.PalletNo)
+        Next
+        For Each strSerialNo As String In cboT_SerialNo.Items
+            Dim oSerial As New clsSerialInfo(txtN_Client.Text, strSerialNo)
+            ListRecorded(lvwS_Listview, strSerialNo, oSerial.CartonNo, oSerial.PalletNo)
+            If oSerial.PalletNo <> "" And Not oPallets.Contains(oSerial.PalletNo) Then oPallets.Add(oSerial.PalletNo)
+        Next
+        For Each strPalletNo As String In oPallets
+            ListRecorded(lvwP_Listview, strPalletNo)
+        Next
+    End Sub
+
+    Private Sub InitRecordedList(ByVal InListview As ListView, ByVal ParamArray InColumns() As String)
+        InListview.Columns.Clear()
+        InListview.Columns.Add(LV_GridColumnHeader("#", -1, ""))
+        For Each strColumn As String In InColumns
+            InListview.Columns.Add(LV_GridColumnHeader(strColumn, -1, ""))
+        Next
+    End Sub
+
+    Private Sub ListRecorded(ByVal InListview As ListView, ByVal ParamArray InValues() As String)
+        With InListview.Items.Add(CStr(InListview.Items.Count + 1))
+            For Each strValue As String In InValues
+                .SubItems.Add(strValue)
+            Next
+        End With
     End Sub
 
     Private Sub btnT_CartonDetails_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnT_CartonDetails.Click
