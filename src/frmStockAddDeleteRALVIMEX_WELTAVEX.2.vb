@@ -70,9 +70,20 @@ Partial Public Class frmStockAddDeleteRALVIMEX_WELTAVEX
     End Function
 
     ''' <summary>
-    ''' The number of serials a carton of the item may hold, as entered in the carton limit box.
+    ''' Shows in the carton limit box, and returns, the number of serials a carton of the item on
+    ''' the Add Serials page holds: the lowest units in its first pack of lowest units (a CTN of 4
+    ''' EA gives 4), 0 when the item has none.
     ''' </summary>
     Private Function GetCartonLimit() As Integer
+        Dim oProductInfo As New clsProductInfo(txtH_Client.Text, txtA_ItemNo.Text)
+
+        txtA_CartonLimit.Text = "0"
+        For i As Integer = 0 To oProductInfo.UOMListCount - 1
+            If oProductInfo(i).ChildUOM = oProductInfo.LowestUOM Then
+                txtA_CartonLimit.Text = CInt(oProductInfo(i).LUOMQty).ToString
+                Exit For
+            End If
+        Next
         Return CInt2(txtA_CartonLimit.Text)
     End Function
 

@@ -271,10 +271,10 @@ Partial Public Class frmStockAddDeleteRALVIMEX_WELTAVEX
 
     ''' <summary>
     ''' Calls rf3_stkcount_recording_&lt;InAction&gt; (add_carton, remove_carton, add_serial,
-    ''' remove_serial) for the location being recorded. Shows a message for any negative result and
-    ''' returns the result.
+    ''' remove_serial) for the location being recorded, with the further parameters given as name,
+    ''' value pairs. Shows a message for any negative result and returns the result.
     ''' </summary>
-    Private Function RF3_STKCOUNT_RECORDING(ByVal InAction As String, ByVal InKeyName As String, ByVal InKeyValue As String) As Integer
+    Private Function RF3_STKCOUNT_RECORDING(ByVal InAction As String, ByVal InKeyName As String, ByVal InKeyValue As String, ByVal ParamArray InNameValues() As String) As Integer
         Dim cmdTmp As New SqlCommand
         Dim intRtnVal As Integer
         Dim strRtnMsg As String
@@ -296,6 +296,9 @@ Partial Public Class frmStockAddDeleteRALVIMEX_WELTAVEX
         cmdTmp.Parameters.Add(New SqlParameter("@location", txtT_Location.Text))
         cmdTmp.Parameters.Add(New SqlParameter("@count_no", m_CountNo))
         cmdTmp.Parameters.Add(New SqlParameter(InKeyName, InKeyValue))
+        For i As Integer = 0 To InNameValues.Length - 2 Step 2
+            cmdTmp.Parameters.Add(New SqlParameter(InNameValues(i), InNameValues(i + 1)))
+        Next
         cmdTmp.Parameters.Add(New SqlParameter("@sqlstatus", SqlDbType.VarChar, 10))
         cmdTmp.Parameters("@sqlstatus").Direction = ParameterDirection.Output
         cmdTmp.Parameters.Add(New SqlParameter("@sqlmsg", SqlDbType.VarChar, 255))
@@ -341,6 +344,18 @@ Partial Public Class frmStockAddDeleteRALVIMEX_WELTAVEX
         txtT_SerialCount.Text = txtH_SerialCount.Text
     End Sub
 
+    ''' <summary>
+    ''' Lists the pallet a recorded carton or serial is on (once) and shows the number of pallets.
+    ''' </summary>
+    Private Sub ListPallet(ByVal InPalletNo As String)
+        If InPalletNo = "" Then Exit Sub
+        For Each LV As ListViewItem In lvwP_Listview.Items
+            If LV.SubItems(1).Text = InPalletNo Then Exit Sub
+        Next
+        lvwP_Listview.Items.Add(CStr(lvwP_Listview.Items.Count + 1)).SubItems.Add(InPalletNo)
+        txtH_PalletCount.Text = lvwP_Listview.Items.Count.ToString
+    End Sub
+
 #End Region
 
 #Region "Trx Page"
@@ -382,6 +397,7 @@ Partial Public Class frmStockAddDeleteRALVIMEX_WELTAVEX
                         .SubItems.Add(strCartonNo)
                         .SubItems.Add(txtT_CartonQty.Text)
                     End With
+                    ListPallet(New clsCartonInfo(txtH_Client.Text, strCartonNo).PalletNo)
                 End If
             End If
             cboT_CartonNo.Text = ""
@@ -402,6 +418,7 @@ Partial Public Class frmStockAddDeleteRALVIMEX_WELTAVEX
                     cboT_SerialNo.Items.Insert(0, strSerialNo)
                     txtT_LastSerialNo.Text = strSerialNo
                     ListSerial(strSerialNo, "", True)
+                    ListPallet(New clsSerialInfo(txtH_Client.Text, strSerialNo).PalletNo)
                 End If
             End If
             cboT_SerialNo.Text = ""
@@ -462,6 +479,7 @@ Partial Public Class frmStockAddDeleteRALVIMEX_WELTAVEX
     ''' </summary>
     Private Sub AddSerialToCarton(ByVal InAdd As Boolean)
         Dim intCount As Integer = CInt2(txtA_SerialCount.Text)
+        Dim intLimit As Integer = CInt2(txtA_CartonLimit.Text)
 
         If txtA_CartonNo.Text = "" Then
             Sound_Error()
@@ -473,16 +491,18 @@ Partial Public Class frmStockAddDeleteRALVIMEX_WELTAVEX
             SetFocusTextbox(txtA_SerialNo, False)
             Exit Sub
         End If
-        If InAdd And GetCartonLimit() > 0 And intCount >= GetCartonLimit() Then
+        If InAdd And intLimit > 0 And intCount >= intLimit Then
             Sound_Error()
             ErrorMsgBox("Carton " & txtA_CartonNo.Text & " already holds " & intCount.ToString & " serials.", Me.Text)
             SetFocusTextbox(txtA_SerialNo, False)
             Exit Sub
         End If
 
-        If RF3_STKCOUNT_RECORDING(IIf(InAdd, "add_serial", "remove_serial").ToString, "@serial_no", txtA_SerialNo.Text) = 0 Then
+        If RF3_STKCOUNT_RECORDING(IIf(InAdd, "add_serial", "remove_serial").ToString, "@serial_no", txtA_SerialNo.Text, "@carton_no", txtA_CartonNo.Text, _
+                "@item_no", txtA_ItemNo.Text, "@grade", txtA_Grade.Text, "@udf1", txtA_UDF1.Text, "@udf2", txtA_UDF2.Text, "@udf3", txtA_UDF3.Text) = 0 Then
             Sound_OK()
             ListSerial(txtA_SerialNo.Text, txtA_CartonNo.Text, InAdd)
+            If InAdd Then ListPallet(New clsCartonInfo(txtH_Client.Text, txtA_CartonNo.Text).PalletNo)
             txtA_SerialCount.Text = (intCount + IIf(InAdd, 1, -1)).ToString
         End If
         txtA_SerialNo.Text = ""
