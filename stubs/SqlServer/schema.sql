@@ -48,7 +48,7 @@ CREATE TABLE IF NOT EXISTS relocate_mobile(warehouse TEXT, operator TEXT, mobile
 -- Stock count exercises (count_type CYCLECOUNT / STOCKTAKE, status OPEN), their lines and counted serials/cartons.
 CREATE TABLE IF NOT EXISTS stockcount(client TEXT, stockcount_no TEXT, warehouse TEXT, count_type TEXT, status TEXT, blind_count_flag TEXT, count_no INTEGER);
 CREATE TABLE IF NOT EXISTS stockcount_trx(record_no INTEGER PRIMARY KEY, client TEXT, stockcount_no TEXT, warehouse TEXT, location TEXT, pallet_no TEXT, item_no TEXT, uom TEXT, grade TEXT, batch_no TEXT, lot_no TEXT, expiry_date TEXT, mfg_date TEXT, item_size TEXT, item_color TEXT, item_class TEXT, rec_num INTEGER, system_qty REAL, count_qty REAL, count_no INTEGER, status TEXT, remark TEXT, owner TEXT, maker TEXT);
-CREATE TABLE IF NOT EXISTS stockcount_serial(client TEXT, stockcount_no TEXT, warehouse TEXT, location TEXT, pallet_no TEXT, carton_no TEXT, serial_no TEXT, count_no INTEGER, maker TEXT);
+CREATE TABLE IF NOT EXISTS stockcount_serial(client TEXT, stockcount_no TEXT, warehouse TEXT, location TEXT, pallet_no TEXT, carton_no TEXT, serial_no TEXT, count_no INTEGER, maker TEXT, item_no TEXT, grade TEXT, udf1 TEXT, udf2 TEXT, udf3 TEXT);
 -- Next numbers handed out (series SO, OUTER_CARTON, ...): prefix || next_no.
 CREATE TABLE IF NOT EXISTS number_series(series TEXT PRIMARY KEY, prefix TEXT, next_no INTEGER);
 ALTER TABLE serial ADD COLUMN so_no TEXT;
