@@ -1,5 +1,5 @@
 ''' <summary>
-''' Holds one load summary's header fields and reads its pallet lists. The three commands share
+''' Holds one load summary's header fields, reads its pallet lists and records pallets on it. The commands share
 ''' one reader field, so each query overwrites the reader left by the one before.
 ''' </summary>
 Public Class clsLoadSummaryInfo
@@ -9,6 +9,7 @@ Public Class clsLoadSummaryInfo
     Private cmd1 As New SqlClient.SqlCommand            'get load_summary info command
     Private cmd2 As New SqlClient.SqlCommand            'get SO_PALLET_NO/DESPATCH_PALLET_NO list command
     Private cmd3 As New SqlClient.SqlCommand            'add new load_summary_so_pallet command
+    Private cmd4 As New SqlClient.SqlCommand            'load a despatch pallet onto the truck command
     Private rdr As SqlClient.SqlDataReader
 
     Private m_LoadSummaryNo As String
@@ -22,6 +23,7 @@ Public Class clsLoadSummaryInfo
     Private m_Trucker As String
     Private m_TripType As String
     Private m_LoadDate As Date
+    Private m_LoadedPalletList As New List(Of String)   'despatch pallets already loaded, read by GetDespatchPalletList
 
     Private m_Retval As Integer                         'result of SO PALLET assigned to a LOAD SUMMARY
     Private m_SQLStatus As String
@@ -98,9 +100,9 @@ Public Class clsLoadSummaryInfo
     End Sub
 
     Private Sub InitCommandText()
-        ' The three commands are rebuilt together whenever any one has no command text, so
+        ' The commands are rebuilt together whenever any one has no command text, so
         ' they are always prepared as a set.
-        If cmd1.CommandText = "" Or cmd2.CommandText = "" Or cmd3.CommandText = "" _
+        If cmd1.CommandText = "" Or cmd2.CommandText = "" Or cmd3.CommandText = "" Or cmd4.CommandText = "" _
         Then
             cmd1.CommandType = CommandType.StoredProcedure
             cmd1.CommandText = "rf3_despatch_get_load_summary_info"
@@ -119,6 +121,7 @@ Public Class clsLoadSummaryInfo
             cmd3.Parameters.Add(New SqlClient.SqlParameter("@load_summary_no", ""))
             cmd3.Parameters.Add(New SqlClient.SqlParameter("@client", ""))
             cmd3.Parameters.Add(New SqlClient.SqlParameter("@so_pallet_no", ""))
+            cmd3.Parameters.Add(New SqlClient.SqlParameter("@pallet_type", ""))
             ' The operator value is taken when the commands are first prepared. Later calls
             ' reuse it rather than reading the profile again.
             cmd3.Parameters.Add(New SqlClient.SqlParameter("@operator", g_UserProfile.UserID))
@@ -131,6 +134,18 @@ Public Class clsLoadSummaryInfo
             ' ReturnValue direction is what ties it to the procedure's return code.
             cmd3.Parameters.Add(New SqlClient.SqlParameter("RETURN_VALUE", SqlDbType.Int))
             cmd3.Parameters("RETURN_VALUE").Direction = ParameterDirection.ReturnValue
+
+            cmd4.CommandType = CommandType.StoredProcedure
+            cmd4.CommandText = "rf3_despatch_load_summary_load_pallet"
+            cmd4.Parameters.Clear()
+            cmd4.Parameters.Add(New SqlClient.SqlParameter("@load_summary_no", ""))
+            cmd4.Parameters.Add(New SqlClient.SqlParameter("@pallet_no", ""))
+            cmd4.Parameters.Add(New SqlClient.SqlParameter("@sqlstatus", SqlDbType.NVarChar, 50))
+            cmd4.Parameters("@sqlstatus").Direction = ParameterDirection.InputOutput
+            cmd4.Parameters.Add(New SqlClient.SqlParameter("@sqlmsg", SqlDbType.NVarChar, 255))
+            cmd4.Parameters("@sqlmsg").Direction = ParameterDirection.InputOutput
+            cmd4.Parameters.Add(New SqlClient.SqlParameter("RETURN_VALUE", SqlDbType.Int))
+            cmd4.Parameters("RETURN_VALUE").Direction = ParameterDirection.ReturnValue
         End If
     End Sub
 
@@ -245,6 +260,12 @@ Public Class clsLoadSummaryInfo
         End Set
     End Property
 
+    Public ReadOnly Property LoadedPalletList() As List(Of String)
+        Get
+            Return m_LoadedPalletList
+        End Get
+    End Property
+
     Public ReadOnly Property Retval() As Integer
         Get
             Return m_Retval
@@ -315,11 +336,13 @@ Public Class clsLoadSummaryInfo
 
     ''' <summary>
     ''' Runs the same shared command as GetSOPalletList and differs only in the pallet type
-    ''' filter. The same empty-list and partial-list rules apply.
+    ''' filter. The same empty-list and partial-list rules apply. The pallets already loaded
+    ''' onto the truck go into LoadedPalletList.
     ''' </summary>
     Public Function GetDespatchPalletList() As List(Of String)
         Dim despatch_pallet_list As New List(Of String)
 
+        m_LoadedPalletList.Clear()
         If m_LoadSummaryNo = "" Then
             Return despatch_pallet_list
         End If
@@ -339,6 +362,7 @@ Public Class clsLoadSummaryInfo
         Try
             While rdr.Read
                 despatch_pallet_list.Add(rdr("pallet_no").ToString)
+                If rdr("loaded").ToString = "Y" Then m_LoadedPalletList.Add(rdr("pallet_no").ToString)
             End While
 
         Catch ex As Exception
@@ -355,11 +379,10 @@ Public Class clsLoadSummaryInfo
     End Function
 
     ''' <summary>
-    ''' Adds one SO pallet to the current load and returns the procedure's return code. On an
-    ''' exception, Retval and SQLStatus hold the same code: -999 for a SQL exception and -998
-    ''' for any other error, with the detail in SQLMsg.
+    ''' Adds one SO pallet (or, with InPalletType DESPATCH_PALLET, a despatch pallet) to the
+    ''' current load and returns the procedure's return code (see RunCommand).
     ''' </summary>
-    Public Function AddSOPallet(ByVal InClient As String, ByVal InSOPalletNo As String) As Integer
+    Public Function AddSOPallet(ByVal InClient As String, ByVal InSOPalletNo As String, Optional ByVal InPalletType As String = "SO_PALLET") As Integer
         ' Reset first so results from an earlier call never show through an early return.
         m_Retval = 0
         m_SQLStatus = ""
@@ -381,21 +404,44 @@ Public Class clsLoadSummaryInfo
         cmd3.Parameters("@load_summary_no").Value = m_LoadSummaryNo
         cmd3.Parameters("@client").Value = InClient
         cmd3.Parameters("@so_pallet_no").Value = InSOPalletNo
+        cmd3.Parameters("@pallet_type").Value = InPalletType
+        Return RunCommand(cmd3)
+    End Function
+
+    ''' <summary>
+    ''' Marks one despatch pallet of the current load as loaded onto the truck; the load becomes
+    ''' LOADED once all its despatch pallets are. Returns the procedure's return code (see RunCommand).
+    ''' </summary>
+    Public Function LoadDespatchPallet(ByVal InPalletNo As String) As Integer
+        InitCommandText()
+        TestConnection(cmd4)
+
+        cmd4.Parameters("@load_summary_no").Value = m_LoadSummaryNo
+        cmd4.Parameters("@pallet_no").Value = InPalletNo
+        Return RunCommand(cmd4)
+    End Function
+
+    ''' <summary>
+    ''' Runs an update command and keeps its return code, status and message. On an exception,
+    ''' Retval and SQLStatus hold the same code: -999 for a SQL exception and -998 for any other
+    ''' error, with the detail in SQLMsg.
+    ''' </summary>
+    Private Function RunCommand(ByVal cmd As SqlClient.SqlCommand) As Integer
         Try
-            rdr = cmd3.ExecuteReader()
-            m_SQLStatus = cmd3.Parameters("@sqlstatus").Value.ToString
-            m_SQLMsg = cmd3.Parameters("@sqlmsg").Value.ToString
-            m_Retval = cmd3.Parameters("RETURN_VALUE").Value
+            rdr = cmd.ExecuteReader()
+            m_SQLStatus = cmd.Parameters("@sqlstatus").Value.ToString
+            m_SQLMsg = cmd.Parameters("@sqlmsg").Value.ToString
+            m_Retval = cmd.Parameters("RETURN_VALUE").Value
         Catch sqlex As SqlClient.SqlException
             m_SQLStatus = CStr(-999)
             ' The status text "-999" is converted back to the integer -999, keeping Retval and
             ' SQLStatus equal.
             m_Retval = m_SQLStatus
-            m_SQLMsg = ExceptionMessage("SQL Exception", sqlex, cmd3)
+            m_SQLMsg = ExceptionMessage("SQL Exception", sqlex, cmd)
         Catch ex As Exception
             m_SQLStatus = CStr(-998)
             m_Retval = m_SQLStatus
-            m_SQLMsg = ExceptionMessage("Visual Basic error", ex, cmd3)
+            m_SQLMsg = ExceptionMessage("Visual Basic error", ex, cmd)
         End Try
 
         Return m_Retval

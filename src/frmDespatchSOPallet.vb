@@ -41,6 +41,10 @@ Public Class frmDespatchSOPallet
     ''' </summary>
     Private m_LoadSummaryInfo As New clsLoadSummaryInfo("")
     Private m_ClientInfo As New clsClientInfo
+    ''' <summary>
+    ''' The type the pallets scanned here go on the load as: SO_PALLET, or DESPATCH_PALLET on the despatch pallet screen.
+    ''' </summary>
+    Protected m_PalletType As String = "SO_PALLET"
 #End Region
 
 #Region "Interfaces - Form Events"
@@ -51,6 +55,12 @@ Public Class frmDespatchSOPallet
             Select Case m_LastActiveControlName
                 Case "btnD_Client"
                     m_LastActiveControlName = ""
+                Case "btnH_LoadSummaryRefNo"
+                    m_LastActiveControlName = ""
+                    If g_frmPopup.IsSelected Then
+                        txtH_LoadSummaryNo.Text = g_frmPopup.SelectedResult
+                        GetLoadSummaryRecord()
+                    End If
             End Select
 
             ' reset for next time
@@ -227,7 +237,11 @@ Public Class frmDespatchSOPallet
         lvwD_Listview.Items.Clear()
         txtD_ScanCountTotal.Text = ""
 
-        oList = m_LoadSummaryInfo.GetSOPalletList()
+        If m_PalletType = "DESPATCH_PALLET" Then
+            oList = m_LoadSummaryInfo.GetDespatchPalletList()
+        Else
+            oList = m_LoadSummaryInfo.GetSOPalletList()
+        End If
 
         iRowCount = 0
 
@@ -241,7 +255,7 @@ Public Class frmDespatchSOPallet
 
                     iListviewItem = New ListViewItem
                     iListviewItem.SubItems(D_LV_SN).Text = CStr(iRowCount)
-                    iListviewItem.SubItems(D_LV_SO_PALLET_NO).Text = sVAL
+                    iListviewItem.SubItems.Add(sVAL)
 
                     ' Each row goes in at the top, so the newest entry comes first. With three
                     ' pallets, the rows read 3, 2, 1 from top to bottom.
@@ -279,9 +293,9 @@ Public Class frmDespatchSOPallet
             ' Only the first entry, Add Item, records anything here. Remove Item or no selection
             ' (-1) leaves the scan unrecorded.
             If cboD_ActionMode.SelectedIndex = 0 Then 'Add item
-                m_LoadSummaryInfo.AddSOPallet(m_ClientInfo.Client, sSOPalletNo)
+                m_LoadSummaryInfo.AddSOPallet(m_ClientInfo.Client, sSOPalletNo, m_PalletType)
                 ' Any nonzero Retval counts as a failure and only plays the error sound.
-                If Not m_LoadSummaryInfo.Retval = 0 Then modSound.Sound_Error()
+                If Not m_LoadSummaryInfo.Retval = 0 Then modSound.Sound_Error() Else D_Refresh()
             End If
         End If
     End Sub
@@ -298,6 +312,7 @@ Public Class frmDespatchSOPallet
     Private Sub btnH_LoadSummaryRefNo_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnH_LoadSummaryRefNo.Click
         ' The button name is used on the next Activated event and then reset there.
         m_LastActiveControlName = CType(sender, Button).Name
+        g_frmPopup.PopupOpenLoadSummary(Me, txtH_LoadSummaryNo, g_UserProfile.Warehouse)
     End Sub
 
 #End Region

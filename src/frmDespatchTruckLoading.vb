@@ -3,7 +3,8 @@ Imports WMS_RF3_ControlLibrary
 ''' <summary>
 ''' Truck loading check: an open load summary (chosen from frmPopup.PopupOpenLoadSummary or typed)
 ''' shows its vehicle, driver and route and the despatch pallets planned on it
-''' (clsLoadSummaryInfo.GetDespatchPalletList); each pallet scanned onto the truck is ticked off.
+''' (clsLoadSummaryInfo.GetDespatchPalletList) with those already loaded ticked; each pallet scanned onto the truck is
+''' marked loaded on the server (clsLoadSummaryInfo.LoadDespatchPallet), which sets the load LOADED once all are.
 ''' </summary>
 Public Class frmDespatchTruckLoading
 
@@ -90,9 +91,17 @@ Public Class frmDespatchTruckLoading
         PalletList = m_LoadSummaryInfo.GetDespatchPalletList()
         HideWaitCursor()
         For i = 0 To PalletList.Count - 1
-            lvwPallets.Items.Add(New ListViewItem(New String() {CStr(i + 1), PalletList(i), ""}))
+            lvwPallets.Items.Add(New ListViewItem(New String() {CStr(i + 1), PalletList(i), IIf(m_LoadSummaryInfo.LoadedPalletList.Contains(PalletList(i)), "Y", "")}))
         Next
         ShowCount()
+        ' A loaded or closed load keeps its pallets on show, but none can be loaded.
+        If m_LoadSummaryInfo.Status = "LOADED" Or m_LoadSummaryInfo.Status = "CLOSED" Then
+            Sound_Error()
+            ErrorMsgBox("Load Summary already " & m_LoadSummaryInfo.Status.ToLower & ". No pallets can be loaded onto it.", Me.Text)
+            EnableTextbox(txtPalletNo, False)
+            Exit Sub
+        End If
+        EnableTextbox(txtPalletNo, True)
         SetFocusTextbox(txtPalletNo, False)
     End Sub
 
@@ -107,11 +116,17 @@ Public Class frmDespatchTruckLoading
                 If li.SubItems(2).Text <> "" Then
                     Sound_Attention()
                     ErrorMsgBox("Pallet " & txtPalletNo.Text & " is already loaded.", Me.Text)
+                ElseIf m_LoadSummaryInfo.LoadDespatchPallet(txtPalletNo.Text) <> 0 Then
+                    Sound_Error()
+                    ErrorMsgBox(m_LoadSummaryInfo.SQLMsg, Me.Text)
                 Else
                     li.SubItems(2).Text = "Y"
                     li.EnsureVisible()
                     Sound_Beep()
                     ShowCount()
+                    ' The last pallet loaded makes the load LOADED on the server.
+                    m_LoadSummaryInfo.GetLoadSummary()
+                    txtStatus.Text = m_LoadSummaryInfo.Status
                 End If
                 txtPalletNo.Text = ""
                 SetFocusTextbox(txtPalletNo, False)

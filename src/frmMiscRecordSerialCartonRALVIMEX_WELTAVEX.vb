@@ -66,15 +66,15 @@ Public Class frmMiscRecordSerialCartonRALVIMEX_WELTAVEX
         If txtCartonNo.Text = "" Then
             Exit Sub
         End If
-        txtItemNo.Text = SP_RF3_QUERY_PRODUCT_SERIAL_ASN(txtClient.Text, "", txtCartonNo.Text)
+        txtItemNo.Text = LookupCarton(m_SerialASNCount)
         If txtItemNo.Text = "" Then
             Sound_Error()
-            ErrorMsgBox("Carton " & txtCartonNo.Text & " is not on any ASN!", Me.Text)
+            ErrorMsgBox("Carton " & txtCartonNo.Text & NotFoundText(False), Me.Text)
             txtCartonNo.Text = ""
+            m_SerialASNCount = 0
             SetFocusTextbox(txtCartonNo, False)
             Exit Sub
         End If
-        m_SerialASNCount = SP_RF3_QUERY_CARTON_SERIAL_ASN_COUNT(txtClient.Text, txtCartonNo.Text)
         ShowCount()
         SetFocusTextbox(txtSerialNo, False)
     End Sub
@@ -100,10 +100,10 @@ Public Class frmMiscRecordSerialCartonRALVIMEX_WELTAVEX
                 Exit Sub
             End If
         Next
-        ItemNo = SP_RF3_QUERY_PRODUCT_SERIAL_ASN(txtClient.Text, txtSerialNo.Text, "")
+        ItemNo = LookupSerial(txtSerialNo.Text)
         If ItemNo = "" Then
             Sound_Error()
-            ErrorMsgBox("Serial " & txtSerialNo.Text & " is not on any ASN!", Me.Text)
+            ErrorMsgBox("Serial " & txtSerialNo.Text & NotFoundText(True), Me.Text)
             SetFocusTextbox(txtSerialNo, False)
             Exit Sub
         End If
@@ -132,10 +132,40 @@ Public Class frmMiscRecordSerialCartonRALVIMEX_WELTAVEX
             SetFocusTextbox(txtCartonNo, False)
             Exit Sub
         End If
-        CE_USER_CONFIG_UpdateValue(g_UserProfile.UserID, "frmMiscRecordSerialCarton_ITEM_NO", txtItemNo.Text)
-        CE_USER_CONFIG_UpdateValue(g_UserProfile.UserID, "frmMiscRecordSerialCarton_CARTON_NO", txtCartonNo.Text)
+        HandOn()
         ClearAll()
         Me.Close()
+    End Sub
+
+    ''' <summary>
+    ''' The item the carton is expected as on the receipt ASNs ("" if on none) and the number of serials
+    ''' expected in it.
+    ''' </summary>
+    Protected Overridable Function LookupCarton(ByRef SerialCount As Integer) As String
+        SerialCount = SP_RF3_QUERY_CARTON_SERIAL_ASN_COUNT(txtClient.Text, txtCartonNo.Text)
+        Return SP_RF3_QUERY_PRODUCT_SERIAL_ASN(txtClient.Text, "", txtCartonNo.Text)
+    End Function
+
+    ''' <summary>
+    ''' The item the serial is expected as on the receipt ASNs ("" if on none).
+    ''' </summary>
+    Protected Overridable Function LookupSerial(ByVal SerialNo As String) As String
+        Return SP_RF3_QUERY_PRODUCT_SERIAL_ASN(txtClient.Text, SerialNo, "")
+    End Function
+
+    ''' <summary>
+    ''' How the message for a carton or serial that the lookups did not find ends.
+    ''' </summary>
+    Protected Overridable Function NotFoundText(ByVal IsSerial As Boolean) As String
+        Return " is not on any ASN!"
+    End Function
+
+    ''' <summary>
+    ''' Leaves the item and carton for the receiving screens, which receive the carton when they come back.
+    ''' </summary>
+    Protected Overridable Sub HandOn()
+        CE_USER_CONFIG_UpdateValue(g_UserProfile.UserID, "frmMiscRecordSerialCarton_ITEM_NO", txtItemNo.Text)
+        CE_USER_CONFIG_UpdateValue(g_UserProfile.UserID, "frmMiscRecordSerialCarton_CARTON_NO", txtCartonNo.Text)
     End Sub
 
     Private Sub ClearAll()

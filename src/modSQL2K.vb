@@ -1664,6 +1664,32 @@ ExitFunction:
         Return ReturnValue
     End Function
     ''' <summary>
+    ''' The serials a carton holds on the despatch side (picked / packed in it, or despatched in
+    ''' it), each serial number with its item number. The list is empty on failure.
+    ''' </summary>
+    Public Function SP_RF3_QUERY_CARTON_SERIAL_DESPATCH(ByVal InClient As String, ByVal InCartonNo As String) As Dictionary(Of String, String)
+        Dim ReturnList As New Dictionary(Of String, String)
+        Dim cmd As New SqlCommand
+        Dim dr As SqlDataReader = Nothing
+        TestConnection(cmd)
+        ShowWaitCursor()
+        cmd.CommandType = CommandType.StoredProcedure
+        cmd.CommandText = "rf3_query_carton"
+        cmd.Parameters.Add(New SqlParameter("@client", InClient))
+        cmd.Parameters.Add(New SqlParameter("@carton_no", InCartonNo))
+        cmd.Parameters.Add(New SqlParameter("@mode", "SERIAL_DESPATCH"))
+        Try
+            dr = cmd.ExecuteReader()
+            Do While dr.Read
+                ReturnList(dr("serial_no").ToString) = dr("item_no").ToString
+            Loop
+            dr.Close()
+        Catch ex As Exception
+        End Try
+        HideWaitCursor()
+        Return ReturnList
+    End Function
+    ''' <summary>
     ''' Always returns 0. With no row or a failed call, the ByRef outputs are left as they were
     ''' passed in.
     ''' </summary>

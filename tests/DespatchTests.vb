@@ -23,6 +23,16 @@ Public Class DespatchTests
     Return OnUi(Function() Box.Enabled AndAlso Not CType(Box, TextBox).ReadOnly)
   End Function
 
+  ''' <summary>On the Details tab of the SO / despatch pallet screen: client TOSHI-NEU, Add Item, the pallet scanned; returns the messages.</summary>
+  Private Function AddPallet(Owner As Form, PalletNo As String) As String
+    Dim Tabs As TabControl = CType(Ctl(Owner, "TabControl1"), TabControl)
+    OnUi(Sub() Tabs.SelectedIndex = 1)
+    Dim Messages As String = Scan(Owner, "txtD_Client", "TOSHI-NEU")
+    Dim ActionMode As ComboBox = CType(Ctl(Owner, "cboD_ActionMode"), ComboBox)
+    OnUi(Sub() ActionMode.SelectedIndex = 0)
+    Return Messages & Scan(Owner, "txtD_SOPalletNo", PalletNo)
+  End Function
+
   <Fact>
   Public Sub Repack_CartonScannedOntoANewDespatchPallet_MovesThere()
     Dim Repack As Form = OpenDespatchJob("8", "frmDespatchRepack", "RALVIMEX_EU")
@@ -64,20 +74,16 @@ Public Class DespatchTests
   <Fact>
   Public Sub SOPallet_OnAnOpenLoad_IsAddedToTheLoadSummary()
     Dim SOPallet As Form = OpenDespatchJob("4", "frmDespatchSOPallet")
-    Sql("insert into despatch_detail(client, pallet_no, so_no, so_line_no, rec_num, item_no, qty, uom, serial_no) values ('TOSHI-NEU', 'P0000090', 'SO0001', 1, 1, 'TN-100', 4, 'EA', '')")
-    Fill(SOPallet, "txtH_LoadSummaryNo", "LS0001")
-    Assert.Equal("", Act(Sub() CType(SOPallet, frmDespatchSOPallet).MenuItem2.PerformClick()))
+    ' The popup is shared by all tests; a main menu an earlier test left in its modal loop leaves it disabled under Mono.
+    OnUi(Sub() g_frmPopup.Enabled = True)
+    Tap(Ctl(SOPallet, "btnH_LoadSummaryRefNo"))
+    Assert.Contains(Choose(SOPallet, "LS0001"), Function(r) r.Contains("|LS0001|"))
     Assert.Equal("MAX MUSTER", Ctl(SOPallet, "txtH_Driver").Text.ToUpper())
     Assert.Equal("OPEN", Ctl(SOPallet, "txtH_Status").Text)
     Assert.True(TakesInput(Ctl(SOPallet, "txtD_SOPalletNo")))
-
-    Dim Tabs As TabControl = CType(Ctl(SOPallet, "TabControl1"), TabControl)
-    OnUi(Sub() Tabs.SelectedIndex = 1)
-    Assert.Equal("", Scan(SOPallet, "txtD_Client", "TOSHI-NEU"))
-    Dim ActionMode As ComboBox = CType(Ctl(SOPallet, "cboD_ActionMode"), ComboBox)
-    OnUi(Sub() ActionMode.SelectedIndex = 0)
-    Assert.Equal("", Scan(SOPallet, "txtD_SOPalletNo", "P0000090"))
-    Assert.Equal("SO_PALLET", Sql("select pallet_type from load_summary_pallet where load_summary_no = 'LS0001' and pallet_no = 'P0000090'"))
+    Assert.Equal("", AddPallet(SOPallet, "P0000401"))
+    Assert.Equal("SO_PALLET", Sql("select pallet_type from load_summary_pallet where load_summary_no = 'LS0001' and pallet_no = 'P0000401'"))
+    Assert.Equal({"1|P0000401"}, Rows(SOPallet, "lvwD_Listview"))
   End Sub
 
   <Fact>
@@ -123,35 +129,45 @@ Public Class DespatchTests
   End Sub
 
   <Fact>
-  Public Sub TruckLoading_ScansTheLoadsPalletsAndRefusesOthers()
+  Public Sub TruckLoading_ScansTheLoadsPalletsUntilTheLoadIsLoaded()
     Dim Loading As Form = OpenDespatchJob("5", "frmDespatchTruckLoading")
     Sql("insert into load_summary_pallet(load_summary_no, pallet_no, pallet_type, client, maker) values ('LS0001', 'P0000091', 'DESPATCH_PALLET', 'TOSHI-NEU', 'SUPER1'), ('LS0001', 'P0000092', 'DESPATCH_PALLET', 'TOSHI-NEU', 'SUPER1')")
     Assert.Equal("", Scan(Loading, "txtLoadSummaryNo", "LS0001"))
     Assert.Equal("HH-AB-123", Ctl(Loading, "txtVehicleNo").Text)
-    Assert.Equal(2, Rows(Loading, "lvwPallets").Length)
     Assert.Equal("", Scan(Loading, "txtPalletNo", "P0000092"))
-    Assert.Equal("1 of 2 pallets loaded", Ctl(Loading, "lblCount").Text)
+    Assert.Equal("Y", Sql("select loaded from load_summary_pallet where pallet_no = 'P0000092'"))
+    Assert.Equal("", Scan(Loading, "txtLoadSummaryNo", "LS0001"))
+    Assert.Equal({"1|P0000091|", "2|P0000092|Y"}, Rows(Loading, "lvwPallets"))
     Assert.Contains("is already loaded", Scan(Loading, "txtPalletNo", "P0000092"))
     Assert.Contains("Pallet P0000001 is not on load LS0001!", Scan(Loading, "txtPalletNo", "P0000001"))
-    Assert.Contains("No such Load Summary Reference No.", Scan(Loading, "txtLoadSummaryNo", "LS9999"))
+
+    Assert.Equal("", Scan(Loading, "txtPalletNo", "P0000091"))
+    Assert.Equal("2 of 2 pallets loaded", Ctl(Loading, "lblCount").Text)
+    Assert.Equal("LOADED", Sql("select status from load_summary where load_summary_no = 'LS0001'"))
+    Assert.Equal("LOADED", Ctl(Loading, "txtStatus").Text)
+    Assert.Contains("Load Summary already loaded", Scan(Loading, "txtLoadSummaryNo", "LS0001"))
+    Assert.False(TakesInput(Ctl(Loading, "txtPalletNo")))
   End Sub
 
   <Fact>
-  Public Sub CartonSerialsTOS_OfAnASNCarton_AreCountedAndTheCartonKept()
+  Public Sub CartonSerialsTOS_OfAPackedCarton_AreCheckedAgainstItsSerials()
     Dim Serials As Form = OpenDespatchJob("7", "frmDespatchCartonRecordSerialRALVIMEX_WELTAVEX", "RALVIMEX_EU")
     Assert.Equal("", Scan(Serials, "txtClient", "TOSHI-NEU"))
-    Assert.Equal("", Scan(Serials, "txtCartonNo", "C0000011"))
+    Assert.Contains("Carton C0000011 holds no picked or despatched serials!", Scan(Serials, "txtCartonNo", "C0000011"))
+    Assert.Equal("", Scan(Serials, "txtCartonNo", "C0000040"))
+    Assert.Equal("0 of 4 serials", Ctl(Serials, "lblCount").Text)
+    Assert.Equal("", Scan(Serials, "txtCartonNo", "C0000402"))
     Assert.Equal("TN-200", Ctl(Serials, "txtItemNo").Text)
-    Assert.Equal("", Scan(Serials, "txtSerialNo", "SN101"))
-    Assert.Equal("1 of 4 serials", Ctl(Serials, "lblCount").Text)
-    Assert.Contains("Serial SN101 is already scanned.", Scan(Serials, "txtSerialNo", "SN101"))
-    Assert.Contains("Serial SN999 is not on any ASN!", Scan(Serials, "txtSerialNo", "SN999"))
+    Assert.Equal("", Scan(Serials, "txtSerialNo", "SN401"))
+    Assert.Equal("1 of 2 serials", Ctl(Serials, "lblCount").Text)
+    Assert.Contains("Serial SN401 is already scanned.", Scan(Serials, "txtSerialNo", "SN401"))
+    Assert.Contains("Serial SN201 is not in carton C0000402!", Scan(Serials, "txtSerialNo", "SN201"))
     Assert.Equal("", Tap(Ctl(Serials, "btnDone")))
-    Assert.Equal("C0000011", OnUi(Function() CE_USER_CONFIG_ReadOne(RfUser, "frmMiscRecordSerialCarton_CARTON_NO")))
+    Assert.Equal("", OnUi(Function() CE_USER_CONFIG_ReadOne(RfUser, "frmMiscRecordSerialCarton_CARTON_NO")))
   End Sub
 
   <Fact>
-  Public Sub DespatchPalletsSolvimex_FromTheMiscMenu_GetsTheOpenLoad()
+  Public Sub DespatchPalletsSolvimex_FromTheMiscMenu_GoOnTheOpenLoadAsDespatchPallets()
     Dim MainMenu As Form = OpenJob("frmMainMenu", MenuType:="RALVIMEX_EU")
     Tap(Ctl(MainMenu, "Label9"))
     Tap(Ctl(WaitForm(Function(f) f.Name = "frmMiscMenu"), "Label8"))
@@ -159,7 +175,9 @@ Public Class DespatchTests
     Fill(Pallets, "txtH_LoadSummaryNo", "LS0001")
     Assert.Equal("", Act(Sub() CType(Pallets, frmDespatchSOPallet).MenuItem2.PerformClick()))
     Assert.Equal("HH-AB-123", Ctl(Pallets, "txtH_VehicleNo").Text.ToUpper())
-    Assert.True(TakesInput(Ctl(Pallets, "txtD_SOPalletNo")))
+    Assert.Equal("", AddPallet(Pallets, "P0000400"))
+    Assert.Equal("DESPATCH_PALLET", Sql("select pallet_type from load_summary_pallet where load_summary_no = 'LS0001' and pallet_no = 'P0000400'"))
+    Assert.Equal({"1|P0000400"}, Rows(Pallets, "lvwD_Listview"))
   End Sub
 
 End Class

@@ -132,3 +132,5 @@ ALTER TABLE client ADD COLUMN stkcount_recount_confirmation_flag TEXT;
 ALTER TABLE client ADD COLUMN stkcount_stocktake_flag TEXT;
 CREATE TABLE IF NOT EXISTS client_grade (client TEXT, grade TEXT, description TEXT, bonded_flag TEXT);
 CREATE TABLE IF NOT EXISTS client_data_identifier (client TEXT, seq INTEGER, di_type TEXT, data_identifier TEXT);
+-- Despatch pallets loaded onto the truck (rf3_despatch_load_summary_load_pallet): 'Y' loaded.
+ALTER TABLE load_summary_pallet ADD COLUMN loaded TEXT;

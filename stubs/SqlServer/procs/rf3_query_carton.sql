@@ -1,6 +1,7 @@
 -- rf3_query_carton: carton facts by @mode, one result set (columns a mode does not fill are NULL).
 -- LOCATION: where the carton is; ITEM: its item; ITEM_STD: its stock lines; SERIAL / SERIAL_ASN: serials in it /
--- expected in it (an inner carton's ASN serials count under its outer carton once packed), SERIAL_COUNT / SERIAL_ASN_COUNT
+-- expected in it (an inner carton's ASN serials count under its outer carton once packed), SERIAL_DESPATCH: serials it holds
+-- on the despatch side (picked / packed in it, or despatched in it), SERIAL_COUNT / SERIAL_ASN_COUNT
 -- their counts; INNER_CARTON: the cartons packed into an outer carton; OUTER_CARTON: the outer carton a carton is packed in; SERIAL_HISTORY_COUNT: the serials despatched in it; CARTON_ASN: the ASN carton with the stock record it was
 -- checked in to (rec_num, 0 if not yet) and that record's qty (qty_rec_num).
 SELECT * FROM (SELECT warehouse AS warehouse, location AS location, pallet_no AS pallet_no, NULL AS client, NULL AS item_no, NULL AS item_description, NULL AS uom, NULL AS grade, NULL AS batch_no, NULL AS lot_no, NULL AS rec_num, NULL AS custom_lot_no, NULL AS item_size, NULL AS item_color, NULL AS item_class, NULL AS qty, NULL AS qty_booked, NULL AS qty_rcvd, NULL AS expiry_date, NULL AS mfg_date, NULL AS serial_no, NULL AS serial_count, NULL AS serial_asn_count, NULL AS qty_rec_num, NULL AS inner_carton_no, NULL AS outer_carton_no, NULL AS serial_history_count
@@ -18,6 +19,11 @@ UNION ALL
 SELECT * FROM (SELECT NULL AS warehouse, NULL AS location, NULL AS pallet_no, NULL AS client, item_no AS item_no, NULL AS item_description, NULL AS uom, NULL AS grade, NULL AS batch_no, NULL AS lot_no, NULL AS rec_num, NULL AS custom_lot_no, NULL AS item_size, NULL AS item_color, NULL AS item_class, NULL AS qty, NULL AS qty_booked, NULL AS qty_rcvd, NULL AS expiry_date, NULL AS mfg_date, serial_no AS serial_no, NULL AS serial_count, NULL AS serial_asn_count, NULL AS qty_rec_num, NULL AS inner_carton_no, NULL AS outer_carton_no, NULL AS serial_history_count
   FROM serial
   WHERE upper(coalesce(@mode, '')) = 'SERIAL' AND client = coalesce(@client, '') AND carton_no = coalesce(@carton_no, '') AND amh_status = 'M' ORDER BY serial_no)
+UNION ALL
+SELECT * FROM (SELECT NULL AS warehouse, NULL AS location, NULL AS pallet_no, NULL AS client, item_no AS item_no, NULL AS item_description, NULL AS uom, NULL AS grade, NULL AS batch_no, NULL AS lot_no, NULL AS rec_num, NULL AS custom_lot_no, NULL AS item_size, NULL AS item_color, NULL AS item_class, NULL AS qty, NULL AS qty_booked, NULL AS qty_rcvd, NULL AS expiry_date, NULL AS mfg_date, serial_no AS serial_no, NULL AS serial_count, NULL AS serial_asn_count, NULL AS qty_rec_num, NULL AS inner_carton_no, NULL AS outer_carton_no, NULL AS serial_history_count
+  FROM serial
+  WHERE upper(coalesce(@mode, '')) = 'SERIAL_DESPATCH' AND client = coalesce(@client, '') AND coalesce(@carton_no, '') <> ''
+    AND (amh_status = 'P' AND carton_no = @carton_no OR amh_status = 'D' AND carton_no_despatch = @carton_no) ORDER BY serial_no)
 UNION ALL
 SELECT * FROM (SELECT NULL AS warehouse, NULL AS location, NULL AS pallet_no, NULL AS client, a.item_no AS item_no, NULL AS item_description, NULL AS uom, NULL AS grade, NULL AS batch_no, NULL AS lot_no, NULL AS rec_num, NULL AS custom_lot_no, NULL AS item_size, NULL AS item_color, NULL AS item_class, NULL AS qty, NULL AS qty_booked, NULL AS qty_rcvd, NULL AS expiry_date, NULL AS mfg_date, a.serial_no AS serial_no, NULL AS serial_count, NULL AS serial_asn_count, NULL AS qty_rec_num, NULL AS inner_carton_no, NULL AS outer_carton_no, NULL AS serial_history_count
   FROM serial_asn a LEFT JOIN carton c ON c.carton_no = a.carton_no
