@@ -42,7 +42,7 @@ CREATE TABLE IF NOT EXISTS works_order(client TEXT, wo_no TEXT PRIMARY KEY, stat
 CREATE TABLE IF NOT EXISTS stock_movement(row_id INTEGER PRIMARY KEY, client TEXT, works_order TEXT, task_no INTEGER, activity INTEGER, movement_type TEXT, sales_order TEXT, so_line_no INTEGER, rec_num INTEGER, item_no TEXT, uom TEXT, qty REAL, qty_moved REAL, grade TEXT, lot_no TEXT, batch_no TEXT, custom_lot_no TEXT, carton_no TEXT, pallet_from TEXT, warehouse_from TEXT, location_from TEXT, pallet_to TEXT, warehouse_to TEXT, location_to TEXT, despatch_station TEXT, status TEXT, assigned_to TEXT, remark TEXT, maker TEXT, create_date TEXT);
 -- Truck loads and the pallets put on them (pallet_type SO_PALLET / DESPATCH_PALLET).
 CREATE TABLE IF NOT EXISTS load_summary(load_summary_no TEXT PRIMARY KEY, warehouse TEXT, status TEXT, route TEXT, carrier TEXT, trucker TEXT, vehicle_no TEXT, driver TEXT, trip_type TEXT, load_date TEXT);
-CREATE TABLE IF NOT EXISTS load_summary_pallet(load_summary_no TEXT, pallet_no TEXT, pallet_type TEXT, client TEXT, maker TEXT);
+CREATE TABLE IF NOT EXISTS load_summary_pallet(load_summary_no TEXT, pallet_no TEXT, pallet_type TEXT, client TEXT, maker TEXT, loaded TEXT);
 -- An operator's relocation in progress: the MOBILE location and the mobile pallet booked for it.
 CREATE TABLE IF NOT EXISTS relocate_mobile(warehouse TEXT, operator TEXT, mobile_location TEXT, pallet_no TEXT);
 -- Stock count exercises (count_type CYCLECOUNT / STOCKTAKE, status OPEN), their lines and counted serials/cartons.
