@@ -74,9 +74,6 @@ Public Class DespatchTests
   <Fact>
   Public Sub SOPallet_OnAnOpenLoad_IsAddedToTheLoadSummary()
     Dim SOPallet As Form = OpenDespatchJob("4", "frmDespatchSOPallet")
-    ' The shared popup is made afresh and dropped after: under Mono, a main menu that a test leaves in its modal loop keeps
-    ' every form made before it disabled, the popup too.
-    OnUi(Sub() g_frmPopup.Dispose())
     Tap(Ctl(SOPallet, "btnH_LoadSummaryRefNo"))
     Assert.Contains(Choose(SOPallet, "LS0001"), Function(r) r.Contains("|LS0001|"))
     Assert.Equal("MAX MUSTER", Ctl(SOPallet, "txtH_Driver").Text.ToUpper())
@@ -85,7 +82,6 @@ Public Class DespatchTests
     Assert.Equal("", AddPallet(SOPallet, "P0000401"))
     Assert.Equal("SO_PALLET", Sql("select pallet_type from load_summary_pallet where load_summary_no = 'LS0001' and pallet_no = 'P0000401'"))
     Assert.Equal({"1|P0000401"}, Rows(SOPallet, "lvwD_Listview"))
-    OnUi(Sub() g_frmPopup.Dispose())
   End Sub
 
   <Fact>

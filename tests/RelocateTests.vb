@@ -199,8 +199,6 @@ Public Class RelocateTests
     Dim Popup As frmPopup = WaitForm(Of frmPopup)()
     Assert.StartsWith("1|TN-200|", Rows(Popup, "ListView1")(0))
     Act(Sub() Popup.btnCancel.PerformClick())
-    ' The next test's main menu (modal) would leave the hidden popup disabled under Mono.
-    OnUi(AddressOf Popup.Dispose)
   End Sub
 
   <Fact>

@@ -7,17 +7,6 @@ Imports System.Linq
 ''' </summary>
 Public Class SharedTests
   Inherits PickingSteps
-  Implements IDisposable
-
-  ' The pick list window lives from test to test, and under Mono a main menu shown modally (StartAs)
-  ' leaves it disabled even once that menu is gone. Each test here has a fresh one and leaves none.
-  Public Sub New()
-    Dispose()
-  End Sub
-
-  Public Sub Dispose() Implements IDisposable.Dispose
-    OnUi(Sub() g_frmPopup.Dispose())
-  End Sub
 
   <Fact>
   Public Sub Setup_ButtonsOfTwentyPixels_ShowTheirCaption()

@@ -152,11 +152,8 @@ Public Class StockCountTests
     Dim F As Form = RecordRcv01("frmStockAddDeleteRALVIMEX_WELTAVEX")
     ShowTab(F, "tabAddSerials")
     Fill(F, "txtA_CartonNo", "C0000003")
-    ' A pick list of its own: one left from an earlier test was disabled by that test's menu dialog.
-    OnUi(Sub() g_frmPopup.Dispose())
     Press(F, "btnA_ItemNo")
     Choose(F, "TN-200")
-    OnUi(Sub() g_frmPopup.Dispose())
     Assert.Equal("4", Text(F, "txtA_CartonLimit"))
     Fill(F, "txtA_Grade", "A")
     For Each SerialNo As String In {"SN201", "SNNEW01", "SNNEW02", "SNNEW03"}

@@ -181,6 +181,8 @@ Public Module TestHost
              f.Dispose()
            Next
            g_OpenedForms.Clear()
+           ' The shared pick list too: under Mono a main menu left in its modal loop keeps it disabled.
+           g_frmPopup.Dispose()
            g_UserProfile = New clsUserProfile
            g_CEDB.Connect()
            CE_SYSTEM_CONFIG_UpdateValue("MENU_TYPE", MenuType)
