@@ -494,10 +494,10 @@ ExitPoint:
     End Function
 
     ''' <summary>
-    ''' Both tabs' close pallet buttons share ClosePallet. The clicked button is passed along so the
-    ''' right tab can be identified.
+    ''' The TQ, TSK and TPC tabs' close pallet buttons share ClosePallet. The clicked button is passed
+    ''' along so the right tab can be identified.
     ''' </summary>
-    Private Sub btnT_ClosePallet_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnTQ_ClosePallet.Click, btnTSK_ClosePallet.Click
+    Private Sub btnT_ClosePallet_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnTQ_ClosePallet.Click, btnTSK_ClosePallet.Click, btnTPC_ClosePallet.Click
         ClosePallet(sender)
     End Sub
 

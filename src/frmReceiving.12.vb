@@ -35,7 +35,10 @@ Partial Public Class frmReceiving
             Case "btnTQ_ClosePallet"
                 strPalletNo = cboTQ_PalletNo.Text
 
-            ' Only the TSK and TQ close buttons are handled. Any other caller stops here with
+            Case "btnTPC_ClosePallet"
+                strPalletNo = cboTPC_PalletNo.Text
+
+            ' Only the TSK, TQ and TPC close buttons are handled. Any other caller stops here with
             ' nothing changed.
             Case Else
                 Sound_Error()
@@ -54,6 +57,8 @@ Partial Public Class frmReceiving
                     cboTSK_PalletNo.Focus()
                 Case "btnTQ_ClosePallet"
                     cboTQ_PalletNo.Focus()
+                Case "btnTPC_ClosePallet"
+                    cboTPC_PalletNo.Focus()
             End Select
 
         Else
@@ -70,6 +75,11 @@ Partial Public Class frmReceiving
 
                 Case "btnTQ_ClosePallet"
                     intCheckInResult = RF3_RECEIPT_CHECKIN_PALLET_trxqty(strPutawayLoc)
+
+                Case "btnTPC_ClosePallet"
+                    ' The check-in call shows its own error; its message is then no location.
+                    SP_RF3_RECEIPT_CHECKIN_PALLET(txtH_Client.Text, txtH_ReceiptNo.Text, strPalletNo, g_UserProfile.Warehouse, g_UserProfile.ReceiptStation, g_UserProfile.UserID, intCheckInResult, strPutawayLoc)
+                    If intCheckInResult < 0 Then strPutawayLoc = ""
 
             End Select
             'Get Flag PalletNeedPutawayAfterCheckIn
@@ -118,6 +128,20 @@ Partial Public Class frmReceiving
                         TSK_RefreshUnclosePallets()
                     End If
 
+                ' The TPC pallet is shared with the TQ tab, so both lists are cleaned.
+                Case "btnTPC_ClosePallet"
+                    txtTPC_Location.Text = strPutawayLoc
+
+                    If cboTPC_PalletNo.Items.Contains(strPalletNo) = True Then
+                        cboTPC_PalletNo.Items.Remove(strPalletNo)
+                        TPC_RefreshUnclosePallets()
+                    End If
+
+                    If cboTQ_PalletNo.Items.Contains(strPalletNo) = True Then
+                        cboTQ_PalletNo.Items.Remove(strPalletNo)
+                        TQ_RefreshUnclosePallets()
+                    End If
+
             End Select
 
             'Go back to start over
@@ -127,6 +151,9 @@ Partial Public Class frmReceiving
 
             cboTSK_PalletNo.Text = ""
             cboTSK_PalletNo.SelectedIndex = -1
+
+            cboTPC_PalletNo.Text = ""
+            cboTPC_PalletNo.SelectedIndex = -1
 
             CurrentPalletNo = ""
             m_PalletInfo.PalletNo = ""
@@ -157,6 +184,9 @@ Partial Public Class frmReceiving
                         Case "btnTQ_ClosePallet"
                             Me.cboTQ_PalletNo.Focus()
 
+                        Case "btnTPC_ClosePallet"
+                            Me.cboTPC_PalletNo.Focus()
+
                     End Select
 
                     ' Putaway starts only after focus is set back on the pallet field, so focus is
@@ -179,6 +209,8 @@ Partial Public Class frmReceiving
                                 intTotalBoxScanned = cboTSK_PalletNo.Items.Count
                             Case "btnTQ_ClosePallet"
                                 intTotalBoxScanned = cboTQ_PalletNo.Items.Count
+                            Case "btnTPC_ClosePallet"
+                                intTotalBoxScanned = cboTPC_PalletNo.Items.Count
                         End Select
 
                         If intTotalBoxScanned = 0 Then
@@ -516,7 +548,8 @@ Partial Public Class frmReceiving
     Private Sub btnT_ViewPallet_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles _
                                 btnTQ_ViewPallet.Click, _
                                 btnTHB_ViewPallet.Click, _
-                                btnTSK_ViewPallet.Click
+                                btnTSK_ViewPallet.Click, _
+                                btnTPC_ViewPallet.Click
 
         Dim bStartReceiving As Boolean = False
 

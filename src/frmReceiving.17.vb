@@ -171,7 +171,7 @@ Partial Public Class frmReceiving
         SetFocusTextbox(txtTSK_SkuNo, False)
     End Sub
 
-    Private Sub btnTPC_StartScan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnTPC_StartScan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTPC_StartScan.Click
         If m_ClientInfo.StkcountStocktakeFlag = "Y" Then
             Sound_Error()
             ErrorMsgBox(m_ClientInfo.Client & " is currently doing a STOCKTAKE evercise. No receiving is allowed.", Me.Text)
@@ -216,7 +216,7 @@ Partial Public Class frmReceiving
         Me.ResetTrxSKUPage()
     End Sub
 
-    Private Sub btnTPC_AbortScan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnTPC_AbortScan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTPC_AbortScan.Click
         If lvwTPC_Listview.Items.Count > 0 Then
             Sound_Attention()
             If YesNoMsgBox("Transactions in the grid have not been posted into the server. Are you sure you want to abort and lose all these transactions?", "Confirm Abort", 1) <> MsgBoxResult.Yes Then

@@ -200,7 +200,7 @@ Partial Public Class frmReceiving
         g_frmPopup.PopupProductPPQ(Me, txtA2_PPQPacking, txtH_Client.Text, txtTQ_ItemNo.Text)
     End Sub
 
-    Private Sub btnTPC_PPQPacking_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnTPC_PPQPacking_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnTPC_PPQPacking.Click
         m_LastActiveControlName = CType(sender, System.Windows.Forms.Button).Name
         g_frmPopup.PopupProductPPQ(Me, txtTPC_PPQPacking, txtH_Client.Text, txtTPC_ItemNo.Text)
     End Sub
@@ -350,7 +350,7 @@ Partial Public Class frmReceiving
     End Sub
 
 
-    Private Sub btnTPC_PostTrx_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnTPC_PostTrx_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnTPC_PostTrx.Click
         ' A pallet number is required before anything else is checked.
         If cboTPC_PalletNo.Text = "" Then
             Sound_Error()

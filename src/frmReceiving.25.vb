@@ -391,6 +391,39 @@ Partial Public Class frmReceiving
             txtD_QtyRcvd.Text = lvwD_Listview.Items(i).SubItems(D_LV_QTY_RCVD).Text
             txtD_QtyBal.Text = lvwD_Listview.Items(i).SubItems(D_LV_QTY_BAL).Text
             lblD_UOM.Text = lvwD_Listview.Items(i).SubItems(D_LV_UOM).Text
+            ' The selected row is the ASN line btnD_Select takes.
+            With lvwD_Listview.Items(i)
+                m_ReceiptASNLine.ItemNo = .SubItems(D_LV_ITEM_NO).Text
+                m_ReceiptASNLine.ItemDescription = .SubItems(D_LV_ITEM_DESCRIPTION).Text
+                m_ReceiptASNLine.QtyReq = CDbl2(.SubItems(D_LV_QTY_REQ).Text)
+                m_ReceiptASNLine.QtyRcvd = CDbl2(.SubItems(D_LV_QTY_RCVD).Text)
+                m_ReceiptASNLine.QtyBal = CDbl2(.SubItems(D_LV_QTY_BAL).Text)
+                m_ReceiptASNLine.UOM = .SubItems(D_LV_UOM).Text
+                m_ReceiptASNLine.Grade = .SubItems(D_LV_GRADE).Text
+                m_ReceiptASNLine.LotNo = .SubItems(D_LV_LOT_NO).Text
+                m_ReceiptASNLine.BatchNo = .SubItems(D_LV_BATCH_NO).Text
+                m_ReceiptASNLine.ItemSize = .SubItems(D_LV_ITEM_SIZE).Text
+                m_ReceiptASNLine.ItemColor = .SubItems(D_LV_ITEM_COLOR).Text
+                m_ReceiptASNLine.ItemClass = .SubItems(D_LV_ITEM_CLASS).Text
+                m_ReceiptASNLine.Supplier = .SubItems(D_LV_SUPPLIER).Text
+                m_ReceiptASNLine.Owner = .SubItems(D_LV_OWNER).Text
+                m_ReceiptASNLine.CountryOrigin = .SubItems(D_LV_COUNTRY_ORIGIN).Text
+                m_ReceiptASNLine.PPQPacking = .SubItems(D_LV_PPQ_PACKING).Text
+                m_ReceiptASNLine.PPQQty = CDbl2(.SubItems(D_LV_PPQ_QTY).Text)
+                m_ReceiptASNLine.Remarks = .SubItems(D_LV_REMARKS).Text
+                m_ReceiptASNLine.UDF1 = .SubItems(D_LV_UDF1).Text
+                m_ReceiptASNLine.UDF2 = .SubItems(D_LV_UDF2).Text
+                m_ReceiptASNLine.UDF3 = .SubItems(D_LV_UDF3).Text
+                m_ReceiptASNLine.UDF4 = .SubItems(D_LV_UDF4).Text
+                m_ReceiptASNLine.UDF5 = .SubItems(D_LV_UDF5).Text
+                m_ReceiptASNLine.UDF6 = .SubItems(D_LV_UDF6).Text
+                m_ReceiptASNLine.UDF7 = .SubItems(D_LV_UDF7).Text
+                m_ReceiptASNLine.UDF8 = .SubItems(D_LV_UDF8).Text
+                m_ReceiptASNLine.UDF9 = .SubItems(D_LV_UDF9).Text
+                m_ReceiptASNLine.UDF10 = .SubItems(D_LV_UDF10).Text
+                m_ReceiptASNLine.ExpiryDate = DBDateFromText(.SubItems(D_LV_EXPIRY_DATE).Text, g_UserProfile.DateFormat)
+                m_ReceiptASNLine.MfgDate = DBDateFromText(.SubItems(D_LV_MFG_DATE).Text, g_UserProfile.DateFormat)
+            End With
         Next
     End Sub
 

@@ -249,6 +249,18 @@ Partial Public Class frmReceiving
                     Else
                         g_FocusControl = txtTQ_ItemNo
                     End If
+                Case "btnTHB_ItemNo"
+                    m_LastActiveControlName = ""
+                    If g_frmPopup.IsSelected Then
+                        g_FocusControl = txtTHB_Qty
+
+                        If g_frmPopup.SelectedResult <> txtTHB_ItemNo.Text Then
+                            txtTHB_ItemNo.Text = g_frmPopup.SelectedResult
+                            EnableTextBoxesFromProductAttr(txtTHB_ItemNo)
+                        End If
+                    Else
+                        g_FocusControl = txtTHB_ItemNo
+                    End If
                 Case "btnTPC_ItemNo"
                     m_LastActiveControlName = ""
                     If g_frmPopup.IsSelected Then

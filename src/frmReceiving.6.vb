@@ -24,7 +24,7 @@ Partial Public Class frmReceiving
     ''' One handler serves all four New Pallet buttons and picks its branch by the control's
     ''' Name, so renaming a button in the designer makes its click do nothing.
     ''' </summary>
-    Private Sub btnT_NewPallet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTQ_NewPallet.Click, btnTHB_NewPallet.Click, btnTSK_NewPallet.Click
+    Private Sub btnT_NewPallet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTQ_NewPallet.Click, btnTHB_NewPallet.Click, btnTSK_NewPallet.Click, btnTPC_NewPallet.Click
         Dim ButtonName As String
 
         ' New pallet numbers are generated per client, so a pallet cannot be started until the
