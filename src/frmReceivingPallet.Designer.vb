@@ -1300,6 +1300,7 @@ Partial Class frmReceivingPallet
         Me.lvwD_Listview.Columns.Add(Me.ColumnHeader5)
         Me.lvwD_Listview.Columns.Add(Me.ColumnHeader6)
         Me.lvwD_Listview.FullRowSelect = True
+        Me.lvwD_Listview.MultiSelect = False
         Me.lvwD_Listview.Location = New System.Drawing.Point(7, 7)
         Me.lvwD_Listview.Name = "lvwD_Listview"
         Me.lvwD_Listview.Size = New System.Drawing.Size(230, 122)
