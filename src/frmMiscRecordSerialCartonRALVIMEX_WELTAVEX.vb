@@ -2,9 +2,10 @@ Imports WMS_RF3_ControlLibrary
 
 ''' <summary>
 ''' Takes a carton of an ASN and its serial numbers: the carton and each serial are looked up on the
-''' ASN (rf3_query_product_serial_asn, rf3_query_carton SERIAL_ASN_COUNT) and must belong to one
-''' item. Done leaves the item and carton in ce_user_config under frmMiscRecordSerialCarton_ITEM_NO
-''' and _CARTON_NO, from where the receiving screens receive the carton when they come back.
+''' ASN (rf3_query_product_serial_asn, rf3_query_carton SERIAL_ASN_COUNT); each serial must be one
+''' the ASN lists for the carton, and Done wants them all. Done leaves the item and carton in
+''' ce_user_config under frmMiscRecordSerialCarton_ITEM_NO and _CARTON_NO, from where the receiving
+''' screens receive the carton when they come back.
 ''' </summary>
 Public Class frmMiscRecordSerialCartonRALVIMEX_WELTAVEX
 
@@ -113,6 +114,12 @@ Public Class frmMiscRecordSerialCartonRALVIMEX_WELTAVEX
             SetFocusTextbox(txtSerialNo, False)
             Exit Sub
         End If
+        If SP_RF3_QUERY_PRODUCT_SERIAL_ASN(txtClient.Text, txtSerialNo.Text, txtCartonNo.Text) = "" Then
+            Sound_Error()
+            ErrorMsgBox("Serial " & txtSerialNo.Text & " is not on the ASN of carton " & txtCartonNo.Text & "!", Me.Text)
+            SetFocusTextbox(txtSerialNo, False)
+            Exit Sub
+        End If
 
         lvwSerials.Items.Add(New ListViewItem(New String() {CStr(lvwSerials.Items.Count + 1), txtSerialNo.Text}))
         Sound_Beep()
@@ -130,6 +137,12 @@ Public Class frmMiscRecordSerialCartonRALVIMEX_WELTAVEX
             Sound_Error()
             ErrorMsgBox("Carton No must be specified.", Me.Text)
             SetFocusTextbox(txtCartonNo, False)
+            Exit Sub
+        End If
+        If lvwSerials.Items.Count < m_SerialASNCount Then
+            Sound_Error()
+            ErrorMsgBox("Serials missing: " & lblCount.Text & " scanned for carton " & txtCartonNo.Text & ".", Me.Text)
+            SetFocusTextbox(txtSerialNo, False)
             Exit Sub
         End If
         CE_USER_CONFIG_UpdateValue(g_UserProfile.UserID, "frmMiscRecordSerialCarton_ITEM_NO", txtItemNo.Text)

@@ -85,8 +85,23 @@ Partial Public Class frmReceivingReturnsRALVIMEX_WELTAVEX
         CloseReceipt()
     End Sub
 
+    ''' <summary>
+    ''' As frmReceiving closes a receipt: not while a pallet of this screen is still open; the header
+    ''' and details are cleared as when the last pallet closes the receipt.
+    ''' </summary>
     Private Sub CloseReceipt()
-
+        If cboT_PalletNo.Items.Count > 0 Then
+            Sound_Error()
+            ErrorMsgBox("There are pending pallets that have not been Closed (ie. checked in)!", Me.Text)
+            TabControl1.SelectedIndex = 2
+            Exit Sub
+        End If
+        If SP_RF3_RECEIPT_CLOSE_RECEIPT(txtH_Client.Text, txtH_ReceiptNo.Text, g_UserProfile.UserID) = 0 Then
+            ClearHeaderPage()
+            ClearDetailPage()
+            lvwD_Listview.Items.Clear()
+            SetFocusTextbox(txtH_ReceiptNo, False)
+        End If
     End Sub
 
 

@@ -1395,6 +1395,43 @@ ExitFunction:
 
     End Function
     ''' <summary>
+    ''' Closes a receipt (rf3_receipt_close_receipt); a negative status is shown here, as the check-in
+    ''' call above shows its own.
+    ''' </summary>
+    Public Function SP_RF3_RECEIPT_CLOSE_RECEIPT(ByVal InClient As String, ByVal InReceiptNo As String, ByVal InOperator As String) As Integer
+        Dim cmd As New SqlCommand
+        Dim ReturnValue As Integer
+        Dim strMsg As String
+        TestConnection(cmd)
+        ShowWaitCursor()
+        cmd.CommandType = CommandType.StoredProcedure
+        cmd.CommandText = "rf3_receipt_close_receipt"
+        cmd.Parameters.Add(New SqlParameter("@client", InClient))
+        cmd.Parameters.Add(New SqlParameter("@receipt_no", InReceiptNo))
+        cmd.Parameters.Add(New SqlParameter("@operator", InOperator))
+        cmd.Parameters.Add(New SqlParameter("@sqlstatus", SqlDbType.NVarChar, 50)).Direction = ParameterDirection.Output
+        cmd.Parameters.Add(New SqlParameter("@sqlmsg", SqlDbType.NVarChar, 255)).Direction = ParameterDirection.Output
+        Try
+            cmd.ExecuteNonQuery()
+            ReturnValue = CInt(cmd.Parameters("@sqlstatus").Value)
+            strMsg = cmd.Parameters("@sqlmsg").Value.ToString
+        Catch se As SqlException
+            ReturnValue = -999
+            strMsg = ExceptionMessage("SQL Exception", se, cmd)
+        Catch ex As Exception
+            ReturnValue = -998
+            strMsg = ExceptionMessage("Visual Basic error", ex)
+        End Try
+        HideWaitCursor()
+        If ReturnValue < 0 Then
+            Sound_Error()
+            ErrorMsgBox("Error : " & ReturnValue.ToString & vbCrLf & vbCrLf & strMsg, "Close Receipt")
+        Else
+            Sound_OK()
+        End If
+        Return ReturnValue
+    End Function
+    ''' <summary>
     ''' On an exception the ByRef outputs keep their incoming values, so only the return code shows
     ''' the failure.
     ''' </summary>

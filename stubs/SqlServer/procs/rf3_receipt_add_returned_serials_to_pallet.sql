@@ -1,5 +1,6 @@
 -- rf3_receipt_add_returned_serials_to_pallet: receives returned (despatched) serials, given as 'S1|S2|...', into a carton on
--- an open pallet of a returns receipt: one stock record of their item (qty = serial count) and the serials back in stock.
+-- an open pallet of a returns receipt: one stock record of their item (qty = serial count), counted as received on the
+-- receipt's ASN, and the serials back in stock.
 -- First row sqlstatus/sqlmsg: -1 receipt not open, -2 pallet not open on the receipt, -3 a serial not despatched before,
 -- -4 serials of more than one item, -5 no serial; 0 OK (sqlmsg = UOM).
 INSERT OR REPLACE INTO _out WITH RECURSIVE split(s, rest) AS (SELECT '', coalesce(@serial_no_list, '') || '|'
@@ -25,6 +26,11 @@ INSERT INTO stock(rec_num, client, item_no, pallet_no, carton_no, uom, qty, qty_
 SELECT (SELECT value FROM _out WHERE name = 'rec_num'), @client, (SELECT value FROM _out WHERE name = 'item_no'), @pallet_no, coalesce(@carton_no, ''), (SELECT value FROM _out WHERE name = 'uom'),
   (SELECT value FROM _out WHERE name = 'qty'), 0, (SELECT value FROM _out WHERE name = 'qty'), coalesce(@grade, ''), '', '', '', '', '', '', '', '', '', r.supplier, '', @receipt_no, p.warehouse, p.location
 FROM receipt_master r, pallet p WHERE r.client = @client AND r.receipt_no = @receipt_no AND p.pallet_no = @pallet_no AND (SELECT value FROM _out WHERE name = 's') = 0;
+UPDATE receipt_asn SET last_update = datetime('now', 'localtime'), qty_received = coalesce(qty_received, 0) + (SELECT value FROM _out WHERE name = 'qty') * 1.0
+  / coalesce((SELECT luom_equivalent FROM product_uom u WHERE u.client = receipt_asn.client AND u.item_no = receipt_asn.item_no AND u.uom = receipt_asn.uom), 1)
+WHERE rowid = coalesce((SELECT min(rowid) FROM receipt_asn WHERE client = @client AND receipt_no = @receipt_no AND item_no = (SELECT value FROM _out WHERE name = 'item_no')
+    AND coalesce(qty_received, 0) < qty_requested),
+  (SELECT max(rowid) FROM receipt_asn WHERE client = @client AND receipt_no = @receipt_no AND item_no = (SELECT value FROM _out WHERE name = 'item_no'))) AND (SELECT value FROM _out WHERE name = 's') = 0;
 INSERT OR REPLACE INTO carton(carton_no, client, pallet_no, item_no, rec_num, uom, qty, outer_carton_no)
 SELECT @carton_no, @client, @pallet_no, (SELECT value FROM _out WHERE name = 'item_no'), (SELECT value FROM _out WHERE name = 'rec_num'), (SELECT value FROM _out WHERE name = 'uom'),
   (SELECT value FROM _out WHERE name = 'qty'), '' WHERE coalesce(@carton_no, '') <> '' AND (SELECT value FROM _out WHERE name = 's') = 0;

@@ -1,7 +1,7 @@
 -- rf3_receipt_checkin_pallet: checks in (closes) an open receipt pallet holding stock: status CHECK IN and a putaway location
 -- reserved (the pick face of its first item, else the first free AVAIL storage location of the warehouse). First row:
--- sqlstatus -1 not an open pallet of the receipt, -2 pallet empty; 0 checked in, 1 checked in and the ASN fully received;
--- sqlmsg = the reserved putaway location on success.
+-- sqlstatus -1 not an open pallet of the receipt, -2 pallet empty; 0 checked in, 1 checked in and the ASN fully received
+-- (the last pallet of the receipt so checked in closes the receipt); sqlmsg = the reserved putaway location on success.
 INSERT OR REPLACE INTO _out VALUES('s', CASE
   WHEN NOT EXISTS(SELECT 1 FROM pallet WHERE pallet_no = coalesce(@pallet_no, '') AND client = coalesce(@client, '') AND receipt_no = coalesce(@receipt_no, '') AND pl_status = 'DATA ENTRY') THEN -1
   WHEN NOT EXISTS(SELECT 1 FROM stock WHERE pallet_no = @pallet_no AND qty > 0) THEN -2 ELSE 0 END);
@@ -12,8 +12,11 @@ INSERT OR REPLACE INTO _out SELECT 'loc', coalesce(
        OR q.pl_status = 'CHECK IN' AND q.assigned_putaway_location = l.location)) < coalesce(l.pallet_unit, 1) ORDER BY l.location LIMIT 1), '')
 FROM pallet p WHERE p.pallet_no = @pallet_no AND (SELECT value FROM _out WHERE name = 's') = 0;
 UPDATE pallet SET pl_status = 'CHECK IN', assigned_putaway_location = (SELECT value FROM _out WHERE name = 'loc') WHERE pallet_no = @pallet_no AND (SELECT value FROM _out WHERE name = 's') = 0;
-SELECT CASE WHEN s.value = 0 AND EXISTS(SELECT 1 FROM receipt_asn WHERE client = @client AND receipt_no = @receipt_no)
-    AND NOT EXISTS(SELECT 1 FROM receipt_asn WHERE client = @client AND receipt_no = @receipt_no AND coalesce(qty_received, 0) < qty_requested) THEN 1 ELSE s.value END AS sqlstatus,
-  CASE s.value WHEN 0 THEN (SELECT value FROM _out WHERE name = 'loc') WHEN -1 THEN 'Pallet ' || coalesce(@pallet_no, '') || ' is not an open pallet of receipt ' || coalesce(@receipt_no, '') || '.'
-    ELSE 'Pallet ' || @pallet_no || ' is empty.' END AS sqlmsg
+INSERT OR REPLACE INTO _out SELECT 's', 1 WHERE (SELECT value FROM _out WHERE name = 's') = 0 AND EXISTS(SELECT 1 FROM receipt_asn WHERE client = @client AND receipt_no = @receipt_no)
+  AND NOT EXISTS(SELECT 1 FROM receipt_asn WHERE client = @client AND receipt_no = @receipt_no AND coalesce(qty_received, 0) < qty_requested);
+UPDATE receipt_master SET status = 'CLOSED', maker = coalesce(@operator, ''), last_update = datetime('now', 'localtime')
+WHERE client = @client AND receipt_no = @receipt_no AND (SELECT value FROM _out WHERE name = 's') = 1
+  AND NOT EXISTS(SELECT 1 FROM pallet WHERE client = @client AND receipt_no = @receipt_no AND pl_status = 'DATA ENTRY');
+SELECT s.value AS sqlstatus, CASE s.value WHEN -1 THEN 'Pallet ' || coalesce(@pallet_no, '') || ' is not an open pallet of receipt ' || coalesce(@receipt_no, '') || '.'
+    WHEN -2 THEN 'Pallet ' || @pallet_no || ' is empty.' ELSE (SELECT value FROM _out WHERE name = 'loc') END AS sqlmsg
 FROM _out s WHERE s.name = 's';
