@@ -146,6 +146,9 @@ Public Class DespatchTests
     Assert.Equal("1 of 4 serials", Ctl(Serials, "lblCount").Text)
     Assert.Contains("Serial SN101 is already scanned.", Scan(Serials, "txtSerialNo", "SN101"))
     Assert.Contains("Serial SN999 is not on any ASN!", Scan(Serials, "txtSerialNo", "SN999"))
+    For Each SerialNo As String In New String() {"SN102", "SN103", "SN104"}
+      Assert.Equal("", Scan(Serials, "txtSerialNo", SerialNo))
+    Next
     Assert.Equal("", Tap(Ctl(Serials, "btnDone")))
     Assert.Equal("C0000011", OnUi(Function() CE_USER_CONFIG_ReadOne(RfUser, "frmMiscRecordSerialCarton_CARTON_NO")))
   End Sub

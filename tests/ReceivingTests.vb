@@ -10,6 +10,8 @@ Public Class ReceivingTests
 
   Private Function OpenReceiving(Name As String) As Form
     ConnectAsMain("")
+    ' A popup kept from an earlier test is disabled by the modal windows tests leave open; the program makes a new one.
+    OnUi(Sub() g_frmPopup.Dispose())
     Assert.Equal("", LogIn(RfUser, RfPassword))
     Return OpenJob(Name)
   End Function
@@ -42,6 +44,53 @@ Public Class ReceivingTests
   End Sub
 
   <Fact>
+  Public Sub Receiving_AsnLineSelectedOnTheDetails_IsTheLineSelectTakes()
+    Dim Receiving As Form = OpenStandardReceipt("R0000003")
+    Assert.Equal("", ShowTab(Receiving, 1))
+    Dim Lines As ListView = CType(Ctl(Receiving, "lvwD_Listview"), ListView)
+    OnUi(Sub() Lines.Items(1).Selected = True)
+    Assert.Equal("", Tap(Ctl(Receiving, "btnD_Select")))
+    Assert.Equal("TN-200|4", Ctl(Receiving, "txtTQ_ItemNo").Text & "|" & Ctl(Receiving, "txtTQ_ASNQty").Text)
+  End Sub
+
+  <Fact>
+  Public Sub Receiving_ItemFromThePickListOnTheCartonPage_FillsTheItem()
+    Dim Receiving As Form = OpenStandardReceipt("R0000001", "UPDATE client SET customisation_code = 'BELDAVIK'")
+    Assert.Equal("", ShowTab(Receiving, 2))
+    Tap(Ctl(Receiving, "btnTHB_ItemNo"))
+    Choose(Receiving, "TN-200")
+    Assert.Equal("TN-200|Scanner 200|EA|A", String.Join("|", New String() {"txtTHB_ItemNo", "txtTHB_ItemDescription", "txtTHB_UOM", "txtTHB_Grade"}.Select(Function(n) Ctl(Receiving, n).Text)))
+  End Sub
+
+  <Fact>
+  Public Sub Receiving_PpqCartonPage_StartsAbortsViewsAndClosesItsPallet()
+    Dim Receiving As Form = OpenStandardReceipt("R0000001", "UPDATE client SET default_trx_method = 'PPQCTN'")
+    Assert.Equal("", ShowTab(Receiving, 2))
+    Assert.Contains("Pallet No must be specified.", Tap(Ctl(Receiving, "btnTPC_PostTrx")))
+    Assert.Equal("", Tap(Ctl(Receiving, "btnTPC_NewPallet")))
+    Assert.Equal("P1001", Ctl(Receiving, "cboTPC_PalletNo").Text)
+    Tap(Ctl(Receiving, "btnTPC_ItemNo"))
+    Choose(Receiving, "TN-100")
+    Tap(Ctl(Receiving, "btnTPC_PPQPacking"))
+    Choose(Receiving, "PPQ12")
+    Assert.Equal("12", Ctl(Receiving, "txtTPC_PPQQty").Text)
+    Assert.Equal("", Tap(Ctl(Receiving, "btnTPC_StartScan")))
+    Assert.True(OnUi(Function() Ctl(Receiving, "btnTPC_AbortScan").Enabled))
+    Assert.Equal("", Tap(Ctl(Receiving, "btnTPC_AbortScan")))
+    Assert.True(OnUi(Function() Ctl(Receiving, "btnTPC_StartScan").Enabled))
+    ' The pallet gets its stock on the quantity page, which shares it.
+    Assert.Equal("", ShowTab(Receiving, 12))
+    Assert.Equal("", Scan(Receiving, "txtTQ_ItemNo", "TN-100"))
+    Assert.Equal("", Press(Ctl(Receiving, "btnTQ_Add"), "txtTQ_Qty", "12", "txtTQ_UOM", "EA", "txtTQ_Grade", "A"))
+    Assert.Equal("", ShowTab(Receiving, 15))
+    Tap(Ctl(Receiving, "btnTPC_ViewPallet"))
+    Assert.Contains("TN-100", Choose(Receiving, "TN-100"))
+    Press(Ctl(Receiving, "btnTPC_ClosePallet"))
+    Assert.Equal("CHECK IN", Sql("SELECT pl_status FROM pallet WHERE pallet_no = 'P1001'"))
+    Assert.Equal("", Ctl(Receiving, "cboTPC_PalletNo").Text)
+  End Sub
+
+  <Fact>
   Public Sub ReceivingPallet_ConfirmingEveryLine_ChecksThePalletIn()
     Dim Confirm As Form = OpenReceiving("frmReceivingPallet")
     Assert.Equal("", Scan(Confirm, "txtT_Client", "TOSHI-NEU"))
@@ -56,6 +105,21 @@ Public Class ReceivingTests
     Assert.Equal(28.0, CDbl(Sql("SELECT sum(qty_confirmed) FROM receipt_detail WHERE receipt_no = 'R0000004'")))
     Press(Ctl(Confirm, "btnT_Checkin"))
     Assert.Equal("CHECK IN", Sql("SELECT pl_status FROM pallet WHERE pallet_no = 'P0000004'"))
+  End Sub
+
+  <Fact>
+  Public Sub ReceivingPallet_PalletFromThePickListAfterTheItemsTab_ConfirmsEachLine()
+    Dim Confirm As Form = OpenReceiving("frmReceivingPallet")
+    Assert.Equal("", Scan(Confirm, "txtT_Client", "TOSHI-NEU"))
+    Tap(Ctl(Confirm, "btnT_PalletNo"))
+    Assert.Contains("P0000004", Choose(Confirm, "P0000004"))
+    Assert.Equal(2, Rows(Confirm, "lvwD_Listview"))
+    Assert.Equal("", ShowTab(Confirm, 1))
+    Assert.Equal("", ShowTab(Confirm, 0))
+    Assert.Equal("", Scan(Confirm, "txtT_Qty", "24"))
+    Assert.Equal("TN-200", Ctl(Confirm, "txtT_ItemNo").Text)
+    Assert.Equal("", Scan(Confirm, "txtT_Qty", "4"))
+    Assert.Equal(28.0, CDbl(Sql("SELECT sum(qty_confirmed) FROM receipt_detail WHERE receipt_no = 'R0000004'")))
   End Sub
 
   <Fact>
@@ -107,9 +171,12 @@ Public Class ReceivingTests
     Assert.Contains("Carton C0000099 is not on any ASN!", Scan(Serials, "txtCartonNo", "C0000099"))
     Assert.Equal("", Scan(Serials, "txtCartonNo", "C0000011"))
     Assert.Contains("Serial SN001 is not on any ASN!", Scan(Serials, "txtSerialNo", "SN001"))
+    Sql("INSERT INTO serial_asn(client, receipt_no, carton_no, serial_no, item_no) VALUES ('TOSHI-NEU', 'R0000003', 'C0000012', 'SN121', 'TN-200')")
+    Assert.Contains("Serial SN121 is not on the ASN of carton C0000011!", Scan(Serials, "txtSerialNo", "SN121"))
     Assert.Equal("", Scan(Serials, "txtSerialNo", "SN101"))
     Assert.Contains("Serial SN101 is already scanned.", Scan(Serials, "txtSerialNo", "SN101"))
     Assert.Equal("1 of 4 serials", Ctl(Serials, "lblCount").Text)
+    Assert.Contains("Serials missing: 1 of 4 serials scanned for carton C0000011.", Tap(Ctl(Serials, "btnDone")))
   End Sub
 
   <Fact>
@@ -122,6 +189,31 @@ Public Class ReceivingTests
     Assert.Equal(4L, CLng(Sql("SELECT count(*) FROM serial WHERE carton_no_despatch = 'C0000040' AND amh_status = 'M' AND pallet_no = @p0", PalletNo)))
     Assert.Contains("have been checked in. Receipt closed.", Press(Ctl(Returns, "btnT_ClosePallet")))
     Assert.Equal("CHECK IN", Sql("SELECT pl_status FROM pallet WHERE pallet_no = @p0", PalletNo))
+    Assert.Equal("CLOSED", Sql("SELECT status FROM receipt_master WHERE receipt_no = 'R0000005'"))
+  End Sub
+
+  <Fact>
+  Public Sub ReceivingReturns_ReturnedSerialsOfANewCarton_CountOnTheAsn()
+    Dim Returns As Form = OpenCartonReceipt("frmReceivingReturnsRALVIMEX_WELTAVEX", "R0000005")
+    Assert.Equal("", Scan(Returns, "txtT_ItemNo", "TN-200"))
+    Assert.Equal("", LeaveBox(Returns, "txtT_ItemNo"))
+    Assert.Equal("", Press(Ctl(Returns, "btnT_Serials")))
+    Assert.Equal("", Press(Ctl(Returns, "btnS_NewCartonNo")))
+    For Each SerialNo As String In New String() {"SN203", "SN204"}
+      Assert.Equal("", Scan(Returns, "cboS_SerialNo", SerialNo))
+    Next
+    Assert.Equal("", Press(Ctl(Returns, "btnS_AddCarton")))
+    Assert.Equal(2.0, CDbl(Sql("SELECT qty_received FROM receipt_asn WHERE receipt_no = 'R0000005'")))
+  End Sub
+
+  <Fact>
+  Public Sub ReceivingReturns_CloseRcpt_ClosesTheReceipt()
+    Dim Returns As Form = OpenReceiving("frmReceivingReturnsRALVIMEX_WELTAVEX")
+    Assert.Equal("", Scan(Returns, "txtH_Client", "TOSHI-NEU"))
+    Assert.Equal("", Press(Ctl(Returns, "btnH_Get"), "txtH_ReceiptNo", "R0000005"))
+    Assert.Equal("", Press(Ctl(Returns, "btnH_CloseReceipt")))
+    Assert.Equal("CLOSED", Sql("SELECT status FROM receipt_master WHERE receipt_no = 'R0000005'"))
+    Assert.Equal("", Ctl(Returns, "txtH_ReceiptNo").Text)
   End Sub
 
   <Fact>
@@ -147,6 +239,8 @@ Public Class ReceivingTests
     Assert.Equal(4.0, CDbl(Sql("SELECT sum(qty) FROM stock WHERE pallet_no = @p0 AND carton_no = @p1", PalletNo, OuterCartonNo)))
     Assert.Equal(4L, CLng(Sql("SELECT count(*) FROM serial WHERE carton_no = @p0 AND amh_status = 'M'", OuterCartonNo)))
     Assert.Contains("has already been repacked into Outer Carton OC1001", Scan(Repack, "txtT_CartonNo", "C0000011"))
+    Assert.Contains("pending pallets that have not been Closed", Press(Ctl(Repack, "btnH_CloseReceipt")))
+    Assert.Equal("DATA ENTRY", Sql("SELECT status FROM receipt_master WHERE receipt_no = 'R0000003'"))
   End Sub
 
   <Fact>
@@ -162,6 +256,29 @@ Public Class ReceivingTests
     Assert.Equal("", Scan(Putaway, "txtLocation", "A-02-01-1"))
     Assert.Equal("A-02-01-1|PUTAWAY", Sql("SELECT location || '|' || pl_status FROM pallet WHERE pallet_no = 'P0000002'"))
   End Sub
+
+  ''' <summary>Standard receiving (frmReceiving) of a TOSHI-NEU receipt; Arrange (SQL) runs before the client is scanned.</summary>
+  Private Function OpenStandardReceipt(ReceiptNo As String, Optional Arrange As String = "") As Form
+    Dim Receiving As Form = OpenReceiving("frmReceiving")
+    If Arrange <> "" Then Sql(Arrange)
+    Assert.Equal("", Scan(Receiving, "txtH_Client", "TOSHI-NEU"))
+    Assert.Equal("", Scan(Receiving, "txtH_ReceiptNo", ReceiptNo))
+    Return Receiving
+  End Function
+
+  ''' <summary>In the open pick list, chooses the row holding the cell given and goes back to the caller, leaving no popup behind; returns the cells listed.</summary>
+  Private Shared Function Choose(Caller As Form, Cell As String) As String
+    Dim Popup As frmPopup = WaitForm(Of frmPopup)()
+    Dim Listed As ListViewItem() = OnUi(Function() Popup.ListView1.Items.Cast(Of ListViewItem).ToArray())
+    Dim Cells As String = OnUi(Function() String.Join("|", Listed.SelectMany(Function(r) r.SubItems.Cast(Of ListViewItem.ListViewSubItem)).Select(Function(c) c.Text)))
+    Dim Row As ListViewItem = OnUi(Function() Listed.FirstOrDefault(Function(r) r.SubItems.Cast(Of ListViewItem.ListViewSubItem).Any(Function(c) c.Text = Cell)))
+    Assert.True(Row IsNot Nothing, "no " & Cell & " in " & Cells)
+    OnUi(Sub() Row.Selected = True)
+    Act(Sub() Popup.btnSelect.PerformClick())
+    BackTo(Caller)
+    OnUi(Sub() Popup.Dispose())
+    Return Cells
+  End Function
 
   ''' <summary>A Solvimex carton receiving (ASN receipt R0000003 unless named) on the Trx tab, with a new pallet.</summary>
   Private Function OpenCartonReceipt(Optional Name As String = "frmReceivingRALVIMEX_WELTAVEX", Optional ReceiptNo As String = "R0000003") As Form
