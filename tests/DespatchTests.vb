@@ -160,6 +160,7 @@ Public Class DespatchTests
     Assert.Equal("1 of 2 serials", Ctl(Serials, "lblCount").Text)
     Assert.Contains("Serial SN401 is already scanned.", Scan(Serials, "txtSerialNo", "SN401"))
     Assert.Contains("Serial SN201 is not in carton C0000402!", Scan(Serials, "txtSerialNo", "SN201"))
+    Assert.Equal("", Scan(Serials, "txtSerialNo", "SN402"))
     Assert.Equal("", Tap(Ctl(Serials, "btnDone")))
     Assert.Equal("", OnUi(Function() CE_USER_CONFIG_ReadOne(RfUser, "frmMiscRecordSerialCarton_CARTON_NO")))
   End Sub
