@@ -31,6 +31,10 @@ Public Class frmDespatchCartonRecordSerialRALVIMEX_WELTAVEX
         Return ""
     End Function
 
+    Protected Overrides Function LookupSerialInCarton(ByVal SerialNo As String) As String
+        Return LookupSerial(SerialNo)
+    End Function
+
     Protected Overrides Function NotFoundText(ByVal IsSerial As Boolean) As String
         If IsSerial Then Return " is not in carton " & txtCartonNo.Text & "!"
         Return " holds no picked or despatched serials!"

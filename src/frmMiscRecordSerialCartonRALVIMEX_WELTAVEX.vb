@@ -114,7 +114,7 @@ Public Class frmMiscRecordSerialCartonRALVIMEX_WELTAVEX
             SetFocusTextbox(txtSerialNo, False)
             Exit Sub
         End If
-        If SP_RF3_QUERY_PRODUCT_SERIAL_ASN(txtClient.Text, txtSerialNo.Text, txtCartonNo.Text) = "" Then
+        If LookupSerialInCarton(txtSerialNo.Text) = "" Then
             Sound_Error()
             ErrorMsgBox("Serial " & txtSerialNo.Text & " is not on the ASN of carton " & txtCartonNo.Text & "!", Me.Text)
             SetFocusTextbox(txtSerialNo, False)
@@ -164,6 +164,13 @@ Public Class frmMiscRecordSerialCartonRALVIMEX_WELTAVEX
     ''' </summary>
     Protected Overridable Function LookupSerial(ByVal SerialNo As String) As String
         Return SP_RF3_QUERY_PRODUCT_SERIAL_ASN(txtClient.Text, SerialNo, "")
+    End Function
+
+    ''' <summary>
+    ''' The item the serial is expected as on the ASN of the carton scanned ("" if not).
+    ''' </summary>
+    Protected Overridable Function LookupSerialInCarton(ByVal SerialNo As String) As String
+        Return SP_RF3_QUERY_PRODUCT_SERIAL_ASN(txtClient.Text, SerialNo, txtCartonNo.Text)
     End Function
 
     ''' <summary>
