@@ -10,8 +10,6 @@ Public Class ReceivingTests
 
   Private Function OpenReceiving(Name As String) As Form
     ConnectAsMain("")
-    ' A popup kept from an earlier test is disabled by the modal windows tests leave open; the program makes a new one.
-    OnUi(Sub() g_frmPopup.Dispose())
     Assert.Equal("", LogIn(RfUser, RfPassword))
     Return OpenJob(Name)
   End Function
@@ -276,7 +274,6 @@ Public Class ReceivingTests
     OnUi(Sub() Row.Selected = True)
     Act(Sub() Popup.btnSelect.PerformClick())
     BackTo(Caller)
-    OnUi(Sub() Popup.Dispose())
     Return Cells
   End Function
 
