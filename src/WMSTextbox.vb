@@ -49,7 +49,8 @@ Public Class WMSTextbox
         If InClient <> m_Client Then
             Return False
         Else
-            m_DIType = clsDataIdentifier.DI_TYPES.Undefined
+            m_DIType = InDIType
+            Return True
         End If
 
     End Function
