@@ -31,6 +31,19 @@ Public Class clsConfig
                 ReadColorSettings(localKey)
                 ReadPrintDeviceSettings(localKey)
 
+                g_DatabaseName = GetRegKeyValueString(localKey, "DatabaseName", Defaults.DatabaseName)
+                g_ScreenOrientation = CType(GetRegKeyValueInt(localKey, "ScreenOrientation", Defaults.ScreenOrientation), ScreenOrientationEnum)
+                SetScreenOrientationFromSettings()
+
+                g_UserPrintStockPalletID = GetRegKeyValueBoolean(localKey, "UserPrintStockPalletID", Defaults.UserPrintStockPalletID)
+                g_UserPrintStockEnquiry = GetRegKeyValueBoolean(localKey, "UserPrintStockEnquiry", Defaults.UserPrintStockEnquiry)
+                g_UserPickingSummary = GetRegKeyValueBoolean(localKey, "UserPickingSummary", Defaults.UserPickingSummary)
+                g_UserDisplayInfoPalletTracking = GetRegKeyValueBoolean(localKey, "UserDisplayInfoPalletTracking", Defaults.UserDisplayInfoPalletTracking)
+                g_UserUse2DCode = GetRegKeyValueBoolean(localKey, "UserUse2DCode", Defaults.UserUse2DCode)
+                g_DBTESTLogon = GetRegKeyValueBoolean(localKey, "DBTESTLogon", Defaults.DBTESTLogon)
+                g_DebugMode = GetRegKeyValueBoolean(localKey, "DebugMode", Defaults.DebugMode)
+                g_DBTEST2013TESTLogon = GetRegKeyValueBoolean(localKey, "DBTEST2013TESTLogon", Defaults.DBTEST2013TESTLogon)
+
                 g_ListPerformance = GetRegKeyValueInt(localKey, "ListPerformance", Defaults.ListPerformance)
                 g_MaxListItems = GetRegKeyValueInt(localKey, "MaxListItems", Defaults.MaxListItems)
                 g_CEScanner = GetRegKeyValueBoolean(localKey, "CEScanner", Defaults.CEScanner)
@@ -67,21 +80,22 @@ Public Class clsConfig
 
             Else
                 g_ValidateLocation = False
-                g_DatabaseName = GetRegKeyValueString(localKey, "DatabaseName", Defaults.DatabaseName)
-                g_ScreenOrientation = CType(GetRegKeyValueInt(localKey, "ScreenOrientation", Defaults.ScreenOrientation), ScreenOrientationEnum)
-                SetScreenOrientationFromSettings()
-
-                g_UserPrintStockPalletID = GetRegKeyValueBoolean(localKey, "UserPrintStockPalletID", Defaults.UserPrintStockPalletID)
-                g_UserPrintStockEnquiry = GetRegKeyValueBoolean(localKey, "UserPrintStockEnquiry", Defaults.UserPrintStockEnquiry)
-                g_UserPickingSummary = GetRegKeyValueBoolean(localKey, "UserPickingSummary", Defaults.UserPickingSummary)
-                g_UserDisplayInfoPalletTracking = GetRegKeyValueBoolean(localKey, "UserDisplayInfoPalletTracking", Defaults.UserDisplayInfoPalletTracking)
-                g_UserUse2DCode = GetRegKeyValueBoolean(localKey, "UserUse2DCode", Defaults.UserUse2DCode)
-                g_DBTESTLogon = GetRegKeyValueBoolean(localKey, "DBTESTLogon", Defaults.DBTESTLogon)
-                g_DebugMode = GetRegKeyValueBoolean(localKey, "DebugMode", Defaults.DebugMode)
-                g_DBTEST2013TESTLogon = GetRegKeyValueBoolean(localKey, "DBTEST2013TESTLogon", Defaults.DBTEST2013TESTLogon)
 
                 ' Without a machine key, every machine-level setting is reset to its Defaults
                 ' value. No global keeps a value from an earlier read.
+                g_DatabaseName = Defaults.DatabaseName
+                g_ScreenOrientation = CType(Defaults.ScreenOrientation, ScreenOrientationEnum)
+                SetScreenOrientationFromSettings()
+
+                g_UserPrintStockPalletID = Defaults.UserPrintStockPalletID
+                g_UserPrintStockEnquiry = Defaults.UserPrintStockEnquiry
+                g_UserPickingSummary = Defaults.UserPickingSummary
+                g_UserDisplayInfoPalletTracking = Defaults.UserDisplayInfoPalletTracking
+                g_UserUse2DCode = Defaults.UserUse2DCode
+                g_DBTESTLogon = Defaults.DBTESTLogon
+                g_DebugMode = Defaults.DebugMode
+                g_DBTEST2013TESTLogon = Defaults.DBTEST2013TESTLogon
+
                 g_ListPerformance = Defaults.ListPerformance
                 g_MaxListItems = Defaults.MaxListItems
                 g_CEScanner = Defaults.CEScanner
@@ -176,7 +190,7 @@ Public Class clsConfig
 
         Try
 
-            currentUserKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(mRegistryPath)
+            currentUserKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(mRegistryPath, True)
 
             If currentUserKey IsNot Nothing Then
                 ' Booleans are stored as integers, True as 1 and False as 0.
@@ -185,9 +199,9 @@ Public Class clsConfig
                 currentUserKey.SetValue("UserPickingSummary", System.Convert.ToInt32(g_UserPickingSummary))
                 currentUserKey.SetValue("UserDisplayInfoPalletTracking", System.Convert.ToInt32(g_UserDisplayInfoPalletTracking))
                 currentUserKey.SetValue("UserUse2DCode", System.Convert.ToInt32(g_UserUse2DCode))
+                currentUserKey.Close()
             End If
 
-            currentUserKey.Close()
             currentUserKey = Nothing
 
 
