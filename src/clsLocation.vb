@@ -414,7 +414,7 @@ Public Class clsLocation
         End Try
 
         Try
-            rdr.Close()
+            If rdr IsNot Nothing Then rdr.Close()
         Catch sqlEx As SqlClient.SqlException
             'Error closing dr - already closed.
         End Try
@@ -446,7 +446,7 @@ Public Class clsLocation
             'Error - m_Retval is initialised under WMS return code to -888
         End Try
 
-        OutLocation = cmd2.Parameters("@location").Value.ToString
+        OutLocation = Convert.ToString(cmd2.Parameters("@location").Value)
 
         Return m_Retval
     End Function
@@ -475,7 +475,7 @@ Public Class clsLocation
         End Try
 
         Try
-            rdr.Close()
+            If rdr IsNot Nothing Then rdr.Close()
         Catch sqlEx As SqlClient.SqlException
             'Error closing dr - already closed.
         End Try
@@ -508,7 +508,7 @@ Public Class clsLocation
         End Try
 
         Try
-            rdr.Close()
+            If rdr IsNot Nothing Then rdr.Close()
         Catch sqlEx As SqlClient.SqlException
             'Error closing dr - already closed.
         End Try
