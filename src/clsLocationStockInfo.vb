@@ -165,7 +165,8 @@ DonePallet:
     Try
       rdr = cmd.ExecuteReader
     Catch e1
-      ' If the item query fails, the item list stays empty.
+      ' If the item query fails, the item list stays empty and the error is shown.
+      ErrorMsgBox(ExceptionMessage("SQL Exception", e1, cmd), "Location")
       Exit Sub
     End Try
 
@@ -184,7 +185,7 @@ DonePallet:
         m_itemQtyList.Add(item)
       End While
     Catch e2
-      'just drop on error
+      ErrorMsgBox(ExceptionMessage("SQL Exception", e2, cmd), "Location")
     End Try
 
     Try
@@ -215,7 +216,8 @@ DonePallet:
     Try
       rdr = cmd.ExecuteReader
     Catch e1
-      ' If the query fails, CartonListCount is 0.
+      ' If the query fails, CartonListCount is 0 and the error is shown.
+      ErrorMsgBox(ExceptionMessage("SQL Exception", e1, cmd), "Location")
       Exit Sub
     End Try
 
@@ -270,6 +272,7 @@ Function StockCountPalletList() As ArrayList
   Try
     rdr = cmd.ExecuteReader
   Catch e1
+    ErrorMsgBox(ExceptionMessage("SQL Exception", e1, cmd), "Location")
     GoTo DoneRead
   End Try
 
