@@ -1,6 +1,7 @@
 Public Class clsMiscSettings
 
   Private m_CHECKBOXES_Dirty As Boolean = False
+  Private m_CHECKBOXES_Loaded As Boolean = False
   ''' <summary>
   ''' Each character is one yes/no flag, "Y" or "N", at the 1-based position given by
   ''' ENUM_CHECKBOXES.
@@ -24,9 +25,11 @@ Public Class clsMiscSettings
   Sub ReadSettings()
     Try
       m_CHECKBOXES_Dirty = False
+      m_CHECKBOXES_Loaded = False
       m_CHECKBOXES = CE_USER_CONFIG_ReadOne(g_UserProfile.UserID, "CHECKBOXES")
       ' An empty stored value falls back to all ten flags off.
       If m_CHECKBOXES = "" Then m_CHECKBOXES = "NNNNNNNNNN"
+      m_CHECKBOXES_Loaded = True
 
     Catch ex As Exception
 
@@ -43,6 +46,7 @@ Public Class clsMiscSettings
   End Function
 
   Sub SetCheckboxValue(ByVal index As ENUM_CHECKBOXES, ByVal InFlag As Boolean)
+    If Not m_CHECKBOXES_Loaded Then ReadSettings()
     If InFlag Then
       Mid(m_CHECKBOXES, index, 1) = "Y"
     Else
@@ -55,7 +59,7 @@ Public Class clsMiscSettings
   End Sub
 
   Sub WriteSettings()
-    If m_CHECKBOXES_Dirty Then
+    If m_CHECKBOXES_Dirty AndAlso m_CHECKBOXES_Loaded Then
       CE_USER_CONFIG_UpdateValue(g_UserProfile.UserID, "CHECKBOXES", m_CHECKBOXES)
       m_CHECKBOXES_Dirty = False
     End If
