@@ -130,8 +130,8 @@ Public Class clsPO
 
         Try
             Dim NewLine As clsPODetailLine
-            ' An error on any row ends the loop silently. Lines added before it stay, so the list
-            ' can hold only the first part of the order.
+            ' An error on any row ends the loop silently and empties the list, so callers never
+            ' see only the first part of an order.
             Do While rdr.Read = True
                 NewLine = New clsPODetailLine
                 With NewLine
@@ -176,6 +176,7 @@ Public Class clsPO
                 LineCount += 1
             Loop
         Catch ex As Exception
+            m_PODetailList.Clear()
         End Try
 
         Try
