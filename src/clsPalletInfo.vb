@@ -139,8 +139,9 @@ Public Class clsPalletInfo
         End If
 
         ' The named parameter lookups below need the three parameters that InitCommandText adds,
-        ' so it must run before them. Only @mode changes between the queries that follow; client
-        ' and pallet number stay as set here for every mode.
+        ' so it must run before them. Only @mode changes between the queries that follow, apart
+        ' from an empty client being replaced by the fetched one; pallet number stays as set here
+        ' for every mode.
         TestConnection(cmd)
         InitCommandText()
         cmd.Parameters("@client").Value = m_Client
@@ -166,6 +167,7 @@ Public Class clsPalletInfo
                 rdr.Close()
             Catch ex As SqlException
             End Try
+            cmd.Parameters("@client").Value = strClient
         End If
 
 ' Each query step jumps to the next label when ExecuteReader throws, so one failing mode does not
@@ -411,14 +413,17 @@ Get_Item_Std:
         m_MediaWidth = 0
         m_MediaDepth = 0
         m_MediaWeight = 0
+        m_MediaVolume = 0
         m_CargoHeight = 0
         m_CargoWidth = 0
         m_CargoDepth = 0
         m_CargoWeight = 0
+        m_CargoVolume = 0
         m_PalletHeight = 0
         m_PalletWidth = 0
         m_PalletDepth = 0
         m_PalletWeight = 0
+        m_PalletVolume = 0
         m_PL_Status = ""
         m_AssignedPutawayLocation = ""
         m_CartonNoList.Clear()
