@@ -92,15 +92,15 @@ Public Class clsReceiptASN
         cmd1.Parameters("@client").Value = m_Client
         cmd1.Parameters("@receipt_no").Value = m_ReceiptNo
         Try
-            ' If the command fails, the method returns with the list empty.
+            ' If the command fails, the error goes to the caller with the list empty.
             rdr = cmd1.ExecuteReader()
         Catch ex As Exception
-            Exit Sub
+            Throw
         End Try
 
         Dim Loop1 As Integer = 0
         Dim ASNLine As clsReceiptASNLine
-        ' Any error while reading stops the loop. Lines already added stay in the list, and the
+        ' Any error while reading stops the loop, empties the list and goes to the caller. The
         ' reader is still closed below.
         Try
             While rdr.Read
@@ -149,10 +149,13 @@ Public Class clsReceiptASN
 
             End While
         Catch ex As Exception
-        End Try
-        Try
-            rdr.Close()
-        Catch SQLex As SqlException
+            m_ReceiptASNItemList.Clear()
+            Throw
+        Finally
+            Try
+                rdr.Close()
+            Catch SQLex As SqlException
+            End Try
         End Try
     End Sub
 
