@@ -88,11 +88,11 @@ Public Class clsRecnumInfo
 
         cmd1.Parameters("@rec_num").Value = m_RecNum
         Try
-            ' If the query fails, the method returns with the cleared values. Callers detect this
-            ' only through RecordExists.
+            ' If the query fails, the cleared values stay and the error is passed on to the
+            ' caller.
             rdr = cmd1.ExecuteReader
         Catch ex As Exception
-            Exit Sub
+            Throw
         End Try
 
         Try
