@@ -46,9 +46,10 @@ Public Class clsRelocate2Info
         End With
 
         Try
-            ' Any execution error is swallowed and rdr keeps its earlier value.
+            ' Any execution error is passed on to the caller.
             rdr = cmd.ExecuteReader
         Catch ex As Exception
+            Throw
         End Try
 
     End Sub
