@@ -723,7 +723,7 @@ Public Class clsSODetail_MatchingPallet
         End Try
         Try
             ' A null warehouse, location, pallet or uom becomes "" through ToString, but a null
-            ' qty makes CDbl throw; that ends the loop and keeps only the rows added before it.
+            ' qty makes CDbl throw; that ends the loop and empties the list, as for a failed call.
             While rdr.Read
                 i = i + 1
                 pp = New clsSODetail_MatchingPallet_Info
@@ -739,6 +739,7 @@ Public Class clsSODetail_MatchingPallet
 
             End While
         Catch ex As Exception
+            ClearList()
         End Try
         ' The reader is closed even when reading stopped early, because the connection cannot run
         ' the next command while a reader is open on it; only SqlException is caught here.
