@@ -162,10 +162,9 @@ Public Class clsSerialInfo
                     m_CartonNoDespatch = rdr("carton_no_despatch").ToString
 
                     m_ReceiptNo = rdr("receipt_no").ToString
-                    ' receipt_line_no and occurrences are assigned without a null conversion. A
-                    ' null in either throws, the catch below ends the read, and every field
-                    ' assigned after that point keeps its cleared value.
-                    m_ReceiptLineNo = rdr("receipt_line_no")
+                    ' receipt_line_no and occurrences go through a null conversion, so a null
+                    ' in either reads as 0. Any other read error clears every looked-up field.
+                    m_ReceiptLineNo = CInt(DBLong(rdr("receipt_line_no")))
 
                     m_SONo = rdr("so_no").ToString
 
@@ -181,12 +180,13 @@ Public Class clsSerialInfo
                     Else
                         m_SerialExists = True
                     End If
-                    m_Occurrences = rdr("occurrences")
+                    m_Occurrences = CInt(DBLong(rdr("occurrences")))
 
                     ' Only the first row is used; any further rows are ignored.
                     Exit While
                 End While
             Catch ex As Exception
+                ClearSerialInfo()
             End Try
 
             ' Reached only after ExecuteReader succeeded, so rdr is set. The connection cannot run
