@@ -339,6 +339,7 @@ Public Class clsUserProfile
         'If user in table then get user info
         '-----------------------------------
         cmd.CommandText = "rf3_get_user_profile"
+        cmd.Parameters.Clear()
         cmd.Parameters.Add(New SqlParameter("@userid", m_UserID))
         ' Get the profile information records for this user
         Try
