@@ -102,7 +102,7 @@ Public Class clsWOInfo
             Return m_Status
         End Get
         Set(ByVal Value As String)
-            Value = Status
+            m_Status = Value
         End Set
     End Property
     Public Property AssignedTo() As String
