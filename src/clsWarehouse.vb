@@ -45,6 +45,8 @@ Public Class clsWarehouse
         m_CheckDigitFlag = ""
         m_AutoZoneFlag = ""
         m_PickPackLocation = ""
+        m_PromptPalletMergeFlag = ""
+        m_MobileZoneLocation = ""
     End Sub
     'Initialise Warehouse Command Text and Parameters
     Private Sub InitCommandText()
@@ -88,7 +90,8 @@ Public Class clsWarehouse
         Try
             rdr = cmd.ExecuteReader()
         Catch ex As Exception
-            'No Action (just exit else region)
+            'Report the error, then go on to the zone-location lookups
+            ErrorMsgBox(ExceptionMessage("SQL Exception", ex, cmd), "Warehouse")
             GoTo Read_Next
         End Try
         'Get first record only
@@ -102,6 +105,7 @@ Public Class clsWarehouse
                 Exit While
             End While
         Catch ex As Exception
+            ErrorMsgBox(ExceptionMessage("SQL Exception", ex, cmd), "Warehouse")
         End Try
         'Close reader
         Try
