@@ -328,6 +328,8 @@ Public Class frmDespatchRepack
                         lvwS_Listview.Items.Add(Item)
                     End While
                 Catch ex As Exception
+                    lvwS_Listview.Items.Clear()
+                    lvwS_Listview.Items.Add(New ListViewItem(New String() {"1", ExceptionMessage("Visual Basic error", ex)}))
                 End Try
 
                 Try
@@ -403,6 +405,8 @@ Public Class frmDespatchRepack
                         lvwD_Listview.Items.Add(Item)
                     End While
                 Catch ex As Exception
+                    lvwD_Listview.Items.Clear()
+                    lvwD_Listview.Items.Add(New ListViewItem(New String() {"1", ExceptionMessage("Visual Basic error", ex)}))
                 End Try
 
                 Try
@@ -771,8 +775,11 @@ Public Class frmDespatchRepack
                 Try
                     ' Output parameters and the return value are filled only after the reader is
                     ' closed, so Close must come before they are read.
-                    MyDataReader.Read()
-                    MyDataReader.Close()
+                    Try
+                        MyDataReader.Read()
+                    Finally
+                        MyDataReader.Close()
+                    End Try
 
                     sSQLMsg = .Parameters("@sqlmsg").Value.ToString
                     ' If the procedure returns 0 or a positive value, no message is shown.
