@@ -45,7 +45,7 @@ Public Class frmDespatchRepack
     Dim m_PalletInfo As New clsPalletInfo("")
     ''' <summary>
     ''' btnD_PalletTo_Click loads the source list only while this is False. GetSourcePalletContents
-    ''' sets it True even when the query failed, Load resets it, and ClearAll leaves it unchanged.
+    ''' sets it True even when the query failed, Load and ClearAll reset it.
     ''' </summary>
     Dim m_TrxEnabled As Boolean = False
 
@@ -235,7 +235,7 @@ Public Class frmDespatchRepack
     End Sub
 
     Private Sub ClearAll()
-
+        m_TrxEnabled = False
         txtS_PalletNoFrom.Text = ""
         lvwS_Listview.Items.Clear()
 

@@ -190,9 +190,10 @@ Public Class frmDespatchSerial
 
 #Region "Clear Pallets"
     ''' <summary>
-    ''' The client and m_TrxEnabled are kept, so clearing does not force the source list to reload.
+    ''' The client is kept; m_TrxEnabled is reset, so the next Pallet To click reloads the source list.
     ''' </summary>
     Private Sub ClearAll()
+        m_TrxEnabled = False
         txtS_PalletNoFrom.Text = ""
         lvwS_Listview.Items.Clear()
 
@@ -271,7 +272,7 @@ Public Class frmDespatchSerial
         End Try
 
         Try
-            ' A read error stops the loop and keeps the rows already added.
+            ' A read error stops the loop, keeps the rows already added and adds a row with the error.
             Do While myReader.Read()
                 li_sn = li_sn + 1
                 lvItem = New ListViewItem
@@ -282,6 +283,8 @@ Public Class frmDespatchSerial
                 lvwS_Listview.Items.Add(lvItem)
             Loop
         Catch Exp As Exception
+            li_sn = li_sn + 1
+            lvwS_Listview.Items.Add(New ListViewItem(New String() {CStr(li_sn), ExceptionMessage("Visual Basic error", Exp)}))
         End Try
 
         Try
@@ -362,6 +365,8 @@ DONE:
                 lvwD_Listview.Items.Add(lvItem)
             Loop
         Catch Exp As Exception
+            li_sn = li_sn + 1
+            lvwD_Listview.Items.Add(New ListViewItem(New String() {CStr(li_sn), ExceptionMessage("Visual Basic error", Exp)}))
         End Try
 
         Try
@@ -752,6 +757,7 @@ DONE:
         End Try
 
 CLOSE_CONNECTION:
+        If myReader IsNot Nothing AndAlso Not myReader.IsClosed Then myReader.Close()
         Call HideWaitCursor()
 
         ' Any negative result is reported here, so callers that also show a message give the
