@@ -6,7 +6,6 @@ Public Class frmLogin
         lblAppInfo.Text = "Version " & clsAssyInfo.Version(True) & ControlChars.NewLine & clsAssyInfo.Copyright & ControlChars.NewLine & clsAssyInfo.Company & ControlChars.NewLine & "www.cysazosolutions.example" & ControlChars.NewLine & ControlChars.NewLine & g_SQLDB.SQLServer & ControlChars.NewLine & g_SQLDB.SQLDatabase
 
         If strAppInfoText <> lblAppInfo.Text Then
-            lblAppInfo.Text = strAppInfoText
             lblAppInfo.Refresh()
         End If
     End Sub
