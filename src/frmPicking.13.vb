@@ -99,6 +99,7 @@ Finish:
                     cboTIS_PackPalletNo.Focus()
                     Return
                 Else
+                    g_frmPopup.PopupPackPalletItemStandard(Me, txtTIS_Location, txtH_Client.Text, cboTIS_PackPalletNo.Text, False)
                 End If
 
             Case "btnTSK_ViewPallet"

@@ -647,9 +647,8 @@ Partial Public Class frmPicking2
 
         m_LastActiveControlName = CType(sender, System.Windows.Forms.Button).Name
 
-        ' The name is stored before validation. A blank pallet number stops both the TIS and TSK
-        ' branches. Only the TSK branch opens the pallet item popup, which fills the item number
-        ' text box.
+        ' The name is stored before validation. A blank pallet number stops each branch; otherwise
+        ' the pallet item popup opens for that tab.
         Select Case m_LastActiveControlName
             Case "btnTIS_ViewPallet"
                 If cboTIS_PackPalletNo.Text = "" Then
@@ -658,6 +657,7 @@ Partial Public Class frmPicking2
                     cboTIS_PackPalletNo.Focus()
                     Exit Sub
                 Else
+                    g_frmPopup.PopupPackPalletItemStandard(Me, CType(txtTIS_ItemNo, System.Windows.Forms.TextBox), txtH_Client.Text, cboTIS_PackPalletNo.Text)
                 End If
 
             Case "btnTSK_ViewPallet"
