@@ -38,6 +38,7 @@ Partial Public Class frmPicking
             Sound_Error()
             ErrorMsgBox("Item " & txtTQ_ItemNo.Text & " is currently in " & m_ProductInfo.Status & " status. Only items with ACTIVE status can be transacted.", Me.Text)
             SetFocusTextbox(txtTQ_ItemNo, False)
+            HideWaitCursor()
             Return -9
         End If
 
@@ -203,7 +204,7 @@ Partial Public Class frmPicking
                             ' For serial-tracked items the UOM always follows the order line. For
                             ' other items an entered UOM is kept only when the product's UOM list
                             ' contains it.
-                            If InStr("YTRO", m_ProductInfo.SerialNoFlag) > 0 Then
+                            If m_ProductInfo.SerialNoFlag <> "" AndAlso InStr("YTRO", m_ProductInfo.SerialNoFlag) > 0 Then
                                 ' If the Serial number flag is "Y" Or T, R or O pre-fill the UOM from SO. User cannot change UOM
                                 txtTQ_UOM.Text = .UOM
                             Else

@@ -179,7 +179,7 @@ Partial Public Class frmPicking
                         ' SkuNo are assigned, so these assignments must stay ahead of the checks.
                         m_SkuInfo.SkuNo = strSKUText
                         'SerialNoFlag = "T" (Transposed FIFO) or "Y" (FIFO) or "R" (RFID) - Not allowed in SKU pick
-                        If InStr("YTR", m_SkuInfo.SerialNoFlag) > 0 Then
+                        If m_SkuInfo.SerialNoFlag <> "" AndAlso InStr("YTR", m_SkuInfo.SerialNoFlag) > 0 Then
                             strMsg = SKU_Text(strSKUText, m_SkuInfo.ItemNo) & " is a product requiring Serial Numbers to be supplied, and thus cannot be transacted by SKU."
 
                             'Check for excessive scan qty
@@ -460,7 +460,7 @@ Partial Public Class frmPicking
                                 " item which is currently in " & m_SkuInfo.ItemStatus & _
                                 " status. Only items with ACTIVE status can be transacted."
                         End If
-                    ElseIf InStr("YTR", m_SkuInfo.SerialNoFlag) > 0 Then
+                    ElseIf m_SkuInfo.SerialNoFlag <> "" AndAlso InStr("YTR", m_SkuInfo.SerialNoFlag) > 0 Then
                         'SerialNoFlag = "T" (Transposed FIFO) or "Y" (FIFO) or "R" (RFID) - Not allowed in SKU pick
                         strMsg = SKU_Text(strSKUText, m_SkuInfo.ItemNo) & " is a product requiring Serial Numbers to be supplied, and thus cannot be transacted by SKU."
                     Else
