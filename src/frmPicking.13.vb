@@ -64,6 +64,8 @@ Partial Public Class frmPicking
         Catch ex As Exception
             RV = -998
             message = ExceptionMessage("Visual Basic error", ex)
+        Finally
+            If reader IsNot Nothing Then reader.Close()
         End Try
 
 Finish:

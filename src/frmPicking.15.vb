@@ -236,6 +236,8 @@ Partial Public Class frmPicking
         Catch ex As Exception
             sSqlStatus = CStr(-998)
             sSqlMsg = ExceptionMessage("Visual Basic error", ex)
+        Finally
+            If cntReader IsNot Nothing Then cntReader.Close()
         End Try
 
 ReadDone:
@@ -311,6 +313,8 @@ ReadDone:
         Catch ex As Exception
             sSqlStatus = CStr(-998)
             sSqlMsg = ExceptionMessage("Visual Basic error", ex)
+        Finally
+            If cntReader IsNot Nothing Then cntReader.Close()
         End Try
 
 ReadDone:
@@ -389,6 +393,8 @@ ReadDone:
             sSqlStatus = CStr(-998)
             lRtnValue = sSqlStatus
             sSqlMsg = ExceptionMessage("Visual Basic error", ex)
+        Finally
+            If cntReader IsNot Nothing Then cntReader.Close()
         End Try
 
 ReadDone:

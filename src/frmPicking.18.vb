@@ -362,6 +362,8 @@ Partial Public Class frmPicking
             Catch ex As Exception
                 intReturnValue = -998
                 strMsg = ExceptionMessage("Visual Basic error", ex)
+            Finally
+                drTemp.Close()
             End Try
         End If
 
