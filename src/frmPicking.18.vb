@@ -355,7 +355,7 @@ Partial Public Class frmPicking
                 drTemp.Close()
 
                 intReturnValue = CInt(cmdTemp.Parameters("RETURN_VALUE").Value)
-                strMsg = CStr(cmdTemp.Parameters("@sqlmsg").Value)
+                strMsg = Convert.ToString(cmdTemp.Parameters("@sqlmsg").Value)
             Catch ex As SqlException
                 intReturnValue = -999
                 strMsg = ExceptionMessage("SQL Exception", ex, cmdTemp)
