@@ -146,6 +146,10 @@ Partial Public Class frmPicking
             SQLStatus = CStr(-998)
             ReturnStatus = -998
             ErrorMessage = ExceptionMessage("Visual Basic error", ex)
+        Finally
+            If myReader IsNot Nothing AndAlso Not myReader.IsClosed Then
+                myReader.Close()
+            End If
         End Try
 
 ShowResult:
