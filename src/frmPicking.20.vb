@@ -109,7 +109,7 @@ Partial Public Class frmPicking
                     m_SDSerialNoInfo.Client = g_Client
                     m_SDSerialNoInfo.SerialNo = .SDSerialNo
                 Else
-                    m_SDSerialNoInfo.SerialNo = ""
+                    m_SDSerialNoInfo.SerialNo = .SDSerialNo
                 End If
             End If
         End With
