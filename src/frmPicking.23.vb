@@ -111,7 +111,8 @@ Partial Public Class frmPicking
             Try
                 SQLreader = .ExecuteReader
             Catch ex As Exception
-
+                Sound_Error()
+                ErrorMsgBox(ExceptionMessage("Timeout Error", ex), Me.Text)
                 GoTo ExitSub
             End Try
 
@@ -124,6 +125,8 @@ Partial Public Class frmPicking
                     lvwTS_Listview.Items.Insert(0, New ListViewItem(SQLreader("serial_no").ToString))
                 End While
             Catch ex As Exception
+                Sound_Error()
+                ErrorMsgBox("Serial list from pallet is incomplete." + vbNewLine + ExceptionMessage("Visual Basic error", ex), Me.Text)
             End Try
 
             lvwTS_Listview.EndUpdate()
@@ -261,6 +264,7 @@ ExitSub:
         Dim SQLcommand_update As New SqlClient.SqlCommand
         Dim SQLreader_update As SqlClient.SqlDataReader = Nothing
         Dim msg As String
+        Dim errMsg As String = ""
         Dim serial_no As String
         Dim SuccessTotal As Integer
         Dim RetVal As Integer
@@ -332,6 +336,7 @@ ExitSub:
                     ' Only @serial_no changes per row. Every other parameter is set once for the
                     ' whole batch.
                     .Parameters("@serial_no").Value = serial_no
+                    msg = ""
 
                     Try
                         SQLreader_update = .ExecuteReader
@@ -362,12 +367,14 @@ ExitSub:
                         RetVal = -998
                         msg = ExceptionMessage("Visual Basic error", ex)
                     End Try
+                    If SQLreader_update IsNot Nothing AndAlso Not SQLreader_update.IsClosed Then SQLreader_update.Close()
 
 ExitSub:
                     ' A negative RetVal, whether from the procedure or from the catch blocks (-996
                     ' to -999), keeps the serial in the grid. Zero or positive counts as posted.
                     If RetVal < 0 Then
                         KeepSerial = True
+                        errMsg = msg
                     Else
                         SuccessTotal += 1
                         With li
@@ -449,6 +456,8 @@ ExitSub:
                     strError.Append(vbNewLine)
                 End If
             Next
+
+            strError.Append(errMsg)
 
             Sound_Error()
             ErrorMsgBox(strError.ToString, Me.Text)
