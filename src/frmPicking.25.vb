@@ -116,6 +116,8 @@ Partial Public Class frmPicking
                 SqlStatus = CInt(-998)
                 nProcStatus = CInt(SqlStatus)
                 SqlMsg = ExceptionMessage("Visual Basic error", Except)
+            Finally
+                If Not oSelectReader.IsClosed Then oSelectReader.Close()
             End Try
 
 CheckProcStatus:
@@ -291,16 +293,20 @@ CheckProcStatus:
                 nProcStatus = oSqlCommand.Parameters.Item("RETURN_VALUE").Value
             Catch sqlPickException As SqlClient.SqlException
                 SqlStatus = CInt(-999)
+                nProcStatus = CInt(SqlStatus)
                 SqlMsg = ExceptionMessage("SQL Exception", sqlPickException, oSqlCommand)
             Catch Except As Exception
                 SqlStatus = CInt(-998)
+                nProcStatus = CInt(SqlStatus)
                 SqlMsg = ExceptionMessage("Visual Basic error", Except)
+            Finally
+                If Not oSelectReader.IsClosed Then oSelectReader.Close()
             End Try
 
 CheckProcStatus:
             If nProcStatus >= 0 Then
                 m_lvwD_ListviewPrivate.Items.Item(nSkuNewQty).SubItems(4).Text = CDbl2(m_lvwD_ListviewPrivate.Items.Item(nSkuNewQty).SubItems(4).Text) - WSSkuQty
-                m_lvwD_ListviewPrivate.Items.Item(nSkuNewQty).SubItems(3).Text = CDbl2(lvwD_Listview.Items.Item(nSkuNewQty).SubItems(3).Text) + WSSkuQty
+                m_lvwD_ListviewPrivate.Items.Item(nSkuNewQty).SubItems(3).Text = CDbl2(m_lvwD_ListviewPrivate.Items.Item(nSkuNewQty).SubItems(3).Text) + WSSkuQty
                 With LvwItem
                     .Text = ""
                     .SubItems(1).Text = ""
@@ -405,10 +411,10 @@ CheckProcStatus:
                 ErrorMsgBox("Location From must first be specified.", Me.Text)
                 SetFocusTextbox(txtTSK_Location, False)
             Else
-                ' The location is validated again only when the text no longer contains the last
+                ' The location is validated again only when the text differs from the last
                 ' validated location. This covers a location edited after its own Enter was
                 ' handled.
-                If InStr(txtTSK_Location.Text, m_PickingLocation.Location) = 0 Then
+                If txtTSK_Location.Text <> m_PickingLocation.Location Then
                     m_Location = txtTSK_Location.Text
                     If g_WarehouseInfo.CheckDigit_Flag = "Y" Then
                         'Validate location against checkdigit
