@@ -146,7 +146,7 @@ Partial Public Class frmPicking
         End If
 
         m_LastActiveControlName = CType(sender, Button).Name
-        g_frmPopup.PopupPickSOLineMatchingPallets(Me, txtTSK_Location, Me.txtH_Client.Text, Me.txtH_SONo.Text, m_PickLine.TaskActivityNo)
+        g_frmPopup.PopupPickSOLineMatchingPallets(Me, txtTIS_Location, Me.txtH_Client.Text, Me.txtH_SONo.Text, m_PickLine.TaskActivityNo)
     End Sub
 
 #End Region
