@@ -78,16 +78,15 @@ Partial Public Class frmPicking
 
         ProcessText2(txtTIS_PalletNo)
 
-        ' If the location text no longer contains the cached bare location, the location was
-        ' changed without pressing Enter on it, so it is resolved again here. InStr also
-        ' matches when the text is the bare code plus a check digit, e.g. "A0101" inside
-        ' "A0101X", so no reload happens then.
+        ' If the location text differs from the cached bare location, the location may have
+        ' been changed without pressing Enter on it or scanned with a check digit, so it is
+        ' resolved again here.
         If txtTIS_Location.Text = "" Then
             Sound_Error()
             ErrorMsgBox("Location From must first be specified.", Me.Text)
             SetFocusTextbox(txtTIS_Location, False)
             Exit Sub
-        ElseIf InStr(txtTIS_Location.Text, m_PickingLocation.Location) = 0 Then
+        ElseIf txtTIS_Location.Text <> m_PickingLocation.Location Then
             'location many have been scanned with checkdigit
             'Need to use without checkdigit
             m_Location = txtTIS_Location.Text
@@ -251,36 +250,6 @@ Partial Public Class frmPicking
         If cboTIS_ActionMode.SelectedIndex = 0 Then
             'Picking - Add Items into List
 
-            Idx = -1
-            For Each lvi In lvwTIS_Listview.Items
-                Idx = Idx + 1
-                ' Rows match on item and serial joined by "~", e.g. "ABC~123". The same serial
-                ' under a different item is a separate row.
-                If lvi.Text & "~" & lvi.SubItems(1).Text = txtTIS_ItemNo.Text & "~" & SerialNo Then
-
-                    lvwTIS_Listview.Items(Idx).Selected = True
-                    lvwTIS_Listview.EnsureVisible(Idx)
-
-                    Found = True
-
-                    Exit For
-                End If
-            Next
-            ' The matching row is already selected and scrolled into view. No error sound is
-            ' played here, unlike other rejections.
-            If Found Then
-                'Serial + item No is the same as the one already in the list
-                ErrorMsg = "Item/Serial (" & txtTIS_ItemNo.Text & " / " & SerialNo & ") has already been added to the current list."
-                ErrorMsgBox(ErrorMsg, Me.Text)
-                txtTIS_SerialNo.Text = ""
-                SetFocusTextbox(txtTIS_SerialNo, False)
-                Exit Sub
-            End If
-
-            m_SerialInfo.Client = txtH_Client.Text
-            m_SerialInfo.ItemNo = txtTIS_ItemNo.Text
-            m_SerialInfo.SerialNo = SerialNo
-
             ' Product details are looked up again only when the item number changes between
             ' scans. Otherwise the previous lookup is reused.
             If m_ProductInfo.ItemNo <> txtTIS_ItemNo.Text Then
@@ -314,6 +283,36 @@ Partial Public Class frmPicking
                 End If
             End If
 
+            Idx = -1
+            For Each lvi In lvwTIS_Listview.Items
+                Idx = Idx + 1
+                ' Rows match on item and serial joined by "~", e.g. "ABC~123". The same serial
+                ' under a different item is a separate row.
+                If lvi.Text & "~" & lvi.SubItems(1).Text = txtTIS_ItemNo.Text & "~" & SerialNo Then
+
+                    lvwTIS_Listview.Items(Idx).Selected = True
+                    lvwTIS_Listview.EnsureVisible(Idx)
+
+                    Found = True
+
+                    Exit For
+                End If
+            Next
+            ' The matching row is already selected and scrolled into view. No error sound is
+            ' played here, unlike other rejections.
+            If Found Then
+                'Serial + item No is the same as the one already in the list
+                ErrorMsg = "Item/Serial (" & txtTIS_ItemNo.Text & " / " & SerialNo & ") has already been added to the current list."
+                ErrorMsgBox(ErrorMsg, Me.Text)
+                txtTIS_SerialNo.Text = ""
+                SetFocusTextbox(txtTIS_SerialNo, False)
+                Exit Sub
+            End If
+
+            m_SerialInfo.Client = txtH_Client.Text
+            m_SerialInfo.ItemNo = txtTIS_ItemNo.Text
+            m_SerialInfo.SerialNo = SerialNo
+
             MsgText = ""
 
             ' "T" serials must exist, must be received and not yet picked, and must sit in the
@@ -340,8 +339,8 @@ Partial Public Class frmPicking
                         ' The location is compared only when the status checks passed, so each
                         ' scan shows at most one reason.
                         If MsgText = "" Then
-                            If m_SerialInfo.Location <> txtTIS_Location.Text Then
-                                MsgText = "Serial " & SerialNo & " is in location " & m_SerialInfo.Location & " and not in the specified pick location " & txtTIS_Location.Text & "!"
+                            If m_SerialInfo.Location <> m_PickingLocation.Location Then
+                                MsgText = "Serial " & SerialNo & " is in location " & m_SerialInfo.Location & " and not in the specified pick location " & m_PickingLocation.Location & "!"
                             Else
                                 ' Then it is OK to pick the serial so long as its from the specified pick location
 
