@@ -128,7 +128,7 @@ Partial Public Class frmPicking2
                         Case "O"
                             Me.btnTQ_Serial.Visible = True
                             Me.txtTQ_Qty.ReadOnly = False
-                            Me.lblTS_ItemNo.Text = Me.txtTQ_ItemNo.Text
+                            Me.lblTS_ItemNo.Text = Me.m_ProductInfo.ItemNo
                         Case Else
 
                             Me.btnTQ_Serial.Visible = False
