@@ -493,7 +493,7 @@ Partial Public Class frmPicking2
     ' open quantity and the order UOM, not from what the user typed.
     m_frmQueryWholeLoose = CType(OpenForm("frmQueryWholeLoose", True), frmQueryWholeLoose)
     m_frmQueryWholeLoose.Client = txtH_Client.Text
-    m_frmQueryWholeLoose.ItemNo = txtTQ_ItemNo.Text
+    m_frmQueryWholeLoose.ItemNo = m_PickLine.ItemNo
     m_frmQueryWholeLoose.InUOM = lblTQ_WOUOM.Text
     m_frmQueryWholeLoose.InQty = CDbl2(txtTQ_WOQtyOpen.Text)
     m_frmQueryWholeLoose.Calculate()
