@@ -52,10 +52,11 @@ Partial Public Class frmPicking2
                         dblScanQty = CDbl2(lvwItem.SubItems(3).Text)
                         dblOperOver = CDbl2(lvwItem.SubItems(11).Text)
                         dblInboundQtyTotal = dblInboundQtyTotal + dblScanQty
-                        dblInboundQtyOperational = dblInboundQtyOperational + dblOperOver
+                        dblInboundQtyOperational = dblOperOver
 
                         ' Lines sharing this SKU are tried in list order, and the first one with
-                        ' room takes the scan. Totals add up every line visited before that one.
+                        ' room takes the scan. The extended total adds up every line visited up to
+                        ' that one; each line holds the same required qty.
                         ' Example: per-scan qty 12 and required 30 give 12, then 24; a third scan
                         ' would make 36 > 30, so it moves on.
                         If dblScanQty + dblOverhead <= dblOperOver Then
@@ -176,13 +177,18 @@ Partial Public Class frmPicking2
 
                     txtTSK_ScanQtyTotal.Text = CInt2(txtTSK_ScanQtyTotal.Text) + 1
 
-                    ' A new line restarts the totals for this line only. Example: LUOMQty 12
-                    ' against required 10 gives 12 > 10, which shows the error below and disables
-                    ' posting.
+                    ' A new line adds its qty to the totals of the lines already holding this SKU.
+                    ' Example: LUOMQty 12 against required 10 gives 12 > 10, which shows the error
+                    ' below and disables posting.
                     dblScanQty = m_SkuInfo.LUOMQty
                     dblOperOver = CDbl2(m_lvwD_ListviewPrivate.Items(iDeptNumber).SubItems(4).Text)
-                    dblInboundQtyTotal = dblScanQty
+                    dblInboundQtyTotal = dblInboundQtyTotal + dblScanQty
                     dblInboundQtyOperational = dblOperOver
+                End If
+
+                If blnLineAdded = True Then
+                    m_SkuInfo.Client = txtH_Client.Text
+                    m_SkuInfo.SkuNo = sSkuNo
                 End If
 
                 ' Posting is enabled or disabled from this SKU's totals alone; other lines are not
@@ -382,11 +388,13 @@ Partial Public Class frmPicking2
                     lvwTSK_Listview.EnsureVisible(lvwTSK_Listview.Items.Count - 1)
                     txtTSK_ScanQtyTotal.Text = CInt2(txtTSK_ScanQtyTotal.Text) + 1
 
-                    dblScanQty = m_SkuInfo.LUOMQty
+                    ' A line already holding this SKU had no room, so its extended qty counts
+                    ' towards the required qty as well.
+                    dblScanQty = dblScanQty + m_SkuInfo.LUOMQty
                     dblOperOver = CDbl2(m_lvwD_ListviewPrivate.Items(iDeptNumber).SubItems(4).Text)
                 End If
-                ' In this path the quantities belong to the single line just changed or added, not
-                ' to totals across lines with the same SKU.
+                ' In this path the quantities belong to the first line with this SKU, plus the
+                ' line just added when it had no room.
                 If dblScanQty > dblOperOver Then
                     If rbH_PickBySO.Checked = True Then
                         Sound_Error()
