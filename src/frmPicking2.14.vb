@@ -67,6 +67,7 @@ Partial Public Class frmPicking2
             ErrorMsgBox(txtTSK_SkuNo.Text & " is not a valid SKU number.", Me.Text)
             txtTSK_SkuNo.Text = ""
             SetFocusTextbox(txtTSK_SkuNo)
+            HideWaitCursor()
             Return -7
         End If
 
@@ -78,6 +79,7 @@ Partial Public Class frmPicking2
                         "items with ACTIVE status can be transacted.", Me.Text)
             txtTSK_SkuNo.Text = ""
             SetFocusTextbox(txtTSK_SkuNo)
+            HideWaitCursor()
             Return -8
         End If
 
@@ -95,6 +97,7 @@ Partial Public Class frmPicking2
                         "transacted.", Me.Text)
             txtTSK_SkuNo.Text = ""
             SetFocusTextbox(txtTSK_SkuNo)
+            HideWaitCursor()
             Return -9
         End If
 
