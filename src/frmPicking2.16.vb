@@ -184,7 +184,7 @@ Partial Public Class frmPicking2
             .Parameters("@sqlmsg").Direction = ParameterDirection.Output
             .Parameters.Add(New SqlParameter("@so_no", txtH_SONo.Text))
             .Parameters.Add(New SqlParameter("@line_no", ""))
-            .Parameters.Add(New SqlParameter("@pallet_no_to", cboTQ_PackPalletNo.Text))
+            .Parameters.Add(New SqlParameter("@pallet_no_to", cboTSK_PackPalletNo.Text))
             .Parameters.Add(New SqlParameter("@despatch_station", g_UserProfile.DespatchStation))
             .Parameters.Add(New SqlParameter("@pallet_no_from", txtTSK_PalletNo.Text))
             .Parameters.Add(New SqlParameter("@warehouse_from", g_UserProfile.Warehouse))
@@ -238,6 +238,8 @@ Partial Public Class frmPicking2
                         errNumber = CInt(status)
                         errMessage = ExceptionMessage("Visual Basic error", Exc)
 
+                    Finally
+                        If Not dbReader.IsClosed Then dbReader.Close()
                     End Try
                 Catch SQLexc As SqlException
                     status = -996
@@ -548,10 +550,10 @@ Partial Public Class frmPicking2
         End If
 
 
-        ' Revalidates only when the location text no longer contains the resolved location, e.g.
-        ' it was edited without pressing Enter. A scan with a check digit still contains the
-        ' resolved location and is not rechecked.
-        If InStr(txtTSK_Location.Text, m_PickingLocation.Location) = 0 Then
+        ' Revalidates whenever the location text differs from the resolved location, e.g.
+        ' it was edited without pressing Enter. A scan with a check digit differs from the
+        ' resolved location and is rechecked.
+        If txtTSK_Location.Text <> m_PickingLocation.Location Then
 
             m_Location = txtTSK_Location.Text
 
