@@ -416,14 +416,6 @@ Partial Public Class frmPicking
 
     Private Sub btnTSK_PostTrx_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTSK_PostTrx.Click
 
-        ' The fields are unlocked before validating, so the operator can correct them if a check
-        ' below fails. Unlike Start Scan, the location is not matched against m_PickingLocation
-        ' here.
-        cboTSK_PackPalletNo.Enabled = True
-        txtTSK_Location.ReadOnly = False
-        txtTSK_PalletNo.ReadOnly = False
-        btnTSK_Clear.Enabled = True
-
         If cboTSK_PackPalletNo.Text = "" Then
             Sound_Error()
             ErrorMsgBox("Despatch Pallet No must be specified.", Me.Text)
@@ -458,6 +450,10 @@ Partial Public Class frmPicking
         If retcode >= 0 Then
 
             ' Prepare for new trx by scanning of SKUs
+            cboTSK_PackPalletNo.Enabled = True
+            txtTSK_Location.ReadOnly = False
+            txtTSK_PalletNo.ReadOnly = False
+            btnTSK_Clear.Enabled = True
             txtTSK_SkuNo.Text = ""
             txtTSK_ScanQtyTotal.Text = ""
             lvwTSK_Listview.Items.Clear()

@@ -297,12 +297,6 @@ Partial Public Class frmPicking
     Private Sub btnTIS_PostTrx_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTIS_PostTrx.Click
         Dim intRetValue As Integer
 
-        ' Location and both pallet fields are unlocked before the checks and the post run, so they
-        ' stay editable whatever the result.
-        cboTIS_PackPalletNo.Enabled = True
-        txtTIS_Location.ReadOnly = False
-        txtTIS_PalletNo.ReadOnly = False
-
         If cboTIS_PackPalletNo.Text = "" Then
             Sound_Error()
             ErrorMsgBox("Pack Pallet No must be specified.", Me.Text)
@@ -329,6 +323,9 @@ Partial Public Class frmPicking
         ' More than zero also means the whole order is finished.
         intRetValue = TIS_PostTrx_Processing()
         If intRetValue >= 0 Then
+            cboTIS_PackPalletNo.Enabled = True
+            txtTIS_Location.ReadOnly = False
+            txtTIS_PalletNo.ReadOnly = False
             txtTIS_ItemNo.Text = ""
             txtTIS_SerialNo.Text = ""
             txtTIS_ScanQtyTotal.Text = ""

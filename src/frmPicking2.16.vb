@@ -17,13 +17,6 @@ Partial Public Class frmPicking2
         Dim lErrorInProcessing As Integer
         Dim lb_ValidateLocationPallet As Boolean
 
-        ' These controls are re-enabled before any check, so they stay editable even when
-        ' validation below exits early.
-        cboTSK_PackPalletNo.Enabled = True
-        txtTSK_Location.ReadOnly = False
-        txtTSK_PalletNo.ReadOnly = False
-        btnTSK_Clear.Enabled = True
-
         If cboTSK_PackPalletNo.Text = "" Then
             Sound_Error()
             ErrorMsgBox("Despatch Pallet No must be specified.", Me.Text)
@@ -60,6 +53,10 @@ Partial Public Class frmPicking2
         ' Zero covers both an empty scan list and a fully posted one. Negative results skip this
         ' reset so the failed rows stay on screen.
         If lErrorInProcessing >= 0 Then
+            cboTSK_PackPalletNo.Enabled = True
+            txtTSK_Location.ReadOnly = False
+            txtTSK_PalletNo.ReadOnly = False
+            btnTSK_Clear.Enabled = True
             txtTSK_SkuNo.Text = ""
             txtTSK_ScanQtyTotal.Text = ""
             lvwTSK_Listview.Items.Clear()

@@ -142,7 +142,7 @@ Partial Public Class frmPicking2
         m_LastActiveControlName = CType(sender, Button).Name
         ' The popup offers pallets that match this order's task activity and fills the textbox
         ' passed in.
-        g_frmPopup.PopupPickSOLineMatchingPallets(Me, txtTSK_Location, txtH_Client.Text, txtH_SONo.Text, m_PickLine.TaskActivityNo)
+        g_frmPopup.PopupPickSOLineMatchingPallets(Me, txtTIS_Location, txtH_Client.Text, txtH_SONo.Text, m_PickLine.TaskActivityNo)
 
     End Sub
 
@@ -238,7 +238,7 @@ Partial Public Class frmPicking2
         lvwTIS_Listview.Items.Clear()
         txtTIS_ItemNo.Text = ""
         txtTIS_SerialNo.Text = ""
-        txtTSK_ScanQtyTotal.Text = ""
+        txtTIS_ScanQtyTotal.Text = ""
 
         ' Despatch pallet, location and pallet are locked for the whole scan, so every scan posted
         ' belongs to the source checked at Start Scan. ResetTrxItemSerialPage and Post unlock
@@ -289,12 +289,6 @@ Partial Public Class frmPicking2
     Private Sub btnTIS_PostTrx_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTIS_PostTrx.Click
         Dim iNoOfDetail As Integer
 
-        ' These fields are unlocked before the checks below, so they stay editable even when
-        ' posting stops on a missing value.
-        cboTIS_PackPalletNo.Enabled = True
-        txtTIS_Location.ReadOnly = False
-        txtTIS_PalletNo.ReadOnly = False
-
         '------------------------------------------------------
         'Despatch Pallet Must Be Scanned
         '------------------------------------------------------
@@ -338,6 +332,9 @@ Partial Public Class frmPicking2
             '---------------------------------------
             'Reset Trx_Item_Serial Page for Next Trx
             '---------------------------------------
+            cboTIS_PackPalletNo.Enabled = True
+            txtTIS_Location.ReadOnly = False
+            txtTIS_PalletNo.ReadOnly = False
             txtTIS_ItemNo.Text = ""
             txtTIS_SerialNo.Text = ""
             txtTIS_ScanQtyTotal.Text = ""
