@@ -54,10 +54,12 @@ Partial Public Class frmPicking2
                         End If
                     End If
 
-                    ' Focus goes to the work order field whenever a client is set, whichever pick
-                    ' mode is checked.
+                    ' Focus goes to the order field of the checked pick mode whenever a client is
+                    ' set.
                     If txtH_Client.Text = "" Then
                         g_FocusControl = txtH_Client
+                    ElseIf rbH_PickBySO.Checked Then
+                        g_FocusControl = txtH_SONo
                     Else
                         g_FocusControl = txtH_WONo
                     End If
@@ -112,7 +114,7 @@ Partial Public Class frmPicking2
                 Case Is = "btnTQ_Location"
                     m_LastActiveControlName = ""
                     If g_frmPopup.IsSelected Then
-                        If Not g_frmPopup.SelectedResult = txtTQ_UOM.Text Then
+                        If Not g_frmPopup.SelectedResult = txtTQ_WOLocationFrom.Text Then
                             txtTQ_WOLocationFrom.Text = g_frmPopup.SelectedResult
                             txtTQ_WOPalletFrom.Text = g_frmPopup.SelectedResult2
                             ' The warehouse must be set on m_TempLocation together with the
