@@ -145,6 +145,8 @@ Partial Public Class frmPicking2
         Catch oExcept As Exception
 
             'If there is a network or database error, the exception will be caught here.
+            Sound_Error()
+            ErrorMsgBox("Sales order " & txtH_SONo.Text & " could not be read in full. " & oExcept.Message, Me.Text)
 
         End Try
 
@@ -285,6 +287,8 @@ Partial Public Class frmPicking2
         Catch oExcept As Exception
 
             'If there is a network or database error, the exception will be caught here.
+            Sound_Error()
+            ErrorMsgBox("Sales order " & txtH_SONo.Text & " could not be read in full. " & oExcept.Message, Me.Text)
 
         End Try
 

@@ -6,6 +6,8 @@ Imports WMS_RF3_ClassLibrary
 Partial Public Class frmPicking2
     Inherits WMS_RF3_ControlLibrary.CSForm
 
+    Private m_PickOrderFailed As Boolean = False
+
     Private Sub InitDIListview(ByRef InListview As ListView)
         AddDIListviewCaptions(InListview, "Item No", clsDataIdentifier.DI_TYPES.ItemNo)
         AddDIListviewCaptions(InListview, "Item Desc")
@@ -278,6 +280,9 @@ Partial Public Class frmPicking2
         m_CurrentPickCount = 0
 
         RF3_PICK_GET_PICK_ORDER()
+        If m_PickOrderFailed Then
+            Exit Sub
+        End If
         RF3_PICK_GET_PACKING_PALLET()
         ' Stored only after both fields pass validation, even when the order returns no lines.
         CE_USER_CONFIG_UpdateValue(g_UserProfile.UserID, "LAST_ACCESSED_PICK_WO_NO", txtH_WONo.Text)
@@ -394,19 +399,24 @@ Partial Public Class frmPicking2
         item_qty_moved = 0
         item_qty_balance = 0
         Err_String = ""
+        m_PickOrderFailed = False
 
         lvwOI_Listview.Items.Clear()
         m_lvwD_ListviewPrivate.Items.Clear()
 
-        ' If the query cannot run, both lists stay empty and the status falls back to the work
-        ' order info below.
+        ' If the query cannot run, both lists stay empty and the operator is told of the error.
         Try
             dr = cmd.ExecuteReader
         Catch ex As Exception
-            GoTo exit_sub
+            m_PickOrderFailed = True
+            m_tabDetail_Dirty = False
+            HideWaitCursor()
+            Sound_Error()
+            ErrorMsgBox("Unable to load work order " & txtH_WONo.Text & ". " & ex.Message, Me.Text)
+            Exit Sub
         End Try
 
-        ' Any error while reading is swallowed, and the rows already added stay listed.
+        ' An error while reading is reported, and the rows already added stay listed.
         Try
             While dr.Read
 
@@ -500,6 +510,8 @@ Partial Public Class frmPicking2
                 End Select
             End While
         Catch ex As Exception
+            Sound_Error()
+            ErrorMsgBox("Work order " & txtH_WONo.Text & " could not be read in full. " & ex.Message, Me.Text)
         End Try
         Try
             dr.Close()
