@@ -247,9 +247,17 @@ Partial Public Class frmPickingAdhoc
         ' An output VarChar needs a size, and 50 bounds the SO number that can come back.
         lcmd.Parameters.Add(New SqlParameter("@so_no", SqlDbType.VarChar, 50))
         lcmd.Parameters("@so_no").Direction = ParameterDirection.Output
-        lcmd.ExecuteNonQuery()
-        txtH_SONo.Text = lcmd.Parameters("@so_no").Value.ToString
+        Try
+            lcmd.ExecuteNonQuery()
+            txtH_SONo.Text = lcmd.Parameters("@so_no").Value.ToString
+        Catch ex As Exception
+            lResult = "SQL Server error: " & ex.Message
+        End Try
         HideWaitCursor()
+        If lResult <> "" Then
+            Sound_Error()
+            ErrorMsgBox(lResult, Me.Text)
+        End If
 
     End Sub
     Private Sub btnH_Client_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnH_Client.Click
