@@ -480,8 +480,8 @@ PossibleNextOne2:
                     .SubItems.Add(m_MobilePalletInfo(I).UDF1)
                     .SubItems.Add(m_MobilePalletInfo(I).UDF2)
                     .SubItems.Add(m_MobilePalletInfo(I).UDF3)
+                    .SubItems.Add(m_MobilePalletInfo(I).UDF4)
                     .SubItems.Add(m_MobilePalletInfo(I).UDF5)
-                    .SubItems.Add(m_MobilePalletInfo(I).UDF3)
                 End With
                 lvwD_MobilePalletContents.Items.Add(objListItem)
             Next I
