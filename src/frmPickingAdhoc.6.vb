@@ -348,7 +348,13 @@ Partial Public Class frmPickingAdhoc
             ' is requested.
             If iSKUCount = 1 Then
                 ' If have exactly 1 SKU, then pick by whole carton.
+                txtTL_CartonNo.Text = sCartonNo
                 PickWholeCarton()
+                ' PickWholeCarton clears the carton field only when the move succeeded.
+                If txtTL_CartonNo.Text <> "" Then
+                    txtT_CartonNo.Focus()
+                    Exit Sub
+                End If
                 bWholeCartonPicked = True
             End If
         End If
