@@ -208,10 +208,14 @@ Partial Public Class frmPickingAdhoc
                 '' Check for empty Qty
                 If txtT_Qty.Text = "" Then Exit Sub
 
-                ' Enter on qty picks straight away when an item number is already there. Otherwise
-                ' the item number is asked for next.
+                ' Enter on qty picks straight away when an item number is already there, from
+                ' the carton when one is given. Otherwise the item number is asked for next.
                 If txtT_ItemNo.Text <> "" And txtT_Qty.Text <> "" Then
-                    PickQty()
+                    If txtT_CartonNo.Text = "" Then
+                        PickQty()
+                    Else
+                        PickPartialCarton()
+                    End If
                 Else
                     SetFocusTextbox(txtT_ItemNo, True)
                 End If
