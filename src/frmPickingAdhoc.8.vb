@@ -22,6 +22,7 @@ Partial Public Class frmPickingAdhoc
 
         Select Case sType
             Case "ITM"
+                txtU_CartonNo.Text = ""
                 txtU_ItemNo.Text = lvwD_MobilePalletContents.Items(iIndex).SubItems(2).Text
                 txtU_Qty.Text = lvwD_MobilePalletContents.Items(iIndex).SubItems(3).Text
 
@@ -359,8 +360,11 @@ Partial Public Class frmPickingAdhoc
         End If
 
         m_UndoPalletNo = SP_RF3_GET_NEW_PALLET_NO(txtH_Client.Text, "")
-        ' Field and cached number are set together, so CheckUndoParameters treats this number as
-        ' already looked up.
+        m_UndoPalletInfo.ListProcessingMode = 65535
+        m_UndoPalletInfo.Client = txtH_Client.Text
+        m_UndoPalletInfo.PalletNo = m_UndoPalletNo
+        ' Field, cached number and pallet info are set together, so CheckUndoParameters treats
+        ' this number as already looked up.
         txtU_DestPalletNo.Text = m_UndoPalletNo
     End Sub
 
@@ -401,6 +405,10 @@ Partial Public Class frmPickingAdhoc
             Return False
         End If
 
+        If txtU_DestLocation.Text <> m_UndoLocation.Location Then
+            If ValidateUndoLocation() = False Then Return False
+        End If
+
 
         If txtU_DestPalletNo.Text = "" Then
             Sound_Error()
@@ -433,7 +441,7 @@ Partial Public Class frmPickingAdhoc
                     Return False
                 End If
 
-                If m_UndoPalletInfo.Location <> txtU_DestLocation.Text Then
+                If m_UndoPalletInfo.Location <> m_UndoLocation.Location Then
                     Sound_Error()
                     ErrorMsgBox("The Undo Destination Pallet is already in location " & m_UndoPalletInfo.Location & " and is not in location " & txtU_DestLocation.Text & ".", Me.Text)
                     m_UndoPalletNo = ""
