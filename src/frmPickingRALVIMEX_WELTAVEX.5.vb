@@ -35,6 +35,8 @@ Partial Public Class frmPickingRALVIMEX_WELTAVEX
                         If g_frmPopup.SelectedResult <> txtH_Client.Text Then
                             ClearHeaderPage()
                             ClearDetailPage()
+                            lvwD_Listview.Items.Clear()
+                            cboT_PackPalletNo.Items.Clear()
                             ' ClearHeaderPage does not clear txtH_Client, so the new client
                             ' survives the clearing above.
                             txtH_Client.Text = g_frmPopup.SelectedResult
@@ -511,6 +513,8 @@ Partial Public Class frmPickingRALVIMEX_WELTAVEX
             End While
 
         Catch ex As Exception
+            Sound_Error()
+            ErrorMsgBox(ex.Message, Me.Text)
 
         End Try
 
