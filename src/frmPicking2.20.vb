@@ -319,6 +319,8 @@ Partial Public Class frmPicking2
                 cboTQ_PackPalletNo.Items.Add(rs("pallet_no").ToString)
             Loop
         Catch ex As Exception
+            Sound_Error()
+            ErrorMsgBox(ex.Message, Me.Text)
         End Try
         If rs IsNot Nothing Then rs.Close()
         HideWaitCursor()

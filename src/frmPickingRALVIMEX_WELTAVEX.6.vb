@@ -190,7 +190,7 @@ Partial Public Class frmPickingRALVIMEX_WELTAVEX
                 Exit Do
             Loop
         Catch ex As Exception
-
+            ErrorMsgBox(ex.Message, Me.Text)
         End Try
         ' The reader is closed outside the Try, so it is also closed after a failed read.
         If rs IsNot Nothing Then rs.Close()
@@ -213,16 +213,19 @@ Partial Public Class frmPickingRALVIMEX_WELTAVEX
         conn.Parameters.Add(New System.Data.SqlClient.SqlParameter("@wo_no", txtH_WONo.Text))
         conn.Parameters.Add(New System.Data.SqlClient.SqlParameter("@item_no", txtT_ItemNo.Text))
         errNumber = 0
+        txtT_WOQtyOpen.Text = ""
+        lblT_WOUOM.Text = ""
         Try
             rs = conn.ExecuteReader()
-            ' Only the first row is read. If there is no row, the open quantity and UOM keep their
-            ' previous values.
+            ' Only the first row is read. If there is no row, the open quantity and UOM stay
+            ' blank.
             Do While rs.Read
                 txtT_WOQtyOpen.Text = rs("qty_open").ToString
                 lblT_WOUOM.Text = rs("uom").ToString
                 Exit Do
             Loop
         Catch ex As Exception
+            ErrorMsgBox(ex.Message, Me.Text)
         End Try
         If rs IsNot Nothing Then rs.Close()
         HideWaitCursor()
@@ -248,6 +251,7 @@ Partial Public Class frmPickingRALVIMEX_WELTAVEX
                 cboT_PackPalletNo.Items.Add(rs("pallet_no").ToString)
             Loop
         Catch ex As Exception
+            ErrorMsgBox(ex.Message, Me.Text)
         End Try
         If rs IsNot Nothing Then rs.Close()
         HideWaitCursor()
