@@ -86,8 +86,7 @@ Partial Public Class frmPopup
                 GoTo SkipRead
             End Try
 
-            ' An error while reading ends the loop quietly. Rows added so far stay in the list and
-            ' no error row is added.
+            ' An error while reading ends the loop with an error row after the rows added so far.
             Try
 				Do While dtrData.Read
 					iRowCount += 1
@@ -114,7 +113,8 @@ Partial Public Class frmPopup
 
 				Loop
 			Catch ex As Exception
-				' do nothing
+				iRowCount += 1
+				ListView1.Items.Add(New ListViewItem(New String() {CStr(iRowCount), ExceptionMessage("Read Error", ex, objCMD)}))
 			End Try
 
 			Try
@@ -207,17 +207,18 @@ SkipRead:
 
 			Try
 				dtrData = .ExecuteReader()
-			Catch SQLex As SqlClient.SqlException
+			Catch SQLex As SqlServerCe.SqlCeException
 				' The first column of this list holds row_id, so an error row leaves it empty
 				' instead of numbering it.
-				ListView1.Items.Add(New ListViewItem(New String() {"", ExceptionMessage("SQL Exception", SQLex, Nothing)}))
+				ListView1.Items.Add(New ListViewItem(New String() {"", ExceptionMessage("SQL Exception", SQLex)}))
 				GoTo SkipRead
 			Catch ex As Exception
 				ListView1.Items.Add(New ListViewItem(New String() {"", ExceptionMessage("Timeout Error", ex)}))
 				GoTo SkipRead
 			End Try
 
-			' Same partial-read rule as the customer list: rows read before an error stay shown.
+			' Same partial-read rule as the customer list: rows read before an error stay shown, then
+			' an error row.
 			Try
 				Do While dtrData.Read
 
@@ -237,7 +238,7 @@ SkipRead:
 
 				Loop
 			Catch ex As Exception
-				' do nothing
+				ListView1.Items.Add(New ListViewItem(New String() {"", ExceptionMessage("Read Error", ex)}))
 			End Try
 
 			Try
@@ -378,7 +379,8 @@ SkipRead:
 
 				Loop
 			Catch ex As Exception
-				' do nothing
+				iRowCount += 1
+				ListView1.Items.Add(New ListViewItem(New String() {CStr(iRowCount), ExceptionMessage("Read Error", ex, objCMD)}))
 			End Try
 
 			Try
@@ -531,7 +533,8 @@ SkipRead:
 
 				Loop
 			Catch ex As Exception
-				' do nothing
+				iRowCount += 1
+				ListView1.Items.Add(New ListViewItem(New String() {CStr(iRowCount), ExceptionMessage("Read Error", ex, objCMD)}))
 			End Try
 
 			Try
