@@ -78,7 +78,7 @@ Partial Public Class frmPopup
 			GoTo PopupExit
 		End Try
 
-		' An error part way through reading is swallowed, and the rows already added stay in the
+		' An error part way through reading adds an error row after the rows already added to the
 		' list.
 		Try
 			'Write the data to the output window
@@ -88,7 +88,8 @@ Partial Public Class frmPopup
 			End While
 
 		Catch oException
-			'Do nothing
+			iRecords += 1
+			Me.ListView1.Items.Add(New ListViewItem(New String() {CStr(iRecords), ExceptionMessage("Read Error", oException, oCmd)}))
 		End Try
 
 		Try
@@ -346,7 +347,8 @@ PopupExit:
 			End While
 
 		Catch oException
-			'Do nothing
+			iRecords += 1
+			Me.ListView1.Items.Add(New ListViewItem(New String() {CStr(iRecords), ExceptionMessage("Read Error", oException, oCmd)}))
 		End Try
 
 		Try
@@ -488,7 +490,7 @@ PopupExit:
 			End While
 
 		Catch oException
-			'Do nothing
+			iError = -1
 		End Try
 
 		Try
@@ -629,7 +631,8 @@ PopupExit:
 			End While
 
 		Catch oException
-			'Do nothing
+			iRecords += 1
+			ListView1.Items.Add(New ListViewItem(New String() {CStr(iRecords), ExceptionMessage("Read Error", oException, oCmd)}))
 		End Try
 
 		Try
