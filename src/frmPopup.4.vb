@@ -64,8 +64,8 @@ Partial Public Class frmPopup
             GoTo Exit_PopupProductPickfaces
         End Try
 
-        ' A failure partway through reading keeps the rows already added and still shows the
-        ' popup.
+        ' A failure partway through reading keeps the rows already added, adds an error row after
+        ' them and still shows the popup.
         Try
             Do While SQLreader.Read
                 ' Only rows for the user's warehouse are listed, and rowctr counts only listed
@@ -87,6 +87,8 @@ Partial Public Class frmPopup
                 End If
             Loop
         Catch ex As Exception
+            rowctr += 1
+            ListView1.Items.Add(New ListViewItem(New String() {CStr(rowctr), ExceptionMessage("Read Error", ex, SQLcmd)}))
         End Try
 
         Try
@@ -187,6 +189,8 @@ Exit_PopupProductPickfaces:
                 ListView1.Items.Add(oItem)
             Loop
         Catch ex As Exception
+            rowctr += 1
+            ListView1.Items.Add(New ListViewItem(New String() {CStr(rowctr), ExceptionMessage("Read Error", ex, SQLcmd)}))
         End Try
 
         Try
@@ -376,38 +380,44 @@ Exit_PopupProductPPQ:
 
         ShowWaitCursor()
 
-        For Each RowItr In ListView1.Items
-            RowNum += 1  ' Adjust row number by one to be zero based.
-            ' Always ignore through good row.
-            If ThisSearch = MatchText Then
-                If RowNum <= MatchRow Then
-                    Continue For
-                End If
-            End If
-            ' Match in first column.
-            If RowItr.Text Like PatternMatch Then
-                Found = True
-            End If
-            ' Match in remaining columns.
-            If ColCount > 1 And Not Found Then
-                ' .SubItem collection starts at "1" to match listview column index.
-                For ColCtr = 1 To ColCount - 1
-                    If RowItr.SubItems(ColCtr).Text Like PatternMatch Then
-                        Found = True
-                        Exit For
+        Try
+            For Each RowItr In ListView1.Items
+                RowNum += 1  ' Adjust row number by one to be zero based.
+                ' Always ignore through good row.
+                If ThisSearch = MatchText Then
+                    If RowNum <= MatchRow Then
+                        Continue For
                     End If
-                Next ColCtr
-            End If
-            If Found Then
-                ' The match position and text are kept for the next Find.
-                MatchRow = RowNum
-                ListView1.Items(RowNum).Selected = False  ' All other rows...
-                ListView1.Items(RowNum).Selected = True
-                ListView1.EnsureVisible(RowNum)
-                MatchText = ThisSearch
-                Exit For
-            End If
-        Next RowItr
+                End If
+                ' Match in first column.
+                If RowItr.Text Like PatternMatch Then
+                    Found = True
+                End If
+                ' Match in remaining columns.
+                If ColCount > 1 And Not Found Then
+                    ' .SubItem collection starts at "1" to match listview column index.
+                    For ColCtr = 1 To Math.Min(ColCount, RowItr.SubItems.Count) - 1
+                        If RowItr.SubItems(ColCtr).Text Like PatternMatch Then
+                            Found = True
+                            Exit For
+                        End If
+                    Next ColCtr
+                End If
+                If Found Then
+                    ' The match position and text are kept for the next Find.
+                    MatchRow = RowNum
+                    ListView1.Items(RowNum).Selected = False  ' All other rows...
+                    ListView1.Items(RowNum).Selected = True
+                    ListView1.EnsureVisible(RowNum)
+                    MatchText = ThisSearch
+                    Exit For
+                End If
+            Next RowItr
+        Catch ex As ArgumentException
+            HideWaitCursor()
+            MsgBox("'" & ThisSearch & "' is not a valid search pattern.", MsgBoxStyle.OkOnly, "Find")
+            Exit Sub
+        End Try
         HideWaitCursor()
 
         ' A miss after an earlier hit on the same text means the list was searched to the end.

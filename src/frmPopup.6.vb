@@ -78,7 +78,8 @@ Partial Public Class frmPopup
             Exit Sub
         End Try
 
-        ' A failure partway through reading keeps the rows already added.
+        ' A failure partway through reading keeps the rows already added and adds an error row after
+        ' them.
         Try
             While oReader.Read()
                 If InFilterColumn <> "" Then
@@ -103,6 +104,7 @@ Partial Public Class frmPopup
                 PopupAddRow(sValues)
             End While
         Catch ex As Exception
+            PopupAddRow(ExceptionMessage("Read Error", ex, InCmd))
         End Try
 
         Try
