@@ -383,6 +383,8 @@ Partial Public Class frmPopup
 
                 End While
             Catch ReadEx As Exception
+                var_Counter = var_Counter + 1
+                ListView1.Items.Add(New ListViewItem(New String() {CType(var_Counter, String), ExceptionMessage("Read Error", ReadEx, myCommand), ""}))
             End Try
 
             Try : myReader.Close() : Catch sqlEx As SqlException : End Try
