@@ -410,6 +410,8 @@ Public Class frmPutaway
             intSQLStatus = (-998)
             strSQLMsg = ExceptionMessage("Visual Basic error", Ex)
 
+        Finally
+            If sqlReader IsNot Nothing Then sqlReader.Close()
         End Try
 
 Process_Reply:
@@ -533,6 +535,8 @@ Process_Reply:
             intSQLStatus = (-998)
             strSQLMsg = ExceptionMessage("Visual Basic error", Ex)
 
+        Finally
+            If sqlReader IsNot Nothing Then sqlReader.Close()
         End Try
 
 Process_Reply:
@@ -575,8 +579,8 @@ Process_Reply:
     Private Sub txtClient_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtClient.KeyUp
         Dim KeyCode As System.Windows.Forms.Keys = CType(e.KeyCode, System.Windows.Forms.Keys)
         If KeyCode = Keys.Enter Then
-            ' The client is checked only when it has changed.
-            If m_ClientInfo.Client <> txtClient.Text Then
+            ' The client is checked when it has changed or was not found before.
+            If m_ClientInfo.Client <> txtClient.Text OrElse (txtClient.Text <> "" AndAlso m_ClientInfo.ClientExists = False) Then
                 m_ClientInfo.Client = txtClient.Text
                 RememberClient(txtClient.Text)
                 If txtClient.Text <> "" Then
