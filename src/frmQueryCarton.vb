@@ -704,7 +704,7 @@ Public Class frmQueryCarton
                 g_frmPopup.PopupCartonNos(Me, txtCartonNo, txtClient.Text, g_UserProfile.UserID, "CS")
 
             Case Else
-                g_frmPopup.PopupCartonNos(Me, txtCartonNo, txtClient.Text, g_UserProfile.UserID, "PL")
+                g_frmPopup.PopupCartonNos(Me, txtCartonNo, txtClient.Text, g_UserProfile.UserID, IIf(m_ClientInfo.CartonMethod = "CS", "CS", "PL"))
         End Select
     End Sub
 
