@@ -111,9 +111,9 @@ Partial Public Class frmQueryLocation
                         Else
                             g_FocusControl = txtWarehouse
                         End If
+                    Else
+                        g_FocusControl = txtWarehouse
                     End If
-
-                    g_FocusControl = txtWarehouse
 
                 Case "btnLocation"
                     ' Clear flag
