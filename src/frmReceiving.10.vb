@@ -357,6 +357,8 @@ Partial Public Class frmReceiving
                 StatusParam = -998
                 ReturnValue = StatusParam
                 ErrorString = ExceptionMessage("Visual Basic error", Exc)
+            Finally
+                If Not sdr.IsClosed Then sdr.Close()
             End Try
         End If
 
