@@ -81,6 +81,8 @@ Partial Public Class frmReceiving
         Catch ex As Exception
             sRetVal = CStr(-998)
             sRetMessage = ExceptionMessage("Visual Basic error", ex)
+        Finally
+            If dsReader IsNot Nothing AndAlso Not dsReader.IsClosed Then dsReader.Close()
         End Try
 
 ExitPoint:
@@ -158,6 +160,8 @@ ExitPoint:
         Catch ex As Exception
             sRetVal = CStr(-998)
             sRetMessage = ExceptionMessage("Visual Basic error", ex)
+        Finally
+            If dsReader IsNot Nothing AndAlso Not dsReader.IsClosed Then dsReader.Close()
         End Try
 
 ' The status codes and their order match RF3_RECEIPT_SAVE_RECEIPT_MASTER: -996 or -997 on execute,
@@ -242,6 +246,8 @@ ExitPoint:
         Catch ex As Exception
             iRetVal = -998
             sRetMessage = ExceptionMessage("Visual Basic error", ex)
+        Finally
+            If dsReader IsNot Nothing AndAlso Not dsReader.IsClosed Then dsReader.Close()
         End Try
 
 ExitPoint:

@@ -111,6 +111,8 @@ Partial Public Class frmReceivingPallet
         Catch ex As Exception
             SQLErrNumber = -998
             SQLErrDesc = ExceptionMessage("Visual Basic error", ex)
+        Finally
+            If dsDataReader IsNot Nothing AndAlso Not dsDataReader.IsClosed Then dsDataReader.Close()
         End Try
 
 blockExit:
@@ -313,6 +315,8 @@ blockExit:
             SQLErrNumber = -998
             ret = SQLErrNumber
             SQLErrDesc = ExceptionMessage("Visual Basic error", ex)
+        Finally
+            If dsDataReader IsNot Nothing AndAlso Not dsDataReader.IsClosed Then dsDataReader.Close()
         End Try
 
 blockExit:
@@ -395,6 +399,8 @@ blockExit:
             SQLErrNumber = -998
             ret = SQLErrNumber
             SQLErrDesc = ExceptionMessage("Visual Basic error", ex)
+        Finally
+            If dsDataReader IsNot Nothing AndAlso Not dsDataReader.IsClosed Then dsDataReader.Close()
         End Try
 
 blockExit:
