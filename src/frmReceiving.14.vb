@@ -402,6 +402,7 @@ Partial Public Class frmReceiving
         l_intErrorNo = RF3_RECEIPT_SAVE_RECEIPT_MASTER()
 
         If l_intErrorNo <> 0 Then     'If got error, debug here.
+            SaveReceiptHeader = l_intErrorNo
         Else  'If no error then carry on.
             ' The receipt is reloaded only after a successful save.
             GetReceiptRecord()
