@@ -187,6 +187,9 @@ Partial Public Class frmReceiving
 
         If txtTPC_ItemNo.Text = "" Then
             Sound_Error()
+            ErrorMsgBox("Item No must be specified.", Me.Text)
+            SetFocusTextbox(txtTPC_ItemNo, False)
+            Exit Sub
         End If
 
         Me.Panel_TPC.Enabled = True
