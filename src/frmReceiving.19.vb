@@ -40,11 +40,11 @@ Partial Public Class frmReceiving
                 'Perform an attribute checking if the SKU scan mode = scan on posttrx
                 If m_SKUTrxMode = modGlobalEnums.SKUTrxModeEnum.ValidateOnPostTrx Then
                     sku = lvi.SubItems(1).Text
-                    'Perform a serial checkdigit check
+                    'Perform an item checkdigit check
                     If m_ClientInfo.ProductCheckdigitFlag = "Y" Or m_ClientInfo.ProductCheckdigitFlag = "T" Then
                         ' A line that fails the check digit is left out of the totals and the
                         ' attribute check; the posting loop below does not look at this.
-                        If clsCheckdigit.VerifyCheckdigit(sku, m_ClientInfo.SerialCheckdigitType, CBool(IIf(m_ClientInfo.SerialCheckdigitFlag = "T", True, False))) = False Then Continue For
+                        If clsCheckdigit.VerifyCheckdigit(sku, m_ClientInfo.SerialCheckdigitType, CBool(IIf(m_ClientInfo.ProductCheckdigitFlag = "T", True, False))) = False Then Continue For
                     End If
 
                     job = False
@@ -132,7 +132,7 @@ Partial Public Class frmReceiving
                     ' unlisted items. Any other excess passes only when the client allows excess
                     ' receipt.
                     If keyValuePair.Value.ASNQty = 0 And m_ClientInfo.ReceiptAllowUnlistedItemFlag = "Y" Then Continue For
-                    If m_ClientInfo.ReceiptAllowExcessReceiptFlag = "Y" Then Continue For
+                    If keyValuePair.Value.ASNQty > 0 And m_ClientInfo.ReceiptAllowExcessReceiptFlag = "Y" Then Continue For
 
                     modUI.HideWaitCursor()
                     Dim field() As String = Split(keyValuePair.Key, "~")
