@@ -72,7 +72,7 @@ Partial Public Class frmReceiving
                     'Checkdigit check
                     If m_ClientInfo.ProductCheckdigitFlag = "Y" Or m_ClientInfo.ProductCheckdigitFlag = "T" Then
                         If clsCheckdigit.VerifyCheckdigit(strRecValKey, _
-                            m_ClientInfo.SerialCheckdigitType, IIf(m_ClientInfo.SerialCheckdigitFlag = "T", True, False)) = False Then
+                            m_ClientInfo.SerialCheckdigitType, IIf(m_ClientInfo.ProductCheckdigitFlag = "T", True, False)) = False Then
                             ' A row that fails the checkdigit adds nothing to the dictionary, so
                             ' it takes no part in the ASN comparison.
                             Continue For
