@@ -171,6 +171,11 @@ Partial Public Class frmReceiving
                     iRtnValue = -998
                     sMsg = ExceptionMessage("Visual Basic error", objExcept)
 
+                Finally
+                    If rdoSerialAdd IsNot Nothing AndAlso Not rdoSerialAdd.IsClosed Then
+                        rdoSerialAdd.Close()
+                    End If
+
                 End Try
 
 CheckError:
@@ -290,9 +295,9 @@ CheckDatabaseAdd:
 
         ' Check if ASN is completed
         bComplete = IIf((iPalletRtnValue And 1) = 1, True, False)
-        m_bASNCompleted = IIf((iPalletRtnValue And 10) = 10, True, False)
-        m_bPOLineCompleted = IIf((iPalletRtnValue And 100) = 100, True, False)
-        m_bPOCompleted = IIf((iPalletRtnValue And 1000) = 1000, True, False)
+        m_bASNCompleted = IIf(((iPalletRtnValue \ 10) Mod 10) = 1, True, False)
+        m_bPOLineCompleted = IIf(((iPalletRtnValue \ 100) Mod 10) = 1, True, False)
+        m_bPOCompleted = IIf(((iPalletRtnValue \ 1000) Mod 10) = 1, True, False)
 
         ' Get New Location
         If m_ClientInfo.ReceiptPalletFindLocationAtStartFlag = "Y" Then

@@ -368,13 +368,12 @@ Skip_CheckExcessReceipt:
                     ' The stored ASN timestamp is refreshed after a successful add so it reflects
                     ' this change.
                     If m_ReceiptHeader.ASNFlag = "Y" Then m_ASNLastUpdate = SP_RF3_GET_LAST_UPDATE("RECEIPT_ASN", txtH_Client.Text, txtH_ReceiptNo.Text, "", "")
-                    ' Positive results carry completion flags tested with bitwise And. A mask
-                    ' matches only when all of its set bits are present: 10 needs the bits worth 8
-                    ' and 2, 100 needs 64, 32 and 4.
+                    ' Positive results carry completion flags as decimal digits: units ASN line,
+                    ' tens ASN, hundreds PO line, thousands PO.
                     ASNCompleted = IIf((iReturnVal And 1) = 1, True, False)
-                    m_bASNCompleted = IIf((iReturnVal And 10) = 10, True, False)
-                    m_bPOLineCompleted = IIf((iReturnVal And 100) = 100, True, False)
-                    m_bPOCompleted = IIf((iReturnVal And 1000) = 1000, True, False)
+                    m_bASNCompleted = IIf(((iReturnVal \ 10) Mod 10) = 1, True, False)
+                    m_bPOLineCompleted = IIf(((iReturnVal \ 100) Mod 10) = 1, True, False)
+                    m_bPOCompleted = IIf(((iReturnVal \ 1000) Mod 10) = 1, True, False)
 
                     ' When the client finds locations at pallet start, a location is suggested
                     ' only while the ASN is not completed or no location is filled yet.
