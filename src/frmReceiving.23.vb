@@ -242,7 +242,7 @@ Partial Public Class frmReceiving
         ' Both "Y" and "T" switch check digit verification on.
         If m_ClientInfo.ProductCheckdigitFlag = "Y" Or m_ClientInfo.ProductCheckdigitFlag = "T" Then
             retStr = txtTPC_ItemNo.Text()
-            If clsCheckdigit.VerifyCheckdigit(retStr, m_ClientInfo.SerialCheckdigitType, IIf(m_ClientInfo.SerialCheckdigitFlag = "T", True, False)) = False Then
+            If clsCheckdigit.VerifyCheckdigit(retStr, m_ClientInfo.SerialCheckdigitType, IIf(m_ClientInfo.ProductCheckdigitFlag = "T", True, False)) = False Then
                 Sound_Error()
                 ErrorMsgBox(txtTPC_ItemNo.Text & " Checkdigit Error!", Me.Text)
                 txtTPC_ItemNo.Text = ""
