@@ -537,17 +537,18 @@ Partial Public Class frmReceiving
                 End If
             Loop
 
-            ' If no type was loaded, setting index 0 throws ArgumentOutOfRangeException. The empty
-            ' Catch swallows it, leaving nothing selected and no message shown.
+            ' If no type was loaded, setting index 0 throws ArgumentOutOfRangeException. The Catch
+            ' reports it, leaving nothing selected.
             cboH_ReceiptType.SelectedIndex = 0
 
         Catch ex As Exception
+            ErrorMsgBox(ex.Message, Me.Text)
         End Try
 
         ' The reader is closed in its own Try after the read loop, so a failure while reading
         ' still reaches this close and HideWaitCursor.
         Try
-            SQLread.Close()
+            If SQLread IsNot Nothing Then SQLread.Close()
         Catch sqlex As SqlException
         End Try
 
