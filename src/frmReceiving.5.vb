@@ -229,6 +229,8 @@ Partial Public Class frmReceiving
             ' skipped; only the unclosed-pallet refreshes run.
             myReader = myCMD.ExecuteReader
         Catch ex As Exception
+            Sound_Error()
+            ErrorMsgBox("Unable to get the pallets of this receipt: " & ex.Message, Me.Text)
             GoTo No_Record
         End Try
 
@@ -239,6 +241,8 @@ Partial Public Class frmReceiving
                 mArrayList.Add(mPalletNo)
             End While
         Catch ex As Exception
+            Sound_Error()
+            ErrorMsgBox("Not all pallets of this receipt could be read: " & ex.Message, Me.Text)
 
         End Try
 
