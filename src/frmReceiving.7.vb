@@ -80,7 +80,7 @@ Partial Public Class frmReceiving
                             If m_ProductInfo.OwnerFlag = "Y" Then .Owner = lvi.SubItems(14).Text
                             If m_ProductInfo.SupplierFlag = "Y" Then .Supplier = lvi.SubItems(13).Text
                             If m_ProductInfo.ExpiryDateFlag = "Y" Then .ExpiryDate = DBDateFromText(lvi.SubItems(D_LV_EXPIRY_DATE).Text, g_UserProfile.DateFormat)
-                            If m_ProductInfo.MfgDateFlag = "Y" Then .ExpiryDate = DBDateFromText(lvi.SubItems(D_LV_MFG_DATE).Text, g_UserProfile.DateFormat)
+                            If m_ProductInfo.MfgDateFlag = "Y" Then .MfgDate = DBDateFromText(lvi.SubItems(D_LV_MFG_DATE).Text, g_UserProfile.DateFormat)
                             If m_ProductInfo.CountryOriginFlag = "Y" Then .CountryOrigin = lvi.SubItems(15).Text
                             If m_ProductInfo.NonStandardPackFlag = "Y" Then
                                 .PPQPacking = lvi.SubItems(16).Text
@@ -304,6 +304,7 @@ NextItem:
                     .ItemColor = lvi.SubItems(11).Text
                     .ItemClass = lvi.SubItems(12).Text
                     .Owner = lvi.SubItems(14).Text
+                    .Supplier = lvi.SubItems(13).Text
                     .CountryOrigin = lvi.SubItems(15).Text
                     .PPQPacking = lvi.SubItems(16).Text
                     .PPQQty = CDbl2(lvi.SubItems(17).Text)
