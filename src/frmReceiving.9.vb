@@ -364,6 +364,7 @@ Skip_CheckExcessReceipt:
                     If g_ClearTextboxAfterErrorTrx = True Then
                         ClearTrxQtyPage(False)
                     End If
+                    Return iReturnVal
                 Else
                     ' The stored ASN timestamp is refreshed after a successful add so it reflects
                     ' this change.
