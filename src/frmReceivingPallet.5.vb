@@ -357,7 +357,7 @@ blockExit:
         dsCommand.Parameters("@sqlmsg").Direction = ParameterDirection.Output
         dsCommand.Parameters.Add(New System.Data.SqlClient.SqlParameter("@source_pallet_no", txtT_PalletNo.Text))
         dsCommand.Parameters.Add(New System.Data.SqlClient.SqlParameter("@receipt_no", txtH_ReceiptNo.Text))
-        dsCommand.Parameters.Add(New System.Data.SqlClient.SqlParameter("@receipt_line_no", CInt2(txtT_LvwdSeqNo.Text)))
+        dsCommand.Parameters.Add(New System.Data.SqlClient.SqlParameter("@receipt_line_no", CInt2(lvwD_Listview.Items(m_lvwDPtr).SubItems(D_LV_RECEIPT_LINE_NO).Text)))
         dsCommand.Parameters.Add(New System.Data.SqlClient.SqlParameter("@item_no", txtT_ItemNo.Text))
         dsCommand.Parameters.Add(New System.Data.SqlClient.SqlParameter("@new_pallet_no", SqlDbType.NVarChar, 50))
         dsCommand.Parameters("@new_pallet_no").Direction = ParameterDirection.Output
