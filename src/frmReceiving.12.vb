@@ -274,9 +274,9 @@ Partial Public Class frmReceiving
             PutawayLocation = strMsg
         End If
 
-        ' The label is printed whatever the check-in result was. An empty label name turns
+        ' The label is printed only when the check-in succeeded. An empty label name turns
         ' printing off.
-        If m_PalletLabelName <> "" Then
+        If intResult >= 0 And m_PalletLabelName <> "" Then
 
             ' With Zebra Netbridge printing the pallet number alone is sent. Otherwise the job
             ' goes through the print queue with the label name and mode.

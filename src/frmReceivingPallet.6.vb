@@ -88,21 +88,23 @@ Partial Public Class frmReceivingPallet
             strSQLStatus = CStr(-998)
             intReturnValue = strSQLStatus
             strReturnMessage = ExceptionMessage("Visual Basic error", e)
+        Finally
+            If odrDataReader IsNot Nothing AndAlso Not odrDataReader.IsClosed Then odrDataReader.Close()
         End Try
 
 ExitCheckin:
         Call modUI.HideWaitCursor()
 
         ' Only negative codes are reported, and zero or positive values pass silently. Label
-        ' printing below runs whatever the outcome, and its result does not change the value
-        ' returned.
+        ' printing below runs only when no negative code was returned, and its result does not
+        ' change the value returned.
         If intReturnValue < 0 Then
             Call modSound.Sound_Error()
             Call modUI.ErrorMsgBox("Error : " & strSQLStatus & ControlChars.NewLine & ControlChars.NewLine & strReturnMessage, "Confirm CheckIn Pallet")
         End If
 
         'Print Receipt Pallet Label.
-        If m_ClientInfo.CustomisationCode = "BELDAVIK" Or m_ClientInfo.CustomisationCode = "2" Then
+        If intReturnValue < 0 OrElse m_ClientInfo.CustomisationCode = "BELDAVIK" Or m_ClientInfo.CustomisationCode = "2" Then
             'Do nothing.
         Else
             ' An empty label name means no pallet label is printed. The customisation codes
