@@ -41,8 +41,8 @@ Partial Public Class frmReceivingRALVIMEX_ELRONIX
                 ' History is cleared only after the user confirms with Yes.
                 If YesNoMsgBox("Are you sure you want to clear the transaction history?", "Confirm", 1) = MsgBoxResult.Yes Then
                     lvwTH_Listview.Items.Clear()
+                    ClearTrxHistoryPage()
                 End If
-                ClearTrxHistoryPage()
             Case 5
                 ClearUndoPage()
                 cboU_PalletNo.Focus()
@@ -296,6 +296,7 @@ Partial Public Class frmReceivingRALVIMEX_ELRONIX
                             intASNQtyRcvd = 0
                             intASNQtyBal = 0
                             Dim currentItem As ListViewItem
+                            txtT_ItemDescription.Text = ""
                             ' The same item can appear on several rows, so quantities are summed
                             ' over every matching row. Columns follow InitListView: 1 item, 2 req,
                             ' 3 rcvd, 9 description. For example, rows of 10/4 and 5/5 give req

@@ -284,6 +284,7 @@ Partial Public Class frmReceivingRALVIMEX_WELTAVEX
                         ' Auto receive the carton as well
                         txtT_ItemNo.Text = tempString1
                         txtT_ItemNo.Tag_Validating = tempString1
+                        txtT_ItemDescription.Text = ""
                         T_DisplayItemQty(True)
                         txtT_CartonNo.Text = tempString2
                         AddCartonToPallet()
