@@ -137,7 +137,7 @@ Partial Public Class frmReceivingRALVIMEX_ELRONIX
     End Sub
 
     ''' <summary>
-    ''' Only the first row is used. Any error is swallowed, so fields not yet reached keep their
+    ''' Only the first row is used. Any error is reported, and fields not yet reached keep their
     ''' previous values.
     ''' </summary>
     Private Sub RF_GET_RECEIPT_MASTER()
@@ -165,7 +165,7 @@ Partial Public Class frmReceivingRALVIMEX_ELRONIX
 
                 txtH_Status.Text = oReader("status").ToString
                 txtH_Supplier.Text = oReader("supplier").ToString
-                ' A null receipt_date fails the conversion here, and the empty Catch then skips
+                ' A null receipt_date fails the conversion here, and the Catch then skips
                 ' the PO and reference fields.
                 dtpH_ExpReceiptDate.Value = CType(oReader("receipt_date"), Date)
 
@@ -178,9 +178,11 @@ Partial Public Class frmReceivingRALVIMEX_ELRONIX
                 Exit While
             End While
         Catch ex As Exception
+            Sound_Error()
+            ErrorMsgBox(ex.Message, Me.Text)
         End Try
 
-        oReader.Close()
+        If oReader IsNot Nothing Then oReader.Close()
 
         HideWaitCursor()
     End Sub
@@ -257,9 +259,11 @@ Partial Public Class frmReceivingRALVIMEX_ELRONIX
 
             End While
         Catch ex As Exception
+            Sound_Error()
+            ErrorMsgBox(ex.Message, Me.Text)
         End Try
 
-        oReader.Close()
+        If oReader IsNot Nothing Then oReader.Close()
 
         HideWaitCursor()
     End Sub
@@ -322,9 +326,11 @@ Partial Public Class frmReceivingRALVIMEX_ELRONIX
 
             End While
         Catch ex As Exception
+            Sound_Error()
+            ErrorMsgBox(ex.Message, Me.Text)
         End Try
 
-        oReader.Close()
+        If oReader IsNot Nothing Then oReader.Close()
 
         HideWaitCursor()
     End Sub
@@ -369,7 +375,7 @@ Partial Public Class frmReceivingRALVIMEX_ELRONIX
         Catch ex As Exception
         End Try
 
-        oReader.Close()
+        If oReader IsNot Nothing Then oReader.Close()
 
         HideWaitCursor()
     End Sub
