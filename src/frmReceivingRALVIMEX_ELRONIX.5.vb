@@ -98,7 +98,7 @@ Partial Public Class frmReceivingRALVIMEX_ELRONIX
 
         'Show warning for cartons already checked in on another pallet
         If Not m_CartonInfo.PalletNo = "" And Not m_CartonInfo.PalletNo = cboT_PalletNo.Text Then
-            txt = "Carton " & txtT_CartonNo.Text & " has already been checked in on pallet " & CartonPalletNo & "in location (" & sLocX & "," & sLocY & ")."
+            txt = "Carton " & txtT_CartonNo.Text & " has already been checked in on pallet " & m_CartonInfo.PalletNo & "."
             Sound_Error()
             ErrorMsgBox(txt, Me.Text)
             SetFocusTextbox(txtT_CartonNo, False)
@@ -175,7 +175,7 @@ Partial Public Class frmReceivingRALVIMEX_ELRONIX
             End If
 
             If CurrentPalletNo <> cboT_PalletNo.Text Then
-                CurrentPalletNo = cboT_PalletNo.Text
+                GetPalletInfo()
             End If
 
             ShowWaitCursor()
@@ -375,8 +375,8 @@ Partial Public Class frmReceivingRALVIMEX_ELRONIX
     End Function
 
     ''' <summary>
-    ''' Closes the pallet through rf3_receipt_checkin_pallet and then prints the pallet label.
-    ''' Unlike the add and remove calls, exceptions from ExecuteReader are not caught here.
+    ''' Closes the pallet through rf3_receipt_checkin_pallet and, when that succeeds, prints the pallet label.
+    ''' As in the add and remove calls, exceptions from ExecuteReader are caught and returned as -999.
     ''' </summary>
     Private Function RF3_RECEIPT_CHECKIN_PALLET() As Integer
 
@@ -399,13 +399,20 @@ Partial Public Class frmReceivingRALVIMEX_ELRONIX
         Dim nRetValue As Integer = -888
         Dim sRetMsg As String = "No records found."
 
-        sqlDR = sqlCmd.ExecuteReader()
-        While sqlDR.Read()
-            nRetValue = CType(sqlDR("sqlstatus"), Int32)
-            sRetMsg = sqlDR("sqlmsg").ToString()
-            Exit While
-        End While
-        sqlDR.Close()
+        Try
+            sqlDR = sqlCmd.ExecuteReader()
+            While sqlDR.Read()
+                nRetValue = CType(sqlDR("sqlstatus"), Int32)
+                sRetMsg = sqlDR("sqlmsg").ToString()
+                Exit While
+            End While
+        Catch ex As Exception
+            nRetValue = -999
+            sRetMsg = "SQL Server error: " & ex.Message
+        End Try
+        If sqlDR IsNot Nothing Then
+            sqlDR.Close()
+        End If
 
         HideWaitCursor()
 
@@ -415,7 +422,7 @@ Partial Public Class frmReceivingRALVIMEX_ELRONIX
         End If
 
         'Print pallet label upon close
-        If Not m_PalletLabelName = "" Then
+        If Not m_PalletLabelName = "" And nRetValue >= 0 Then
 
             If g_ZebraNetbridgePrinting = True Then
                 SP_RF3_PRINT_ZEBRA_RECEIPT_PALLET(1, cboT_PalletNo.Text)
