@@ -29,6 +29,12 @@ Partial Public Class frmReceivingRALVIMEX_ELRONIX
         ' the whole receipt is complete.
         Dim NewCloseStatus As Integer = RF3_RECEIPT_CHECKIN_PALLET()
 
+        If NewCloseStatus < 0 Then
+            ' Error checking in pallet
+            cboT_PalletNo.Focus()
+            Return
+        End If
+
         Dim PutawayZoneNo As Integer
         Dim ReleasedToStock As String
         Dim PalletLocation As String
@@ -46,8 +52,8 @@ Partial Public Class frmReceivingRALVIMEX_ELRONIX
             T_RefreshUnclosePallets()
         End If
 
-        ' The pallet, item fields and carton count are cleared before the status is checked, so
-        ' they are empty whatever status comes back.
+        ' The pallet, item fields and carton count are cleared before the status is acted on, so
+        ' they are empty for every success code.
         cboT_PalletNo.Text = ""
         CurrentPalletNo = ""
 
@@ -304,6 +310,7 @@ Partial Public Class frmReceivingRALVIMEX_ELRONIX
         QtyReq = 0      ' Init before sum up all qty for item
         QtyRcvd = 0     ' Init before sum up all qty for item
         QtyBal = 0
+        txtT_ItemDescription.Text = ""
 
         ' Column 1 is the item no, 2 the required qty, 3 the received qty and 9 the description.
         ' An item can appear in several rows, so all of its rows are summed. For example, rows of
@@ -333,6 +340,7 @@ Partial Public Class frmReceivingRALVIMEX_ELRONIX
             e.Cancel = True 'Set e.Cancel to True so the focus stays on the txtT_ItemNo textbox.
             Sound_Error()
             ErrorMsgBox("Invalid Item No! Item No not in outstanding ASN list.", Me.Text)
+            txtT_ItemNo.Tag_Validating = ""
 
             Exit Sub
 
@@ -343,6 +351,7 @@ Partial Public Class frmReceivingRALVIMEX_ELRONIX
             e.Cancel = True 'Set e.Cancel to True so the focus stays on the txtT_ItemNo textbox.
             Sound_Error()
             ErrorMsgBox("Qty for item has been fully received.", Me.Text)
+            txtT_ItemNo.Tag_Validating = ""
 
             Exit Sub
 
@@ -442,6 +451,8 @@ Partial Public Class frmReceivingRALVIMEX_ELRONIX
         ' Mid(text, 1) returns the whole string, so the flag is True only when the grade is
         ' exactly "B".
         SP_RF3_RECEIPT_GET_ITEM_PUTAWAY_LOCATION(txtH_Client.Text, txtT_ItemNo.Text, IIf(Mid(txtT_Grade.Text, 1) = "B", True, False), PalletStatus, PalletLocation, ErrMsg)
+
+        txtT_Location.Text = PalletLocation
 
     End Sub
 

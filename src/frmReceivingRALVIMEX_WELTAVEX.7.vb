@@ -358,12 +358,14 @@ Partial Public Class frmReceivingRALVIMEX_WELTAVEX
         ' NOTE: The above checking is necessary because of restoring focus to this textbox when error occurs
 
         txtT_ItemNo.Tag_Validating = txtT_ItemNo.Text
+        txtT_ItemDescription.Text = ""
 
         Dim isItemNoValid As Boolean = False
         isItemNoValid = T_DisplayItemQty()
 
         If isItemNoValid = False Then
             e.Cancel = True
+            txtT_ItemNo.Tag_Validating = ""
             Sound_Error()
             ErrorMsgBox("Invalid Item No!", Me.Text)
             Exit Sub
@@ -373,6 +375,7 @@ Partial Public Class frmReceivingRALVIMEX_WELTAVEX
         ' because 0 <= 0.
         If CDbl2(txtT_ASNQtyReq.Text) <= CDbl2(txtT_ASNQtyRcvd.Text) Then
             e.Cancel = True
+            txtT_ItemNo.Tag_Validating = ""
             Sound_Error()
             ErrorMsgBox("Qty for item has been fully received.", Me.Text)
             Exit Sub
