@@ -122,7 +122,7 @@ Partial Class frmReceivingRALVIMEX_ELRONIX
             SetFocusTextbox(txtR_InnerCartonNo, False)
         End If
 
-        Return sRetStatus
+        Return iRetVal
     End Function
 
     Private Sub AddInnerCartonListView(ByVal InCartonNo As String)
@@ -451,7 +451,7 @@ Partial Class frmReceivingRALVIMEX_ELRONIX
             RefreshInnerCartonListView()
         End If
 
-        Return sRetStatus
+        Return iRetVal
     End Function
 
     Private Function RF3_RECEIPT_DELETE_OUTER_CARTON() As Int32
@@ -524,7 +524,7 @@ Partial Class frmReceivingRALVIMEX_ELRONIX
             InfoMsgBox("Empty outer carton " & txtR_OuterCartonNo.Text & " deleted.", Me.Text)
         End If
 
-        Return sRetStatus
+        Return iRetVal
     End Function
 
     ''' <summary>
