@@ -209,7 +209,7 @@ Partial Public Class frmReceivingRALVIMEX_ELRONIX
             ErrorMsgBox("Error : " & intRC.ToString & vbNewLine & vbNewLine & strError, Me.Text)
         End If
 
-        Return strSQLError
+        Return intRC
 
     End Function
 
@@ -252,6 +252,7 @@ Partial Public Class frmReceivingRALVIMEX_ELRONIX
             If txtH_Client.Text <> "" Then
                 If m_ClientInfo.ClientExists Then
                 Else
+                    m_ClientInfo.Client = ""
                     Sound_Error()
                     SetFocusTextbox(txtH_Client, False)
                     Exit Sub
