@@ -36,8 +36,8 @@ Partial Public Class frmReceivingRALVIMEX_WELTAVEX
                 ' Clearing history cannot be undone, so the user must confirm first.
                 If YesNoMsgBox("Are you sure you want to clear the transaction history?", "Confirm", 1) = MsgBoxResult.Yes Then
                     lvwTH_Listview.Items.Clear()
+                    ClearTrxHistoryPage()
                 End If
-                ClearTrxHistoryPage()
 
             Case 4      ' Undo Tab
                 ClearUndoPage()
@@ -234,8 +234,8 @@ Partial Public Class frmReceivingRALVIMEX_WELTAVEX
                         If txtH_ReceiptNo.Text <> "" Then
                             GetReceiptRecord()
                         End If
-                        g_FocusControl = txtH_PONo
                     End If
+                    g_FocusControl = txtH_PONo
                 Else
                     g_FocusControl = txtH_PONo
                 End If

@@ -210,6 +210,7 @@ Partial Public Class frmReceivingReturnsRALVIMEX_WELTAVEX
                         txtH_DocRefNo.Text = g_frmPopup.SelectedResult3 'Global var
                         If txtH_ReceiptNo.Text <> "" Then GetReceiptRecord()
                     End If
+                    g_FocusControl = txtH_PONo
                 Else
                     'No receipt selected
                     g_FocusControl = txtH_PONo
