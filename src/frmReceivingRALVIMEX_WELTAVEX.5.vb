@@ -106,7 +106,7 @@ Partial Public Class frmReceivingRALVIMEX_WELTAVEX
 
     ''' <summary>
     ''' Loads the header fields for the typed client and receipt number. Exceptions while reading
-    ''' are swallowed.
+    ''' are reported.
     ''' </summary>
     Private Sub RF3_RECEIPT_GET_RECEIPT_MASTER()
 
@@ -132,8 +132,8 @@ Partial Public Class frmReceivingRALVIMEX_WELTAVEX
                 Me.txtH_Status.Text = drReceive("status").ToString
                 Me.txtH_ReceiptType.Text = drReceive("receipt_type").ToString
                 Me.txtH_Supplier.Text = drReceive("supplier").ToString
-                ' CDate throws on a null receipt_date, and the empty Catch then ends the read with
-                ' the PO and document ref fields left as they were.
+                ' CDate throws on a null receipt_date, and the Catch then reports it and ends the
+                ' read with the PO and document ref fields left as they were.
                 Me.dtpH_ExpReceiptDate.Value = CDate(drReceive("receipt_date"))
                 sPONo = drReceive("client_po_no").ToString
                 ' Tag_Validating is set only when the loaded value differs, and always to the same
@@ -152,8 +152,10 @@ Partial Public Class frmReceivingRALVIMEX_WELTAVEX
                 Exit Do
             Loop
         Catch ex As Exception
+            Sound_Error()
+            ErrorMsgBox(ex.Message, Me.Text)
         End Try
-        drReceive.Close()
+        If drReceive IsNot Nothing Then drReceive.Close()
         HideWaitCursor()
     End Sub
 
@@ -221,8 +223,10 @@ Partial Public Class frmReceivingRALVIMEX_WELTAVEX
                 i = i + 1
             Loop
         Catch ex As Exception
+            Sound_Error()
+            ErrorMsgBox(ex.Message, Me.Text)
         End Try
-        drReceive.Close()
+        If drReceive IsNot Nothing Then drReceive.Close()
         HideWaitCursor()
     End Sub
 
@@ -266,8 +270,10 @@ Partial Public Class frmReceivingRALVIMEX_WELTAVEX
                 End If
             Loop
         Catch ex As Exception
+            Sound_Error()
+            ErrorMsgBox(ex.Message, Me.Text)
         End Try
-        drReceive.Close()
+        If drReceive IsNot Nothing Then drReceive.Close()
 
         'Populate the Unclosed Pallet Dropdown
         sPalletStatus = ""
