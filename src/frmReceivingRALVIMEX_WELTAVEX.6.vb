@@ -388,6 +388,9 @@ Continue_Checkin:
             sqlStatus = -999
             sqlMsg = "SQL Server error: " + ex.Message
         Finally
+            If reader IsNot Nothing Then
+                reader.Close()
+            End If
         End Try
 
         HideWaitCursor()
@@ -455,7 +458,7 @@ Continue_Checkin:
             ErrorMsgBox("Error : " & sqlStatus.ToString & vbCrLf & vbCrLf & strErrorMessage, Me.Text)
         End If
 
-        If (m_PalletLabelName <> "") Then
+        If sqlStatus >= 0 And (m_PalletLabelName <> "") Then
 
             If g_ZebraNetbridgePrinting Then
                 '--------------------------------------------------------
