@@ -81,6 +81,9 @@ Partial Public Class frmReceivingRALVIMEX_WELTAVEX
         ' Execute stored procedure
         nRecReturned = RF3_RECEIPT_CHECKIN_PALLET()
 
+        ' Negative results leave the pallet listed and its fields as they are.
+        If nRecReturned < 0 Then Exit Sub
+
         Dim strGradeCode As String = ""
 
         PutawayRequired = ""
@@ -97,7 +100,7 @@ Partial Public Class frmReceivingRALVIMEX_WELTAVEX
 
         ' Reset Pallet info
         cboT_PalletNo.Text = ""
-        ' Pallet fields are cleared for every result code, so the next pallet must be chosen
+        ' Pallet fields are cleared for every success code, so the next pallet must be chosen
         ' again.
         CurrentPalletNo = ""
         CurrentPalletStatus = ""
@@ -514,6 +517,7 @@ Partial Public Class frmReceivingRALVIMEX_WELTAVEX
         Else
             ' Pallet has no pre-assigned location. Therefore, need to search.
             SP_RF3_RECEIPT_GET_ITEM_PUTAWAY_LOCATION(txtH_Client.Text, txtT_ItemNo.Text, IIf(Mid(txtT_Grade.Text, 1) = "B", True, False), strPutawayZone, strLoc, strPrimaryLoc)
+            txtT_Location.Text = strLoc
         End If
 
     End Sub
