@@ -49,8 +49,8 @@ Partial Public Class frmReceivingReturnsRALVIMEX_WELTAVEX
                 Sound_Attention()
                 If YesNoMsgBox("Are you sure you want to clear the transaction history?", "Confirm", 1) = MsgBoxResult.Yes Then
                     lvwTH_Listview.Items.Clear()
+                    ClearTrxHistoryPage()
                 End If
-                ClearTrxHistoryPage()
             Case 4 'Undo Page
                 ClearUndoPage()
                 cboU_PalletNo.Focus()
