@@ -117,6 +117,7 @@ Partial Public Class frmReceivingRALVIMEX_ELRONIX
         m_bPOCompleted = False
 
         ' Query the Receipt Details in the database ...
+        txtH_Status.Text = ""
         RF_GET_RECEIPT_MASTER()
 
         HideWaitCursor()

@@ -50,6 +50,7 @@ Partial Public Class frmReceivingRALVIMEX_WELTAVEX
         m_bReceiptHeaderChanged = False
         Me.btnH_SaveReceiptHeader.Visible = False
 
+        Me.txtH_Status.Text = ""
         RF3_RECEIPT_GET_RECEIPT_MASTER()
 
 

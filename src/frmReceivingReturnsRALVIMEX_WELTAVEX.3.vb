@@ -279,6 +279,7 @@ Partial Public Class frmReceivingReturnsRALVIMEX_WELTAVEX
         m_bASNCompleted = False
         m_bPOCompleted = False
 
+        txtH_Status.Text = ""
         RF_GET_RECEIPT_MASTER()
 
         ' An empty status is taken to mean no receipt was found. The status checks come before the
@@ -357,7 +358,7 @@ Partial Public Class frmReceivingReturnsRALVIMEX_WELTAVEX
         Catch ex As Exception
             ' Do nothing
         End Try
-        SQLReader.Close()
+        If Not SQLReader Is Nothing Then SQLReader.Close()
         HideWaitCursor()
     End Sub
 
@@ -435,7 +436,7 @@ Partial Public Class frmReceivingReturnsRALVIMEX_WELTAVEX
         Catch ex As Exception
             ' Do nothing
         End Try
-        SQLReader.Close()
+        If Not SQLReader Is Nothing Then SQLReader.Close()
         HideWaitCursor()
 
     End Sub
@@ -495,7 +496,7 @@ Partial Public Class frmReceivingReturnsRALVIMEX_WELTAVEX
         Catch ex As Exception
             ' Do nothing
         End Try
-        SQLReader.Close()
+        If Not SQLReader Is Nothing Then SQLReader.Close()
 
         ' Refresh the open pallet records for the selected receipt, Check all the pallet no whether is before check in, then it can added into the combo box.
         StrPalletStatus = ""
@@ -579,7 +580,7 @@ Partial Public Class frmReceivingReturnsRALVIMEX_WELTAVEX
         Catch ex As Exception
             ' Do nothing
         End Try
-        SQLReader.Close()
+        If Not SQLReader Is Nothing Then SQLReader.Close()
         HideWaitCursor()
 
     End Sub
