@@ -344,19 +344,25 @@ Partial Public Class frmReceivingReturnsRALVIMEX_WELTAVEX
 		
 		Dim nReturn As Integer = -888
 		Dim strMessage As String = "No records found."
-		' Execution errors are not caught here, unlike in the add and remove calls, so they reach
-		' ClosePallet before any pallet state is cleared.
-		dr = db.ExecuteReader()
-		While dr.Read
-			nReturn = dr("sqlstatus")
-			strMessage = dr("sqlmsg").ToString()
-			Exit While
-		End While
-		dr.Close()
+		' Execution errors are caught and returned as -999, as in the add and remove calls, so
+		' ClosePallet can stop before any pallet state is cleared.
+		Try
+			dr = db.ExecuteReader()
+			While dr.Read
+				nReturn = dr("sqlstatus")
+				strMessage = dr("sqlmsg").ToString()
+				Exit While
+			End While
+		Catch ex As Exception
+			nReturn = -999
+			strMessage = "SQL Server error: " & ex.Message
+		End Try
+		If dr IsNot Nothing Then dr.Close()
 		HideWaitCursor()
 		If nReturn < 0 Then
 			Sound_Error()
 			ErrorMsgBox("Error : " & nReturn.ToString & vbCrLf & vbCrLf & strMessage, Me.Text)
+			Return nReturn
 		End If
 		
 		' This should print the pallet by the user...
@@ -388,13 +394,18 @@ Partial Public Class frmReceivingReturnsRALVIMEX_WELTAVEX
 		
 		Dim nReturn As Integer = -888
 		Dim strMessage As String = "No records found."
-		dr = db.ExecuteReader()
-		While dr.Read
-			nReturn = dr("sqlstatus")
-			strMessage = dr("sqlmsg").ToString()
-			Exit While
-		End While
-		dr.Close()
+		Try
+			dr = db.ExecuteReader()
+			While dr.Read
+				nReturn = dr("sqlstatus")
+				strMessage = dr("sqlmsg").ToString()
+				Exit While
+			End While
+		Catch ex As Exception
+			nReturn = -999
+			strMessage = "SQL Server error: " & ex.Message
+		End Try
+		If dr IsNot Nothing Then dr.Close()
 		HideWaitCursor()
 		If nReturn < 0 Then
 			Sound_Error()
@@ -531,6 +542,7 @@ Partial Public Class frmReceivingReturnsRALVIMEX_WELTAVEX
 		'   set quantity to 0
 
 		nReturn = RF3_RECEIPT_CHECKIN_PALLET()
+		If nReturn < 0 Then Exit Sub
 		
 		CartonLocation = "" : ReceiptPallet = "" : ReceiptLocation = "" : last_row_no = 0
 		' replaces all the code related to updating pallet putaway table, location.
