@@ -197,19 +197,22 @@ Partial Public Class frmReceivingReturnsRALVIMEX_WELTAVEX
             Exit Sub
         End If
 
-        ' The tag is set before the lookup, so a second pass with the same text returns at the
-        ' check above.
+        ' The tag is set before the lookup and cleared again when the item is rejected, so only
+        ' an accepted item returns at the check above on a second pass.
         txtT_ItemNo.Tag_Validating = txtT_ItemNo.Text
+        txtT_ItemDescription.Text = ""
 
         ValidQtyFlag = False
         ValidQtyFlag = T_DisplayItemQty()
         If ValidQtyFlag = False Then
             e.Cancel = True
+            txtT_ItemNo.Tag_Validating = ""
             Call Sound_Error()
             Call ErrorMsgBox("Invalid Item No!", Me.Text)
             Exit Sub
         ElseIf CDbl2(txtT_ASNQtyReq.Text) <= CDbl2(txtT_ASNQtyRcvd.Text) Then
             e.Cancel = True
+            txtT_ItemNo.Tag_Validating = ""
             Call Sound_Error()
             Call ErrorMsgBox("Qty for item has been fully received.", Me.Text)
         End If
