@@ -172,7 +172,7 @@ Partial Public Class frmRelocate
                     BoldOff(Me.btnP_SourceMoveToDestination)
                 Else
                     Me.lvwP_Destination.Items.Clear()
-                    Me.txtI_DestinationPalletNo.Text = ""
+                    Me.txtP_DestinationPalletNo.Text = ""
                 End If
                 Exit Select
             Case 2 'items
