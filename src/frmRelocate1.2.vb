@@ -567,6 +567,8 @@ Partial Public Class frmRelocate1
             intReply = -998
             strReply = ExceptionMessage("Visual Basic error", Ex)
 
+        Finally
+            If SPrdr IsNot Nothing Then SPrdr.Close()
         End Try
         ' The status line is updated on every outcome, including errors and the no-row case.
         txtStatusMessage.Text = strReply
