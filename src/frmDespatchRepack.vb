@@ -862,8 +862,9 @@ Public Class frmDespatchRepack
         BoldOff(txtS_Client)
         If e.KeyCode = Keys.Enter Then
             ' The client is processed again only when the typed text differs from the client
-            ' already loaded. Pressing Enter on the same client just moves focus on.
-            If m_ClientInfo.Client <> txtS_Client.Text Then
+            ' already loaded or that client does not exist. Pressing Enter on the same valid client
+            ' just moves focus on.
+            If m_ClientInfo.Client <> txtS_Client.Text Or Not m_ClientInfo.ClientExists Then
                 ProcessText2(txtS_Client)
                 Process_txtClient_KeyUp_Event(txtS_Client, txtS_PalletNoFrom, m_ClientInfo, Me)
             End If

@@ -830,9 +830,9 @@ CLOSE_CONNECTION:
             Exit Sub
         End If
 
-        ' Client is reloaded only when the text differs from the one already loaded, so pressing
-        ' Enter again keeps the pallet state.
-        If m_ClientInfo.Client <> txtS_Client.Text Then
+        ' Client is reloaded only when the text differs from the one already loaded or that one
+        ' does not exist, so pressing Enter again on a valid client keeps the pallet state.
+        If m_ClientInfo.Client <> txtS_Client.Text Or Not m_ClientInfo.ClientExists Then
             ProcessText2(txtS_Client)
             Process_txtClient_KeyUp_Event(txtS_Client, txtS_PalletNoFrom, m_ClientInfo, Me)
         End If

@@ -415,7 +415,7 @@ Partial Public Class frmRelocate
             ProcessText2(Me.txtL_Client)
 
             ' The client is looked up only when the text has changed. Pressing Enter again on the
-            ' same text skips the name check and moves on to the source location.
+            ' same valid client skips the name check and moves on to the source location.
             If m_ClientInfo.Client <> Me.txtL_Client.Text Then
                 m_ClientInfo.Client = Me.txtL_Client.Text
                 ' The client is remembered before the name check, so an unknown client is also
@@ -425,6 +425,7 @@ Partial Public Class frmRelocate
                     ' An empty ClientName after setting Client is treated as an unknown client. An
                     ' empty client skips the check entirely.
                     If m_ClientInfo.ClientName = "" Then
+                        m_ClientInfo.Client = ""
                         Sound_Error()
                         SetFocusTextbox(Me.txtL_Client, False)
                         Exit Sub

@@ -132,13 +132,14 @@ Partial Public Class frmRelocate1
         If e.KeyCode = Keys.Enter Then
             ProcessText2(txtL_Client)
             ' Re-validates only when the client differs from the one already held. Pressing Enter
-            ' again on the same client skips the lookup.
+            ' again on the same valid client skips the lookup.
             If m_ClientInfo.Client <> txtL_Client.Text Then
                 m_ClientInfo.Client = txtL_Client.Text
                 ' Called before validation, so an empty or unknown client is remembered as well.
                 RememberClient(txtL_Client.Text)
                 If txtL_Client.Text <> "" Then
                     If m_ClientInfo.ClientExists = False Then
+                        m_ClientInfo.Client = ""
                         Sound_Error()
                         SetFocusTextbox(txtL_Client, False)
                         Exit Sub
