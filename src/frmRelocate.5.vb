@@ -191,7 +191,7 @@ Partial Public Class frmRelocate
             Exit Sub
         End If
 
-        Dim iReturnCode As Integer = RF3_RELOCATE_RELOCATE_PALLET(sPallet, txtP_Grade.Text)
+        Dim iReturnCode As Integer = RF3_RELOCATE_RELOCATE_PALLET(sPallet, IIf(chkP_Grade.Checked, txtP_Grade.Text, ""))
         ' A non-zero return leaves both lists unchanged.
         If iReturnCode <> 0 Then Exit Sub
 
@@ -248,7 +248,7 @@ Partial Public Class frmRelocate
             End If
         End If
 
-        Dim iReturnCode As Integer = RF3_RELOCATE_RELOCATE_PALLET(txtP_DestinationPalletNo.Text, txtP_Grade.Text)
+        Dim iReturnCode As Integer = RF3_RELOCATE_RELOCATE_PALLET(txtP_DestinationPalletNo.Text, IIf(chkP_Grade.Checked, txtP_Grade.Text, ""))
         If iReturnCode <> 0 Then Exit Sub
 
         ' When the pallet's location already equals the destination (a grade-only change), no row

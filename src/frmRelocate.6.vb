@@ -35,7 +35,7 @@ Partial Public Class frmRelocate
 
     Private Sub TabControl1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabControl1.SelectedIndexChanged
         ' Don't let the user switch the focus to controls in the off-screen tab pages.
-        If m_CurrentTabControlPage >= 3 Then
+        If m_CurrentTabControlPage <> TabControl1.SelectedIndex Then
             m_PreviousTabControlPage = m_CurrentTabControlPage
         End If
 

@@ -469,9 +469,9 @@ Partial Public Class frmRelocate1
                 ErrorMsgBox("Please select a pallet from the source location.", Me.Text)
             Else
                 Dim intResult As Integer
-                ' The grade box is passed as it stands, even when empty. A result of 0 means
+                ' The grade box is passed only when chkP_Grade is ticked. A result of 0 means
                 ' success. Any other value leaves both lists unchanged.
-                intResult = RF3_RELOCATE_RELOCATE_PALLET(strPalletNo, txtP_Grade.Text)
+                intResult = RF3_RELOCATE_RELOCATE_PALLET(strPalletNo, IIf(chkP_Grade.Checked, txtP_Grade.Text, ""))
                 If intResult = 0 Then
                     Dim objListItem As ListViewItem
                     Dim intListItemNo As Integer

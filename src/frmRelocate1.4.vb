@@ -59,9 +59,8 @@ Partial Public Class frmRelocate1
       End If
     End If
 
-    ' The grade text is passed whether or not chkP_Grade is ticked. The box is only consulted by
-    ' the same-location check above.
-    RetCode = RF3_RELOCATE_RELOCATE_PALLET(txtP_DestinationPalletNo.Text, txtP_Grade.Text)
+    ' The grade text is passed only when chkP_Grade is ticked.
+    RetCode = RF3_RELOCATE_RELOCATE_PALLET(txtP_DestinationPalletNo.Text, IIf(chkP_Grade.Checked, txtP_Grade.Text, ""))
 
     If RetCode = 0 Then
       'successful addition to database, now update UI
@@ -308,6 +307,7 @@ Partial Public Class frmRelocate1
     Dim strSourceGrade As String
     Dim iCount As Integer
     Dim objItem As ListViewItem
+    Dim bSourceReloaded As Boolean = False
 
 
     Call BoldOff(btnI_SourceMoveToDestination)
@@ -410,6 +410,7 @@ Partial Public Class frmRelocate1
     If txtI_SourcePalletNo.Text <> m_SourcePalletInfo.PalletNo Then
       'readjust listview
       Call GetSourcePalletInfo()
+      bSourceReloaded = True
     Else
       ' For example, moving 4 of 10 leaves 6 in the row. Moving all 10 blanks the quantity, and
       ' the row is removed at the end.
@@ -424,7 +425,7 @@ Partial Public Class frmRelocate1
     txtI_SourceQtyToMove.Text = ""
 
     'update destination listview
-    If txtI_DestinationPalletNo.Text <> m_DestinationPalletInfo_I.PalletNo Then
+    If txtI_DestinationPalletNo.Text <> m_DestinationPalletInfo_I.PalletNo Or bSourceReloaded Then
       'readjust listview
       Call GetDestinationPalletInfo_I()
     Else
@@ -443,7 +444,7 @@ Partial Public Class frmRelocate1
     End If
 
     'DEL the relocated item from source Listview
-    If dblQtyToMove = dblSourceAvailQty Then
+    If dblQtyToMove = dblSourceAvailQty And Not bSourceReloaded Then
       ' This must stay after the clone above. Removing the row first would shift iCtr to a
       ' different item.
       lvwI_Source.Items.Remove(lvwI_Source.Items(iCtr))
@@ -484,9 +485,8 @@ Partial Public Class frmRelocate1
 
   Private Sub TabControl1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabControl1.SelectedIndexChanged
 
-    ' The previous page is saved here only when leaving a page numbered 4 or higher. Lower pages
-    ' are recorded by SwitchTabPage.
-    If m_CurrentTabControlPage >= 4 Then
+    ' The previous page is saved here whenever the page actually changes.
+    If m_CurrentTabControlPage <> TabControl1.SelectedIndex Then
       m_PreviousTabControlPage = m_CurrentTabControlPage
     End If
     ' False because the tab control has already changed page when this event fires.
@@ -675,7 +675,7 @@ Partial Public Class frmRelocate1
     'by right, more than 1 serial can be selected, but only allow one of them to be relocated at this point
     'now, relocate this serial
     ErrorMessage = ""
-    RetCode = SP_RF3_RELOCATE_RELOCATE_SERIAL(txtL_Client.Text, SerialNo, m_DestinationLocation.Warehouse, txtL_DestinationLocation.Text, _
+    RetCode = SP_RF3_RELOCATE_RELOCATE_SERIAL(txtL_Client.Text, SerialNo, m_DestinationLocation.Warehouse, m_DestinationLocation.Location, _
        txtS_DestinationPalletNo.Text, ErrorMessage)
     If RetCode <> 0 Then
       Call modSound.Sound_Error()
