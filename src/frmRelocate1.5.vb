@@ -371,6 +371,8 @@ Partial Public Class frmRelocate1
                 SQLStatusInt = -999 ' SQL Server generated error. This takes precedence.
                 SQLErrorMessage = "SQL Server error: " & pException.Message
 
+            Finally
+                If dr IsNot Nothing AndAlso Not dr.IsClosed Then dr.Close()
             End Try
 
 

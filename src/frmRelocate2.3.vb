@@ -329,6 +329,8 @@ Partial Public Class frmRelocate2
             status = -998
             strMessage = ExceptionMessage("Visual Basic error", ex)
 
+        Finally
+            If myReader IsNot Nothing AndAlso Not myReader.IsClosed Then myReader.Close()
         End Try
 
         HideWaitCursor()
@@ -427,6 +429,8 @@ Partial Public Class frmRelocate2
             status = -998
             strMessage = ExceptionMessage("Visual Basic error", ex)
 
+        Finally
+            If myReader IsNot Nothing AndAlso Not myReader.IsClosed Then myReader.Close()
         End Try
 
         HideWaitCursor()
