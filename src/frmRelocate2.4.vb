@@ -259,7 +259,7 @@ Partial Public Class frmRelocate2
         '=============================================================================================================
 
         '----- START OF CHANGES -----
-        If m_CurrentTabControlPage >= 5 Then
+        If m_CurrentTabControlPage <= 5 Then
             m_PreviousTabControlPage = m_CurrentTabControlPage
         End If
         ' False stops SwitchTabPage from assigning SelectedIndex from inside this change handler.
@@ -476,6 +476,9 @@ Partial Public Class frmRelocate2
             RetCode = -998
             RetMsg = ExceptionMessage("Visual Basic error", ex)
         Finally
+            If oDataReader IsNot Nothing AndAlso Not oDataReader.IsClosed Then
+                oDataReader.Close()
+            End If
         End Try
 
         HideWaitCursor()
@@ -571,7 +574,7 @@ Partial Public Class frmRelocate2
         m_LastActiveControlName = DirectCast(sender, Button).Name                       ' Save the button name which was used to call the popup
 
         '----- START OF CHANGES -----
-        If txtASK_SourceLocation.Text <> "" And txtASK_SourceLocation.Text <> m_SourceLocation.Location Then
+        If txtASK_SourceLocation.Text = "" Or txtASK_SourceLocation.Text <> m_SourceLocation.Location Then
             If ValidateSourceLocation(txtASK_SourceLocation) < 0 Then
                 Exit Sub
             End If

@@ -272,10 +272,10 @@ Partial Public Class frmRelocate2
     Private Sub btnAS_SourcePalletNo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAS_SourcePalletNo.Click
         m_LastActiveControlName = CType(sender, System.Windows.Forms.Button).Name
 
-        ' The location is validated again only when the typed text differs from the last validated
-        ' location. The popup then lists pallets of m_SourceLocation.Location, not of unvalidated
-        ' text.
-        If (Me.txtAS_SourceLocation.Text <> "") And (Me.txtAS_SourceLocation.Text <> m_SourceLocation.Location) Then
+        ' The location is validated again when the box is empty or the typed text differs from the
+        ' last validated location. The popup then lists pallets of m_SourceLocation.Location, not of
+        ' unvalidated text.
+        If (Me.txtAS_SourceLocation.Text = "") Or (Me.txtAS_SourceLocation.Text <> m_SourceLocation.Location) Then
             'Validate the source location
             If ValidateSourceLocation(Me.txtAS_SourceLocation) < 0 Then Exit Sub
         End If
@@ -291,7 +291,7 @@ Partial Public Class frmRelocate2
     Private Sub btnAC_SourcePalletNo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAC_SourcePalletNo.Click
         m_LastActiveControlName = CType(sender, System.Windows.Forms.Button).Name
 
-        If (Me.txtAC_SourceLocation.Text <> "") And (Me.txtAC_SourceLocation.Text <> m_SourceLocation.Location) Then
+        If (Me.txtAC_SourceLocation.Text = "") Or (Me.txtAC_SourceLocation.Text <> m_SourceLocation.Location) Then
             'Validate the source location
             If ValidateSourceLocation(Me.txtAC_SourceLocation) < 0 Then Exit Sub
         End If
