@@ -45,8 +45,13 @@ Partial Public Class frmRelocate2
         If e.KeyCode = System.Windows.Forms.Keys.Enter Then
             Call ProcessText2(Me.txtAC_SourceLocation)
 
-            ' This tab does not clear its pallet, client or carton list when a new location is
+            ' This tab clears its pallet, client and carton list when a new location is
             ' scanned.
+            If m_SourceLocation.Location <> "" Then
+                Me.txtAC_SourcePalletNo.Text = ""
+                Me.txtAC_Client.Text = ""
+                Me.lvwAC_Listview.Items.Clear()
+            End If
             lResult = ValidateSourceLocation(Me.txtAC_SourceLocation)
             If lResult = 0 Then
                 Call DuplicateSourceLocation(Me.txtAC_SourceLocation)
@@ -86,11 +91,13 @@ Partial Public Class frmRelocate2
 
         ' When the location holds exactly one pallet, it is filled in and validated on focus, and
         ' a valid pallet sends the operator straight to the SKU field.
-        If m_SourceLocation.PalletCount = 1 Then
-            Me.txtASK_SourcePalletNo.Text = m_SourceLocation.PalletList()(0)
-            Me.txtASK_SourcePalletNo.SelectionStart = Me.txtASK_SourcePalletNo.TextLength
-            If ValidateSourcePalletNo(m_SourceLocation.Location, Me.txtASK_Client, Me.txtASK_SourcePalletNo) = True Then
-                Call SetFocusTextbox(Me.txtASK_SKUNo, False)
+        If Me.txtASK_SourcePalletNo.Text = "" Then
+            If m_SourceLocation.PalletCount = 1 Then
+                Me.txtASK_SourcePalletNo.Text = m_SourceLocation.PalletList()(0)
+                Me.txtASK_SourcePalletNo.SelectionStart = Me.txtASK_SourcePalletNo.TextLength
+                If ValidateSourcePalletNo(m_SourceLocation.Location, Me.txtASK_Client, Me.txtASK_SourcePalletNo) = True Then
+                    Call SetFocusTextbox(Me.txtASK_SKUNo, False)
+                End If
             End If
         End If
 
