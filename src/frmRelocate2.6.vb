@@ -58,7 +58,7 @@ Partial Public Class frmRelocate2
             tSku = txtASK_SKUNo.Text
             ' tSku is compared with the textbox afterwards, so verification may hand back an
             ' altered value. A failure clears the scan and stops.
-            If clsCheckdigit.VerifyCheckdigit(tSku, m_ClientInfo.SerialCheckdigitType, IIf(m_ClientInfo.SerialCheckdigitFlag = "T", True, False)) = False Then
+            If clsCheckdigit.VerifyCheckdigit(tSku, m_ClientInfo.SerialCheckdigitType, IIf(m_ClientInfo.ProductCheckdigitFlag = "T", True, False)) = False Then
                 Sound_Error() : ErrorMsgBox(txtASK_SKUNo.Text & " Checkdigit Error!", Me.Text)
                 txtASK_SKUNo.Text = ""
                 SetFocusTextbox(txtASK_SKUNo, False)
@@ -408,7 +408,7 @@ Partial Public Class frmRelocate2
                     'SERIAL NO EXISTS
 
                     'check the occurences
-                    If m_SerialInfo.Occurrences > 2 Then
+                    If m_SerialInfo.Occurrences > 1 Then
                         If m_SerialInfo.PalletNoInput = "" Then
                             sError = "As serial " & tSerialNo & " is associated with " & m_SerialInfo.Occurrences.ToString() & " different items, the Pallet number must be explicitly specified."
                         ElseIf m_SerialInfo.PalletNoInput <> m_SerialInfo.PalletNo Then
