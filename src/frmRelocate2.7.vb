@@ -113,11 +113,13 @@ Partial Public Class frmRelocate2
                         RetVal = CStr(-996)
                         NumSuccess = CInt(RetVal)
                         ErrString = ExceptionMessage("SQL Exception", SQLexc, UpdateCmd)
+                        ErrorList.AppendLine().Append(SKUNo).Append(" : Error ").AppendLine(RetVal).AppendLine(ErrString)
                         GoTo Continue_i2
                     Catch exc As Exception
                         RetVal = CStr(-997)
                         NumSuccess = CInt(RetVal)
                         ErrString = ExceptionMessage("Timeout Error", exc, UpdateCmd)
+                        ErrorList.AppendLine().Append(SKUNo).Append(" : Error ").AppendLine(RetVal).AppendLine(ErrString)
                         GoTo Continue_i2
                     End Try
                     Try
@@ -141,11 +143,17 @@ Partial Public Class frmRelocate2
                     Catch SQLexc As SqlClient.SqlException
                         'some problem with the data read from SQL
                         RetVal = CStr(-999)
+                        NumSuccess = CInt(RetVal)
                         ErrString = ExceptionMessage("SQL Exception", SQLexc, UpdateCmd)
+                        ErrorList.AppendLine().Append(SKUNo).Append(" : Error ").AppendLine(RetVal).AppendLine(ErrString)
                     Catch exc As Exception
                         'some problem with the data read from SQL
                         RetVal = CStr(-998)
+                        NumSuccess = CInt(RetVal)
                         ErrString = ExceptionMessage("Visual Basic error", exc)
+                        ErrorList.AppendLine().Append(SKUNo).Append(" : Error ").AppendLine(RetVal).AppendLine(ErrString)
+                    Finally
+                        If d IsNot Nothing AndAlso Not d.IsClosed Then d.Close()
                     End Try
                 End If
 Continue_i2:
@@ -311,11 +319,15 @@ Continue_i2:
                 Catch SQLexc As SqlClient.SqlException
                     'some problem with the data read from SQL
                     RetVal = CStr(-999)
+                    NumSuccess = CInt(RetVal)
                     ErrString = ExceptionMessage("SQL Exception", SQLexc, UpdateCmd)
                 Catch exc As Exception
                     'some problem with the data read from SQL
                     RetVal = CStr(-998)
+                    NumSuccess = CInt(RetVal)
                     ErrString = ExceptionMessage("Visual Basic error", exc)
+                Finally
+                    If d IsNot Nothing AndAlso Not d.IsClosed Then d.Close()
                 End Try
 Continue_i:
                 ' A non-negative result blanks the row so that the backward pass below removes it.
@@ -435,6 +447,7 @@ Continue_i:
             SwitchTabPage(0, True)
         End If
 
+        Return RetVal
     End Function
 
     Private Sub txtSp_DestLocation_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtSp_DestLocation.KeyUp
