@@ -361,6 +361,12 @@ Partial Public Class frmRelocate1
     End If
 
     dblQtyToMove = DBDouble(txtI_SourceQtyToMove.Text)
+    If dblQtyToMove <= 0 Then
+      Call modSound.Sound_Error()
+      Call modUI.ErrorMsgBox("Qty to move must be greater than 0!", Me.Text)
+      Call modUI.SetFocusTextbox(txtI_SourceQtyToMove, False)
+      Exit Sub
+    End If
     ' The limit is the available quantity shown in the list row.
     If dblQtyToMove > dblSourceAvailQty Then
       Call modSound.Sound_Error()

@@ -311,17 +311,16 @@ Public Class frmRelocateQty
     End Sub
     Private Function ValidateSourceNoTextbox() As Boolean
         If rbM_SourceFromPallet.Checked Then
-            ' The bin is looked up again only when the client or number differs from the cached
-            ' one. When both match, the function returns True without a new existence check.
+            ' The bin is looked up again when the client or number differs from the cached one, or
+            ' the cached bin does not exist.
             If (Not (m_SourcePalletInfo.Client = txtM_Client.Text)) Or _
-               (Not (m_SourcePalletInfo.PalletNo = txtM_SourceNo.Text)) Then
+               (Not (m_SourcePalletInfo.PalletNo = txtM_SourceNo.Text)) Or _
+               (Not m_SourcePalletInfo.PalletExists) Then
                 ShowWaitCursor()
                 m_SourcePalletInfo.ListProcessingMode() = 8
                 m_SourcePalletInfo.Client = txtM_Client.Text
                 m_SourcePalletInfo.PalletNo = txtM_SourceNo.Text
                 HideWaitCursor()
-                ' False leaves the mismatched values in the cached object, so the next call
-                ' compares against them.
                 If Not (m_SourcePalletInfo.PalletExists) Then
                     Sound_Error()
                     ErrorMsgBox("Pallet " & txtM_SourceNo.Text & " does not exist!", Me.Text)
@@ -573,6 +572,9 @@ Public Class frmRelocateQty
             ErrorMsgBox("Please specify a destination on the Main tab.", Me.Text)
             Exit Sub
         End If
+        If Not m_CreateNewDestBin AndAlso Not ValidateDestNoTexbox() Then
+            Exit Sub
+        End If
         Dim sourceLocation As String = ""
         Dim AdditionalMsg As String = ""
         Dim ItemCode As String = ""
@@ -617,8 +619,14 @@ Public Class frmRelocateQty
             Exit Sub
         End If
         Dim qtyToMove As Double = DBDouble(txtS_QtyToMove.Text)
-        ' Only quantities above the bin quantity are refused here. Any other value goes to the
-        ' call as typed.
+        ' Quantities of zero or less, or above the bin quantity, are refused here. Any other value
+        ' goes to the call as typed.
+        If qtyToMove <= 0 Then
+            Sound_Error()
+            ErrorMsgBox("Qty to move must be greater than 0!", Me.Text)
+            SetFocusTextbox(txtS_QtyToMove, False)
+            Exit Sub
+        End If
         If qtyToMove > sourceQtyInBin Then
             Sound_Error()
             ErrorMsgBox("Qty to move must be equal or less than " & CStr(sourceQtyInBin) & "!", Me.Text)
@@ -793,9 +801,9 @@ Public Class frmRelocateQty
 
 #Region "Tab Control"
     Private Sub TabControl1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabControl1.SelectedIndexChanged
-        ' m_PreviousTabControlPage changes here only when the page being left is TAB_DEST or
-        ' later.
-        If m_CurrentTabControlPage >= TAB_DEST Then
+        ' m_PreviousTabControlPage changes here whenever the page being left is TAB_LAST or
+        ' earlier.
+        If m_CurrentTabControlPage <= TAB_LAST Then
             m_PreviousTabControlPage = m_CurrentTabControlPage
         End If
         ' False stops SwitchTabPage from setting SelectedIndex itself, which would raise this
@@ -920,6 +928,7 @@ Public Class frmRelocateQty
 
         If rbM_DestToPallet.Checked Then
             NewNo = SP_RF3_GET_NEW_PALLET_NO(txtM_Client.Text, "")
+            m_DestPalletInfo.Client = txtM_Client.Text
             m_DestPalletInfo.PalletNo = NewNo
         Else
             NewNo = SP_RF3_GET_NEW_CARTON_NO(txtM_Client.Text)
@@ -1025,7 +1034,8 @@ Public Class frmRelocateQty
     Private Function ValidateDestNoTexbox() As Boolean
         If rbM_DestToPallet.Checked Then
             If (Not (m_DestPalletInfo.Client = txtM_Client.Text)) Or _
-               (Not (m_DestPalletInfo.PalletNo = txtM_DestNo.Text)) Then
+               (Not (m_DestPalletInfo.PalletNo = txtM_DestNo.Text)) Or _
+               (Not m_CreateNewDestBin AndAlso Not m_DestPalletInfo.PalletExists) Then
                 ' Typing or scanning an existing destination cancels a pending new bin from the N
                 ' button.
                 m_CreateNewDestBin = False
@@ -1045,7 +1055,8 @@ Public Class frmRelocateQty
             End If
         Else
             If (Not (m_DestCartonInfo.Client = txtM_Client.Text)) Or _
-               (Not (m_DestCartonInfo.PalletNo = txtM_DestNo.Text)) Then
+               (Not (m_DestCartonInfo.CartonNo = txtM_DestNo.Text)) Or _
+               (Not m_CreateNewDestBin AndAlso Not m_DestCartonInfo.CartonExists) Then
                 m_CreateNewDestBin = False
                 ShowWaitCursor()
                 m_DestCartonInfo.CartonMethod = m_ClientInfo.CartonMethod
