@@ -582,7 +582,6 @@ Process_Reply:
             ' The client is checked when it has changed or was not found before.
             If m_ClientInfo.Client <> txtClient.Text OrElse (txtClient.Text <> "" AndAlso m_ClientInfo.ClientExists = False) Then
                 m_ClientInfo.Client = txtClient.Text
-                RememberClient(txtClient.Text)
                 If txtClient.Text <> "" Then
                     ' An unknown client beeps and keeps focus in the client box.
                     If m_ClientInfo.ClientExists = False Then
@@ -591,6 +590,7 @@ Process_Reply:
                         Exit Sub
                     End If
                 End If
+                RememberClient(txtClient.Text)
             End If
             ' An empty client leaves focus in the client box.
             If txtClient.Text <> "" Then

@@ -244,11 +244,10 @@ Partial Public Class frmReceivingRALVIMEX_ELRONIX
         If e.KeyCode <> Keys.Enter Then Exit Sub
 
         ' The client is looked up only when it has changed. Pressing Enter again on the same
-        ' client skips the check and moves on.
+        ' valid client skips the check and moves on.
         If m_ClientInfo.Client <> txtH_Client.Text Then
             m_ClientInfo.Client = txtH_Client.Text
-            RememberClient(txtH_Client.Text)
-            ' An empty client is still remembered, but it is not checked.
+            ' An empty client is not checked. A client is remembered only after the check.
             If txtH_Client.Text <> "" Then
                 If m_ClientInfo.ClientExists Then
                 Else
@@ -258,6 +257,7 @@ Partial Public Class frmReceivingRALVIMEX_ELRONIX
                     Exit Sub
                 End If
             End If
+            RememberClient(txtH_Client.Text)
         End If
 
 

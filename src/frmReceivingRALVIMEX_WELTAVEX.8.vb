@@ -11,22 +11,23 @@ Partial Public Class frmReceivingRALVIMEX_WELTAVEX
         If e.KeyCode = Keys.Enter Then
 
 
-            ' Only a changed client is stored, remembered and checked, so pressing Enter again on
-            ' the same client skips the existence check and moves on.
+            ' Only a changed client is stored, checked and remembered, so pressing Enter again on
+            ' the same valid client skips the existence check and moves on.
             If m_ClientInfo.Client <> (txtH_Client.Text) Then
 
                 m_ClientInfo.Client = (txtH_Client.Text)
 
-                RememberClient(txtH_Client.Text)
-
                 ' A blank client is stored without an existence check, and focus stays here.
                 If txtH_Client.Text <> "" Then
                     If Not m_ClientInfo.ClientExists Then
+                        m_ClientInfo.Client = ""
                         Sound_Error()
                         SetFocusTextbox(txtH_Client, False)
                         Exit Sub
                     End If
                 End If
+
+                RememberClient(txtH_Client.Text)
             End If
 
 

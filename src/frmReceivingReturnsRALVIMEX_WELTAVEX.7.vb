@@ -135,20 +135,21 @@ Partial Public Class frmReceivingReturnsRALVIMEX_WELTAVEX
 	Private Sub txtH_Client_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtH_Client.KeyUp
 		If e.KeyCode <> Keys.Enter Then Exit Sub
 
-		' The client is stored, remembered and checked only when the text changed, so pressing
-		' Enter again on the same client only moves focus.
+		' The client is stored, checked and then remembered only when the text changed, so pressing
+		' Enter again on the same valid client only moves focus.
 		If m_ClientInfo.Client <> txtH_Client.Text Then
 			m_ClientInfo.Client = txtH_Client.Text
-			RememberClient(txtH_Client.Text)
 
 			' An empty client is stored without an existence check, and focus stays put.
 			If txtH_Client.Text <> "" Then
 				If m_ClientInfo.ClientExists = False Then
+					m_ClientInfo.Client = ""
 					Sound_Error()
 					SetFocusTextbox(txtH_Client, False)
 					Exit Sub
 				End If
 			End If
+			RememberClient(txtH_Client.Text)
 		End If
 
 		If txtH_Client.Text <> "" Then

@@ -418,9 +418,6 @@ Partial Public Class frmRelocate
             ' same valid client skips the name check and moves on to the source location.
             If m_ClientInfo.Client <> Me.txtL_Client.Text Then
                 m_ClientInfo.Client = Me.txtL_Client.Text
-                ' The client is remembered before the name check, so an unknown client is also
-                ' stored.
-                Call RememberClient(Me.txtL_Client.Text)
                 If Me.txtL_Client.Text <> "" Then
                     ' An empty ClientName after setting Client is treated as an unknown client. An
                     ' empty client skips the check entirely.
@@ -431,6 +428,7 @@ Partial Public Class frmRelocate
                         Exit Sub
                     End If
                 End If
+                Call RememberClient(Me.txtL_Client.Text)
             End If
 
             If Me.txtL_Client.Text = "" Then

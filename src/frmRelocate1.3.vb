@@ -135,8 +135,6 @@ Partial Public Class frmRelocate1
             ' again on the same valid client skips the lookup.
             If m_ClientInfo.Client <> txtL_Client.Text Then
                 m_ClientInfo.Client = txtL_Client.Text
-                ' Called before validation, so an empty or unknown client is remembered as well.
-                RememberClient(txtL_Client.Text)
                 If txtL_Client.Text <> "" Then
                     If m_ClientInfo.ClientExists = False Then
                         m_ClientInfo.Client = ""
@@ -145,6 +143,7 @@ Partial Public Class frmRelocate1
                         Exit Sub
                     End If
                 End If
+                RememberClient(txtL_Client.Text)
             End If
             ' With an empty client, focus stays here so a client must be entered before moving on.
             If txtL_Client.Text <> "" Then

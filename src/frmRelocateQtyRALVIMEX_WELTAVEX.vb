@@ -503,18 +503,19 @@ Public Class frmRelocateQtyRALVIMEX_WELTAVEX
 
     Private Sub txtClient_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtClient.KeyUp
         If e.KeyCode = Keys.Enter Then
-            ' The client is checked only when its text differs from the last client checked. It is
-            ' remembered before the existence check, so an unknown client is remembered too.
+            ' The client is checked only when its text differs from the last valid client checked.
+            ' It is remembered only after the existence check, so an unknown client is not.
             If m_ClientInfo.Client <> txtClient.Text Then
                 m_ClientInfo.Client = txtClient.Text
-                Call RememberClient(txtClient.Text)
                 If txtClient.Text <> "" Then
                     If m_ClientInfo.ClientExists = False Then
+                        m_ClientInfo.Client = ""
                         Call Sound_Error()
                         Call SetFocusTextbox(txtClient, False)
                         Exit Sub
                     End If
                 End If
+                Call RememberClient(txtClient.Text)
             End If
             If txtClient.Text <> "" Then
                 SetFocusTextbox(txtPalletNo, False)

@@ -607,14 +607,15 @@ Public Class frmRelocateRepackCartonRALVIMEX_WELTAVEX
             ' empty client is remembered without a check.
             If m_ClientInfo.Client <> txtO_Client.Text Then
                 m_ClientInfo.Client = txtO_Client.Text
-                RememberClient(txtO_Client.Text)
                 If txtO_Client.Text <> "" Then
                     If Not m_ClientInfo.ClientExists Then
                         Sound_Error()
+                        m_ClientInfo.Client = ""
                         SetFocusTextbox(txtO_Client, False)
                         Exit Sub
                     End If
                 End If
+                RememberClient(txtO_Client.Text)
             End If
 
             If txtO_Client.Text <> "" Then
@@ -1154,9 +1155,16 @@ Public Class frmRelocateRepackCartonRALVIMEX_WELTAVEX
                         New SqlClient.SqlParameter("@carton_no", SqlDbType.NVarChar, 50))
         MySqlCommand.Parameters("@carton_no").Direction = ParameterDirection.Output
 
-        MySqlCommand.ExecuteNonQuery()
+        Try
+            MySqlCommand.ExecuteNonQuery()
 
-        txtO_OuterCartonNo.Text = MySqlCommand.Parameters("@carton_no").Value.ToString
+            txtO_OuterCartonNo.Text = MySqlCommand.Parameters("@carton_no").Value.ToString
+        Catch ex As Exception
+            HideWaitCursor()
+            Sound_Error()
+            ErrorMsgBox("SQL Server error: " & ex.Message, Me.Text)
+            Exit Sub
+        End Try
         HideWaitCursor()
 
     End Sub
