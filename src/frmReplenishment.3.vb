@@ -21,6 +21,7 @@ Partial Public Class frmReplenishment
         Dim sqlCmd As New SqlClient.SqlCommand
         Dim oReader As SqlClient.SqlDataReader = Nothing
         Dim replenishment_task As clsStockMovements
+        Dim sReadError As String = ""
 
         TestConnection(sqlCmd)
         ShowWaitCursor()
@@ -38,21 +39,23 @@ Partial Public Class frmReplenishment
         Try
             oReader = sqlCmd.ExecuteReader()
         Catch ex As Exception
-            ' When the query fails, the task list has already been cleared, so the status shows
-            ' "No Replenishment Tasks". Close is skipped because no reader exists.
+            ' When the query fails, the error is kept and shown once the wait cursor is hidden.
+            ' Close is skipped because no reader exists.
+            sReadError = ex.Message
             GoTo Check_Number_Of_Rows
         End Try
 
         'extract returned values
         Try
-            ' A read error stops the loop silently. Tasks loaded before it stay in the list, so
-            ' the count can be partial.
+            ' A read error stops the loop. The partial list is cleared and the error is shown.
             Do While oReader.Read
                 replenishment_task = New clsStockMovements
                 clsStockMovements.LoadFields(replenishment_task, oReader)
                 m_ReplenishmentTasks.Add(replenishment_task)
             Loop
         Catch ex As Exception
+            m_ReplenishmentTasks.Clear()
+            sReadError = ex.Message
         End Try
 
         Try
@@ -62,6 +65,13 @@ Partial Public Class frmReplenishment
 
 Check_Number_Of_Rows:
         HideWaitCursor()
+
+        If sReadError <> "" Then
+            Sound_Error()
+            ErrorMsgBox("Error reading Replenishment tasks." & vbNewLine & vbNewLine & sReadError, Me.Text)
+            txtH_Status.Text = ""
+            Exit Sub
+        End If
 
         'show no. of replenishment line records
         If m_ReplenishmentTasks.Count > 0 Then 'there are pending tasks
