@@ -545,6 +545,7 @@ Check_Number_Of_Rows:
             Else
                 'invalid serial number
                 m_SerialInfo.SerialNo = ""
+                m_LFD_InputType = InputTypeEnum.Undefined
             End If
 
         End If

@@ -156,7 +156,7 @@ Partial Public Class frmReplenishment
             End If
 
             ' Reached only when the text matched no item, SKU or serial for this client.
-            If m_LTD_InputType = InputTypeEnum.Undefined Then
+            If m_LTD_InputType = InputTypeEnum.Undefined Or m_LTD_InputType = InputTypeEnum.ItemNo Or m_LTD_InputType = InputTypeEnum.SerialNo Then
                 Sound_Error()
                 ErrorMsgBox("No such Item No " & txtLT_InputText.Text & " has been defined for client " & txtH_Client.Text & ".", Me.Text)
                 SetFocusTextbox(txtLT_InputText, False)
