@@ -948,10 +948,9 @@ Partial Public Class frmPicking
                         txtTQ_WOLocationFrom.Text = .LocationFrom
                         txtTQ_WOZoneFrom.Text = .ZoneFrom
 
-                        ' This tests the first character of the serial flag against Y, T or R. An
-                        ' empty flag also passes, because InStr returns 1 for an empty search
-                        ' string.
-                        If InStr("YTR", Mid(m_ProductInfo.SerialNoFlag, 1, 1)) > 0 Then
+                        ' Only a serial flag starting with Y, T or R shows the item number on the
+                        ' serial tab. Any other flag, an empty one too, shows "-".
+                        If Mid(m_ProductInfo.SerialNoFlag, 1, 1) <> "" AndAlso InStr("YTR", Mid(m_ProductInfo.SerialNoFlag, 1, 1)) > 0 Then
                             lblTS_ItemNo.Text = m_ProductInfo.ItemNo
                         Else
                             lblTS_ItemNo.Text = "-"

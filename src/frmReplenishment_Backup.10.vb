@@ -52,7 +52,7 @@ Partial Public Class frmReplenishment_Backup
 
         ' Only a serial flag starting with Y, T or R shows the item number on the serial tab. Any
         ' other flag shows "-".
-        If InStr("YTR", Mid(m_ProductInfo.SerialNoFlag, 1, 1)) > 0 Then
+        If Mid(m_ProductInfo.SerialNoFlag, 1, 1) <> "" AndAlso InStr("YTR", Mid(m_ProductInfo.SerialNoFlag, 1, 1)) > 0 Then
             lblTS_ItemNo.Text = m_ProductInfo.ItemNo
         Else
             lblTS_ItemNo.Text = "-"
@@ -240,6 +240,10 @@ Partial Public Class frmReplenishment_Backup
             OutSQLStatus = CStr(-998)
             OutSQLMsg = ExceptionMessage("Visual Basic error", Excep)
             iRetValue = -998
+        Finally
+            If cmdReader IsNot Nothing AndAlso Not cmdReader.IsClosed Then
+                cmdReader.Close()
+            End If
         End Try
 
         Call HideWaitCursor()
