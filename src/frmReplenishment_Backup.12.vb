@@ -324,6 +324,13 @@ Partial Public Class frmReplenishment_Backup
                     Exit For
                 End If
             Next
+            If WILL_EXCEED_REQ_QTY Then
+                Sound_Error()
+                ErrorMsgBox("Required Qty for " & sku_text & " (" & CStr(qty_to_pick) & ") has already been scanned.", Me.Text)
+                txtTSK_SkuNo.Text = ""
+                SetFocusTextbox(txtTSK_SkuNo, False)
+                Exit Sub
+            End If
             If Not FOUND_SKU_IN_LIST Then
                 '*** INIT
                 VALID_SKU_NO = False
