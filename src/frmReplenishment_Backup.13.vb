@@ -63,6 +63,7 @@ Partial Public Class frmReplenishment_Backup
             ErrorMsgBox(txtTSK_SkuNo.Text & " is not a valid SKU number.", Me.Text)
             txtTSK_SkuNo.Text = ""
             SetFocusTextbox(txtTSK_SkuNo, False)
+            HideWaitCursor()
             Return -7
         End If
 
@@ -72,6 +73,7 @@ Partial Public Class frmReplenishment_Backup
             ErrorMsgBox(txtTSK_SkuNo.Text & " is an SKU number for the " & m_SkuInfo.ItemNo & " item which is currently in " & m_SkuInfo.ItemStatus & " status. Only items with ACTIVE status can be transacted.", Me.Text)
             txtTSK_SkuNo.Text = ""
             SetFocusTextbox(txtTSK_SkuNo, False)
+            HideWaitCursor()
             Return -8
         End If
 
@@ -86,6 +88,7 @@ Partial Public Class frmReplenishment_Backup
             ErrorMsgBox("Item " & m_SkuInfo.ItemNo & " for SKU number " & txtTSK_SkuNo.Text & " is currently in " & m_ProductInfo.Status & " status. Only items with ACTIVE status can be transacted.", Me.Text)
             txtTSK_SkuNo.Text = ""
             SetFocusTextbox(txtTSK_SkuNo, False)
+            HideWaitCursor()
             Return -9
         End If
 
