@@ -101,10 +101,14 @@ Partial Public Class frmReplenishment_Backup
                 'Trap SQL Server errors
                 strSQLStatus = CStr(-999)
                 strMessage = ExceptionMessage("SQL Server error", SQLexcept)
+                lngReturnCode = -999
             Catch Excpt As Exception
                 'Trap all other errors
                 strSQLStatus = CStr(-998)
                 strMessage = ExceptionMessage("Visual Basic error", Excpt)
+                lngReturnCode = -998
+            Finally
+                If rdrData IsNot Nothing AndAlso Not rdrData.IsClosed Then rdrData.Close()
             End Try
 
             'Process the returned value
@@ -113,7 +117,7 @@ Partial Public Class frmReplenishment_Backup
                 ' column 3 quantity (dblSKU_QTY), not by the @sku_qty sent. Example: column 4
                 ' = 10, column 3 = 0 and a task quantity of 4 give 6 and 4.
                 m_lvwD_ListviewPrivate.Items.Item(lngLineIndex).SubItems(4).Text = Val(m_lvwD_ListviewPrivate.Items.Item(lngLineIndex).SubItems(4).Text) - dblSKU_QTY
-                m_lvwD_ListviewPrivate.Items.Item(lngLineIndex).SubItems(3).Text = Val(lvwD_Listview.Items.Item(lngLineIndex).SubItems(3).Text) + dblSKU_QTY
+                m_lvwD_ListviewPrivate.Items.Item(lngLineIndex).SubItems(3).Text = Val(m_lvwD_ListviewPrivate.Items.Item(lngLineIndex).SubItems(3).Text) + dblSKU_QTY
                 With lvwItem
                     ' These blanks mark the row as picked. The sweep below removes only rows
                     ' whose text and column 1 are both empty, so both cells must be cleared
@@ -258,16 +262,20 @@ Partial Public Class frmReplenishment_Backup
                 'Trap SQL Server errors
                 strSQLStatus = CStr(-999)
                 strMessage = ExceptionMessage("SQL Server error", SQLexcept)
+                lngReturnCode = -999
             Catch Excpt As Exception
                 'Trap all other errors
                 strSQLStatus = CStr(-998)
                 strMessage = ExceptionMessage("Visual Basic error", Excpt)
+                lngReturnCode = -998
+            Finally
+                If rdrData IsNot Nothing AndAlso Not rdrData.IsClosed Then rdrData.Close()
             End Try
 
             'Process the returned value
             If lngReturnCode >= 0 Then
                 m_lvwD_ListviewPrivate.Items.Item(lngLineIndex).SubItems(4).Text = Val(m_lvwD_ListviewPrivate.Items.Item(lngLineIndex).SubItems(4).Text) - dblSKU_QTY
-                m_lvwD_ListviewPrivate.Items.Item(lngLineIndex).SubItems(3).Text = Val(lvwD_Listview.Items.Item(lngLineIndex).SubItems(3).Text) + dblSKU_QTY
+                m_lvwD_ListviewPrivate.Items.Item(lngLineIndex).SubItems(3).Text = Val(m_lvwD_ListviewPrivate.Items.Item(lngLineIndex).SubItems(3).Text) + dblSKU_QTY
                 With lvwItem
                     .Text = "" 'Show the item as picked    
                     .SubItems(1).Text = "" 'Show the item as picked
@@ -372,11 +380,10 @@ Partial Public Class frmReplenishment_Backup
                 Exit Sub
             End If
 
-            ' InStr returns 0 only when the resolved location is not found inside the typed
-            ' text. When it is found, for example when the text is the resolved location with
-            ' its check digit, the result of the earlier Enter is reused. Otherwise the
-            ' location is resolved again here.
-            If InStr(txtTSK_Location.Text, m_PickupLocation.Location) = 0 Then
+            ' The result of the earlier Enter is reused only when the typed text is the resolved
+            ' location itself. Otherwise, for example with its check digit, the location is
+            ' resolved again here.
+            If txtTSK_Location.Text <> m_PickupLocation.Location Then
                 m_Location = Me.txtTSK_Location.Text
 
                 If g_WarehouseInfo.CheckDigit_Flag = "Y" Then
@@ -537,9 +544,9 @@ Partial Public Class frmReplenishment_Backup
                 SwitchTabPage(1, True)
             Else
                 ' Records which button opened the popup before the popup fills
-                ' txtTSK_Location.
+                ' txtTIS_Location.
                 m_LastActiveControlName = CType(sender, System.Windows.Forms.Button).Name
-                g_frmPopup.PopupPickSOLineMatchingPallets(Me, txtTSK_Location, txtH_Client.Text, txtH_SONo.Text, m_PickLine.TaskActivityNo)
+                g_frmPopup.PopupPickSOLineMatchingPallets(Me, txtTIS_Location, txtH_Client.Text, txtH_SONo.Text, m_PickLine.TaskActivityNo)
             End If
         End If
 
