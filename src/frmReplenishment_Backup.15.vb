@@ -74,7 +74,7 @@ Partial Public Class frmReplenishment_Backup
         lvwTIS_Listview.Items.Clear()
         txtTIS_ItemNo.Text = ""
         txtTIS_SerialNo.Text = ""
-        txtTSK_ScanQtyTotal.Text = ""
+        txtTIS_ScanQtyTotal.Text = ""
 
         ' Disable Changing of Location
         cboTIS_PackPalletNo.Enabled = False
@@ -192,9 +192,7 @@ Partial Public Class frmReplenishment_Backup
             ' Cleared before the query so that the count shown below covers only this call.
             m_ReplenishmentTasksAll.Clear()
 
-            ' A failed query is silently ignored. The list then holds only the rows read before
-            ' the failure, and the status reports that count, or "No Pending Tasks" if none were
-            ' read.
+            ' A failed query empties the list, reports the error and leaves the status blank.
             Try
                 dtrData = .ExecuteReader()
 
@@ -207,7 +205,18 @@ Partial Public Class frmReplenishment_Backup
                 dtrData.Close()
 
             Catch exp
-                ' Do nothing....
+                m_ReplenishmentTasksAll.Clear()
+                Call HideWaitCursor()
+                Call Sound_Error()
+                Call ErrorMsgBox("Error retrieving pending Replenishment tasks." & vbNewLine & vbNewLine & exp.Message, Me.Text)
+                txtH_Status.Text = ""
+                Exit Sub
+            Finally
+                If Not dtrData Is Nothing Then
+                    If Not dtrData.IsClosed Then
+                        dtrData.Close()
+                    End If
+                End If
             End Try
         End With
 
@@ -323,6 +332,9 @@ Partial Public Class frmReplenishment_Backup
                 vbNewLine & vbNewLine & "There are no more pending Replenishment Tasks.", Me.Text)
 
             m_TrxState = TrxStateEnum.NotStarted
+            btnH_Start.Enabled = True
+            btnH_RefreshStatus.Enabled = True
+            btnH_End.Enabled = False
             Call SwitchTabPage(0, True)
             Exit Sub
 
