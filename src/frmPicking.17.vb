@@ -254,7 +254,7 @@ Partial Public Class frmPicking
 			End If
 			
 			' The location must match the work order's source location exactly.
-			If Not txtTQ_Location.Text = txtTQ_WOLocationFrom.Text Then
+			If Not m_Location = txtTQ_WOLocationFrom.Text Then
 				Sound_Error()
 				ErrorMsgBox("Item must be taken from location " & txtTQ_WOLocationFrom.Text & "!", "Error!")
 				SetFocusTextbox(txtTQ_Location)

@@ -450,12 +450,12 @@ Partial Public Class frmPicking
                 End If
             End If
 
-            ' A pallet other than the line's pallet is accepted only when the scanned value, the
-            ' location field and the line's location are all the same. In that case it is swapped
+            ' A pallet other than the line's pallet is accepted only when the scanned value is the
+            ' location field and that location is the line's. In that case it is swapped
             ' for the line's pallet. For example, scanning location A1 on a line from A1 turns
             ' into that line's pallet number.
             If txtTQ_PalletNo.Text <> txtTQ_WOPalletFrom.Text Then
-                If txtTQ_PalletNo.Text = txtTQ_Location.Text And txtTQ_Location.Text = txtTQ_WOLocationFrom.Text Then
+                If txtTQ_PalletNo.Text = txtTQ_Location.Text And m_Location = txtTQ_WOLocationFrom.Text Then
                     txtTQ_PalletNo.Text = txtTQ_WOPalletFrom.Text
                 Else
                     Sound_Error()

@@ -468,7 +468,7 @@ Partial Public Class frmPicking2
 
         'WMS-1603 20091109 
         'If location scanned as pallet and it is the location from the current task then take the Palletno from the task
-        If txtTQ_PalletNo.Text = txtTQ_Location.Text And txtTQ_Location.Text = txtTQ_WOLocationFrom.Text Then
+        If txtTQ_PalletNo.Text = txtTQ_Location.Text And m_Location = txtTQ_WOLocationFrom.Text Then
 
           txtTQ_PalletNo.Text = txtTQ_WOPalletFrom.Text
 

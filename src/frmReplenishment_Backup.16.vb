@@ -264,7 +264,7 @@ Partial Public Class frmReplenishment_Backup
             End If
 
             ' The task's from-location is checked only after the location is known and available.
-            If txtLF_LocationFrom.Text <> txtLF_WOLocationFrom.Text Then
+            If m_Location <> txtLF_WOLocationFrom.Text Then
                 Sound_Error()
                 ErrorMsgBox("Incorrect Location From.", Me.Text)
                 SetFocusTextbox(txtLF_LocationFrom, False)
