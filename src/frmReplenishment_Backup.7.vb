@@ -26,7 +26,7 @@ Partial Public Class frmReplenishment_Backup
 						ClearHeaderPage()
 						ClearDetailPage()
 
-						' g_Client is set before the status check and is not reset if the client
+						' g_Client is set before the status check and is reset if the client
 						' is rejected below.
 						g_Client = g_frmPopup.SelectedResult
 						txtH_Client.Text = g_Client
@@ -38,6 +38,7 @@ Partial Public Class frmReplenishment_Backup
 							Call ErrorMsgBox(m_ClientInfo.Client + " is " + m_ClientInfo.Status, Me.Text)
 							txtH_Client.Text = ""
 							m_ClientInfo.Client = ""
+							g_Client = ""
 						Else
 							If m_ClientInfo.Client <> "" Then
 								txtH_Client.Text = m_ClientInfo.Client
