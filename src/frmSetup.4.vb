@@ -566,8 +566,9 @@ Partial Public Class frmSetup
         End If
         ' The platform is written on every apply, changed or not.
         CE_SYSTEM_CONFIG_UpdateValue("DEBUG_PLATFORM", cboDebugPlatform.Text)
-        ' The password box is emptied after saving, while its Tag keeps the value just saved.
+        ' The password box is emptied after saving, and its Tag is emptied with it.
         txtDebugUserPassword.Text = ""
+        txtDebugUserPassword.Tag_Validating = txtDebugUserPassword.Text
         InfoMsgBox("Debug settings saved.", Me.Text)
     End Sub
 
