@@ -27,6 +27,14 @@ Partial Public Class frmSignature
     End Sub
 
     Private Sub frmSignature_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
+        If Not gr Is Nothing Then
+            gr.Dispose()
+            gr = Nothing
+        End If
+        If Not penBlack Is Nothing Then
+            penBlack.Dispose()
+            penBlack = Nothing
+        End If
         If Me.MinimizeBox = False Then
             modUI.CloseForm(Me)
         End If
