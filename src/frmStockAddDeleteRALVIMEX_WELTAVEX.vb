@@ -147,6 +147,12 @@ Partial Public Class frmStockAddDeleteRALVIMEX_WELTAVEX
         modUI.InitFormSize(Me)
         modUI.InitMainMenu1(mainMenu1, PanelA, PanelB)
 
+        '****** Initialize Listviews ******
+        InitListViews()
+
+        ClearHeader()
+        ClearDetails()
+
         '***** Set Warehouse *****
         txtH_Client.Text = g_Client
 
@@ -161,13 +167,6 @@ Partial Public Class frmStockAddDeleteRALVIMEX_WELTAVEX
         btnH_StartRecording.Enabled = True
         btnT_StopRecording.Enabled = False
         btnT_EndScan.Enabled = False
-
-
-        '****** Initialize Listviews ******
-        InitListViews()
-
-        ClearHeader()
-        ClearDetails()
 
         ' The last location is restored only when debugging is on.
         If clsDebugInfo.DebugEnabled Then
