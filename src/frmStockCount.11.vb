@@ -281,6 +281,7 @@ Partial Public Class frmStockCount
             ' through it.
             sqlReader = l_cmdTemp.ExecuteReader
         Catch ex As Exception
+            ErrorMsgBox(ex.Message, Me.Text)
             GoTo AFTER_READ
         End Try
 
@@ -363,6 +364,7 @@ Partial Public Class frmStockCount
 
             End While
         Catch ex As Exception
+            ErrorMsgBox(ex.Message, Me.Text)
         End Try
         Try
             sqlReader.Close()
@@ -385,11 +387,16 @@ AFTER_READ:
         ElseIf iDiffSec < 2 Then
             m_lvwD_TrxsPerPage = m_lvwD_TrxsPerPage * 2
         End If
-        ' The start page is rescaled so the next load begins near the same row. Example: page 3 at
-        ' 40 per page starts at row 120; after doubling to 80 the quotient is 1.5, between pages 1
-        ' and 2 of the new size.
+        ' The start page is rescaled so that More begins at the row after this page. Example: page 3
+        ' at 40 per page ends at row 159; after doubling to 80 the next row, 160, starts page 2, so
+        ' the start page becomes 1. If that row is not on a page boundary of the new size, the size
+        ' is kept.
         If m_lvwD_TrxsPerPage <> iOrigTrxPerPage Then
-            m_lvwD_StartFromPage = (iOrigTrxPerPage * iOrigStartFromPage) / m_lvwD_TrxsPerPage
+            If ((iOrigStartFromPage + 1) * iOrigTrxPerPage) Mod m_lvwD_TrxsPerPage = 0 Then
+                m_lvwD_StartFromPage = ((iOrigStartFromPage + 1) * iOrigTrxPerPage) \ m_lvwD_TrxsPerPage - 1
+            Else
+                m_lvwD_TrxsPerPage = iOrigTrxPerPage
+            End If
         End If
 
         ' Above the threshold More is never shown, whatever the partial flag says.
