@@ -114,7 +114,14 @@ Partial Public Class frmStockCount
         If m_ProductInfo.SerialNoFlag = "T" Then
             ' If Serial Tracking and SysQty <> CntQty
             '   Then prompt to switch to SER screen
-            If CDbl(Val(txtTC_SystemQty.Text)) <> CDbl(Val(txtTC_CountQty.Text)) Then
+            Dim sSystemQty As String = txtTC_SystemQty.Text
+            If m_BlindCountFlag = "Y" Then
+                Dim iSysQtyIndex As Integer = LV_IndexOfKey(m_lvwD_ListviewPrivate, txtTC_RecordNo.Text)
+                If iSysQtyIndex >= 0 Then
+                    sSystemQty = m_lvwD_ListviewPrivate.Items(iSysQtyIndex).SubItems(3).Text
+                End If
+            End If
+            If CDbl(Val(sSystemQty)) <> CDbl(Val(txtTC_CountQty.Text)) Then
                 Dim iMsgBoxResult As MsgBoxResult
                 Sound_Error()
                 iMsgBoxResult = YesNoMsgBox("Item " + txtTC_ItemNo.Text + " is a Serial Tracking product. If Counted Qty is different from System Qty, please use Trx(SER) instead." & vbNewLine & vbNewLine & "Switch to ""Trx(SER)"" tab?", Me.Text, 1)
