@@ -67,7 +67,7 @@ Partial Public Class frmStockCount
 
             If m_ClientInfo.ProductCheckdigitFlag = "Y" Or m_ClientInfo.ProductCheckdigitFlag = "T" Then
 
-                If Not clsCheckdigit.VerifyCheckdigit(sCurrentItemNo, m_ClientInfo.SerialCheckdigitType, CBool(IIf(m_ClientInfo.SerialCheckdigitFlag = "T", True, False))) Then
+                If Not clsCheckdigit.VerifyCheckdigit(sCurrentItemNo, m_ClientInfo.SerialCheckdigitType, CBool(IIf(m_ClientInfo.ProductCheckdigitFlag = "T", True, False))) Then
 
                     Call Sound_Error()
                     Call ErrorMsgBox(txtTSK_SkuNo.Text & " Checkdigit Error!", Me.Text)
@@ -572,6 +572,8 @@ Partial Public Class frmStockCount
                     strSqlValue = CStr(-998)
                     lngReturnValue = CInt(strSqlValue)
                     strSqlMessage = ExceptionMessage("Visual Basic error", ex)
+                Finally
+                    If dtrDataReader IsNot Nothing AndAlso Not dtrDataReader.IsClosed Then dtrDataReader.Close()
                 End Try
 
 CheckResult:
