@@ -109,6 +109,8 @@ Partial Public Class frmStockCount
             sSqlStatus = -998
             iReturnCode = sSqlStatus
             sErrorMsg = ExceptionMessage("Visual Basic error", procExp)
+        Finally
+            If oSqlReader IsNot Nothing AndAlso Not oSqlReader.IsClosed Then oSqlReader.Close()
         End Try
 
 CheckResult:
@@ -302,6 +304,8 @@ CheckResult:
                     sSqlStatus = -998
                     iReturnCode = sSqlStatus
                     sErrorMsg = ExceptionMessage("Visual Basic error", procExp)
+                Finally
+                    If oSqlReader IsNot Nothing AndAlso Not oSqlReader.IsClosed Then oSqlReader.Close()
                 End Try
 
 CheckResult:
@@ -521,6 +525,8 @@ CheckResult:
             sSqlStatus = -998
             iReturnCode = sSqlStatus
             sErrorMsg = ExceptionMessage("Visual Basic error", procExp)
+        Finally
+            If oSqlReader IsNot Nothing AndAlso Not oSqlReader.IsClosed Then oSqlReader.Close()
         End Try
 
 CheckResult:
