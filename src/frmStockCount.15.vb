@@ -101,6 +101,8 @@ Partial Public Class frmStockCount
             sqlstatus = CStr(-998)
             RC = CInt(sqlstatus)
             ErrorDesc = ExceptionMessage("Visual Basic error", ex)
+        Finally
+            If Not myDR.IsClosed Then myDR.Close()
         End Try
 
 SQLDataErr:
@@ -182,6 +184,8 @@ SQLDataErr:
             sqlstatus = CStr(-998)
             RC = CInt(sqlstatus)
             ErrorDesc = ExceptionMessage("Visual Basic error", ex)
+        Finally
+            If Not myDR.IsClosed Then myDR.Close()
         End Try
 
 SQLDataErr:

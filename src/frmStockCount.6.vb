@@ -90,6 +90,8 @@ Partial Public Class frmStockCount
                 intError = -998
                 strError = ExceptionMessage("Visual Basic error", ex)
 
+            Finally
+                If Not oSQLDataReader.IsClosed Then oSQLDataReader.Close()
             End Try
 
         End If

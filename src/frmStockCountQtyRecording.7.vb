@@ -239,6 +239,8 @@ Partial Public Class frmStockCountQtyRecording
             Catch ex As Exception
                 intError = -998
                 strError = ExceptionMessage("Visual Basic error", ex)
+            Finally
+                If Not oSQLDataReader.IsClosed Then oSQLDataReader.Close()
             End Try
         End If
         HideWaitCursor()
