@@ -335,7 +335,7 @@ Partial Public Class frmStockCount
                 Dim strItemNo As String = txtTQ_ItemNo.Text
                 Dim blnRtn As Boolean = clsCheckdigit.VerifyCheckdigit(strItemNo, _
                                                          m_ClientInfo.SerialCheckdigitType, _
-                                                         CBool(IIf(m_ClientInfo.SerialCheckdigitFlag = "T", True, False)))
+                                                         CBool(IIf(m_ClientInfo.ProductCheckdigitFlag = "T", True, False)))
                 If blnRtn = False Then
                     Sound_Error()
 
