@@ -130,6 +130,7 @@ Partial Public Class frmStockCount
                 ' client-side codes -996 and -997 mark failures before the procedure returned
                 ' anything.
                 sSQLStatus = -996
+                oResult = CInt(sSQLStatus)
                 sSQLMessage = ExceptionMessage("SQL Exception", oSQLExcept, oSQLCommand)
 
             Catch oExcept As Exception
@@ -137,6 +138,7 @@ Partial Public Class frmStockCount
                 ' Any failure other than a SqlException is labelled "Timeout Error", whatever its
                 ' actual cause.
                 sSQLStatus = -997
+                oResult = CInt(sSQLStatus)
                 sSQLMessage = ExceptionMessage("Timeout Error", oExcept, oSQLCommand)
 
             End Try
@@ -158,12 +160,17 @@ Partial Public Class frmStockCount
                 Catch oSQLExcept As SqlClient.SqlException
 
                     sSQLStatus = -999
+                    oResult = CInt(sSQLStatus)
                     sSQLMessage = ExceptionMessage("SQL Exception", oSQLExcept, oSQLCommand)
 
                 Catch oExcept As Exception
 
                     sSQLStatus = -998
+                    oResult = CInt(sSQLStatus)
                     sSQLMessage = ExceptionMessage("Visual Basic error", oExcept)
+
+                Finally
+                    If Not oSQLRecordSet.IsClosed Then oSQLRecordSet.Close()
 
                 End Try
 
@@ -343,6 +350,9 @@ Partial Public Class frmStockCount
                     oResult = CInt(sSQLStatus)
                     sSQLMessage = ExceptionMessage("Visual Basic error", oExcept)
 
+                Finally
+                    If Not oSQLRecordSet.IsClosed Then oSQLRecordSet.Close()
+
                 End Try
 
             End If
@@ -473,6 +483,9 @@ Partial Public Class frmStockCount
                     sSQLStatus = -998
                     oResult = CInt(sSQLStatus)
                     sSQLMessage = ExceptionMessage("Visual Basic error", oExcept)
+
+                Finally
+                    If Not oSQLRecordSet.IsClosed Then oSQLRecordSet.Close()
 
                 End Try
 
@@ -617,6 +630,9 @@ Partial Public Class frmStockCount
                     sSQLStatus = -998
                     oResult = CInt(sSQLStatus)
                     sSQLMessage = ExceptionMessage("Visual Basic error", oExcept)
+
+                Finally
+                    If Not oSQLRecordSet.IsClosed Then oSQLRecordSet.Close()
 
                 End Try
 
