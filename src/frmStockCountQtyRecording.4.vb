@@ -18,6 +18,7 @@ Partial Public Class frmStockCountQtyRecording
         txtA2_PPQPacking.Text = ""
         txtA2_PPQQty.Text = ""
         txtA2_Supplier.Text = ""
+        txtA2_Owner.Text = ""
     End Sub
 
     Private Sub ClearAttr3Page()
