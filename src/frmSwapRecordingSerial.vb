@@ -160,6 +160,8 @@ Public Class frmSwapRecordingSerial
         Catch exp As Exception
             intSQLResult = -998
             strSQLMessage = ExceptionMessage("Visual Basic error", exp)
+        Finally
+            If Not dr.IsClosed Then dr.Close()
         End Try
         '
 Finish:
@@ -346,7 +348,7 @@ Finish:
                     strItemNo = txt_ItemNo.Text
                     If clsCheckdigit.VerifyCheckdigit(strItemNo, _
                                         m_ClientInfo.SerialCheckdigitType, _
-                                        IIf(m_ClientInfo.SerialCheckdigitFlag = "T", True, False)) = False Then
+                                        IIf(m_ClientInfo.ProductCheckdigitFlag = "T", True, False)) = False Then
                         Sound_Error()
                         ErrorMsgBox(txt_ItemNo.Text & " Checkdigit Error!", Me.Text)
                         ' The box is cleared after a check digit failure so the user can rescan
