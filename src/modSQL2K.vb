@@ -304,6 +304,7 @@ Module modSQL2K
             OutRecNum = -1
         End Try
 
+        HideWaitCursor()
         Return ReturnValue
     End Function
     ''' <summary>
@@ -1251,7 +1252,7 @@ ExitDetailRead:
         cmd.CommandText = "rf3_get_product_uom"
         cmd.Parameters.Add(New SqlParameter("@client", InClient))
         cmd.Parameters.Add(New SqlParameter("@item_no", InItemNo))
-        cmd.Parameters.Add(New SqlParameter("@uom", "CTN"))
+        cmd.Parameters.Add(New SqlParameter("@uom", InUOM))
         Try
             dr = cmd.ExecuteReader()
         Catch ex As Exception
@@ -2035,6 +2036,7 @@ ExitFunction:
             ReturnValue = -998
         End Try
 
+        HideWaitCursor()
         Return ReturnValue
 
     End Function
