@@ -16,12 +16,12 @@ Module modUI_Form
         '  1/11/08 v1.0: Intensive checking, error proofing and code cleanup
         ' ====================================================
         Dim PreviousForm As Form
-        ' Every Select Case branch assigns NewForm, including Case Else, so it is never Nothing
-        ' after the Select.
+        ' Every Select Case branch that does not return assigns NewForm, including Case Else, so it
+        ' is never Nothing after the Select.
         Dim NewForm As Form
         Dim IsFormFound As Boolean = False
 
-        ' Both return paths below call HideWaitCursor, so any new early return must call it too.
+        ' Every return path below calls HideWaitCursor, so any new early return must call it too.
         ShowWaitCursor() ' Wait cursor
 
         ' Loop to find the form among the opened forms
@@ -96,14 +96,17 @@ Module modUI_Form
             Case "frmPutawayRALVIMEX_WELTAVEX"
                 NewForm = CType(New frmPutawayRALVIMEX_WELTAVEX(), Form)
             Case "frmQueryCartonRALVIMEX_WELTAVEX"
-                ' Some keys create a shared class. For example, frmQueryCartonRALVIMEX_WELTAVEX
-                ' builds frmQueryCarton, and frmRelocate builds frmRelocate2. The instance is
-                ' stored under that form's own Name.
-                NewForm = CType(New frmQueryCarton(), Form)
+                ' Some keys open a shared class. For example, frmQueryCartonRALVIMEX_WELTAVEX
+                ' opens frmQueryCarton, and frmRelocate opens frmRelocate2. They open it by that
+                ' form's own Name, so the instance found under that Name is reused.
+                HideWaitCursor()
+                Return OpenForm("frmQueryCarton", InOpenSilently)
             Case "frmQueryPalletRALVIMEX_WELTAVEX"
-                NewForm = CType(New frmQueryPallet(), Form)
+                HideWaitCursor()
+                Return OpenForm("frmQueryPallet", InOpenSilently)
             Case "frmQuerySerialRALVIMEX_WELTAVEX"
-                NewForm = CType(New frmQuerySerial(), Form)
+                HideWaitCursor()
+                Return OpenForm("frmQuerySerial", InOpenSilently)
             Case "frmReceivingRALVIMEX_ELRONIX"
                 NewForm = CType(New frmReceivingRALVIMEX_ELRONIX(), Form)
             Case "frmReceivingRALVIMEX_WELTAVEX"
@@ -113,7 +116,8 @@ Module modUI_Form
             Case "frmRelocateCartonRALVIMEX_WELTAVEX"
                 NewForm = CType(New frmRelocateCartonRALVIMEX_WELTAVEX(), Form)
             Case "frmRelocatePalletRALVIMEX_WELTAVEX"
-                NewForm = CType(New frmRelocatePallet(), Form)
+                HideWaitCursor()
+                Return OpenForm("frmRelocatePallet", InOpenSilently)
             Case "frmRelocateQtyRALVIMEX_WELTAVEX"
                 NewForm = CType(New frmRelocateQtyRALVIMEX_WELTAVEX(), Form)
             Case "frmRelocateSerialRALVIMEX_WELTAVEX"
@@ -183,7 +187,8 @@ Module modUI_Form
                 NewForm = CType(New frmReceivingPallet(), Form)
                 ' *** vRF3 ***
             Case "frmRelocate"
-                NewForm = CType(New frmRelocate2(), Form)
+                HideWaitCursor()
+                Return OpenForm("frmRelocate2", InOpenSilently)
             Case "frmRelocate1"
                 NewForm = CType(New frmRelocate1(), Form)
             Case "frmRelocate2"
