@@ -154,13 +154,13 @@ Module modUI_Menu
         End If
         'Define Relocation Menu
         g_Menus(6, 0, 1) = "" : g_Menus(6, 0, 2) = "" 'Get another go at the previous menu
-        ' Solvimex relocation entries use keys 4, 5 and 7-9. Keys 1-4 are then set for every user
+        ' Solvimex relocation entries use keys 5-9. Keys 1-4 are then set for every user
         ' after this block.
         If SolvimexSiteAllowed Then
             g_Menus(6, 7, 1) = "Pallet||(Solvimex)" : g_Menus(6, 7, 2) = "frmRelocatePalletRALVIMEX_WELTAVEX"
             g_Menus(6, 8, 1) = "Carton||(Solvimex)" : g_Menus(6, 8, 2) = "frmRelocateCartonRALVIMEX_WELTAVEX"
             g_Menus(6, 9, 1) = "Serial||(Solvimex)" : g_Menus(6, 9, 2) = "frmRelocateSerialRALVIMEX_WELTAVEX"
-            g_Menus(6, 4, 1) = "Repack||(Solvimex)" : g_Menus(6, 4, 2) = "frmRelocateRepackCartonRALVIMEX_WELTAVEX"
+            g_Menus(6, 6, 1) = "Repack||(Solvimex)" : g_Menus(6, 6, 2) = "frmRelocateRepackCartonRALVIMEX_WELTAVEX"
             g_Menus(6, 5, 1) = "Relocate Qty||(Solvimex)" : g_Menus(6, 5, 2) = "frmRelocateQtyRALVIMEX_WELTAVEX"
         End If
         g_Menus(6, 1, 1) = "Relocate1" : g_Menus(6, 1, 2) = "frmRelocate1"
@@ -368,8 +368,8 @@ Module modUI_Menu
                 ' Key 0 always shows a fixed caption. The slot 0 caption in g_Menus is never
                 ' displayed; it only marks a shortcut.
                 Lab0 = DirectCast(InForm, frmMainMenu).Label0 : MakeLabelCaption(Lab0, "Exit") : DirectCast(InForm, frmMainMenu).Label0 = Lab0
-                ' Blanking a caption here only hides the text. ActivateForm decides from g_Menus
-                ' alone and does not check TaskAllowed.
+                ' Blanking a caption here hides the text. ActivateForm applies the same TaskAllowed
+                ' checks before opening a main-menu entry.
                 If g_UserProfile.TaskAllowed(TaskType.RECEIVINGSTANDARD) Then
                     Lab1 = DirectCast(InForm, frmMainMenu).Label1 : MakeLabelCaption(Lab1, g_Menus(0, 1, 1)) : DirectCast(InForm, frmMainMenu).Label1 = Lab1
                 Else
@@ -656,6 +656,7 @@ Module modUI_Menu
                 ' Example (STANDARD, Replenish allowed): key 5 on the main menu finds g_Menus(5,
                 ' 0, 1) = "Replenish" and opens frmReplenishment, not frmReplenishMenu. Key 8
                 ' finds g_Menus(8, 0, 1) empty and opens g_Menus(0, 8, 2) = frmQueryMenu instead.
+                If FormTypeIndex = 0 AndAlso Not MainMenuKeyAllowed(CallingFormIndex) Then Return
                 If g_Menus(FunctionKeyLimit, 0, 1) <> "" Then
                     OpenForm(g_Menus(FunctionKeyLimit, 0, 2), False)
                 ElseIf g_Menus(FormTypeIndex, CallingFormIndex, 1) <> "" Then
@@ -671,5 +672,27 @@ Module modUI_Menu
         End Select
 
     End Sub
+
+    ''' <summary>
+    ''' Mirrors the TaskAllowed checks that CaptionForm applies to main-menu keys 1-9.
+    ''' </summary>
+    Private Function MainMenuKeyAllowed(ByVal InKey As Integer) As Boolean
+        Select Case InKey
+            Case 1, 2
+                Return g_UserProfile.TaskAllowed(TaskType.RECEIVINGSTANDARD)
+            Case 3
+                Return g_UserProfile.TaskAllowed(TaskType.PICKINGSTANDARD)
+            Case 4
+                Return g_UserProfile.TaskAllowed(TaskType.frmDespatchPallet)
+            Case 5
+                Return g_UserProfile.TaskAllowed(TaskType.frmReplenishment)
+            Case 6
+                Return g_UserProfile.TaskAllowed(TaskType.frmRelocate)
+            Case 7
+                Return g_UserProfile.TaskAllowed(TaskType.frmStockCountQtyStockRecording)
+            Case Else
+                Return True
+        End Select
+    End Function
 
 End Module
