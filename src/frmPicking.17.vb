@@ -71,7 +71,7 @@ Partial Public Class frmPicking
 				strExcarto = txtTQ_ItemNo.Text
 				' Any change the check makes to strExcarto is written back below, so later lookups
 				' use the verified value.
-				If Not clsCheckdigit.VerifyCheckdigit(strExcarto, m_ClientInfo.SerialCheckdigitType, IIf(m_ClientInfo.SerialCheckdigitFlag = "T", True, False)) Then
+				If Not clsCheckdigit.VerifyCheckdigit(strExcarto, m_ClientInfo.SerialCheckdigitType, IIf(m_ClientInfo.ProductCheckdigitFlag = "T", True, False)) Then
 					Sound_Error()
 					ErrorMsgBox(txtTQ_ItemNo.Text & " Checkdigit Error!", Me.Text)
 					txtTQ_ItemNo.Text = ""

@@ -63,7 +63,7 @@ Partial Public Class frmPicking
             If m_ClientInfo.ProductCheckdigitFlag = "Y" Or m_ClientInfo.ProductCheckdigitFlag = "T" Then
                 strSKUText = txtTSK_SkuNo.Text
                 If clsCheckdigit.VerifyCheckdigit(strSKUText, m_ClientInfo.SerialCheckdigitType, _
-                           CBool(IIf(m_ClientInfo.SerialCheckdigitFlag = "T", True, False))) = False Then
+                           CBool(IIf(m_ClientInfo.ProductCheckdigitFlag = "T", True, False))) = False Then
                     modSound.Sound_Error()
                     modUI.ErrorMsgBox(txtTSK_SkuNo.Text & " Checkdigit Error!", Me.Text)
                     txtTSK_SkuNo.Text = ""

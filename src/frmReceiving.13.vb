@@ -105,7 +105,7 @@ Private Sub txtTQ_ItemNo_KeyUp(ByVal sender As Object, ByVal e As System.Windows
     If m_ClientInfo.ProductCheckdigitFlag = "Y" Or m_ClientInfo.ProductCheckdigitFlag = "T" Then
         Dim strTempItem As String = txtTQ_ItemNo.Text
 
-        If clsCheckdigit.VerifyCheckdigit(strTempItem, m_ClientInfo.SerialCheckdigitType, IIf(m_ClientInfo.SerialCheckdigitFlag = "T", True, False)) = False Then
+        If clsCheckdigit.VerifyCheckdigit(strTempItem, m_ClientInfo.SerialCheckdigitType, IIf(m_ClientInfo.ProductCheckdigitFlag = "T", True, False)) = False Then
             Sound_Error()
             ErrorMsgBox(txtTQ_ItemNo.Text & " Checkdigit Error!", Me.Text)
             txtTQ_ItemNo.Text = ""

@@ -66,7 +66,7 @@ Partial Public Class frmReceiving
 
                     strSKU = txtTSK_SkuNo.Text
 
-                    If Not clsCheckdigit.VerifyCheckdigit(strSKU, m_ClientInfo.SerialCheckdigitType, IIf(m_ClientInfo.SerialCheckdigitFlag = "T", True, False)) Then
+                    If Not clsCheckdigit.VerifyCheckdigit(strSKU, m_ClientInfo.SerialCheckdigitType, IIf(m_ClientInfo.ProductCheckdigitFlag = "T", True, False)) Then
 
                         Sound_Error()
                         ErrorMsgBox(txtTSK_SkuNo.Text & " Checkdigit Error!", Text)
