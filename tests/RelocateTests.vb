@@ -231,4 +231,19 @@ Public Class RelocateTests
     Assert.Equal("B-01-01-1", Text(F, "txtCurrentLocation"))
   End Sub
 
+  <Fact>
+  Public Sub Relocate2_AfterSwitchingToAWarehouseWithoutAMobileLocation_IsRefused()
+    ConnectAsMain()
+    Sql("insert into warehouse (warehouse, warehouse_name, checkdigit_flag, autozone_flag, promptpalletmerge_flag) values ('WH2', 'Second Warehouse', 'N', 'N', 'N')")
+    Sql("insert into user_warehouse (userid, warehouse) values ('SUPER1', 'WH2')")
+    Assert.Equal("", LogIn("SUPER1", "SUPER1"))
+    OpenMainMenu()
+    Dim F As Form = Open("frmUserDefaults")
+    BackTo(F)
+    Dim Warehouses As ComboBox = CType(Ctl(F, "cboWarehouse"), ComboBox)
+    Act(Sub() Warehouses.SelectedItem = "WH2")
+    Press(F, "btnSave")
+    Assert.Contains("""Second Warehouse"" warehouse have at least one location in a zone of zone type ""MOBILE""", Act(Sub() OpenForm("frmRelocate2")))
+  End Sub
+
 End Class
