@@ -97,4 +97,24 @@ Public Class SharedTests
     Assert.Equal("2", Text(F, "txtT_CartonQty"))
   End Sub
 
+  <Fact>
+  Public Sub Setup_DebugApplyWithTheBoxLeftEmpty_KeepsTheSavedPassword()
+    Dim F As Form = OpenJob("frmSetup")
+    Fill(F, "txtDebugUserPassword", "PWD1")
+    Press(F, "btnDebugApply")
+    Fill(F, "txtDebugForm", "frmPicking")
+    Press(F, "btnDebugApply")
+    Assert.Equal("PWD1", OnUi(Function() CE_SYSTEM_CONFIG_ReadOne("DEBUG_USER_PWD")(1)))
+  End Sub
+
+  <Fact>
+  Public Sub QueryLocation_FindOfATextWithABracket_SaysItIsNoPattern()
+    Dim F As Form = OpenJob("frmQueryLocation")
+    Fill(F, "txtWarehouse", "WH1")
+    Press(F, "btnLocation")
+    Dim Popup As frmPopup = WaitForm(Of frmPopup)()
+    Fill(Popup, "txtToFind", "B-01[")
+    Assert.Contains("not a valid search pattern", Press(Popup, "btnFind"))
+  End Sub
+
 End Class

@@ -1,3 +1,5 @@
+Imports System.Linq
+
 ''' <summary>The start: Main up to the licence check, the login, the user defaults and the menus.</summary>
 Public Class StartTests
 
@@ -47,6 +49,26 @@ Public Class StartTests
     Assert.Equal("8" & vbNewLine & "Query", Ctl(MainMenu, "Label8").Text)
     Tap(Ctl(MainMenu, "Label7"))
     WaitForm(Function(f) f.Name = Key7Opens)
+  End Sub
+
+  <Fact>
+  Public Sub Menus_KeyOfATaskTheUserMayNotDo_OpensNothing()
+    ConnectAsMain()
+    Sql("delete from user_task where userid = @p0 and task_id = 'T'", RfUser)
+    Assert.Equal("", LogIn(RfUser, RfPassword))
+    Dim MainMenu As Form = OpenMainMenu()
+    Assert.Equal("", Ctl(MainMenu, "Label6").Text)
+    Tap(Ctl(MainMenu, "Label6"))
+    Assert.False(OnUi(Function() g_OpenedForms.Cast(Of Form).Any(Function(f) f.Name = "frmRelocateMenu")), "the relocation menu opened")
+  End Sub
+
+  <Fact>
+  Public Sub Menus_RelocationOfASolvimexUser_OpensTheRepackForm()
+    ConnectAsMain("RALVIMEX_EU")
+    Assert.Equal("", LogIn("SUPER1", "SUPER1"))
+    Tap(Ctl(OpenMainMenu(), "Label6"))
+    Tap(Ctl(WaitForm(Function(f) f.Name = "frmRelocateMenu"), "Label6"))
+    WaitForm(Function(f) f.Name = "frmRelocateRepackCartonRALVIMEX_WELTAVEX")
   End Sub
 
 End Class
