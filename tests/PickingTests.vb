@@ -338,4 +338,35 @@ Public Class PickingTests
     Assert.Equal("CLOSED", Sql("select status from works_order where wo_no = 'WO0002'"))
   End Sub
 
+  <Fact>
+  Public Sub PickBySO_TrackedSerialsOnTheItemSerialPage_AreTakenOnceAtACheckDigitLocation()
+    Dim Picking As Form = OpenJob("frmPicking")
+    Sql("update warehouse set checkdigit_flag = 'Y'")
+    Sql("update product set serial_no_flag = 'T' where item_no = 'TN-200'")
+    Sql("insert into product_barcode (client, item_no, barcode_no, uom, luom_qty, item_size, item_color, item_class, country_origin) values ('TOSHI-NEU', 'TN-200', '4900000002001', 'EA', 1, '', '', '', '')")
+    Try
+      OnUi(Sub()
+             g_WarehouseInfo.Warehouse = ""
+             g_WarehouseInfo.Warehouse = g_UserProfile.Warehouse
+           End Sub)
+      Tick(Picking, "rbH_PickBySO")
+      Scan(Picking, "txtH_Client", "TOSHI-NEU")
+      Scan(Picking, "txtH_SONo", "SO0001")
+      ShowTab(Picking, "tabTrxItemSerial")
+      Fill(Picking, "cboTIS_PackPalletNo", "P0000097")
+      Assert.Equal("", Scan(Picking, "txtTIS_Location", "B-01-02-162"))
+      Assert.Equal("", Scan(Picking, "txtTIS_PalletNo", "P0000012"))
+      Assert.Equal("", Tap(Ctl(Picking, "btnTIS_StartScan")))
+      Scan(Picking, "txtTIS_ItemNo", "TN-200")
+      Assert.Equal("", Scan(Picking, "txtTIS_SerialNo", "SN201"))
+      Scan(Picking, "txtTIS_ItemNo", "4900000002001")
+      Assert.Equal("", Scan(Picking, "txtTIS_SerialNo", "SN202"))
+      Scan(Picking, "txtTIS_ItemNo", "4900000002001")
+      Assert.Contains("has already been added", Scan(Picking, "txtTIS_SerialNo", "SN201"))
+      Assert.Equal({"TN-200|SN202", "TN-200|SN201"}, Rows(Picking, "lvwTIS_Listview"))
+    Finally
+      OnUi(Sub() g_WarehouseInfo.Warehouse = "")
+    End Try
+  End Sub
+
 End Class
