@@ -369,4 +369,50 @@ Public Class PickingTests
     End Try
   End Sub
 
+  ''' <summary>Picking2 by SO on the SKU page: SO0001, pack pallet P0000097, source A-01-01-1/P0000001, scan started and SKU 4900000001002 (12 of TN-100) scanned once.</summary>
+  Private Function SkuScanOfSO0001() As Form
+    Dim Picking2 As Form = OpenJob("frmPicking2", "TESTUSER1", "TEST1")
+    Tick(Picking2, "rbH_PickBySO")
+    Scan(Picking2, "txtH_Client", "TOSHI-NEU")
+    Scan(Picking2, "txtH_SONo", "SO0001")
+    ShowTab(Picking2, "tabTrxSKU")
+    Fill(Picking2, "cboTSK_PackPalletNo", "P0000097")
+    Scan(Picking2, "txtTSK_Location", "A-01-01-1")
+    Scan(Picking2, "txtTSK_PalletNo", "P0000001")
+    Assert.Equal("", Tap(Ctl(Picking2, "btnTSK_StartScan")))
+    Assert.Equal("", Scan(Picking2, "txtTSK_SkuNo", "4900000001002"))
+    Return Picking2
+  End Function
+
+  <Fact>
+  Public Sub Picking2_SkuPosted_GoesOnTheSkuPagePackPallet()
+    Dim Picking2 As Form = SkuScanOfSO0001()
+    Tap(Ctl(Picking2, "btnTSK_PostTrx"))
+    Assert.Equal(12.0, CDbl(Sql("select sum(qty) from despatch_detail where so_no = 'SO0001' and pallet_no = 'P0000097'")))
+  End Sub
+
+  <Fact>
+  Public Sub Picking2_SkuScannedPastTheRequiredQty_StopsPosting()
+    Dim Picking2 As Form = SkuScanOfSO0001()
+    Assert.Contains("extended qty (24) exceeds required qty (20)", Scan(Picking2, "txtTSK_SkuNo", "4900000001002"))
+    Dim Post As Control = Ctl(Picking2, "btnTSK_PostTrx")
+    Assert.False(OnUi(Function() Post.Enabled))
+  End Sub
+
+  <Fact>
+  Public Sub PickAdhoc_QtyOfAWholeCarton_MovesTheCartonToTheMobilePallet()
+    Dim Adhoc As Form = OpenJob("frmPickingAdhoc")
+    Scan(Adhoc, "txtH_Client", "TOSHI-NEU")
+    Scan(Adhoc, "txtH_MobileLocation", "MOB01")
+    Scan(Adhoc, "txtH_Customer", "CUST1")
+    Tap(Ctl(Adhoc, "btnH_NewSONo"))
+    Tap(Ctl(Adhoc, "btnH_Get"))
+    Scan(Adhoc, "txtTL_SourceLocation", "A-01-01-1")
+    Scan(Adhoc, "txtTL_SourcePalletNo", "P0000001")
+    Fill(Adhoc, "txtT_CartonNo", "C0000001")
+    Fill(Adhoc, "txtT_ItemNo", "TN-100")
+    Assert.Equal("", Scan(Adhoc, "txtT_Qty", "12"))
+    Assert.Equal("TOSHI-NEU*SO1001", Sql("select pallet_no from carton where carton_no = 'C0000001'"))
+  End Sub
+
 End Class
