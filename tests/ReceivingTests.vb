@@ -67,6 +67,7 @@ Public Class ReceivingTests
     Assert.Contains("Pallet No must be specified.", Tap(Ctl(Receiving, "btnTPC_PostTrx")))
     Assert.Equal("", Tap(Ctl(Receiving, "btnTPC_NewPallet")))
     Assert.Equal("P1001", Ctl(Receiving, "cboTPC_PalletNo").Text)
+    Assert.Contains("Item No must be specified.", Tap(Ctl(Receiving, "btnTPC_StartScan")))
     Tap(Ctl(Receiving, "btnTPC_ItemNo"))
     Choose(Receiving, "TN-100")
     Tap(Ctl(Receiving, "btnTPC_PPQPacking"))
