@@ -317,6 +317,21 @@ Public Class ReceivingTests
     Assert.Equal("RCV01", Sql("SELECT location FROM pallet WHERE pallet_no = 'P0000002'"))
   End Sub
 
+  <Fact>
+  Public Sub Receiving_SkuOfAnItemOffTheAsn_IsRefusedWhereOnlyExcessIsAllowed()
+    Dim Receiving As Form = OpenReceiving("frmReceiving")
+    Sql("UPDATE client SET default_trx_method = 'SKU', receipt_allow_excess_receipt_flag = 'Y', receipt_allow_unlisted_item_flag = 'N' WHERE client = 'TOSHI-NEU'")
+    Sql("DELETE FROM receipt_asn WHERE receipt_no = 'R0000003' AND item_no = 'TN-100'")
+    Assert.Equal("", Scan(Receiving, "txtH_Client", "TOSHI-NEU"))
+    Assert.Equal("", Scan(Receiving, "txtH_ReceiptNo", "R0000003"))
+    Assert.Equal("", ShowTab(Receiving, 2))
+    Assert.Equal("", Tap(Ctl(Receiving, "btnTSK_NewPallet")))
+    Assert.Equal("", Tap(Ctl(Receiving, "btnTSK_StartScan")))
+    Assert.Equal("", Scan(Receiving, "txtTSK_SkuNo", "4900000001001"))
+    Assert.Contains("has an ASN open qty of 0", Tap(Ctl(Receiving, "btnTSK_PostTrx")))
+    Assert.Equal(0L, CLng(Sql("SELECT count(*) FROM stock WHERE receipt_no = 'R0000003' AND item_no = 'TN-100'")))
+  End Sub
+
 End Class
 
 ''' <summary>The user's steps the receiving and query tests share.</summary>
