@@ -332,6 +332,38 @@ Public Class ReceivingTests
     Assert.Equal(0L, CLng(Sql("SELECT count(*) FROM stock WHERE receipt_no = 'R0000003' AND item_no = 'TN-100'")))
   End Sub
 
+  <Fact>
+  Public Sub ReceivingCarton_ClosingAnEmptyPallet_LeavesItOpenOnTheScreen()
+    Dim Receiving As Form = OpenCartonReceipt()
+    Dim PalletNo As String = Ctl(Receiving, "cboT_PalletNo").Text
+    Assert.Contains("Pallet " & PalletNo & " is not an open pallet", Press(Ctl(Receiving, "btnT_ClosePallet")))
+    Assert.Equal(PalletNo, Ctl(Receiving, "cboT_PalletNo").Text)
+  End Sub
+
+  <Fact>
+  Public Sub ReceivingReturns_UnknownReceiptAfterALoadedOne_IsRefused()
+    Dim Returns As Form = OpenReceiving("frmReceivingReturnsRALVIMEX_WELTAVEX")
+    Assert.Equal("", Scan(Returns, "txtH_Client", "TOSHI-NEU"))
+    Assert.Equal("", Press(Ctl(Returns, "btnH_Get"), "txtH_ReceiptNo", "R0000005"))
+    Assert.Contains("Invalid Receipt No.", Press(Ctl(Returns, "btnH_Get"), "txtH_ReceiptNo", "R9999999"))
+  End Sub
+
+  <Fact>
+  Public Sub ReceivingReturns_ItemNotOnTheAsn_IsRefusedEachTimeItIsLeft()
+    Dim Returns As Form = OpenCartonReceipt("frmReceivingReturnsRALVIMEX_WELTAVEX", "R0000005")
+    Assert.Contains("Invalid Item No!", Scan(Returns, "txtT_ItemNo", "TN-100"))
+    Assert.Contains("Invalid Item No!", LeaveBox(Returns, "txtT_ItemNo"))
+  End Sub
+
+  <Fact>
+  Public Sub ReceivingRepack_FindPutawayLocation_ShowsTheItemsPickFace()
+    Dim Repack As Form = OpenCartonReceipt("frmReceivingRALVIMEX_ELRONIX")
+    Assert.Equal("", Scan(Repack, "txtT_ItemNo", "TN-100"))
+    Assert.Equal("", LeaveBox(Repack, "txtT_ItemNo"))
+    Assert.Equal("", Press(Ctl(Repack, "btnT_FindPutawayLocation")))
+    Assert.Equal("A-01-02-1", Ctl(Repack, "txtT_Location").Text)
+  End Sub
+
 End Class
 
 ''' <summary>The user's steps the receiving and query tests share.</summary>
