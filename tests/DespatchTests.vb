@@ -72,6 +72,26 @@ Public Class DespatchTests
   End Sub
 
   <Fact>
+  Public Sub DespatchSerial_SourceClearedAndTypedAgain_IsReloadedForPalletTo()
+    Dim Serial As Form = OpenDespatchJob("2", "frmDespatchSerial")
+    PackDespatchPallet()
+    Assert.Equal("", Scan(Serial, "txtS_Client", "TOSHI-NEU"))
+    Assert.Equal("", Scan(Serial, "txtS_PalletNoFrom", "P0000095"))
+    Dim Tabs As TabControl = CType(Ctl(Serial, "TabControl1"), TabControl)
+    Dim Source As TabPage = CType(Ctl(Serial, "tabSource"), TabPage)
+    OnUi(Sub() Tabs.SelectedTab = Source)
+    Act(Sub() CType(Serial, frmDespatchSerial).MenuItem1.PerformClick())
+    Assert.Empty(Rows(Serial, "lvwS_Listview"))
+    Fill(Serial, "txtS_PalletNoFrom", "P0000095")
+    Tap(Ctl(Serial, "btnD_PalletTo"))
+    Dim Popup As frmPopup = WaitForm(Of frmPopup)()
+    Act(Sub() Popup.btnCancel.PerformClick())
+    Assert.Equal("", Scan(Serial, "txtD_PalletNoTo", "P0000401"))
+    Assert.Equal("", Scan(Serial, "txtD_CartonNo", "C0000095"))
+    Assert.Equal("P0000401", Sql("select pallet_no from carton where carton_no = 'C0000095'"))
+  End Sub
+
+  <Fact>
   Public Sub SOPallet_OnAnOpenLoad_IsAddedToTheLoadSummary()
     Dim SOPallet As Form = OpenDespatchJob("4", "frmDespatchSOPallet")
     Tap(Ctl(SOPallet, "btnH_LoadSummaryRefNo"))

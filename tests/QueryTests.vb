@@ -67,6 +67,16 @@ Public Class QueryTests
   End Sub
 
   <Fact>
+  Public Sub QueryCarton_PickListOfACartonSerialClient_ListsItsSerialCartons()
+    Dim Query As Form = OpenQuery("frmQueryCarton")
+    Press(Ctl(Query, "btnCartonNo"))
+    Dim Popup As frmPopup = WaitForm(Of frmPopup)()
+    ' C0000001 and C0000002 hold stock lines but no serials.
+    Assert.Equal("C0000003", Cell(Popup, "ListView1", 0, 1))
+    Act(Sub() Popup.btnCancel.PerformClick())
+  End Sub
+
+  <Fact>
   Public Sub QuerySerial_ShowsTheItemAndWhereTheSerialIs()
     Dim Query As Form = OpenQuery("frmQuerySerial")
     Assert.Equal("", Enter(Query, "btnQuery", "txtSerialNo", "SN001"))

@@ -51,6 +51,19 @@ Public Class RelocateTests
   End Sub
 
   <Fact>
+  Public Sub Relocate1_Pallet_GradeTickedAndUntickedAgain_KeepsTheGrade()
+    Dim F As Form = Relocate1Tab("tabPallet")
+    Tick(F, "chkP_Grade")
+    Fill(F, "txtP_Grade", "B")
+    Dim Regrade As CheckBox = CType(Ctl(F, "chkP_Grade"), CheckBox)
+    Act(Sub() Regrade.Checked = False)
+    Fill(F, "txtP_DestinationPalletNo", "P0000001")
+    Assert.Equal("", Press(F, "btnP_DestinationAddPallet"))
+    Assert.Equal("A-02-01-1", Sql("select location from pallet where pallet_no = @p0", "P0000001"))
+    Assert.Equal("A", Sql("select grade from stock where rec_num = 1"))
+  End Sub
+
+  <Fact>
   Public Sub RelocatePallet_ScanPalletAndLocation_MovesThePallet()
     StartAs(RfUser, RfPassword)
     Dim F As Form = Open("frmRelocatePallet")
@@ -89,6 +102,23 @@ Public Class RelocateTests
     Assert.Equal("", Press(F, "btnS_MoveToDest"))
     Assert.Equal(60.0, CDbl(Sql("select qty from stock where rec_num = 4")))
     Assert.Equal(40.0, CDbl(Sql("select sum(qty) from stock where pallet_no = @p0 and item_no = 'AC-100'", NewPallet)))
+  End Sub
+
+  <Fact>
+  Public Sub RelocateQty_NewCartonAfterARefresh_TakesTheQty()
+    StartAs(RfUser, RfPassword)
+    Dim F As Form = Open("frmRelocateQty")
+    Scan(F, "txtM_Client", "ACME")
+    Scan(F, "txtM_SourceNo", "P0000003")
+    Tick(F, "rbM_DestToCarton")
+    Press(F, "btnM_DestNew")
+    Dim NewCarton As String = Text(F, "txtM_DestNo")
+    Assert.Equal("", Press(F, "btnM_Refresh"))
+    ShowTab(F, "tpgSourceItems")
+    PickRow(F, "lvwI_Source", 0)
+    Fill(F, "txtS_QtyToMove", "40")
+    Assert.Equal("", Press(F, "btnS_MoveToDest"))
+    Assert.Equal(40.0, CDbl(Sql("select sum(qty) from stock where carton_no = @p0", NewCarton)))
   End Sub
 
   <Fact>
