@@ -72,6 +72,34 @@ Public Class StockCountTests
   End Sub
 
   <Fact>
+  Public Sub StockCount_BlindCountOfASerialItem_TakesTheSystemQty()
+    StartAs(RfUser, RfPassword)
+    Sql("update stockcount set blind_count_flag = 'Y' where stockcount_no = 'SC0001'")
+    Sql("update product set serial_no_flag = 'T' where item_no = 'TN-100'")
+    Dim F As Form = Open("frmStockCount")
+    Scan(F, "txtN_Client", "TOSHI-NEU")
+    ShowTab(F, "tabDetail")
+    PickRow(F, "lvwD_Listview", 0)
+    Assert.Equal("", Press(F, "btnD_Select"))
+    Assert.Equal("1 ***", Text(F, "txtTC_RecordNo") & " " & Text(F, "txtTC_SystemQty"))
+    Fill(F, "txtTC_CountQty", "100")
+    Assert.Equal("", Press(F, "btnTC_Update"))
+    Assert.Equal(100.0, CDbl(Sql("select count_qty from stockcount_trx where record_no = 1")))
+  End Sub
+
+  <Fact>
+  Public Sub StockCount_DetailMore_ListsTheLinesAfterThePageShown()
+    StartAs(RfUser, RfPassword)
+    Sql("with recursive n(i) as (select 101 union all select i + 1 from n where i < 700) insert into stockcount_trx select i, client, stockcount_no, warehouse, location, pallet_no, item_no, uom, grade, batch_no, lot_no, expiry_date, mfg_date, item_size, item_color, item_class, rec_num, system_qty, count_qty, count_no, status, remark, owner, maker from n, stockcount_trx where record_no = 2")
+    Dim F As Form = Open("frmStockCount")
+    Scan(F, "txtN_Client", "TOSHI-NEU")
+    ShowTab(F, "tabDetail")
+    Dim Last As String = Rows(F, "lvwD_Listview").Last().Split("|"c)(0)
+    Press(F, "btnD_More")
+    Assert.StartsWith(CStr(CInt(Last) + 1) & "|", String.Join(vbLf, Rows(F, "lvwD_Listview")))
+  End Sub
+
+  <Fact>
   Public Sub StockCount_CountASerialWithHistory_RecordsItOnce()
     StartAs(RfUser, RfPassword)
     Dim F As Form = Open("frmStockCount")
@@ -105,6 +133,24 @@ Public Class StockCountTests
     If Text(F, "txtTQ_UOM") = "" Then Fill(F, "txtTQ_UOM", "EA")
     Assert.Equal("", Scan(F, "txtTQ_Qty", "25"))
     Assert.Equal("25.0 2", Sql("select count_qty || ' ' || count_no from stockcount_trx where stockcount_no = 'ST0001' and item_no = 'AC-100' and location = 'PP01'"))
+  End Sub
+
+  <Fact>
+  Public Sub StockTakeRecording_OwnerOfALine_IsNotRecordedForTheNextItem()
+    StartAs("SUPER1", "SUPER1", "RALVIMEX_EU")
+    OpenStockTake()
+    Sql("update product set owner_flag = 'Y' where item_no = 'AC-100'")
+    Dim F As Form = Open("frmStockCountQtyRecording")
+    Scan(F, "txtN_Client", "ACME")
+    Press(F, "btnN_Go")
+    Scan(F, "txtH_Location", "PP01")
+    Assert.Equal("", Press(F, "btnH_StartRecording"))
+    Scan(F, "txtTQ_ItemNo", "AC-100")
+    Fill(F, "txtA2_Owner", "OWN1")
+    Assert.Equal("", Scan(F, "txtTQ_Qty", "25"))
+    Scan(F, "txtTQ_ItemNo", "AC-200")
+    Assert.Equal("", Scan(F, "txtTQ_Qty", "5"))
+    Assert.Equal("AC-100 OWN1;AC-200 ", Sql("select group_concat(item_no || ' ' || owner, ';') from (select item_no, owner from stockcount_trx where stockcount_no = 'ST0001' order by item_no)"))
   End Sub
 
   <Fact>
