@@ -415,4 +415,25 @@ Public Class PickingTests
     Assert.Equal("TOSHI-NEU*SO1001", Sql("select pallet_no from carton where carton_no = 'C0000001'"))
   End Sub
 
+  <Fact>
+  Public Sub PickByWO_TaskLocationScannedWithItsCheckDigit_IsTaken()
+    Dim Picking As Form = OpenJob("frmPicking")
+    Sql("update warehouse set checkdigit_flag = 'Y'")
+    Try
+      OnUi(Sub()
+             g_WarehouseInfo.Warehouse = ""
+             g_WarehouseInfo.Warehouse = g_UserProfile.Warehouse
+           End Sub)
+      Tick(Picking, "rbH_PickByWO")
+      Scan(Picking, "txtH_Client", "TOSHI-NEU")
+      Scan(Picking, "txtH_WONo", "WO0001")
+      Assert.Equal("", SelectDetailLine(Picking, 0))
+      Fill(Picking, "cboTQ_PackPalletNo", "P0000097")
+      Scan(Picking, "txtTQ_ItemNo", "TN-100")
+      Assert.Equal("", Scan(Picking, "txtTQ_Location", "B-01-01-161"))
+    Finally
+      OnUi(Sub() g_WarehouseInfo.Warehouse = "")
+    End Try
+  End Sub
+
 End Class
