@@ -45,7 +45,7 @@ Public Class frmDespatchRepack
     Dim m_PalletInfo As New clsPalletInfo("")
     ''' <summary>
     ''' btnD_PalletTo_Click loads the source list only while this is False. GetSourcePalletContents
-    ''' sets it True even when the query failed, Load resets it, and ClearAll leaves it unchanged.
+    ''' sets it True even when the query failed, Load and ClearAll reset it.
     ''' </summary>
     Dim m_TrxEnabled As Boolean = False
 
@@ -235,7 +235,7 @@ Public Class frmDespatchRepack
     End Sub
 
     Private Sub ClearAll()
-
+        m_TrxEnabled = False
         txtS_PalletNoFrom.Text = ""
         lvwS_Listview.Items.Clear()
 
@@ -328,6 +328,8 @@ Public Class frmDespatchRepack
                         lvwS_Listview.Items.Add(Item)
                     End While
                 Catch ex As Exception
+                    lvwS_Listview.Items.Clear()
+                    lvwS_Listview.Items.Add(New ListViewItem(New String() {"1", ExceptionMessage("Visual Basic error", ex)}))
                 End Try
 
                 Try
@@ -403,6 +405,8 @@ Public Class frmDespatchRepack
                         lvwD_Listview.Items.Add(Item)
                     End While
                 Catch ex As Exception
+                    lvwD_Listview.Items.Clear()
+                    lvwD_Listview.Items.Add(New ListViewItem(New String() {"1", ExceptionMessage("Visual Basic error", ex)}))
                 End Try
 
                 Try
@@ -771,8 +775,11 @@ Public Class frmDespatchRepack
                 Try
                     ' Output parameters and the return value are filled only after the reader is
                     ' closed, so Close must come before they are read.
-                    MyDataReader.Read()
-                    MyDataReader.Close()
+                    Try
+                        MyDataReader.Read()
+                    Finally
+                        MyDataReader.Close()
+                    End Try
 
                     sSQLMsg = .Parameters("@sqlmsg").Value.ToString
                     ' If the procedure returns 0 or a positive value, no message is shown.
@@ -855,8 +862,9 @@ Public Class frmDespatchRepack
         BoldOff(txtS_Client)
         If e.KeyCode = Keys.Enter Then
             ' The client is processed again only when the typed text differs from the client
-            ' already loaded. Pressing Enter on the same client just moves focus on.
-            If m_ClientInfo.Client <> txtS_Client.Text Then
+            ' already loaded or that client does not exist. Pressing Enter on the same valid client
+            ' just moves focus on.
+            If m_ClientInfo.Client <> txtS_Client.Text Or Not m_ClientInfo.ClientExists Then
                 ProcessText2(txtS_Client)
                 Process_txtClient_KeyUp_Event(txtS_Client, txtS_PalletNoFrom, m_ClientInfo, Me)
             End If

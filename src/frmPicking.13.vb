@@ -64,6 +64,8 @@ Partial Public Class frmPicking
         Catch ex As Exception
             RV = -998
             message = ExceptionMessage("Visual Basic error", ex)
+        Finally
+            If reader IsNot Nothing Then reader.Close()
         End Try
 
 Finish:
@@ -99,6 +101,7 @@ Finish:
                     cboTIS_PackPalletNo.Focus()
                     Return
                 Else
+                    g_frmPopup.PopupPackPalletItemStandard(Me, txtTIS_Location, txtH_Client.Text, cboTIS_PackPalletNo.Text, False)
                 End If
 
             Case "btnTSK_ViewPallet"

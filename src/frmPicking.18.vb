@@ -355,13 +355,15 @@ Partial Public Class frmPicking
                 drTemp.Close()
 
                 intReturnValue = CInt(cmdTemp.Parameters("RETURN_VALUE").Value)
-                strMsg = CStr(cmdTemp.Parameters("@sqlmsg").Value)
+                strMsg = Convert.ToString(cmdTemp.Parameters("@sqlmsg").Value)
             Catch ex As SqlException
                 intReturnValue = -999
                 strMsg = ExceptionMessage("SQL Exception", ex, cmdTemp)
             Catch ex As Exception
                 intReturnValue = -998
                 strMsg = ExceptionMessage("Visual Basic error", ex)
+            Finally
+                drTemp.Close()
             End Try
         End If
 

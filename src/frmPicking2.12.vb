@@ -468,7 +468,7 @@ Partial Public Class frmPicking2
 
         'WMS-1603 20091109 
         'If location scanned as pallet and it is the location from the current task then take the Palletno from the task
-        If txtTQ_PalletNo.Text = txtTQ_Location.Text And txtTQ_Location.Text = txtTQ_WOLocationFrom.Text Then
+        If txtTQ_PalletNo.Text = txtTQ_Location.Text And m_Location = txtTQ_WOLocationFrom.Text Then
 
           txtTQ_PalletNo.Text = txtTQ_WOPalletFrom.Text
 
@@ -493,7 +493,7 @@ Partial Public Class frmPicking2
     ' open quantity and the order UOM, not from what the user typed.
     m_frmQueryWholeLoose = CType(OpenForm("frmQueryWholeLoose", True), frmQueryWholeLoose)
     m_frmQueryWholeLoose.Client = txtH_Client.Text
-    m_frmQueryWholeLoose.ItemNo = txtTQ_ItemNo.Text
+    m_frmQueryWholeLoose.ItemNo = m_PickLine.ItemNo
     m_frmQueryWholeLoose.InUOM = lblTQ_WOUOM.Text
     m_frmQueryWholeLoose.InQty = CDbl2(txtTQ_WOQtyOpen.Text)
     m_frmQueryWholeLoose.Calculate()

@@ -111,6 +111,8 @@ Partial Public Class frmReceivingPallet
         Catch ex As Exception
             SQLErrNumber = -998
             SQLErrDesc = ExceptionMessage("Visual Basic error", ex)
+        Finally
+            If dsDataReader IsNot Nothing AndAlso Not dsDataReader.IsClosed Then dsDataReader.Close()
         End Try
 
 blockExit:
@@ -313,6 +315,8 @@ blockExit:
             SQLErrNumber = -998
             ret = SQLErrNumber
             SQLErrDesc = ExceptionMessage("Visual Basic error", ex)
+        Finally
+            If dsDataReader IsNot Nothing AndAlso Not dsDataReader.IsClosed Then dsDataReader.Close()
         End Try
 
 blockExit:
@@ -353,7 +357,7 @@ blockExit:
         dsCommand.Parameters("@sqlmsg").Direction = ParameterDirection.Output
         dsCommand.Parameters.Add(New System.Data.SqlClient.SqlParameter("@source_pallet_no", txtT_PalletNo.Text))
         dsCommand.Parameters.Add(New System.Data.SqlClient.SqlParameter("@receipt_no", txtH_ReceiptNo.Text))
-        dsCommand.Parameters.Add(New System.Data.SqlClient.SqlParameter("@receipt_line_no", CInt2(txtT_LvwdSeqNo.Text)))
+        dsCommand.Parameters.Add(New System.Data.SqlClient.SqlParameter("@receipt_line_no", CInt2(lvwD_Listview.Items(m_lvwDPtr).SubItems(D_LV_RECEIPT_LINE_NO).Text)))
         dsCommand.Parameters.Add(New System.Data.SqlClient.SqlParameter("@item_no", txtT_ItemNo.Text))
         dsCommand.Parameters.Add(New System.Data.SqlClient.SqlParameter("@new_pallet_no", SqlDbType.NVarChar, 50))
         dsCommand.Parameters("@new_pallet_no").Direction = ParameterDirection.Output
@@ -395,6 +399,8 @@ blockExit:
             SQLErrNumber = -998
             ret = SQLErrNumber
             SQLErrDesc = ExceptionMessage("Visual Basic error", ex)
+        Finally
+            If dsDataReader IsNot Nothing AndAlso Not dsDataReader.IsClosed Then dsDataReader.Close()
         End Try
 
 blockExit:

@@ -81,6 +81,9 @@ Partial Public Class frmReceivingRALVIMEX_WELTAVEX
         ' Execute stored procedure
         nRecReturned = RF3_RECEIPT_CHECKIN_PALLET()
 
+        ' Negative results leave the pallet listed and its fields as they are.
+        If nRecReturned < 0 Then Exit Sub
+
         Dim strGradeCode As String = ""
 
         PutawayRequired = ""
@@ -97,7 +100,7 @@ Partial Public Class frmReceivingRALVIMEX_WELTAVEX
 
         ' Reset Pallet info
         cboT_PalletNo.Text = ""
-        ' Pallet fields are cleared for every result code, so the next pallet must be chosen
+        ' Pallet fields are cleared for every success code, so the next pallet must be chosen
         ' again.
         CurrentPalletNo = ""
         CurrentPalletStatus = ""
@@ -358,12 +361,14 @@ Partial Public Class frmReceivingRALVIMEX_WELTAVEX
         ' NOTE: The above checking is necessary because of restoring focus to this textbox when error occurs
 
         txtT_ItemNo.Tag_Validating = txtT_ItemNo.Text
+        txtT_ItemDescription.Text = ""
 
         Dim isItemNoValid As Boolean = False
         isItemNoValid = T_DisplayItemQty()
 
         If isItemNoValid = False Then
             e.Cancel = True
+            txtT_ItemNo.Tag_Validating = ""
             Sound_Error()
             ErrorMsgBox("Invalid Item No!", Me.Text)
             Exit Sub
@@ -373,6 +378,7 @@ Partial Public Class frmReceivingRALVIMEX_WELTAVEX
         ' because 0 <= 0.
         If CDbl2(txtT_ASNQtyReq.Text) <= CDbl2(txtT_ASNQtyRcvd.Text) Then
             e.Cancel = True
+            txtT_ItemNo.Tag_Validating = ""
             Sound_Error()
             ErrorMsgBox("Qty for item has been fully received.", Me.Text)
             Exit Sub
@@ -511,6 +517,7 @@ Partial Public Class frmReceivingRALVIMEX_WELTAVEX
         Else
             ' Pallet has no pre-assigned location. Therefore, need to search.
             SP_RF3_RECEIPT_GET_ITEM_PUTAWAY_LOCATION(txtH_Client.Text, txtT_ItemNo.Text, IIf(Mid(txtT_Grade.Text, 1) = "B", True, False), strPutawayZone, strLoc, strPrimaryLoc)
+            txtT_Location.Text = strLoc
         End If
 
     End Sub

@@ -49,8 +49,8 @@ Partial Public Class frmReceivingReturnsRALVIMEX_WELTAVEX
                 Sound_Attention()
                 If YesNoMsgBox("Are you sure you want to clear the transaction history?", "Confirm", 1) = MsgBoxResult.Yes Then
                     lvwTH_Listview.Items.Clear()
+                    ClearTrxHistoryPage()
                 End If
-                ClearTrxHistoryPage()
             Case 4 'Undo Page
                 ClearUndoPage()
                 cboU_PalletNo.Focus()
@@ -210,6 +210,7 @@ Partial Public Class frmReceivingReturnsRALVIMEX_WELTAVEX
                         txtH_DocRefNo.Text = g_frmPopup.SelectedResult3 'Global var
                         If txtH_ReceiptNo.Text <> "" Then GetReceiptRecord()
                     End If
+                    g_FocusControl = txtH_PONo
                 Else
                     'No receipt selected
                     g_FocusControl = txtH_PONo

@@ -172,7 +172,7 @@ Partial Public Class frmRelocate
                     BoldOff(Me.btnP_SourceMoveToDestination)
                 Else
                     Me.lvwP_Destination.Items.Clear()
-                    Me.txtI_DestinationPalletNo.Text = ""
+                    Me.txtP_DestinationPalletNo.Text = ""
                 End If
                 Exit Select
             Case 2 'items
@@ -415,21 +415,20 @@ Partial Public Class frmRelocate
             ProcessText2(Me.txtL_Client)
 
             ' The client is looked up only when the text has changed. Pressing Enter again on the
-            ' same text skips the name check and moves on to the source location.
+            ' same valid client skips the name check and moves on to the source location.
             If m_ClientInfo.Client <> Me.txtL_Client.Text Then
                 m_ClientInfo.Client = Me.txtL_Client.Text
-                ' The client is remembered before the name check, so an unknown client is also
-                ' stored.
-                Call RememberClient(Me.txtL_Client.Text)
                 If Me.txtL_Client.Text <> "" Then
                     ' An empty ClientName after setting Client is treated as an unknown client. An
                     ' empty client skips the check entirely.
                     If m_ClientInfo.ClientName = "" Then
+                        m_ClientInfo.Client = ""
                         Sound_Error()
                         SetFocusTextbox(Me.txtL_Client, False)
                         Exit Sub
                     End If
                 End If
+                Call RememberClient(Me.txtL_Client.Text)
             End If
 
             If Me.txtL_Client.Text = "" Then

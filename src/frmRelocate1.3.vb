@@ -132,18 +132,18 @@ Partial Public Class frmRelocate1
         If e.KeyCode = Keys.Enter Then
             ProcessText2(txtL_Client)
             ' Re-validates only when the client differs from the one already held. Pressing Enter
-            ' again on the same client skips the lookup.
+            ' again on the same valid client skips the lookup.
             If m_ClientInfo.Client <> txtL_Client.Text Then
                 m_ClientInfo.Client = txtL_Client.Text
-                ' Called before validation, so an empty or unknown client is remembered as well.
-                RememberClient(txtL_Client.Text)
                 If txtL_Client.Text <> "" Then
                     If m_ClientInfo.ClientExists = False Then
+                        m_ClientInfo.Client = ""
                         Sound_Error()
                         SetFocusTextbox(txtL_Client, False)
                         Exit Sub
                     End If
                 End If
+                RememberClient(txtL_Client.Text)
             End If
             ' With an empty client, focus stays here so a client must be entered before moving on.
             If txtL_Client.Text <> "" Then
@@ -468,9 +468,9 @@ Partial Public Class frmRelocate1
                 ErrorMsgBox("Please select a pallet from the source location.", Me.Text)
             Else
                 Dim intResult As Integer
-                ' The grade box is passed as it stands, even when empty. A result of 0 means
+                ' The grade box is passed only when chkP_Grade is ticked. A result of 0 means
                 ' success. Any other value leaves both lists unchanged.
-                intResult = RF3_RELOCATE_RELOCATE_PALLET(strPalletNo, txtP_Grade.Text)
+                intResult = RF3_RELOCATE_RELOCATE_PALLET(strPalletNo, IIf(chkP_Grade.Checked, txtP_Grade.Text, ""))
                 If intResult = 0 Then
                     Dim objListItem As ListViewItem
                     Dim intListItemNo As Integer

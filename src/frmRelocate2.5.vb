@@ -45,8 +45,13 @@ Partial Public Class frmRelocate2
         If e.KeyCode = System.Windows.Forms.Keys.Enter Then
             Call ProcessText2(Me.txtAC_SourceLocation)
 
-            ' This tab does not clear its pallet, client or carton list when a new location is
+            ' This tab clears its pallet, client and carton list when a new location is
             ' scanned.
+            If m_SourceLocation.Location <> "" Then
+                Me.txtAC_SourcePalletNo.Text = ""
+                Me.txtAC_Client.Text = ""
+                Me.lvwAC_Listview.Items.Clear()
+            End If
             lResult = ValidateSourceLocation(Me.txtAC_SourceLocation)
             If lResult = 0 Then
                 Call DuplicateSourceLocation(Me.txtAC_SourceLocation)
@@ -86,11 +91,13 @@ Partial Public Class frmRelocate2
 
         ' When the location holds exactly one pallet, it is filled in and validated on focus, and
         ' a valid pallet sends the operator straight to the SKU field.
-        If m_SourceLocation.PalletCount = 1 Then
-            Me.txtASK_SourcePalletNo.Text = m_SourceLocation.PalletList()(0)
-            Me.txtASK_SourcePalletNo.SelectionStart = Me.txtASK_SourcePalletNo.TextLength
-            If ValidateSourcePalletNo(m_SourceLocation.Location, Me.txtASK_Client, Me.txtASK_SourcePalletNo) = True Then
-                Call SetFocusTextbox(Me.txtASK_SKUNo, False)
+        If Me.txtASK_SourcePalletNo.Text = "" Then
+            If m_SourceLocation.PalletCount = 1 Then
+                Me.txtASK_SourcePalletNo.Text = m_SourceLocation.PalletList()(0)
+                Me.txtASK_SourcePalletNo.SelectionStart = Me.txtASK_SourcePalletNo.TextLength
+                If ValidateSourcePalletNo(m_SourceLocation.Location, Me.txtASK_Client, Me.txtASK_SourcePalletNo) = True Then
+                    Call SetFocusTextbox(Me.txtASK_SKUNo, False)
+                End If
             End If
         End If
 
@@ -272,10 +279,10 @@ Partial Public Class frmRelocate2
     Private Sub btnAS_SourcePalletNo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAS_SourcePalletNo.Click
         m_LastActiveControlName = CType(sender, System.Windows.Forms.Button).Name
 
-        ' The location is validated again only when the typed text differs from the last validated
-        ' location. The popup then lists pallets of m_SourceLocation.Location, not of unvalidated
-        ' text.
-        If (Me.txtAS_SourceLocation.Text <> "") And (Me.txtAS_SourceLocation.Text <> m_SourceLocation.Location) Then
+        ' The location is validated again when the box is empty or the typed text differs from the
+        ' last validated location. The popup then lists pallets of m_SourceLocation.Location, not of
+        ' unvalidated text.
+        If (Me.txtAS_SourceLocation.Text = "") Or (Me.txtAS_SourceLocation.Text <> m_SourceLocation.Location) Then
             'Validate the source location
             If ValidateSourceLocation(Me.txtAS_SourceLocation) < 0 Then Exit Sub
         End If
@@ -291,7 +298,7 @@ Partial Public Class frmRelocate2
     Private Sub btnAC_SourcePalletNo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAC_SourcePalletNo.Click
         m_LastActiveControlName = CType(sender, System.Windows.Forms.Button).Name
 
-        If (Me.txtAC_SourceLocation.Text <> "") And (Me.txtAC_SourceLocation.Text <> m_SourceLocation.Location) Then
+        If (Me.txtAC_SourceLocation.Text = "") Or (Me.txtAC_SourceLocation.Text <> m_SourceLocation.Location) Then
             'Validate the source location
             If ValidateSourceLocation(Me.txtAC_SourceLocation) < 0 Then Exit Sub
         End If

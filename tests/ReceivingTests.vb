@@ -67,6 +67,7 @@ Public Class ReceivingTests
     Assert.Contains("Pallet No must be specified.", Tap(Ctl(Receiving, "btnTPC_PostTrx")))
     Assert.Equal("", Tap(Ctl(Receiving, "btnTPC_NewPallet")))
     Assert.Equal("P1001", Ctl(Receiving, "cboTPC_PalletNo").Text)
+    Assert.Contains("Item No must be specified.", Tap(Ctl(Receiving, "btnTPC_StartScan")))
     Tap(Ctl(Receiving, "btnTPC_ItemNo"))
     Choose(Receiving, "TN-100")
     Tap(Ctl(Receiving, "btnTPC_PPQPacking"))
@@ -314,6 +315,53 @@ Public Class ReceivingTests
     Assert.Equal("", Scan(Putaway, "txtPalletNo", "P0000002"))
     Assert.Contains("ZZ-99 is an invalid location.", Scan(Putaway, "txtLocation", "ZZ-99"))
     Assert.Equal("RCV01", Sql("SELECT location FROM pallet WHERE pallet_no = 'P0000002'"))
+  End Sub
+
+  <Fact>
+  Public Sub Receiving_SkuOfAnItemOffTheAsn_IsRefusedWhereOnlyExcessIsAllowed()
+    Dim Receiving As Form = OpenReceiving("frmReceiving")
+    Sql("UPDATE client SET default_trx_method = 'SKU', receipt_allow_excess_receipt_flag = 'Y', receipt_allow_unlisted_item_flag = 'N' WHERE client = 'TOSHI-NEU'")
+    Sql("DELETE FROM receipt_asn WHERE receipt_no = 'R0000003' AND item_no = 'TN-100'")
+    Assert.Equal("", Scan(Receiving, "txtH_Client", "TOSHI-NEU"))
+    Assert.Equal("", Scan(Receiving, "txtH_ReceiptNo", "R0000003"))
+    Assert.Equal("", ShowTab(Receiving, 2))
+    Assert.Equal("", Tap(Ctl(Receiving, "btnTSK_NewPallet")))
+    Assert.Equal("", Tap(Ctl(Receiving, "btnTSK_StartScan")))
+    Assert.Equal("", Scan(Receiving, "txtTSK_SkuNo", "4900000001001"))
+    Assert.Contains("has an ASN open qty of 0", Tap(Ctl(Receiving, "btnTSK_PostTrx")))
+    Assert.Equal(0L, CLng(Sql("SELECT count(*) FROM stock WHERE receipt_no = 'R0000003' AND item_no = 'TN-100'")))
+  End Sub
+
+  <Fact>
+  Public Sub ReceivingCarton_ClosingAnEmptyPallet_LeavesItOpenOnTheScreen()
+    Dim Receiving As Form = OpenCartonReceipt()
+    Dim PalletNo As String = Ctl(Receiving, "cboT_PalletNo").Text
+    Assert.Contains("Pallet " & PalletNo & " is not an open pallet", Press(Ctl(Receiving, "btnT_ClosePallet")))
+    Assert.Equal(PalletNo, Ctl(Receiving, "cboT_PalletNo").Text)
+  End Sub
+
+  <Fact>
+  Public Sub ReceivingReturns_UnknownReceiptAfterALoadedOne_IsRefused()
+    Dim Returns As Form = OpenReceiving("frmReceivingReturnsRALVIMEX_WELTAVEX")
+    Assert.Equal("", Scan(Returns, "txtH_Client", "TOSHI-NEU"))
+    Assert.Equal("", Press(Ctl(Returns, "btnH_Get"), "txtH_ReceiptNo", "R0000005"))
+    Assert.Contains("Invalid Receipt No.", Press(Ctl(Returns, "btnH_Get"), "txtH_ReceiptNo", "R9999999"))
+  End Sub
+
+  <Fact>
+  Public Sub ReceivingReturns_ItemNotOnTheAsn_IsRefusedEachTimeItIsLeft()
+    Dim Returns As Form = OpenCartonReceipt("frmReceivingReturnsRALVIMEX_WELTAVEX", "R0000005")
+    Assert.Contains("Invalid Item No!", Scan(Returns, "txtT_ItemNo", "TN-100"))
+    Assert.Contains("Invalid Item No!", LeaveBox(Returns, "txtT_ItemNo"))
+  End Sub
+
+  <Fact>
+  Public Sub ReceivingRepack_FindPutawayLocation_ShowsTheItemsPickFace()
+    Dim Repack As Form = OpenCartonReceipt("frmReceivingRALVIMEX_ELRONIX")
+    Assert.Equal("", Scan(Repack, "txtT_ItemNo", "TN-100"))
+    Assert.Equal("", LeaveBox(Repack, "txtT_ItemNo"))
+    Assert.Equal("", Press(Ctl(Repack, "btnT_FindPutawayLocation")))
+    Assert.Equal("A-01-02-1", Ctl(Repack, "txtT_Location").Text)
   End Sub
 
 End Class
