@@ -1,8 +1,0 @@
-Partial Public Class frmPicking2
-    Inherits WMS_RF3_ControlLibrary.CSForm
-
-#Region " Windows Form Designer generated code "
-
-#End Region
-
-End Class

@@ -1,4 +1,0 @@
-Partial Public Class frmPickingRALVIMEX_WELTAVEX
-    Inherits System.Windows.Forms.Form
-
-End Class
