@@ -6,7 +6,7 @@ Imports System.Data.SqlClient
 ''' The list popups that fill their rows from one stored procedure or data class each. Every one
 ''' works like the others in frmPopup: columns are rebuilt only when the popup kind changes, a failed
 ''' query shows as a numbered row, the popup opens with nothing selected, and the selection codes in
-''' frmPopup.5.vb hand the chosen row's columns back through SelectedResult..SelectedResult5.
+''' frmPopup.ListSelection.vb hand the chosen row's columns back through SelectedResult..SelectedResult5.
 ''' </summary>
 Partial Public Class frmPopup
     Inherits System.Windows.Forms.Form
