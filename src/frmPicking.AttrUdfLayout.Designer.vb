@@ -23,7 +23,7 @@ Partial Public Class frmPicking
         Me.txtA2_PPQQty.ShowInvalidNumbersInRed = True
         Me.txtA2_PPQQty.ShowInvalidNumericErrorMessage = True
         Me.txtA2_PPQQty.ShowNegativeNumbersInRead = True
-        Me.txtA2_PPQQty.Size = New System.Drawing.Size(157, D_LV_OWNER)
+        Me.txtA2_PPQQty.Size = New System.Drawing.Size(157, 21)
         Me.txtA2_PPQQty.TabIndex = 69
         Me.txtA2_PPQQty.Tag_Validating = ""
         '
@@ -33,7 +33,7 @@ Partial Public Class frmPicking
         Me.CsLabel25.HelpURL = Nothing
         Me.CsLabel25.Location = New System.Drawing.Point(4, 119)
         Me.CsLabel25.Name = "CsLabel25"
-        Me.CsLabel25.Size = New System.Drawing.Size(D_LV_SERIAL_NO_FLAG, D_LV_OWNER)
+        Me.CsLabel25.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel25.Text = "PPQ Pkg"
         '
         'txtA2_PPQPacking
@@ -46,7 +46,7 @@ Partial Public Class frmPicking
         Me.txtA2_PPQPacking.Location = New System.Drawing.Point(68, 118)
         Me.txtA2_PPQPacking.Name = "txtA2_PPQPacking"
         Me.txtA2_PPQPacking.ReadOnly = True
-        Me.txtA2_PPQPacking.Size = New System.Drawing.Size(157, D_LV_OWNER)
+        Me.txtA2_PPQPacking.Size = New System.Drawing.Size(157, 21)
         Me.txtA2_PPQPacking.TabIndex = 68
         Me.txtA2_PPQPacking.Tag_Validating = ""
         '
@@ -56,7 +56,7 @@ Partial Public Class frmPicking
         Me.CsLabel26.HelpURL = Nothing
         Me.CsLabel26.Location = New System.Drawing.Point(4, 96)
         Me.CsLabel26.Name = "CsLabel26"
-        Me.CsLabel26.Size = New System.Drawing.Size(D_LV_SERIAL_NO_FLAG, D_LV_OWNER)
+        Me.CsLabel26.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel26.Text = "Weight"
         '
         'txtA2_ItemWeight
@@ -75,7 +75,7 @@ Partial Public Class frmPicking
         Me.txtA2_ItemWeight.ShowInvalidNumbersInRed = True
         Me.txtA2_ItemWeight.ShowInvalidNumericErrorMessage = True
         Me.txtA2_ItemWeight.ShowNegativeNumbersInRead = True
-        Me.txtA2_ItemWeight.Size = New System.Drawing.Size(127, D_LV_OWNER)
+        Me.txtA2_ItemWeight.Size = New System.Drawing.Size(127, 21)
         Me.txtA2_ItemWeight.TabIndex = 67
         Me.txtA2_ItemWeight.Tag_Validating = ""
         '
@@ -85,7 +85,7 @@ Partial Public Class frmPicking
         Me.CsLabel27.HelpURL = Nothing
         Me.CsLabel27.Location = New System.Drawing.Point(4, 73)
         Me.CsLabel27.Name = "CsLabel27"
-        Me.CsLabel27.Size = New System.Drawing.Size(D_LV_SERIAL_NO_FLAG, D_LV_OWNER)
+        Me.CsLabel27.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel27.Text = "Depth"
         '
         'txtA2_ItemDepth
@@ -104,7 +104,7 @@ Partial Public Class frmPicking
         Me.txtA2_ItemDepth.ShowInvalidNumbersInRed = True
         Me.txtA2_ItemDepth.ShowInvalidNumericErrorMessage = True
         Me.txtA2_ItemDepth.ShowNegativeNumbersInRead = True
-        Me.txtA2_ItemDepth.Size = New System.Drawing.Size(127, D_LV_OWNER)
+        Me.txtA2_ItemDepth.Size = New System.Drawing.Size(127, 21)
         Me.txtA2_ItemDepth.TabIndex = 66
         Me.txtA2_ItemDepth.Tag_Validating = ""
         '
@@ -112,9 +112,9 @@ Partial Public Class frmPicking
         '
         Me.CsLabel28.HelpCaption = Nothing
         Me.CsLabel28.HelpURL = Nothing
-        Me.CsLabel28.Location = New System.Drawing.Point(4, D_LV_SD_UDF3)
+        Me.CsLabel28.Location = New System.Drawing.Point(4, 50)
         Me.CsLabel28.Name = "CsLabel28"
-        Me.CsLabel28.Size = New System.Drawing.Size(D_LV_SERIAL_NO_FLAG, D_LV_OWNER)
+        Me.CsLabel28.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel28.Text = "Width"
         '
         'txtA2_ItemWidth
@@ -127,13 +127,13 @@ Partial Public Class frmPicking
         Me.txtA2_ItemWidth.EscCodeEnabled = False
         Me.txtA2_ItemWidth.HelpCaption = Nothing
         Me.txtA2_ItemWidth.HelpURL = Nothing
-        Me.txtA2_ItemWidth.Location = New System.Drawing.Point(68, D_LV_SD_UDF2)
+        Me.txtA2_ItemWidth.Location = New System.Drawing.Point(68, 49)
         Me.txtA2_ItemWidth.Name = "txtA2_ItemWidth"
         Me.txtA2_ItemWidth.ReadOnly = True
         Me.txtA2_ItemWidth.ShowInvalidNumbersInRed = True
         Me.txtA2_ItemWidth.ShowInvalidNumericErrorMessage = True
         Me.txtA2_ItemWidth.ShowNegativeNumbersInRead = True
-        Me.txtA2_ItemWidth.Size = New System.Drawing.Size(127, D_LV_OWNER)
+        Me.txtA2_ItemWidth.Size = New System.Drawing.Size(127, 21)
         Me.txtA2_ItemWidth.TabIndex = 65
         Me.txtA2_ItemWidth.Tag_Validating = ""
         '
@@ -141,9 +141,9 @@ Partial Public Class frmPicking
         '
         Me.CsLabel29.HelpCaption = Nothing
         Me.CsLabel29.HelpURL = Nothing
-        Me.CsLabel29.Location = New System.Drawing.Point(4, D_LV_PH_UDF3)
+        Me.CsLabel29.Location = New System.Drawing.Point(4, 27)
         Me.CsLabel29.Name = "CsLabel29"
-        Me.CsLabel29.Size = New System.Drawing.Size(D_LV_SERIAL_NO_FLAG, D_LV_OWNER)
+        Me.CsLabel29.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel29.Text = "Height"
         '
         'txtA2_ItemHeight
@@ -156,13 +156,13 @@ Partial Public Class frmPicking
         Me.txtA2_ItemHeight.EscCodeEnabled = False
         Me.txtA2_ItemHeight.HelpCaption = Nothing
         Me.txtA2_ItemHeight.HelpURL = Nothing
-        Me.txtA2_ItemHeight.Location = New System.Drawing.Point(68, D_LV_PH_UDF2)
+        Me.txtA2_ItemHeight.Location = New System.Drawing.Point(68, 26)
         Me.txtA2_ItemHeight.Name = "txtA2_ItemHeight"
         Me.txtA2_ItemHeight.ReadOnly = True
         Me.txtA2_ItemHeight.ShowInvalidNumbersInRed = True
         Me.txtA2_ItemHeight.ShowInvalidNumericErrorMessage = True
         Me.txtA2_ItemHeight.ShowNegativeNumbersInRead = True
-        Me.txtA2_ItemHeight.Size = New System.Drawing.Size(127, D_LV_OWNER)
+        Me.txtA2_ItemHeight.Size = New System.Drawing.Size(127, 21)
         Me.txtA2_ItemHeight.TabIndex = 64
         Me.txtA2_ItemHeight.Tag_Validating = ""
         '
@@ -193,7 +193,7 @@ Partial Public Class frmPicking
         Me.chkA3_Acknowledge.BackColor = System.Drawing.Color.FromArgb(CType(CType(128, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer))
         Me.chkA3_Acknowledge.Location = New System.Drawing.Point(125, 221)
         Me.chkA3_Acknowledge.Name = "chkA3_Acknowledge"
-        Me.chkA3_Acknowledge.Size = New System.Drawing.Size(107, D_LV_SUPPLIER)
+        Me.chkA3_Acknowledge.Size = New System.Drawing.Size(107, 20)
         Me.chkA3_Acknowledge.TabIndex = 140
         Me.chkA3_Acknowledge.Text = "Acknowledge"
         '
@@ -205,7 +205,7 @@ Partial Public Class frmPicking
         Me.btnA3_Trx.HelpURL = Nothing
         Me.btnA3_Trx.Location = New System.Drawing.Point(66, 222)
         Me.btnA3_Trx.Name = "btnA3_Trx"
-        Me.btnA3_Trx.Size = New System.Drawing.Size(15, D_LV_SUPPLIER)
+        Me.btnA3_Trx.Size = New System.Drawing.Size(15, 20)
         Me.btnA3_Trx.TabIndex = 134
         Me.btnA3_Trx.Text = "T"
         '
@@ -215,9 +215,9 @@ Partial Public Class frmPicking
         Me.btnA3_Details.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
         Me.btnA3_Details.HelpCaption = Nothing
         Me.btnA3_Details.HelpURL = Nothing
-        Me.btnA3_Details.Location = New System.Drawing.Point(D_LV_SO_UDF9, 222)
+        Me.btnA3_Details.Location = New System.Drawing.Point(46, 222)
         Me.btnA3_Details.Name = "btnA3_Details"
-        Me.btnA3_Details.Size = New System.Drawing.Size(15, D_LV_SUPPLIER)
+        Me.btnA3_Details.Size = New System.Drawing.Size(15, 20)
         Me.btnA3_Details.TabIndex = 133
         Me.btnA3_Details.Text = "D"
         '
@@ -227,9 +227,9 @@ Partial Public Class frmPicking
         Me.btnA3_Header.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
         Me.btnA3_Header.HelpCaption = Nothing
         Me.btnA3_Header.HelpURL = Nothing
-        Me.btnA3_Header.Location = New System.Drawing.Point(D_LV_PH_UDF2, 222)
+        Me.btnA3_Header.Location = New System.Drawing.Point(26, 222)
         Me.btnA3_Header.Name = "btnA3_Header"
-        Me.btnA3_Header.Size = New System.Drawing.Size(15, D_LV_SUPPLIER)
+        Me.btnA3_Header.Size = New System.Drawing.Size(15, 20)
         Me.btnA3_Header.TabIndex = 132
         Me.btnA3_Header.Text = "H"
         '
@@ -241,7 +241,7 @@ Partial Public Class frmPicking
         Me.btnA3_Back.HelpURL = Nothing
         Me.btnA3_Back.Location = New System.Drawing.Point(6, 222)
         Me.btnA3_Back.Name = "btnA3_Back"
-        Me.btnA3_Back.Size = New System.Drawing.Size(15, D_LV_SUPPLIER)
+        Me.btnA3_Back.Size = New System.Drawing.Size(15, 20)
         Me.btnA3_Back.TabIndex = 131
         Me.btnA3_Back.Text = "<"
         '
@@ -255,7 +255,7 @@ Partial Public Class frmPicking
         Me.txtA3_UDF5.Location = New System.Drawing.Point(8, 176)
         Me.txtA3_UDF5.Name = "txtA3_UDF5"
         Me.txtA3_UDF5.ReadOnly = True
-        Me.txtA3_UDF5.Size = New System.Drawing.Size(218, D_LV_OWNER)
+        Me.txtA3_UDF5.Size = New System.Drawing.Size(218, 21)
         Me.txtA3_UDF5.TabIndex = 130
         Me.txtA3_UDF5.Tag_Validating = ""
         '
@@ -269,7 +269,7 @@ Partial Public Class frmPicking
         Me.txtA3_UDF4.Location = New System.Drawing.Point(8, 136)
         Me.txtA3_UDF4.Name = "txtA3_UDF4"
         Me.txtA3_UDF4.ReadOnly = True
-        Me.txtA3_UDF4.Size = New System.Drawing.Size(218, D_LV_OWNER)
+        Me.txtA3_UDF4.Size = New System.Drawing.Size(218, 21)
         Me.txtA3_UDF4.TabIndex = 129
         Me.txtA3_UDF4.Tag_Validating = ""
         '
@@ -283,7 +283,7 @@ Partial Public Class frmPicking
         Me.txtA3_UDF3.Location = New System.Drawing.Point(8, 96)
         Me.txtA3_UDF3.Name = "txtA3_UDF3"
         Me.txtA3_UDF3.ReadOnly = True
-        Me.txtA3_UDF3.Size = New System.Drawing.Size(218, D_LV_OWNER)
+        Me.txtA3_UDF3.Size = New System.Drawing.Size(218, 21)
         Me.txtA3_UDF3.TabIndex = 128
         Me.txtA3_UDF3.Tag_Validating = ""
         '
@@ -294,10 +294,10 @@ Partial Public Class frmPicking
         Me.txtA3_UDF2.EscCodeEnabled = False
         Me.txtA3_UDF2.HelpCaption = Nothing
         Me.txtA3_UDF2.HelpURL = Nothing
-        Me.txtA3_UDF2.Location = New System.Drawing.Point(8, D_LV_SD_UDF9)
+        Me.txtA3_UDF2.Location = New System.Drawing.Point(8, 56)
         Me.txtA3_UDF2.Name = "txtA3_UDF2"
         Me.txtA3_UDF2.ReadOnly = True
-        Me.txtA3_UDF2.Size = New System.Drawing.Size(218, D_LV_OWNER)
+        Me.txtA3_UDF2.Size = New System.Drawing.Size(218, 21)
         Me.txtA3_UDF2.TabIndex = 127
         Me.txtA3_UDF2.Tag_Validating = ""
         '
@@ -311,7 +311,7 @@ Partial Public Class frmPicking
         Me.txtA3_UDF1.Location = New System.Drawing.Point(8, 16)
         Me.txtA3_UDF1.Name = "txtA3_UDF1"
         Me.txtA3_UDF1.ReadOnly = True
-        Me.txtA3_UDF1.Size = New System.Drawing.Size(218, D_LV_OWNER)
+        Me.txtA3_UDF1.Size = New System.Drawing.Size(218, 21)
         Me.txtA3_UDF1.TabIndex = 126
         Me.txtA3_UDF1.Tag_Validating = ""
         '
@@ -321,16 +321,16 @@ Partial Public Class frmPicking
         Me.lblA3_UDF1.HelpURL = Nothing
         Me.lblA3_UDF1.Location = New System.Drawing.Point(8, 1)
         Me.lblA3_UDF1.Name = "lblA3_UDF1"
-        Me.lblA3_UDF1.Size = New System.Drawing.Size(D_LV_SERIAL_NO_FLAG, D_LV_OWNER)
+        Me.lblA3_UDF1.Size = New System.Drawing.Size(59, 21)
         Me.lblA3_UDF1.Text = "UDF1"
         '
         'lblA3_UDF2
         '
         Me.lblA3_UDF2.HelpCaption = Nothing
         Me.lblA3_UDF2.HelpURL = Nothing
-        Me.lblA3_UDF2.Location = New System.Drawing.Point(8, D_LV_SO_UDF4)
+        Me.lblA3_UDF2.Location = New System.Drawing.Point(8, 41)
         Me.lblA3_UDF2.Name = "lblA3_UDF2"
-        Me.lblA3_UDF2.Size = New System.Drawing.Size(D_LV_SERIAL_NO_FLAG, D_LV_OWNER)
+        Me.lblA3_UDF2.Size = New System.Drawing.Size(59, 21)
         Me.lblA3_UDF2.Text = "UDF2"
         '
         'lblA3_UDF3
@@ -339,7 +339,7 @@ Partial Public Class frmPicking
         Me.lblA3_UDF3.HelpURL = Nothing
         Me.lblA3_UDF3.Location = New System.Drawing.Point(8, 81)
         Me.lblA3_UDF3.Name = "lblA3_UDF3"
-        Me.lblA3_UDF3.Size = New System.Drawing.Size(D_LV_SERIAL_NO_FLAG, D_LV_OWNER)
+        Me.lblA3_UDF3.Size = New System.Drawing.Size(59, 21)
         Me.lblA3_UDF3.Text = "UDF3"
         '
         'lblA3_UDF4
@@ -348,7 +348,7 @@ Partial Public Class frmPicking
         Me.lblA3_UDF4.HelpURL = Nothing
         Me.lblA3_UDF4.Location = New System.Drawing.Point(8, 121)
         Me.lblA3_UDF4.Name = "lblA3_UDF4"
-        Me.lblA3_UDF4.Size = New System.Drawing.Size(D_LV_SERIAL_NO_FLAG, D_LV_OWNER)
+        Me.lblA3_UDF4.Size = New System.Drawing.Size(59, 21)
         Me.lblA3_UDF4.Text = "UDF4"
         '
         'lblA3_UDF5
@@ -357,7 +357,7 @@ Partial Public Class frmPicking
         Me.lblA3_UDF5.HelpURL = Nothing
         Me.lblA3_UDF5.Location = New System.Drawing.Point(8, 161)
         Me.lblA3_UDF5.Name = "lblA3_UDF5"
-        Me.lblA3_UDF5.Size = New System.Drawing.Size(D_LV_SERIAL_NO_FLAG, D_LV_OWNER)
+        Me.lblA3_UDF5.Size = New System.Drawing.Size(59, 21)
         Me.lblA3_UDF5.Text = "UDF5"
         '
         'tabAttribute4
@@ -379,14 +379,14 @@ Partial Public Class frmPicking
         Me.chkA4_Acknowledge.BackColor = System.Drawing.Color.FromArgb(CType(CType(128, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer))
         Me.chkA4_Acknowledge.Location = New System.Drawing.Point(125, 221)
         Me.chkA4_Acknowledge.Name = "chkA4_Acknowledge"
-        Me.chkA4_Acknowledge.Size = New System.Drawing.Size(107, D_LV_SUPPLIER)
+        Me.chkA4_Acknowledge.Size = New System.Drawing.Size(107, 20)
         Me.chkA4_Acknowledge.TabIndex = 137
         Me.chkA4_Acknowledge.Text = "Acknowledge"
         '
         'txtA4_LineRemark
         '
         Me.txtA4_LineRemark.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer))
-        Me.txtA4_LineRemark.Location = New System.Drawing.Point(7, D_LV_SUPPLIER)
+        Me.txtA4_LineRemark.Location = New System.Drawing.Point(7, 20)
         Me.txtA4_LineRemark.Multiline = True
         Me.txtA4_LineRemark.Name = "txtA4_LineRemark"
         Me.txtA4_LineRemark.ReadOnly = True
@@ -402,7 +402,7 @@ Partial Public Class frmPicking
         Me.btnA4_Trx.HelpURL = Nothing
         Me.btnA4_Trx.Location = New System.Drawing.Point(66, 222)
         Me.btnA4_Trx.Name = "btnA4_Trx"
-        Me.btnA4_Trx.Size = New System.Drawing.Size(15, D_LV_SUPPLIER)
+        Me.btnA4_Trx.Size = New System.Drawing.Size(15, 20)
         Me.btnA4_Trx.TabIndex = 130
         Me.btnA4_Trx.Text = "T"
         '
@@ -412,9 +412,9 @@ Partial Public Class frmPicking
         Me.btnA4_Details.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
         Me.btnA4_Details.HelpCaption = Nothing
         Me.btnA4_Details.HelpURL = Nothing
-        Me.btnA4_Details.Location = New System.Drawing.Point(D_LV_SO_UDF9, 222)
+        Me.btnA4_Details.Location = New System.Drawing.Point(46, 222)
         Me.btnA4_Details.Name = "btnA4_Details"
-        Me.btnA4_Details.Size = New System.Drawing.Size(15, D_LV_SUPPLIER)
+        Me.btnA4_Details.Size = New System.Drawing.Size(15, 20)
         Me.btnA4_Details.TabIndex = 129
         Me.btnA4_Details.Text = "D"
         '
@@ -424,9 +424,9 @@ Partial Public Class frmPicking
         Me.btnA4_Header.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
         Me.btnA4_Header.HelpCaption = Nothing
         Me.btnA4_Header.HelpURL = Nothing
-        Me.btnA4_Header.Location = New System.Drawing.Point(D_LV_PH_UDF2, 222)
+        Me.btnA4_Header.Location = New System.Drawing.Point(26, 222)
         Me.btnA4_Header.Name = "btnA4_Header"
-        Me.btnA4_Header.Size = New System.Drawing.Size(15, D_LV_SUPPLIER)
+        Me.btnA4_Header.Size = New System.Drawing.Size(15, 20)
         Me.btnA4_Header.TabIndex = 128
         Me.btnA4_Header.Text = "H"
         '
@@ -438,7 +438,7 @@ Partial Public Class frmPicking
         Me.btnA4_Back.HelpURL = Nothing
         Me.btnA4_Back.Location = New System.Drawing.Point(6, 222)
         Me.btnA4_Back.Name = "btnA4_Back"
-        Me.btnA4_Back.Size = New System.Drawing.Size(15, D_LV_SUPPLIER)
+        Me.btnA4_Back.Size = New System.Drawing.Size(15, 20)
         Me.btnA4_Back.TabIndex = 127
         Me.btnA4_Back.Text = "<"
         '
@@ -448,7 +448,7 @@ Partial Public Class frmPicking
         Me.lblA4_LineRemark.HelpURL = Nothing
         Me.lblA4_LineRemark.Location = New System.Drawing.Point(8, 3)
         Me.lblA4_LineRemark.Name = "lblA4_LineRemark"
-        Me.lblA4_LineRemark.Size = New System.Drawing.Size(188, D_LV_OWNER)
+        Me.lblA4_LineRemark.Size = New System.Drawing.Size(188, 21)
         Me.lblA4_LineRemark.Text = "Line Remark"
         '
         'tabSOUDF
@@ -485,10 +485,10 @@ Partial Public Class frmPicking
         Me.txtSO_UDF10.EscCodeEnabled = False
         Me.txtSO_UDF10.HelpCaption = Nothing
         Me.txtSO_UDF10.HelpURL = Nothing
-        Me.txtSO_UDF10.Location = New System.Drawing.Point(D_LV_SD_UDF8, 220)
+        Me.txtSO_UDF10.Location = New System.Drawing.Point(55, 220)
         Me.txtSO_UDF10.Name = "txtSO_UDF10"
         Me.txtSO_UDF10.ReadOnly = True
-        Me.txtSO_UDF10.Size = New System.Drawing.Size(170, D_LV_OWNER)
+        Me.txtSO_UDF10.Size = New System.Drawing.Size(170, 21)
         Me.txtSO_UDF10.TabIndex = 138
         Me.txtSO_UDF10.Tag_Validating = ""
         '
@@ -499,10 +499,10 @@ Partial Public Class frmPicking
         Me.txtSO_UDF9.EscCodeEnabled = False
         Me.txtSO_UDF9.HelpCaption = Nothing
         Me.txtSO_UDF9.HelpURL = Nothing
-        Me.txtSO_UDF9.Location = New System.Drawing.Point(D_LV_SD_UDF8, 196)
+        Me.txtSO_UDF9.Location = New System.Drawing.Point(55, 196)
         Me.txtSO_UDF9.Name = "txtSO_UDF9"
         Me.txtSO_UDF9.ReadOnly = True
-        Me.txtSO_UDF9.Size = New System.Drawing.Size(170, D_LV_OWNER)
+        Me.txtSO_UDF9.Size = New System.Drawing.Size(170, 21)
         Me.txtSO_UDF9.TabIndex = 137
         Me.txtSO_UDF9.Tag_Validating = ""
         '
@@ -513,10 +513,10 @@ Partial Public Class frmPicking
         Me.txtSO_UDF8.EscCodeEnabled = False
         Me.txtSO_UDF8.HelpCaption = Nothing
         Me.txtSO_UDF8.HelpURL = Nothing
-        Me.txtSO_UDF8.Location = New System.Drawing.Point(D_LV_SD_UDF8, 172)
+        Me.txtSO_UDF8.Location = New System.Drawing.Point(55, 172)
         Me.txtSO_UDF8.Name = "txtSO_UDF8"
         Me.txtSO_UDF8.ReadOnly = True
-        Me.txtSO_UDF8.Size = New System.Drawing.Size(170, D_LV_OWNER)
+        Me.txtSO_UDF8.Size = New System.Drawing.Size(170, 21)
         Me.txtSO_UDF8.TabIndex = 136
         Me.txtSO_UDF8.Tag_Validating = ""
         '
@@ -527,10 +527,10 @@ Partial Public Class frmPicking
         Me.txtSO_UDF7.EscCodeEnabled = False
         Me.txtSO_UDF7.HelpCaption = Nothing
         Me.txtSO_UDF7.HelpURL = Nothing
-        Me.txtSO_UDF7.Location = New System.Drawing.Point(D_LV_SD_UDF8, 148)
+        Me.txtSO_UDF7.Location = New System.Drawing.Point(55, 148)
         Me.txtSO_UDF7.Name = "txtSO_UDF7"
         Me.txtSO_UDF7.ReadOnly = True
-        Me.txtSO_UDF7.Size = New System.Drawing.Size(170, D_LV_OWNER)
+        Me.txtSO_UDF7.Size = New System.Drawing.Size(170, 21)
         Me.txtSO_UDF7.TabIndex = 135
         Me.txtSO_UDF7.Tag_Validating = ""
         '
@@ -541,10 +541,10 @@ Partial Public Class frmPicking
         Me.txtSO_UDF6.EscCodeEnabled = False
         Me.txtSO_UDF6.HelpCaption = Nothing
         Me.txtSO_UDF6.HelpURL = Nothing
-        Me.txtSO_UDF6.Location = New System.Drawing.Point(D_LV_SD_UDF8, 124)
+        Me.txtSO_UDF6.Location = New System.Drawing.Point(55, 124)
         Me.txtSO_UDF6.Name = "txtSO_UDF6"
         Me.txtSO_UDF6.ReadOnly = True
-        Me.txtSO_UDF6.Size = New System.Drawing.Size(170, D_LV_OWNER)
+        Me.txtSO_UDF6.Size = New System.Drawing.Size(170, 21)
         Me.txtSO_UDF6.TabIndex = 134
         Me.txtSO_UDF6.Tag_Validating = ""
         '
@@ -555,10 +555,10 @@ Partial Public Class frmPicking
         Me.txtSO_UDF5.EscCodeEnabled = False
         Me.txtSO_UDF5.HelpCaption = Nothing
         Me.txtSO_UDF5.HelpURL = Nothing
-        Me.txtSO_UDF5.Location = New System.Drawing.Point(D_LV_SD_UDF8, 100)
+        Me.txtSO_UDF5.Location = New System.Drawing.Point(55, 100)
         Me.txtSO_UDF5.Name = "txtSO_UDF5"
         Me.txtSO_UDF5.ReadOnly = True
-        Me.txtSO_UDF5.Size = New System.Drawing.Size(170, D_LV_OWNER)
+        Me.txtSO_UDF5.Size = New System.Drawing.Size(170, 21)
         Me.txtSO_UDF5.TabIndex = 133
         Me.txtSO_UDF5.Tag_Validating = ""
         '
@@ -569,10 +569,10 @@ Partial Public Class frmPicking
         Me.txtSO_UDF4.EscCodeEnabled = False
         Me.txtSO_UDF4.HelpCaption = Nothing
         Me.txtSO_UDF4.HelpURL = Nothing
-        Me.txtSO_UDF4.Location = New System.Drawing.Point(D_LV_SD_UDF8, 76)
+        Me.txtSO_UDF4.Location = New System.Drawing.Point(55, 76)
         Me.txtSO_UDF4.Name = "txtSO_UDF4"
         Me.txtSO_UDF4.ReadOnly = True
-        Me.txtSO_UDF4.Size = New System.Drawing.Size(170, D_LV_OWNER)
+        Me.txtSO_UDF4.Size = New System.Drawing.Size(170, 21)
         Me.txtSO_UDF4.TabIndex = 132
         Me.txtSO_UDF4.Tag_Validating = ""
         '
@@ -583,10 +583,10 @@ Partial Public Class frmPicking
         Me.txtSO_UDF3.EscCodeEnabled = False
         Me.txtSO_UDF3.HelpCaption = Nothing
         Me.txtSO_UDF3.HelpURL = Nothing
-        Me.txtSO_UDF3.Location = New System.Drawing.Point(D_LV_SD_UDF8, D_LV_SD_UDF5)
+        Me.txtSO_UDF3.Location = New System.Drawing.Point(55, 52)
         Me.txtSO_UDF3.Name = "txtSO_UDF3"
         Me.txtSO_UDF3.ReadOnly = True
-        Me.txtSO_UDF3.Size = New System.Drawing.Size(170, D_LV_OWNER)
+        Me.txtSO_UDF3.Size = New System.Drawing.Size(170, 21)
         Me.txtSO_UDF3.TabIndex = 131
         Me.txtSO_UDF3.Tag_Validating = ""
         '
@@ -597,10 +597,10 @@ Partial Public Class frmPicking
         Me.txtSO_UDF2.EscCodeEnabled = False
         Me.txtSO_UDF2.HelpCaption = Nothing
         Me.txtSO_UDF2.HelpURL = Nothing
-        Me.txtSO_UDF2.Location = New System.Drawing.Point(D_LV_SD_UDF8, D_LV_PH_UDF4)
+        Me.txtSO_UDF2.Location = New System.Drawing.Point(55, 28)
         Me.txtSO_UDF2.Name = "txtSO_UDF2"
         Me.txtSO_UDF2.ReadOnly = True
-        Me.txtSO_UDF2.Size = New System.Drawing.Size(170, D_LV_OWNER)
+        Me.txtSO_UDF2.Size = New System.Drawing.Size(170, 21)
         Me.txtSO_UDF2.TabIndex = 130
         Me.txtSO_UDF2.Tag_Validating = ""
         '
@@ -611,10 +611,10 @@ Partial Public Class frmPicking
         Me.txtSO_UDF1.EscCodeEnabled = False
         Me.txtSO_UDF1.HelpCaption = Nothing
         Me.txtSO_UDF1.HelpURL = Nothing
-        Me.txtSO_UDF1.Location = New System.Drawing.Point(D_LV_SD_UDF8, 4)
+        Me.txtSO_UDF1.Location = New System.Drawing.Point(55, 4)
         Me.txtSO_UDF1.Name = "txtSO_UDF1"
         Me.txtSO_UDF1.ReadOnly = True
-        Me.txtSO_UDF1.Size = New System.Drawing.Size(170, D_LV_OWNER)
+        Me.txtSO_UDF1.Size = New System.Drawing.Size(170, 21)
         Me.txtSO_UDF1.TabIndex = 128
         Me.txtSO_UDF1.Tag_Validating = ""
         '
@@ -624,7 +624,7 @@ Partial Public Class frmPicking
         Me.CsLabel50.HelpURL = Nothing
         Me.CsLabel50.Location = New System.Drawing.Point(3, 220)
         Me.CsLabel50.Name = "CsLabel50"
-        Me.CsLabel50.Size = New System.Drawing.Size(D_LV_SERIAL_NO_FLAG, D_LV_OWNER)
+        Me.CsLabel50.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel50.Text = "UDF 10"
         '
         'CsLabel49
@@ -633,7 +633,7 @@ Partial Public Class frmPicking
         Me.CsLabel49.HelpURL = Nothing
         Me.CsLabel49.Location = New System.Drawing.Point(3, 196)
         Me.CsLabel49.Name = "CsLabel49"
-        Me.CsLabel49.Size = New System.Drawing.Size(D_LV_SERIAL_NO_FLAG, D_LV_OWNER)
+        Me.CsLabel49.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel49.Text = "UDF 9"
         '
         'CsLabel48
@@ -642,7 +642,7 @@ Partial Public Class frmPicking
         Me.CsLabel48.HelpURL = Nothing
         Me.CsLabel48.Location = New System.Drawing.Point(3, 172)
         Me.CsLabel48.Name = "CsLabel48"
-        Me.CsLabel48.Size = New System.Drawing.Size(D_LV_SERIAL_NO_FLAG, D_LV_OWNER)
+        Me.CsLabel48.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel48.Text = "UDF 8"
         '
         'CsLabel47
@@ -651,7 +651,7 @@ Partial Public Class frmPicking
         Me.CsLabel47.HelpURL = Nothing
         Me.CsLabel47.Location = New System.Drawing.Point(3, 148)
         Me.CsLabel47.Name = "CsLabel47"
-        Me.CsLabel47.Size = New System.Drawing.Size(D_LV_SERIAL_NO_FLAG, D_LV_OWNER)
+        Me.CsLabel47.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel47.Text = "UDF 7"
         '
         'CsLabel46
@@ -660,7 +660,7 @@ Partial Public Class frmPicking
         Me.CsLabel46.HelpURL = Nothing
         Me.CsLabel46.Location = New System.Drawing.Point(3, 124)
         Me.CsLabel46.Name = "CsLabel46"
-        Me.CsLabel46.Size = New System.Drawing.Size(D_LV_SERIAL_NO_FLAG, D_LV_OWNER)
+        Me.CsLabel46.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel46.Text = "UDF 6"
         '
         'CsLabel45
@@ -669,7 +669,7 @@ Partial Public Class frmPicking
         Me.CsLabel45.HelpURL = Nothing
         Me.CsLabel45.Location = New System.Drawing.Point(3, 100)
         Me.CsLabel45.Name = "CsLabel45"
-        Me.CsLabel45.Size = New System.Drawing.Size(D_LV_SERIAL_NO_FLAG, D_LV_OWNER)
+        Me.CsLabel45.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel45.Text = "UDF 5"
         '
         'CsLabel44
@@ -678,25 +678,25 @@ Partial Public Class frmPicking
         Me.CsLabel44.HelpURL = Nothing
         Me.CsLabel44.Location = New System.Drawing.Point(3, 76)
         Me.CsLabel44.Name = "CsLabel44"
-        Me.CsLabel44.Size = New System.Drawing.Size(D_LV_SERIAL_NO_FLAG, D_LV_OWNER)
+        Me.CsLabel44.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel44.Text = "UDF 4"
         '
         'CsLabel43
         '
         Me.CsLabel43.HelpCaption = Nothing
         Me.CsLabel43.HelpURL = Nothing
-        Me.CsLabel43.Location = New System.Drawing.Point(3, D_LV_SD_UDF5)
+        Me.CsLabel43.Location = New System.Drawing.Point(3, 52)
         Me.CsLabel43.Name = "CsLabel43"
-        Me.CsLabel43.Size = New System.Drawing.Size(D_LV_SERIAL_NO_FLAG, D_LV_OWNER)
+        Me.CsLabel43.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel43.Text = "UDF 3"
         '
         'CsLabel42
         '
         Me.CsLabel42.HelpCaption = Nothing
         Me.CsLabel42.HelpURL = Nothing
-        Me.CsLabel42.Location = New System.Drawing.Point(3, D_LV_PH_UDF4)
+        Me.CsLabel42.Location = New System.Drawing.Point(3, 28)
         Me.CsLabel42.Name = "CsLabel42"
-        Me.CsLabel42.Size = New System.Drawing.Size(D_LV_SERIAL_NO_FLAG, D_LV_OWNER)
+        Me.CsLabel42.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel42.Text = "UDF 2"
         '
         'CsLabel41
@@ -705,7 +705,7 @@ Partial Public Class frmPicking
         Me.CsLabel41.HelpURL = Nothing
         Me.CsLabel41.Location = New System.Drawing.Point(3, 4)
         Me.CsLabel41.Name = "CsLabel41"
-        Me.CsLabel41.Size = New System.Drawing.Size(D_LV_SERIAL_NO_FLAG, D_LV_OWNER)
+        Me.CsLabel41.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel41.Text = "UDF 1"
         '
         'tabSDUDF
@@ -742,10 +742,10 @@ Partial Public Class frmPicking
         Me.txtSD_UDF10.EscCodeEnabled = False
         Me.txtSD_UDF10.HelpCaption = Nothing
         Me.txtSD_UDF10.HelpURL = Nothing
-        Me.txtSD_UDF10.Location = New System.Drawing.Point(D_LV_SD_UDF8, 221)
+        Me.txtSD_UDF10.Location = New System.Drawing.Point(55, 221)
         Me.txtSD_UDF10.Name = "txtSD_UDF10"
         Me.txtSD_UDF10.ReadOnly = True
-        Me.txtSD_UDF10.Size = New System.Drawing.Size(170, D_LV_OWNER)
+        Me.txtSD_UDF10.Size = New System.Drawing.Size(170, 21)
         Me.txtSD_UDF10.TabIndex = 148
         Me.txtSD_UDF10.Tag_Validating = ""
         '
@@ -756,10 +756,10 @@ Partial Public Class frmPicking
         Me.txtSD_UDF9.EscCodeEnabled = False
         Me.txtSD_UDF9.HelpCaption = Nothing
         Me.txtSD_UDF9.HelpURL = Nothing
-        Me.txtSD_UDF9.Location = New System.Drawing.Point(D_LV_SD_UDF8, 197)
+        Me.txtSD_UDF9.Location = New System.Drawing.Point(55, 197)
         Me.txtSD_UDF9.Name = "txtSD_UDF9"
         Me.txtSD_UDF9.ReadOnly = True
-        Me.txtSD_UDF9.Size = New System.Drawing.Size(170, D_LV_OWNER)
+        Me.txtSD_UDF9.Size = New System.Drawing.Size(170, 21)
         Me.txtSD_UDF9.TabIndex = 147
         Me.txtSD_UDF9.Tag_Validating = ""
         '

@@ -18,7 +18,7 @@ Partial Public Class frmPicking
         ' 
         Me.CsButton17.Location = New System.Drawing.Point(4, 2)
         Me.CsButton17.Name = "CsButton17"
-        Me.CsButton17.Size = New System.Drawing.Size(D_LV_SD_UDF7, 19)
+        Me.CsButton17.Size = New System.Drawing.Size(54, 19)
         Me.CsButton17.TabIndex = 117
         Me.CsButton17.Text = "Loc Fr"
         ' 
@@ -30,7 +30,7 @@ Partial Public Class frmPicking
         Me.UpperCaseTextBox6.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.UpperCaseTextBox6.HelpCaption = Nothing
         Me.UpperCaseTextBox6.HelpURL = Nothing
-        Me.UpperCaseTextBox6.Location = New System.Drawing.Point(D_LV_SERIAL_NO_FLAG, 2)
+        Me.UpperCaseTextBox6.Location = New System.Drawing.Point(59, 2)
         Me.UpperCaseTextBox6.Name = "UpperCaseTextBox6"
         Me.UpperCaseTextBox6.Size = New System.Drawing.Size(85, 19)
         Me.UpperCaseTextBox6.TabIndex = 1
@@ -64,7 +64,7 @@ Partial Public Class frmPicking
         Me.NumericTextBox1.ShowInvalidNumbersInRed = True
         Me.NumericTextBox1.ShowInvalidNumericErrorMessage = True
         Me.NumericTextBox1.ShowNegativeNumbersInRead = True
-        Me.NumericTextBox1.Size = New System.Drawing.Size(D_LV_SO_UDF10, D_LV_OWNER)
+        Me.NumericTextBox1.Size = New System.Drawing.Size(47, 21)
         Me.NumericTextBox1.TabIndex = 189
         Me.NumericTextBox1.Tag_Validating = ""
         ' 
@@ -74,7 +74,7 @@ Partial Public Class frmPicking
         Me.CsLabel61.HelpURL = Nothing
         Me.CsLabel61.Location = New System.Drawing.Point(115, 105)
         Me.CsLabel61.Name = "CsLabel61"
-        Me.CsLabel61.Size = New System.Drawing.Size(D_LV_SO_UDF5, 14)
+        Me.CsLabel61.Size = New System.Drawing.Size(42, 14)
         Me.CsLabel61.Text = "Total"
         ' 
         'CsComboBox1
@@ -88,14 +88,14 @@ Partial Public Class frmPicking
         Me.CsComboBox1.Items.Add("Remove SKU")
         Me.CsComboBox1.Location = New System.Drawing.Point(3, 105)
         Me.CsComboBox1.Name = "CsComboBox1"
-        Me.CsComboBox1.Size = New System.Drawing.Size(100, D_LV_COUNTRY_ORIGIN)
+        Me.CsComboBox1.Size = New System.Drawing.Size(100, 22)
         Me.CsComboBox1.TabIndex = 186
         Me.CsComboBox1.Tag_Validating = ""
         ' 
         'lvwTPC_ListView
         ' 
         Me.lvwTPC_ListView.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
-        Me.lvwTPC_ListView.Location = New System.Drawing.Point(3, D_LV_PPQ_QTY)
+        Me.lvwTPC_ListView.Location = New System.Drawing.Point(3, 24)
         Me.lvwTPC_ListView.Name = "lvwTPC_ListView"
         Me.lvwTPC_ListView.Size = New System.Drawing.Size(230, 79)
         Me.lvwTPC_ListView.TabIndex = 185
@@ -108,7 +108,7 @@ Partial Public Class frmPicking
         Me.UpperCaseTextBox1.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.UpperCaseTextBox1.HelpCaption = Nothing
         Me.UpperCaseTextBox1.HelpURL = Nothing
-        Me.UpperCaseTextBox1.Location = New System.Drawing.Point(D_LV_SERIAL_NO_FLAG, 3)
+        Me.UpperCaseTextBox1.Location = New System.Drawing.Point(59, 3)
         Me.UpperCaseTextBox1.Name = "UpperCaseTextBox1"
         Me.UpperCaseTextBox1.Size = New System.Drawing.Size(173, 19)
         Me.UpperCaseTextBox1.TabIndex = 182
@@ -121,7 +121,7 @@ Partial Public Class frmPicking
         Me.CsLabel62.HelpURL = Nothing
         Me.CsLabel62.Location = New System.Drawing.Point(6, 3)
         Me.CsLabel62.Name = "CsLabel62"
-        Me.CsLabel62.Size = New System.Drawing.Size(68, D_LV_OWNER)
+        Me.CsLabel62.Size = New System.Drawing.Size(68, 21)
         Me.CsLabel62.Text = "CTN #"
         ' 
         'CsButton2
@@ -132,7 +132,7 @@ Partial Public Class frmPicking
         Me.CsButton2.HelpURL = Nothing
         Me.CsButton2.Location = New System.Drawing.Point(66, 222)
         Me.CsButton2.Name = "CsButton2"
-        Me.CsButton2.Size = New System.Drawing.Size(15, D_LV_SUPPLIER)
+        Me.CsButton2.Size = New System.Drawing.Size(15, 20)
         Me.CsButton2.TabIndex = 205
         Me.CsButton2.Text = "A"
         ' 
@@ -142,9 +142,9 @@ Partial Public Class frmPicking
         Me.CsButton3.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
         Me.CsButton3.HelpCaption = Nothing
         Me.CsButton3.HelpURL = Nothing
-        Me.CsButton3.Location = New System.Drawing.Point(D_LV_SO_UDF9, 222)
+        Me.CsButton3.Location = New System.Drawing.Point(46, 222)
         Me.CsButton3.Name = "CsButton3"
-        Me.CsButton3.Size = New System.Drawing.Size(15, D_LV_SUPPLIER)
+        Me.CsButton3.Size = New System.Drawing.Size(15, 20)
         Me.CsButton3.TabIndex = 204
         Me.CsButton3.Text = "D"
         ' 
@@ -154,9 +154,9 @@ Partial Public Class frmPicking
         Me.CsButton5.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
         Me.CsButton5.HelpCaption = Nothing
         Me.CsButton5.HelpURL = Nothing
-        Me.CsButton5.Location = New System.Drawing.Point(D_LV_PH_UDF2, 222)
+        Me.CsButton5.Location = New System.Drawing.Point(26, 222)
         Me.CsButton5.Name = "CsButton5"
-        Me.CsButton5.Size = New System.Drawing.Size(15, D_LV_SUPPLIER)
+        Me.CsButton5.Size = New System.Drawing.Size(15, 20)
         Me.CsButton5.TabIndex = 203
         Me.CsButton5.Text = "H"
         ' 
@@ -168,7 +168,7 @@ Partial Public Class frmPicking
         Me.CsButton6.HelpURL = Nothing
         Me.CsButton6.Location = New System.Drawing.Point(6, 222)
         Me.CsButton6.Name = "CsButton6"
-        Me.CsButton6.Size = New System.Drawing.Size(15, D_LV_SUPPLIER)
+        Me.CsButton6.Size = New System.Drawing.Size(15, 20)
         Me.CsButton6.TabIndex = 202
         Me.CsButton6.Text = "<"
         ' 
@@ -179,7 +179,7 @@ Partial Public Class frmPicking
         Me.CsButton7.HelpURL = Nothing
         Me.CsButton7.Location = New System.Drawing.Point(4, 3)
         Me.CsButton7.Name = "CsButton7"
-        Me.CsButton7.Size = New System.Drawing.Size(D_LV_PH_UDF2, D_LV_SUPPLIER)
+        Me.CsButton7.Size = New System.Drawing.Size(26, 20)
         Me.CsButton7.TabIndex = 199
         Me.CsButton7.Text = "P#"
         ' 
@@ -188,9 +188,9 @@ Partial Public Class frmPicking
         Me.CsButton14.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.CsButton14.HelpCaption = Nothing
         Me.CsButton14.HelpURL = Nothing
-        Me.CsButton14.Location = New System.Drawing.Point(D_LV_SO_UDF3, 3)
+        Me.CsButton14.Location = New System.Drawing.Point(40, 3)
         Me.CsButton14.Name = "CsButton14"
-        Me.CsButton14.Size = New System.Drawing.Size(18, D_LV_SUPPLIER)
+        Me.CsButton14.Size = New System.Drawing.Size(18, 20)
         Me.CsButton14.TabIndex = 198
         Me.CsButton14.Text = "N"
         ' 
@@ -217,7 +217,7 @@ Partial Public Class frmPicking
         Me.CsButton16.HelpURL = Nothing
         Me.CsButton16.Location = New System.Drawing.Point(115, 222)
         Me.CsButton16.Name = "CsButton16"
-        Me.CsButton16.Size = New System.Drawing.Size(D_LV_SO_UDF7, D_LV_SUPPLIER)
+        Me.CsButton16.Size = New System.Drawing.Size(44, 20)
         Me.CsButton16.TabIndex = 201
         Me.CsButton16.Text = "Clear"
         ' 
@@ -229,7 +229,7 @@ Partial Public Class frmPicking
         Me.UpperCaseTextBox4.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.UpperCaseTextBox4.HelpCaption = Nothing
         Me.UpperCaseTextBox4.HelpURL = Nothing
-        Me.UpperCaseTextBox4.Location = New System.Drawing.Point(D_LV_SERIAL_NO_FLAG, 2)
+        Me.UpperCaseTextBox4.Location = New System.Drawing.Point(59, 2)
         Me.UpperCaseTextBox4.Name = "UpperCaseTextBox4"
         Me.UpperCaseTextBox4.Size = New System.Drawing.Size(85, 19)
         Me.UpperCaseTextBox4.TabIndex = 195
@@ -260,7 +260,7 @@ Partial Public Class frmPicking
         Me.btnTHB_Attr.HelpURL = Nothing
         Me.btnTHB_Attr.Location = New System.Drawing.Point(66, 222)
         Me.btnTHB_Attr.Name = "btnTHB_Attr"
-        Me.btnTHB_Attr.Size = New System.Drawing.Size(15, D_LV_SUPPLIER)
+        Me.btnTHB_Attr.Size = New System.Drawing.Size(15, 20)
         Me.btnTHB_Attr.TabIndex = 151
         Me.btnTHB_Attr.Text = "A"
         ' 
@@ -270,9 +270,9 @@ Partial Public Class frmPicking
         Me.btnTHB_Details.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
         Me.btnTHB_Details.HelpCaption = Nothing
         Me.btnTHB_Details.HelpURL = Nothing
-        Me.btnTHB_Details.Location = New System.Drawing.Point(D_LV_SO_UDF9, 222)
+        Me.btnTHB_Details.Location = New System.Drawing.Point(46, 222)
         Me.btnTHB_Details.Name = "btnTHB_Details"
-        Me.btnTHB_Details.Size = New System.Drawing.Size(15, D_LV_SUPPLIER)
+        Me.btnTHB_Details.Size = New System.Drawing.Size(15, 20)
         Me.btnTHB_Details.TabIndex = 150
         Me.btnTHB_Details.Text = "D"
         ' 
@@ -282,9 +282,9 @@ Partial Public Class frmPicking
         Me.btnTHB_Header.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
         Me.btnTHB_Header.HelpCaption = Nothing
         Me.btnTHB_Header.HelpURL = Nothing
-        Me.btnTHB_Header.Location = New System.Drawing.Point(D_LV_PH_UDF2, 222)
+        Me.btnTHB_Header.Location = New System.Drawing.Point(26, 222)
         Me.btnTHB_Header.Name = "btnTHB_Header"
-        Me.btnTHB_Header.Size = New System.Drawing.Size(15, D_LV_SUPPLIER)
+        Me.btnTHB_Header.Size = New System.Drawing.Size(15, 20)
         Me.btnTHB_Header.TabIndex = 149
         Me.btnTHB_Header.Text = "H"
         ' 
@@ -296,7 +296,7 @@ Partial Public Class frmPicking
         Me.btnTHB_Back.HelpURL = Nothing
         Me.btnTHB_Back.Location = New System.Drawing.Point(6, 222)
         Me.btnTHB_Back.Name = "btnTHB_Back"
-        Me.btnTHB_Back.Size = New System.Drawing.Size(15, D_LV_SUPPLIER)
+        Me.btnTHB_Back.Size = New System.Drawing.Size(15, 20)
         Me.btnTHB_Back.TabIndex = 148
         Me.btnTHB_Back.Text = "<"
         ' 
@@ -305,7 +305,7 @@ Partial Public Class frmPicking
         Me.chkTHB_BondedStatus.Anchor = System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right
         Me.chkTHB_BondedStatus.Location = New System.Drawing.Point(91, 222)
         Me.chkTHB_BondedStatus.Name = "chkTHB_BondedStatus"
-        Me.chkTHB_BondedStatus.Size = New System.Drawing.Size(74, D_LV_SUPPLIER)
+        Me.chkTHB_BondedStatus.Size = New System.Drawing.Size(74, 20)
         Me.chkTHB_BondedStatus.TabIndex = 114
         Me.chkTHB_BondedStatus.Text = "Bonded"
         Me.chkTHB_BondedStatus.Visible = False
@@ -318,7 +318,7 @@ Partial Public Class frmPicking
         Me.btnTHB_Pick.HelpURL = Nothing
         Me.btnTHB_Pick.Location = New System.Drawing.Point(181, 222)
         Me.btnTHB_Pick.Name = "btnTHB_Pick"
-        Me.btnTHB_Pick.Size = New System.Drawing.Size(D_LV_SO_UDF7, D_LV_SUPPLIER)
+        Me.btnTHB_Pick.Size = New System.Drawing.Size(44, 20)
         Me.btnTHB_Pick.TabIndex = 112
         Me.btnTHB_Pick.Text = "Pick"
         ' 
@@ -351,7 +351,7 @@ Partial Public Class frmPicking
         Me.CsLabel15.HelpURL = Nothing
         Me.CsLabel15.Location = New System.Drawing.Point(5, 131)
         Me.CsLabel15.Name = "CsLabel15"
-        Me.CsLabel15.Size = New System.Drawing.Size(D_LV_SO_UDF9, 19)
+        Me.CsLabel15.Size = New System.Drawing.Size(46, 19)
         Me.CsLabel15.Text = "UOM"
         ' 
         'CsLabel14
@@ -360,16 +360,16 @@ Partial Public Class frmPicking
         Me.CsLabel14.HelpURL = Nothing
         Me.CsLabel14.Location = New System.Drawing.Point(5, 105)
         Me.CsLabel14.Name = "CsLabel14"
-        Me.CsLabel14.Size = New System.Drawing.Size(D_LV_SO_UDF9, 19)
+        Me.CsLabel14.Size = New System.Drawing.Size(46, 19)
         Me.CsLabel14.Text = "Grade"
         ' 
         'CsLabel13
         ' 
         Me.CsLabel13.HelpCaption = Nothing
         Me.CsLabel13.HelpURL = Nothing
-        Me.CsLabel13.Location = New System.Drawing.Point(3, D_LV_EXPIRY_DATE)
+        Me.CsLabel13.Location = New System.Drawing.Point(3, 30)
         Me.CsLabel13.Name = "CsLabel13"
-        Me.CsLabel13.Size = New System.Drawing.Size(D_LV_SO_UDF9, 19)
+        Me.CsLabel13.Size = New System.Drawing.Size(46, 19)
         Me.CsLabel13.Text = "Item"
         ' 
         'txtTHB_SOUOM
@@ -382,7 +382,7 @@ Partial Public Class frmPicking
         Me.txtTHB_SOUOM.Location = New System.Drawing.Point(61, 131)
         Me.txtTHB_SOUOM.Name = "txtTHB_SOUOM"
         Me.txtTHB_SOUOM.ReadOnly = True
-        Me.txtTHB_SOUOM.Size = New System.Drawing.Size(63, D_LV_OWNER)
+        Me.txtTHB_SOUOM.Size = New System.Drawing.Size(63, 21)
         Me.txtTHB_SOUOM.TabIndex = 80
         Me.txtTHB_SOUOM.Tag_Validating = ""
         ' 
@@ -396,7 +396,7 @@ Partial Public Class frmPicking
         Me.txtTHB_SOGrade.Location = New System.Drawing.Point(61, 106)
         Me.txtTHB_SOGrade.Name = "txtTHB_SOGrade"
         Me.txtTHB_SOGrade.ReadOnly = True
-        Me.txtTHB_SOGrade.Size = New System.Drawing.Size(63, D_LV_OWNER)
+        Me.txtTHB_SOGrade.Size = New System.Drawing.Size(63, 21)
         Me.txtTHB_SOGrade.TabIndex = 79
         Me.txtTHB_SOGrade.Tag_Validating = ""
         ' 
@@ -405,9 +405,9 @@ Partial Public Class frmPicking
         Me.CsLabel12.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Underline)
         Me.CsLabel12.HelpCaption = Nothing
         Me.CsLabel12.HelpURL = Nothing
-        Me.CsLabel12.Location = New System.Drawing.Point(142, D_LV_SD_UDF10)
+        Me.CsLabel12.Location = New System.Drawing.Point(142, 57)
         Me.CsLabel12.Name = "CsLabel12"
-        Me.CsLabel12.Size = New System.Drawing.Size(D_LV_SD_SERIAL_NO, 19)
+        Me.CsLabel12.Size = New System.Drawing.Size(60, 19)
         Me.CsLabel12.Text = "Carton"
         ' 
         'CsLabel11
@@ -415,9 +415,9 @@ Partial Public Class frmPicking
         Me.CsLabel11.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Underline)
         Me.CsLabel11.HelpCaption = Nothing
         Me.CsLabel11.HelpURL = Nothing
-        Me.CsLabel11.Location = New System.Drawing.Point(61, D_LV_SD_UDF10)
+        Me.CsLabel11.Location = New System.Drawing.Point(61, 57)
         Me.CsLabel11.Name = "CsLabel11"
-        Me.CsLabel11.Size = New System.Drawing.Size(D_LV_SD_SERIAL_NO, 19)
+        Me.CsLabel11.Size = New System.Drawing.Size(60, 19)
         Me.CsLabel11.Text = "SO"
         ' 
         'txtTHB_SOQtyOpen
@@ -430,7 +430,7 @@ Partial Public Class frmPicking
         Me.txtTHB_SOQtyOpen.Location = New System.Drawing.Point(61, 79)
         Me.txtTHB_SOQtyOpen.Name = "txtTHB_SOQtyOpen"
         Me.txtTHB_SOQtyOpen.ReadOnly = True
-        Me.txtTHB_SOQtyOpen.Size = New System.Drawing.Size(63, D_LV_OWNER)
+        Me.txtTHB_SOQtyOpen.Size = New System.Drawing.Size(63, 21)
         Me.txtTHB_SOQtyOpen.TabIndex = 71
         Me.txtTHB_SOQtyOpen.Tag_Validating = ""
         ' 
@@ -440,7 +440,7 @@ Partial Public Class frmPicking
         Me.CsLabel34.HelpURL = Nothing
         Me.CsLabel34.Location = New System.Drawing.Point(3, 3)
         Me.CsLabel34.Name = "CsLabel34"
-        Me.CsLabel34.Size = New System.Drawing.Size(D_LV_SO_UDF9, 19)
+        Me.CsLabel34.Size = New System.Drawing.Size(46, 19)
         Me.CsLabel34.Text = "Carton"
         ' 
         'txtTHB_CartonNo
@@ -449,9 +449,9 @@ Partial Public Class frmPicking
         Me.txtTHB_CartonNo.EscCodeEnabled = False
         Me.txtTHB_CartonNo.HelpCaption = Nothing
         Me.txtTHB_CartonNo.HelpURL = Nothing
-        Me.txtTHB_CartonNo.Location = New System.Drawing.Point(D_LV_SERIAL_NO_FLAG, 3)
+        Me.txtTHB_CartonNo.Location = New System.Drawing.Point(59, 3)
         Me.txtTHB_CartonNo.Name = "txtTHB_CartonNo"
-        Me.txtTHB_CartonNo.Size = New System.Drawing.Size(157, D_LV_OWNER)
+        Me.txtTHB_CartonNo.Size = New System.Drawing.Size(157, 21)
         Me.txtTHB_CartonNo.TabIndex = 68
         Me.txtTHB_CartonNo.Tag_Validating = ""
         ' 
@@ -465,7 +465,7 @@ Partial Public Class frmPicking
         Me.txtTHB_Grade.Location = New System.Drawing.Point(142, 105)
         Me.txtTHB_Grade.Name = "txtTHB_Grade"
         Me.txtTHB_Grade.ReadOnly = True
-        Me.txtTHB_Grade.Size = New System.Drawing.Size(63, D_LV_OWNER)
+        Me.txtTHB_Grade.Size = New System.Drawing.Size(63, 21)
         Me.txtTHB_Grade.TabIndex = 3
         Me.txtTHB_Grade.Tag_Validating = ""
         ' 
@@ -479,7 +479,7 @@ Partial Public Class frmPicking
         Me.txtTHB_UOM.Location = New System.Drawing.Point(142, 130)
         Me.txtTHB_UOM.Name = "txtTHB_UOM"
         Me.txtTHB_UOM.ReadOnly = True
-        Me.txtTHB_UOM.Size = New System.Drawing.Size(63, D_LV_OWNER)
+        Me.txtTHB_UOM.Size = New System.Drawing.Size(63, 21)
         Me.txtTHB_UOM.TabIndex = 1
         Me.txtTHB_UOM.Tag_Validating = ""
         ' 
@@ -498,7 +498,7 @@ Partial Public Class frmPicking
         Me.txtTHB_Qty.ShowInvalidNumbersInRed = True
         Me.txtTHB_Qty.ShowInvalidNumericErrorMessage = True
         Me.txtTHB_Qty.ShowNegativeNumbersInRead = True
-        Me.txtTHB_Qty.Size = New System.Drawing.Size(63, D_LV_OWNER)
+        Me.txtTHB_Qty.Size = New System.Drawing.Size(63, 21)
         Me.txtTHB_Qty.TabIndex = 2
         Me.txtTHB_Qty.Tag_Validating = ""
         ' 
@@ -509,10 +509,10 @@ Partial Public Class frmPicking
         Me.txtTHB_ItemNo.EscCodeEnabled = False
         Me.txtTHB_ItemNo.HelpCaption = Nothing
         Me.txtTHB_ItemNo.HelpURL = Nothing
-        Me.txtTHB_ItemNo.Location = New System.Drawing.Point(D_LV_SERIAL_NO_FLAG, D_LV_PH_UDF4)
+        Me.txtTHB_ItemNo.Location = New System.Drawing.Point(59, 28)
         Me.txtTHB_ItemNo.Name = "txtTHB_ItemNo"
         Me.txtTHB_ItemNo.ReadOnly = True
-        Me.txtTHB_ItemNo.Size = New System.Drawing.Size(157, D_LV_OWNER)
+        Me.txtTHB_ItemNo.Size = New System.Drawing.Size(157, 21)
         Me.txtTHB_ItemNo.TabIndex = 0
         Me.txtTHB_ItemNo.Tag_Validating = ""
         ' 
@@ -522,7 +522,7 @@ Partial Public Class frmPicking
         Me.Label19.HelpURL = Nothing
         Me.Label19.Location = New System.Drawing.Point(5, 79)
         Me.Label19.Name = "Label19"
-        Me.Label19.Size = New System.Drawing.Size(D_LV_SD_SERIAL_NO, 19)
+        Me.Label19.Size = New System.Drawing.Size(60, 19)
         Me.Label19.Text = "Qty"
         ' 
         'btnTHB_ViewPallet
@@ -533,8 +533,8 @@ Partial Public Class frmPicking
         Me.btnTHB_ViewPallet.HelpURL = Nothing
         Me.btnTHB_ViewPallet.Location = New System.Drawing.Point(0, 4)
         Me.btnTHB_ViewPallet.Name = "btnTHB_ViewPallet"
-        Me.btnTHB_ViewPallet.Size = New System.Drawing.Size(D_LV_PH_UDF2, D_LV_SUPPLIER)
-        Me.btnTHB_ViewPallet.TabIndex = D_LV_RECEIPT_NO
+        Me.btnTHB_ViewPallet.Size = New System.Drawing.Size(26, 20)
+        Me.btnTHB_ViewPallet.TabIndex = 58
         Me.btnTHB_ViewPallet.Text = "P#"
         ' 
         'cboTHB_PackPalletNo
@@ -546,8 +546,8 @@ Partial Public Class frmPicking
         Me.cboTHB_PackPalletNo.HelpURL = Nothing
         Me.cboTHB_PackPalletNo.Location = New System.Drawing.Point(62, 4)
         Me.cboTHB_PackPalletNo.Name = "cboTHB_PackPalletNo"
-        Me.cboTHB_PackPalletNo.Size = New System.Drawing.Size(157, D_LV_COUNTRY_ORIGIN)
-        Me.cboTHB_PackPalletNo.TabIndex = D_LV_SD_UDF9
+        Me.cboTHB_PackPalletNo.Size = New System.Drawing.Size(157, 22)
+        Me.cboTHB_PackPalletNo.TabIndex = 56
         Me.cboTHB_PackPalletNo.Tag_Validating = ""
         ' 
         'btnTHB_NewPallet
@@ -555,10 +555,10 @@ Partial Public Class frmPicking
         Me.btnTHB_NewPallet.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
         Me.btnTHB_NewPallet.HelpCaption = Nothing
         Me.btnTHB_NewPallet.HelpURL = Nothing
-        Me.btnTHB_NewPallet.Location = New System.Drawing.Point(D_LV_SO_UDF1, 4)
+        Me.btnTHB_NewPallet.Location = New System.Drawing.Point(38, 4)
         Me.btnTHB_NewPallet.Name = "btnTHB_NewPallet"
-        Me.btnTHB_NewPallet.Size = New System.Drawing.Size(18, D_LV_SUPPLIER)
-        Me.btnTHB_NewPallet.TabIndex = D_LV_SD_UDF10
+        Me.btnTHB_NewPallet.Size = New System.Drawing.Size(18, 20)
+        Me.btnTHB_NewPallet.TabIndex = 57
         Me.btnTHB_NewPallet.Text = "N"
         ' 
         'tabUndo
@@ -579,7 +579,7 @@ Partial Public Class frmPicking
         Me.btnU_UnPick.HelpURL = Nothing
         Me.btnU_UnPick.Location = New System.Drawing.Point(158, 200)
         Me.btnU_UnPick.Name = "btnU_UnPick"
-        Me.btnU_UnPick.Size = New System.Drawing.Size(66, D_LV_SUPPLIER)
+        Me.btnU_UnPick.Size = New System.Drawing.Size(66, 20)
         Me.btnU_UnPick.TabIndex = 124
         Me.btnU_UnPick.Text = "UnPick"
         ' 
@@ -596,7 +596,7 @@ Partial Public Class frmPicking
         Me.pnlU_Input.Controls.Add(Me.txtU_CartonNo)
         Me.pnlU_Input.Controls.Add(Me.lblU_CartonQty)
         Me.pnlU_Input.Controls.Add(Me.txtU_CartonQty)
-        Me.pnlU_Input.Location = New System.Drawing.Point(2, D_LV_SD_UDF4)
+        Me.pnlU_Input.Location = New System.Drawing.Point(2, 51)
         Me.pnlU_Input.Name = "pnlU_Input"
         Me.pnlU_Input.Size = New System.Drawing.Size(237, 143)
         ' 

@@ -11,7 +11,7 @@ Partial Public Class frmPicking
     Private Sub InitializeComponentPart2()
 
         Me.Label11.Name = "Label11"
-        Me.Label11.Size = New System.Drawing.Size(D_LV_SD_UDF6, 19)
+        Me.Label11.Size = New System.Drawing.Size(53, 19)
         Me.Label11.Text = "Location"
         Me.txtD_Zone.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
@@ -44,7 +44,7 @@ Partial Public Class frmPicking
         Me.Label5.HelpURL = Nothing
         Me.Label5.Location = New System.Drawing.Point(0, 125)
         Me.Label5.Name = "Label5"
-        Me.Label5.Size = New System.Drawing.Size(D_LV_SO_NO, 19)
+        Me.Label5.Size = New System.Drawing.Size(36, 19)
         Me.Label5.Text = "Pallet"
         Me.txtD_PalletNo.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
@@ -104,14 +104,14 @@ Partial Public Class frmPicking
         Me.Label29.HelpURL = Nothing
         Me.Label29.Location = New System.Drawing.Point(0, 185)
         Me.Label29.Name = "Label29"
-        Me.Label29.Size = New System.Drawing.Size(D_LV_SD_UDF6, 19)
+        Me.Label29.Size = New System.Drawing.Size(53, 19)
         Me.Label29.Text = "Qty Req"
         Me.Label30.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.Label30.HelpCaption = Nothing
         Me.Label30.HelpURL = Nothing
         Me.Label30.Location = New System.Drawing.Point(0, 165)
         Me.Label30.Name = "Label30"
-        Me.Label30.Size = New System.Drawing.Size(D_LV_SO_NO, 19)
+        Me.Label30.Size = New System.Drawing.Size(36, 19)
         Me.Label30.Text = "Item"
         Me.txtD_QtyReq.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
@@ -132,14 +132,14 @@ Partial Public Class frmPicking
         Me.btnD_Refresh.HelpURL = Nothing
         Me.btnD_Refresh.Location = New System.Drawing.Point(164, 3)
         Me.btnD_Refresh.Name = "btnD_Refresh"
-        Me.btnD_Refresh.Size = New System.Drawing.Size(61, D_LV_SUPPLIER)
+        Me.btnD_Refresh.Size = New System.Drawing.Size(61, 20)
         Me.btnD_Refresh.TabIndex = 100
         Me.btnD_Refresh.Text = "Refresh"
         Me.lvwD_Listview.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.lvwD_Listview.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.lvwD_Listview.FullRowSelect = True
-        Me.lvwD_Listview.Location = New System.Drawing.Point(0, D_LV_PH_UDF3)
+        Me.lvwD_Listview.Location = New System.Drawing.Point(0, 27)
         Me.lvwD_Listview.Name = "lvwD_Listview"
         Me.lvwD_Listview.Size = New System.Drawing.Size(232, 95)
         Me.lvwD_Listview.TabIndex = 106
@@ -159,7 +159,7 @@ Partial Public Class frmPicking
         Me.txtD_ItemNo.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.txtD_ItemNo.HelpCaption = Nothing
         Me.txtD_ItemNo.HelpURL = Nothing
-        Me.txtD_ItemNo.Location = New System.Drawing.Point(D_LV_SO_UDF5, 165)
+        Me.txtD_ItemNo.Location = New System.Drawing.Point(42, 165)
         Me.txtD_ItemNo.Name = "txtD_ItemNo"
         Me.txtD_ItemNo.ReadOnly = True
         Me.txtD_ItemNo.Size = New System.Drawing.Size(156, 19)
@@ -205,7 +205,7 @@ Partial Public Class frmPicking
         Me.chkA1_Acknowledge.BackColor = System.Drawing.Color.GreenYellow
         Me.chkA1_Acknowledge.Location = New System.Drawing.Point(125, 221)
         Me.chkA1_Acknowledge.Name = "chkA1_Acknowledge"
-        Me.chkA1_Acknowledge.Size = New System.Drawing.Size(107, D_LV_SUPPLIER)
+        Me.chkA1_Acknowledge.Size = New System.Drawing.Size(107, 20)
         Me.chkA1_Acknowledge.TabIndex = 136
         Me.chkA1_Acknowledge.Text = "Acknowledge"
         '
@@ -220,7 +220,7 @@ Partial Public Class frmPicking
         Me.txtA1_CustomLotNo.Location = New System.Drawing.Point(68, 187)
         Me.txtA1_CustomLotNo.Name = "txtA1_CustomLotNo"
         Me.txtA1_CustomLotNo.ReadOnly = True
-        Me.txtA1_CustomLotNo.Size = New System.Drawing.Size(157, D_LV_OWNER)
+        Me.txtA1_CustomLotNo.Size = New System.Drawing.Size(157, 21)
         Me.txtA1_CustomLotNo.TabIndex = 126
         Me.txtA1_CustomLotNo.Tag_Validating = ""
         '
@@ -232,7 +232,7 @@ Partial Public Class frmPicking
         Me.btnA1_Trx.HelpURL = Nothing
         Me.btnA1_Trx.Location = New System.Drawing.Point(66, 222)
         Me.btnA1_Trx.Name = "btnA1_Trx"
-        Me.btnA1_Trx.Size = New System.Drawing.Size(15, D_LV_SUPPLIER)
+        Me.btnA1_Trx.Size = New System.Drawing.Size(15, 20)
         Me.btnA1_Trx.TabIndex = 116
         Me.btnA1_Trx.Text = "T"
         '
@@ -242,9 +242,9 @@ Partial Public Class frmPicking
         Me.btnA1_Details.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
         Me.btnA1_Details.HelpCaption = Nothing
         Me.btnA1_Details.HelpURL = Nothing
-        Me.btnA1_Details.Location = New System.Drawing.Point(D_LV_SO_UDF9, 222)
+        Me.btnA1_Details.Location = New System.Drawing.Point(46, 222)
         Me.btnA1_Details.Name = "btnA1_Details"
-        Me.btnA1_Details.Size = New System.Drawing.Size(15, D_LV_SUPPLIER)
+        Me.btnA1_Details.Size = New System.Drawing.Size(15, 20)
         Me.btnA1_Details.TabIndex = 115
         Me.btnA1_Details.Text = "D"
         '
@@ -254,9 +254,9 @@ Partial Public Class frmPicking
         Me.btnA1_Header.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
         Me.btnA1_Header.HelpCaption = Nothing
         Me.btnA1_Header.HelpURL = Nothing
-        Me.btnA1_Header.Location = New System.Drawing.Point(D_LV_PH_UDF2, 222)
+        Me.btnA1_Header.Location = New System.Drawing.Point(26, 222)
         Me.btnA1_Header.Name = "btnA1_Header"
-        Me.btnA1_Header.Size = New System.Drawing.Size(15, D_LV_SUPPLIER)
+        Me.btnA1_Header.Size = New System.Drawing.Size(15, 20)
         Me.btnA1_Header.TabIndex = 99
         Me.btnA1_Header.Text = "H"
         '
@@ -266,7 +266,7 @@ Partial Public Class frmPicking
         Me.CsLabel9.HelpURL = Nothing
         Me.CsLabel9.Location = New System.Drawing.Point(6, 187)
         Me.CsLabel9.Name = "CsLabel9"
-        Me.CsLabel9.Size = New System.Drawing.Size(D_LV_SERIAL_NO_FLAG, D_LV_OWNER)
+        Me.CsLabel9.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel9.Text = "C. Lot #"
         '
         'CsLabel7
@@ -275,7 +275,7 @@ Partial Public Class frmPicking
         Me.CsLabel7.HelpURL = Nothing
         Me.CsLabel7.Location = New System.Drawing.Point(5, 165)
         Me.CsLabel7.Name = "CsLabel7"
-        Me.CsLabel7.Size = New System.Drawing.Size(D_LV_SERIAL_NO_FLAG, D_LV_OWNER)
+        Me.CsLabel7.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel7.Text = "Country"
         '
         'txtA1_CountryOrigin
@@ -289,7 +289,7 @@ Partial Public Class frmPicking
         Me.txtA1_CountryOrigin.Location = New System.Drawing.Point(68, 164)
         Me.txtA1_CountryOrigin.Name = "txtA1_CountryOrigin"
         Me.txtA1_CountryOrigin.ReadOnly = True
-        Me.txtA1_CountryOrigin.Size = New System.Drawing.Size(157, D_LV_OWNER)
+        Me.txtA1_CountryOrigin.Size = New System.Drawing.Size(157, 21)
         Me.txtA1_CountryOrigin.TabIndex = 64
         Me.txtA1_CountryOrigin.Tag_Validating = ""
         '
@@ -301,7 +301,7 @@ Partial Public Class frmPicking
         Me.btnA1_Back.HelpURL = Nothing
         Me.btnA1_Back.Location = New System.Drawing.Point(6, 222)
         Me.btnA1_Back.Name = "btnA1_Back"
-        Me.btnA1_Back.Size = New System.Drawing.Size(15, D_LV_SUPPLIER)
+        Me.btnA1_Back.Size = New System.Drawing.Size(15, 20)
         Me.btnA1_Back.TabIndex = 67
         Me.btnA1_Back.Text = "<"
         '
@@ -311,7 +311,7 @@ Partial Public Class frmPicking
         Me.CsLabel6.HelpURL = Nothing
         Me.CsLabel6.Location = New System.Drawing.Point(5, 141)
         Me.CsLabel6.Name = "CsLabel6"
-        Me.CsLabel6.Size = New System.Drawing.Size(D_LV_SERIAL_NO_FLAG, D_LV_OWNER)
+        Me.CsLabel6.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel6.Text = "Class"
         '
         'txtA1_ItemSize
@@ -325,7 +325,7 @@ Partial Public Class frmPicking
         Me.txtA1_ItemSize.Location = New System.Drawing.Point(68, 95)
         Me.txtA1_ItemSize.Name = "txtA1_ItemSize"
         Me.txtA1_ItemSize.ReadOnly = True
-        Me.txtA1_ItemSize.Size = New System.Drawing.Size(157, D_LV_OWNER)
+        Me.txtA1_ItemSize.Size = New System.Drawing.Size(157, 21)
         Me.txtA1_ItemSize.TabIndex = 63
         Me.txtA1_ItemSize.Tag_Validating = ""
         '
@@ -335,7 +335,7 @@ Partial Public Class frmPicking
         Me.CsLabel5.HelpURL = Nothing
         Me.CsLabel5.Location = New System.Drawing.Point(5, 118)
         Me.CsLabel5.Name = "CsLabel5"
-        Me.CsLabel5.Size = New System.Drawing.Size(D_LV_SERIAL_NO_FLAG, D_LV_OWNER)
+        Me.CsLabel5.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel5.Text = "Color"
         '
         'txtA1_ItemColor
@@ -349,7 +349,7 @@ Partial Public Class frmPicking
         Me.txtA1_ItemColor.Location = New System.Drawing.Point(68, 118)
         Me.txtA1_ItemColor.Name = "txtA1_ItemColor"
         Me.txtA1_ItemColor.ReadOnly = True
-        Me.txtA1_ItemColor.Size = New System.Drawing.Size(157, D_LV_OWNER)
+        Me.txtA1_ItemColor.Size = New System.Drawing.Size(157, 21)
         Me.txtA1_ItemColor.TabIndex = 62
         Me.txtA1_ItemColor.Tag_Validating = ""
         '
@@ -359,7 +359,7 @@ Partial Public Class frmPicking
         Me.CsLabel4.HelpURL = Nothing
         Me.CsLabel4.Location = New System.Drawing.Point(5, 95)
         Me.CsLabel4.Name = "CsLabel4"
-        Me.CsLabel4.Size = New System.Drawing.Size(D_LV_SERIAL_NO_FLAG, D_LV_OWNER)
+        Me.CsLabel4.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel4.Text = "Size"
         '
         'txtA1_ItemClass
@@ -373,7 +373,7 @@ Partial Public Class frmPicking
         Me.txtA1_ItemClass.Location = New System.Drawing.Point(68, 141)
         Me.txtA1_ItemClass.Name = "txtA1_ItemClass"
         Me.txtA1_ItemClass.ReadOnly = True
-        Me.txtA1_ItemClass.Size = New System.Drawing.Size(157, D_LV_OWNER)
+        Me.txtA1_ItemClass.Size = New System.Drawing.Size(157, 21)
         Me.txtA1_ItemClass.TabIndex = 61
         Me.txtA1_ItemClass.Tag_Validating = ""
         '
@@ -383,7 +383,7 @@ Partial Public Class frmPicking
         Me.CsLabel3.HelpURL = Nothing
         Me.CsLabel3.Location = New System.Drawing.Point(5, 72)
         Me.CsLabel3.Name = "CsLabel3"
-        Me.CsLabel3.Size = New System.Drawing.Size(D_LV_SERIAL_NO_FLAG, D_LV_OWNER)
+        Me.CsLabel3.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel3.Text = "Mfg Date"
         '
         'txtA1_MfgDate
@@ -400,8 +400,8 @@ Partial Public Class frmPicking
         Me.txtA1_MfgDate.Location = New System.Drawing.Point(68, 72)
         Me.txtA1_MfgDate.Name = "txtA1_MfgDate"
         Me.txtA1_MfgDate.ReadOnly = True
-        Me.txtA1_MfgDate.Size = New System.Drawing.Size(157, D_LV_OWNER)
-        Me.txtA1_MfgDate.TabIndex = D_LV_SD_SERIAL_NO
+        Me.txtA1_MfgDate.Size = New System.Drawing.Size(157, 21)
+        Me.txtA1_MfgDate.TabIndex = 60
         Me.txtA1_MfgDate.Tag_Validating = ""
         Me.txtA1_MfgDate.Text = "01/01/1900"
         '
@@ -409,9 +409,9 @@ Partial Public Class frmPicking
         '
         Me.CsLabel2.HelpCaption = Nothing
         Me.CsLabel2.HelpURL = Nothing
-        Me.CsLabel2.Location = New System.Drawing.Point(5, D_LV_SD_UDF2)
+        Me.CsLabel2.Location = New System.Drawing.Point(5, 49)
         Me.CsLabel2.Name = "CsLabel2"
-        Me.CsLabel2.Size = New System.Drawing.Size(D_LV_SERIAL_NO_FLAG, D_LV_OWNER)
+        Me.CsLabel2.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel2.Text = "Exp Date"
         '
         'txtA1_ExpiryDate
@@ -425,11 +425,11 @@ Partial Public Class frmPicking
         Me.txtA1_ExpiryDate.EscCodeEnabled = False
         Me.txtA1_ExpiryDate.HelpCaption = Nothing
         Me.txtA1_ExpiryDate.HelpURL = Nothing
-        Me.txtA1_ExpiryDate.Location = New System.Drawing.Point(68, D_LV_SD_UDF2)
+        Me.txtA1_ExpiryDate.Location = New System.Drawing.Point(68, 49)
         Me.txtA1_ExpiryDate.Name = "txtA1_ExpiryDate"
         Me.txtA1_ExpiryDate.ReadOnly = True
-        Me.txtA1_ExpiryDate.Size = New System.Drawing.Size(157, D_LV_OWNER)
-        Me.txtA1_ExpiryDate.TabIndex = D_LV_SERIAL_NO_FLAG
+        Me.txtA1_ExpiryDate.Size = New System.Drawing.Size(157, 21)
+        Me.txtA1_ExpiryDate.TabIndex = 59
         Me.txtA1_ExpiryDate.Tag_Validating = ""
         Me.txtA1_ExpiryDate.Text = "01/01/1900"
         '
@@ -437,9 +437,9 @@ Partial Public Class frmPicking
         '
         Me.CsLabel1.HelpCaption = Nothing
         Me.CsLabel1.HelpURL = Nothing
-        Me.CsLabel1.Location = New System.Drawing.Point(5, D_LV_PH_UDF2)
+        Me.CsLabel1.Location = New System.Drawing.Point(5, 26)
         Me.CsLabel1.Name = "CsLabel1"
-        Me.CsLabel1.Size = New System.Drawing.Size(D_LV_SERIAL_NO_FLAG, D_LV_OWNER)
+        Me.CsLabel1.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel1.Text = "Lot #"
         '
         'txtA1_LotNo
@@ -450,11 +450,11 @@ Partial Public Class frmPicking
         Me.txtA1_LotNo.EscCodeEnabled = False
         Me.txtA1_LotNo.HelpCaption = Nothing
         Me.txtA1_LotNo.HelpURL = Nothing
-        Me.txtA1_LotNo.Location = New System.Drawing.Point(68, D_LV_PH_UDF2)
+        Me.txtA1_LotNo.Location = New System.Drawing.Point(68, 26)
         Me.txtA1_LotNo.Name = "txtA1_LotNo"
         Me.txtA1_LotNo.ReadOnly = True
-        Me.txtA1_LotNo.Size = New System.Drawing.Size(157, D_LV_OWNER)
-        Me.txtA1_LotNo.TabIndex = D_LV_RECEIPT_NO
+        Me.txtA1_LotNo.Size = New System.Drawing.Size(157, 21)
+        Me.txtA1_LotNo.TabIndex = 58
         Me.txtA1_LotNo.Tag_Validating = ""
         '
         'CsLabel8
@@ -463,7 +463,7 @@ Partial Public Class frmPicking
         Me.CsLabel8.HelpURL = Nothing
         Me.CsLabel8.Location = New System.Drawing.Point(5, 3)
         Me.CsLabel8.Name = "CsLabel8"
-        Me.CsLabel8.Size = New System.Drawing.Size(D_LV_SERIAL_NO_FLAG, D_LV_OWNER)
+        Me.CsLabel8.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel8.Text = "Batch #"
         '
         'txtA1_BatchNo
@@ -477,8 +477,8 @@ Partial Public Class frmPicking
         Me.txtA1_BatchNo.Location = New System.Drawing.Point(68, 3)
         Me.txtA1_BatchNo.Name = "txtA1_BatchNo"
         Me.txtA1_BatchNo.ReadOnly = True
-        Me.txtA1_BatchNo.Size = New System.Drawing.Size(157, D_LV_OWNER)
-        Me.txtA1_BatchNo.TabIndex = D_LV_SD_UDF9
+        Me.txtA1_BatchNo.Size = New System.Drawing.Size(157, 21)
+        Me.txtA1_BatchNo.TabIndex = 56
         Me.txtA1_BatchNo.Tag_Validating = ""
 
         ' TAB - Attr2 
@@ -520,7 +520,7 @@ Partial Public Class frmPicking
         Me.chkA2_Acknowledge.BackColor = System.Drawing.Color.FromArgb(CType(CType(128, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer))
         Me.chkA2_Acknowledge.Location = New System.Drawing.Point(125, 221)
         Me.chkA2_Acknowledge.Name = "chkA2_Acknowledge"
-        Me.chkA2_Acknowledge.Size = New System.Drawing.Size(107, D_LV_SUPPLIER)
+        Me.chkA2_Acknowledge.Size = New System.Drawing.Size(107, 20)
         Me.chkA2_Acknowledge.TabIndex = 144
         Me.chkA2_Acknowledge.Text = "Acknowledge"
         '
@@ -535,7 +535,7 @@ Partial Public Class frmPicking
         Me.txtA2_Owner.Location = New System.Drawing.Point(68, 187)
         Me.txtA2_Owner.Name = "txtA2_Owner"
         Me.txtA2_Owner.ReadOnly = True
-        Me.txtA2_Owner.Size = New System.Drawing.Size(157, D_LV_OWNER)
+        Me.txtA2_Owner.Size = New System.Drawing.Size(157, 21)
         Me.txtA2_Owner.TabIndex = 129
         Me.txtA2_Owner.Tag_Validating = ""
         '
@@ -547,7 +547,7 @@ Partial Public Class frmPicking
         Me.btnA2_Trx.HelpURL = Nothing
         Me.btnA2_Trx.Location = New System.Drawing.Point(66, 222)
         Me.btnA2_Trx.Name = "btnA2_Trx"
-        Me.btnA2_Trx.Size = New System.Drawing.Size(15, D_LV_SUPPLIER)
+        Me.btnA2_Trx.Size = New System.Drawing.Size(15, 20)
         Me.btnA2_Trx.TabIndex = 114
         Me.btnA2_Trx.Text = "T"
         '
@@ -557,9 +557,9 @@ Partial Public Class frmPicking
         Me.btnA2_Details.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
         Me.btnA2_Details.HelpCaption = Nothing
         Me.btnA2_Details.HelpURL = Nothing
-        Me.btnA2_Details.Location = New System.Drawing.Point(D_LV_SO_UDF9, 222)
+        Me.btnA2_Details.Location = New System.Drawing.Point(46, 222)
         Me.btnA2_Details.Name = "btnA2_Details"
-        Me.btnA2_Details.Size = New System.Drawing.Size(15, D_LV_SUPPLIER)
+        Me.btnA2_Details.Size = New System.Drawing.Size(15, 20)
         Me.btnA2_Details.TabIndex = 113
         Me.btnA2_Details.Text = "D"
         '
@@ -569,9 +569,9 @@ Partial Public Class frmPicking
         Me.btnA2_Header.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
         Me.btnA2_Header.HelpCaption = Nothing
         Me.btnA2_Header.HelpURL = Nothing
-        Me.btnA2_Header.Location = New System.Drawing.Point(D_LV_PH_UDF2, 222)
+        Me.btnA2_Header.Location = New System.Drawing.Point(26, 222)
         Me.btnA2_Header.Name = "btnA2_Header"
-        Me.btnA2_Header.Size = New System.Drawing.Size(15, D_LV_SUPPLIER)
+        Me.btnA2_Header.Size = New System.Drawing.Size(15, 20)
         Me.btnA2_Header.TabIndex = 98
         Me.btnA2_Header.Text = "H"
         '
@@ -581,7 +581,7 @@ Partial Public Class frmPicking
         Me.CsLabel22.HelpURL = Nothing
         Me.CsLabel22.Location = New System.Drawing.Point(4, 188)
         Me.CsLabel22.Name = "CsLabel22"
-        Me.CsLabel22.Size = New System.Drawing.Size(D_LV_SERIAL_NO_FLAG, D_LV_OWNER)
+        Me.CsLabel22.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel22.Text = "Owner"
         '
         'btnA2_Back
@@ -592,7 +592,7 @@ Partial Public Class frmPicking
         Me.btnA2_Back.HelpURL = Nothing
         Me.btnA2_Back.Location = New System.Drawing.Point(6, 222)
         Me.btnA2_Back.Name = "btnA2_Back"
-        Me.btnA2_Back.Size = New System.Drawing.Size(15, D_LV_SUPPLIER)
+        Me.btnA2_Back.Size = New System.Drawing.Size(15, 20)
         Me.btnA2_Back.TabIndex = 71
         Me.btnA2_Back.Text = "<"
         '
@@ -602,7 +602,7 @@ Partial Public Class frmPicking
         Me.CsLabel10.HelpURL = Nothing
         Me.CsLabel10.Location = New System.Drawing.Point(4, 165)
         Me.CsLabel10.Name = "CsLabel10"
-        Me.CsLabel10.Size = New System.Drawing.Size(D_LV_SERIAL_NO_FLAG, D_LV_OWNER)
+        Me.CsLabel10.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel10.Text = "Supplier"
         '
         'txtA2_Supplier
@@ -616,7 +616,7 @@ Partial Public Class frmPicking
         Me.txtA2_Supplier.Location = New System.Drawing.Point(68, 164)
         Me.txtA2_Supplier.Name = "txtA2_Supplier"
         Me.txtA2_Supplier.ReadOnly = True
-        Me.txtA2_Supplier.Size = New System.Drawing.Size(157, D_LV_OWNER)
+        Me.txtA2_Supplier.Size = New System.Drawing.Size(157, 21)
         Me.txtA2_Supplier.TabIndex = 70
         Me.txtA2_Supplier.Tag_Validating = ""
         '
@@ -626,7 +626,7 @@ Partial Public Class frmPicking
         Me.CsLabel23.HelpURL = Nothing
         Me.CsLabel23.Location = New System.Drawing.Point(210, 4)
         Me.CsLabel23.Name = "CsLabel23"
-        Me.CsLabel23.Size = New System.Drawing.Size(D_LV_PH_UDF2, D_LV_OWNER)
+        Me.CsLabel23.Size = New System.Drawing.Size(26, 21)
         Me.CsLabel23.Text = "kg"
         '
         'CsLabel33
@@ -635,7 +635,7 @@ Partial Public Class frmPicking
         Me.CsLabel33.HelpURL = Nothing
         Me.CsLabel33.Location = New System.Drawing.Point(210, 96)
         Me.CsLabel33.Name = "CsLabel33"
-        Me.CsLabel33.Size = New System.Drawing.Size(D_LV_PH_UDF2, D_LV_OWNER)
+        Me.CsLabel33.Size = New System.Drawing.Size(26, 21)
         Me.CsLabel33.Text = "kg"
         '
         'CsLabel32
@@ -644,25 +644,25 @@ Partial Public Class frmPicking
         Me.CsLabel32.HelpURL = Nothing
         Me.CsLabel32.Location = New System.Drawing.Point(210, 74)
         Me.CsLabel32.Name = "CsLabel32"
-        Me.CsLabel32.Size = New System.Drawing.Size(D_LV_PH_UDF2, D_LV_OWNER)
+        Me.CsLabel32.Size = New System.Drawing.Size(26, 21)
         Me.CsLabel32.Text = "mm"
         '
         'CsLabel31
         '
         Me.CsLabel31.HelpCaption = Nothing
         Me.CsLabel31.HelpURL = Nothing
-        Me.CsLabel31.Location = New System.Drawing.Point(210, D_LV_SD_UDF3)
+        Me.CsLabel31.Location = New System.Drawing.Point(210, 50)
         Me.CsLabel31.Name = "CsLabel31"
-        Me.CsLabel31.Size = New System.Drawing.Size(D_LV_PH_UDF2, D_LV_OWNER)
+        Me.CsLabel31.Size = New System.Drawing.Size(26, 21)
         Me.CsLabel31.Text = "mm"
         '
         'CsLabel30
         '
         Me.CsLabel30.HelpCaption = Nothing
         Me.CsLabel30.HelpURL = Nothing
-        Me.CsLabel30.Location = New System.Drawing.Point(210, D_LV_PH_UDF3)
+        Me.CsLabel30.Location = New System.Drawing.Point(210, 27)
         Me.CsLabel30.Name = "CsLabel30"
-        Me.CsLabel30.Size = New System.Drawing.Size(D_LV_PH_UDF2, D_LV_OWNER)
+        Me.CsLabel30.Size = New System.Drawing.Size(26, 21)
         Me.CsLabel30.Text = "mm"
         '
         'CsLabel21
@@ -671,7 +671,7 @@ Partial Public Class frmPicking
         Me.CsLabel21.HelpURL = Nothing
         Me.CsLabel21.Location = New System.Drawing.Point(4, 4)
         Me.CsLabel21.Name = "CsLabel21"
-        Me.CsLabel21.Size = New System.Drawing.Size(D_LV_SERIAL_NO_FLAG, D_LV_OWNER)
+        Me.CsLabel21.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel21.Text = "Catch Wt"
         '
         'txtA2_CatchWeight
@@ -691,7 +691,7 @@ Partial Public Class frmPicking
         Me.txtA2_CatchWeight.ShowInvalidNumbersInRed = True
         Me.txtA2_CatchWeight.ShowInvalidNumericErrorMessage = True
         Me.txtA2_CatchWeight.ShowNegativeNumbersInRead = True
-        Me.txtA2_CatchWeight.Size = New System.Drawing.Size(127, D_LV_OWNER)
+        Me.txtA2_CatchWeight.Size = New System.Drawing.Size(127, 21)
         Me.txtA2_CatchWeight.TabIndex = 63
         Me.txtA2_CatchWeight.Tag_Validating = ""
         '
@@ -701,7 +701,7 @@ Partial Public Class frmPicking
         Me.CsLabel24.HelpURL = Nothing
         Me.CsLabel24.Location = New System.Drawing.Point(4, 142)
         Me.CsLabel24.Name = "CsLabel24"
-        Me.CsLabel24.Size = New System.Drawing.Size(D_LV_SERIAL_NO_FLAG, D_LV_OWNER)
+        Me.CsLabel24.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel24.Text = "PPQ Qty"
         '
         'txtA2_PPQQty

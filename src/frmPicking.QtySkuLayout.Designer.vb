@@ -18,7 +18,7 @@ Partial Public Class frmPicking
         'lvwTH_Listview
         '
         Me.lvwTH_Listview.Size = New System.Drawing.Size(232, 138)
-        Me.lvwTH_Listview.TabIndex = D_LV_SO_UDF4
+        Me.lvwTH_Listview.TabIndex = 41
         Me.lvwTH_Listview.View = System.Windows.Forms.View.Details
         '
         'tabTrxQty
@@ -46,7 +46,7 @@ Partial Public Class frmPicking
         Me.btnTQ_Attr.HelpURL = Nothing
         Me.btnTQ_Attr.Location = New System.Drawing.Point(66, 222)
         Me.btnTQ_Attr.Name = "btnTQ_Attr"
-        Me.btnTQ_Attr.Size = New System.Drawing.Size(15, D_LV_SUPPLIER)
+        Me.btnTQ_Attr.Size = New System.Drawing.Size(15, 20)
         Me.btnTQ_Attr.TabIndex = 147
         Me.btnTQ_Attr.Text = "A"
         '
@@ -56,9 +56,9 @@ Partial Public Class frmPicking
         Me.btnTQ_Details.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
         Me.btnTQ_Details.HelpCaption = Nothing
         Me.btnTQ_Details.HelpURL = Nothing
-        Me.btnTQ_Details.Location = New System.Drawing.Point(D_LV_SO_UDF9, 222)
+        Me.btnTQ_Details.Location = New System.Drawing.Point(46, 222)
         Me.btnTQ_Details.Name = "btnTQ_Details"
-        Me.btnTQ_Details.Size = New System.Drawing.Size(15, D_LV_SUPPLIER)
+        Me.btnTQ_Details.Size = New System.Drawing.Size(15, 20)
         Me.btnTQ_Details.TabIndex = 116
         Me.btnTQ_Details.Text = "D"
         '
@@ -68,9 +68,9 @@ Partial Public Class frmPicking
         Me.btnTQ_Header.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
         Me.btnTQ_Header.HelpCaption = Nothing
         Me.btnTQ_Header.HelpURL = Nothing
-        Me.btnTQ_Header.Location = New System.Drawing.Point(D_LV_PH_UDF2, 222)
+        Me.btnTQ_Header.Location = New System.Drawing.Point(26, 222)
         Me.btnTQ_Header.Name = "btnTQ_Header"
-        Me.btnTQ_Header.Size = New System.Drawing.Size(15, D_LV_SUPPLIER)
+        Me.btnTQ_Header.Size = New System.Drawing.Size(15, 20)
         Me.btnTQ_Header.TabIndex = 115
         Me.btnTQ_Header.Text = "H"
         '
@@ -82,7 +82,7 @@ Partial Public Class frmPicking
         Me.btnTQ_Back.HelpURL = Nothing
         Me.btnTQ_Back.Location = New System.Drawing.Point(6, 222)
         Me.btnTQ_Back.Name = "btnTQ_Back"
-        Me.btnTQ_Back.Size = New System.Drawing.Size(15, D_LV_SUPPLIER)
+        Me.btnTQ_Back.Size = New System.Drawing.Size(15, 20)
         Me.btnTQ_Back.TabIndex = 97
         Me.btnTQ_Back.Text = "<"
         '
@@ -94,7 +94,7 @@ Partial Public Class frmPicking
         Me.btnTQ_Clear.HelpURL = Nothing
         Me.btnTQ_Clear.Location = New System.Drawing.Point(107, 222)
         Me.btnTQ_Clear.Name = "btnTQ_Clear"
-        Me.btnTQ_Clear.Size = New System.Drawing.Size(D_LV_SO_UDF7, D_LV_SUPPLIER)
+        Me.btnTQ_Clear.Size = New System.Drawing.Size(44, 20)
         Me.btnTQ_Clear.TabIndex = 96
         Me.btnTQ_Clear.Text = "Clear"
         '
@@ -128,7 +128,7 @@ Partial Public Class frmPicking
         Me.Panel1.Controls.Add(Me.CsLabel20)
         Me.Panel1.Controls.Add(Me.CsLabel35)
         Me.Panel1.Controls.Add(Me.CsLabel16)
-        Me.Panel1.Location = New System.Drawing.Point(0, D_LV_PH_UDF1)
+        Me.Panel1.Location = New System.Drawing.Point(0, 25)
         Me.Panel1.Name = "Panel1"
         Me.Panel1.Size = New System.Drawing.Size(232, 190)
         '
@@ -140,7 +140,7 @@ Partial Public Class frmPicking
         Me.lblTQ_SDSerialNo.HelpURL = Nothing
         Me.lblTQ_SDSerialNo.Location = New System.Drawing.Point(71, 85)
         Me.lblTQ_SDSerialNo.Name = "lblTQ_SDSerialNo"
-        Me.lblTQ_SDSerialNo.Size = New System.Drawing.Size(97, D_LV_OWNER)
+        Me.lblTQ_SDSerialNo.Size = New System.Drawing.Size(97, 21)
         Me.lblTQ_SDSerialNo.Text = "SDSerialNo"
         '
         'btnTQ_Serial
@@ -176,9 +176,9 @@ Partial Public Class frmPicking
         Me.btnTQ_QtyBal.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.btnTQ_QtyBal.HelpCaption = Nothing
         Me.btnTQ_QtyBal.HelpURL = Nothing
-        Me.btnTQ_QtyBal.Location = New System.Drawing.Point(3, D_LV_COUNTRY_ORIGIN)
+        Me.btnTQ_QtyBal.Location = New System.Drawing.Point(3, 22)
         Me.btnTQ_QtyBal.Name = "btnTQ_QtyBal"
-        Me.btnTQ_QtyBal.Size = New System.Drawing.Size(D_LV_SD_UDF7, 19)
+        Me.btnTQ_QtyBal.Size = New System.Drawing.Size(54, 19)
         Me.btnTQ_QtyBal.TabIndex = 165
         Me.btnTQ_QtyBal.Text = "Qty Bal"
         '
@@ -190,7 +190,7 @@ Partial Public Class frmPicking
         Me.btnTQ_Item.HelpURL = Nothing
         Me.btnTQ_Item.Location = New System.Drawing.Point(-5, 102)
         Me.btnTQ_Item.Name = "btnTQ_Item"
-        Me.btnTQ_Item.Size = New System.Drawing.Size(D_LV_SD_UDF7, 19)
+        Me.btnTQ_Item.Size = New System.Drawing.Size(54, 19)
         Me.btnTQ_Item.TabIndex = 156
         Me.btnTQ_Item.Text = "Item"
         '
@@ -203,7 +203,7 @@ Partial Public Class frmPicking
         Me.txtTQ_PalletNo.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.txtTQ_PalletNo.HelpCaption = Nothing
         Me.txtTQ_PalletNo.HelpURL = Nothing
-        Me.txtTQ_PalletNo.Location = New System.Drawing.Point(D_LV_SERIAL_NO_FLAG, 143)
+        Me.txtTQ_PalletNo.Location = New System.Drawing.Point(59, 143)
         Me.txtTQ_PalletNo.Name = "txtTQ_PalletNo"
         Me.txtTQ_PalletNo.Size = New System.Drawing.Size(166, 19)
         Me.txtTQ_PalletNo.TabIndex = 2
@@ -218,7 +218,7 @@ Partial Public Class frmPicking
         Me.txtTQ_WOPalletFrom.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.txtTQ_WOPalletFrom.HelpCaption = Nothing
         Me.txtTQ_WOPalletFrom.HelpURL = Nothing
-        Me.txtTQ_WOPalletFrom.Location = New System.Drawing.Point(D_LV_SERIAL_NO_FLAG, 82)
+        Me.txtTQ_WOPalletFrom.Location = New System.Drawing.Point(59, 82)
         Me.txtTQ_WOPalletFrom.Name = "txtTQ_WOPalletFrom"
         Me.txtTQ_WOPalletFrom.ReadOnly = True
         Me.txtTQ_WOPalletFrom.Size = New System.Drawing.Size(166, 19)
@@ -235,7 +235,7 @@ Partial Public Class frmPicking
         Me.txtTQ_UOM.HelpURL = Nothing
         Me.txtTQ_UOM.Location = New System.Drawing.Point(178, 168)
         Me.txtTQ_UOM.Name = "txtTQ_UOM"
-        Me.txtTQ_UOM.Size = New System.Drawing.Size(D_LV_SO_UDF10, 19)
+        Me.txtTQ_UOM.Size = New System.Drawing.Size(47, 19)
         Me.txtTQ_UOM.TabIndex = 4
         Me.txtTQ_UOM.Tag_Validating = ""
         '
@@ -246,7 +246,7 @@ Partial Public Class frmPicking
         Me.btnTQ_UOM.HelpURL = Nothing
         Me.btnTQ_UOM.Location = New System.Drawing.Point(140, 168)
         Me.btnTQ_UOM.Name = "btnTQ_UOM"
-        Me.btnTQ_UOM.Size = New System.Drawing.Size(D_LV_REMARK, 19)
+        Me.btnTQ_UOM.Size = New System.Drawing.Size(35, 19)
         Me.btnTQ_UOM.TabIndex = 126
         Me.btnTQ_UOM.Text = "UOM"
         '
@@ -255,7 +255,7 @@ Partial Public Class frmPicking
         Me.btnTQ_Location.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.btnTQ_Location.HelpCaption = Nothing
         Me.btnTQ_Location.HelpURL = Nothing
-        Me.btnTQ_Location.Location = New System.Drawing.Point(D_LV_SO_UDF3, 62)
+        Me.btnTQ_Location.Location = New System.Drawing.Point(40, 62)
         Me.btnTQ_Location.Name = "btnTQ_Location"
         Me.btnTQ_Location.Size = New System.Drawing.Size(18, 19)
         Me.btnTQ_Location.TabIndex = 117
@@ -271,7 +271,7 @@ Partial Public Class frmPicking
         Me.txtTQ_Location.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.txtTQ_Location.HelpCaption = Nothing
         Me.txtTQ_Location.HelpURL = Nothing
-        Me.txtTQ_Location.Location = New System.Drawing.Point(D_LV_SERIAL_NO_FLAG, 122)
+        Me.txtTQ_Location.Location = New System.Drawing.Point(59, 122)
         Me.txtTQ_Location.Name = "txtTQ_Location"
         Me.txtTQ_Location.Size = New System.Drawing.Size(141, 19)
         Me.txtTQ_Location.TabIndex = 1
@@ -286,7 +286,7 @@ Partial Public Class frmPicking
         Me.txtTQ_WOLocationFrom.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.txtTQ_WOLocationFrom.HelpCaption = Nothing
         Me.txtTQ_WOLocationFrom.HelpURL = Nothing
-        Me.txtTQ_WOLocationFrom.Location = New System.Drawing.Point(D_LV_SD_SERIAL_NO, 62)
+        Me.txtTQ_WOLocationFrom.Location = New System.Drawing.Point(60, 62)
         Me.txtTQ_WOLocationFrom.Name = "txtTQ_WOLocationFrom"
         Me.txtTQ_WOLocationFrom.ReadOnly = True
         Me.txtTQ_WOLocationFrom.Size = New System.Drawing.Size(76, 19)
@@ -314,9 +314,9 @@ Partial Public Class frmPicking
         '
         Me.chkTQ_BondedStatus.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.chkTQ_BondedStatus.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
-        Me.chkTQ_BondedStatus.Location = New System.Drawing.Point(142, D_LV_SO_UDF5)
+        Me.chkTQ_BondedStatus.Location = New System.Drawing.Point(142, 42)
         Me.chkTQ_BondedStatus.Name = "chkTQ_BondedStatus"
-        Me.chkTQ_BondedStatus.Size = New System.Drawing.Size(74, D_LV_SUPPLIER)
+        Me.chkTQ_BondedStatus.Size = New System.Drawing.Size(74, 20)
         Me.chkTQ_BondedStatus.TabIndex = 98
         Me.chkTQ_BondedStatus.Text = "Bonded"
         '
@@ -329,7 +329,7 @@ Partial Public Class frmPicking
         Me.txtTQ_Grade.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.txtTQ_Grade.HelpCaption = Nothing
         Me.txtTQ_Grade.HelpURL = Nothing
-        Me.txtTQ_Grade.Location = New System.Drawing.Point(D_LV_SD_SERIAL_NO, D_LV_SO_UDF5)
+        Me.txtTQ_Grade.Location = New System.Drawing.Point(60, 42)
         Me.txtTQ_Grade.Name = "txtTQ_Grade"
         Me.txtTQ_Grade.ReadOnly = True
         Me.txtTQ_Grade.Size = New System.Drawing.Size(76, 19)
@@ -344,7 +344,7 @@ Partial Public Class frmPicking
         Me.txtTQ_Qty.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.txtTQ_Qty.HelpCaption = Nothing
         Me.txtTQ_Qty.HelpURL = Nothing
-        Me.txtTQ_Qty.Location = New System.Drawing.Point(D_LV_PH_UDF2, 168)
+        Me.txtTQ_Qty.Location = New System.Drawing.Point(26, 168)
         Me.txtTQ_Qty.Name = "txtTQ_Qty"
         Me.txtTQ_Qty.Size = New System.Drawing.Size(63, 19)
         Me.txtTQ_Qty.TabIndex = 3
@@ -356,9 +356,9 @@ Partial Public Class frmPicking
         Me.lblTQ_WOUOM.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.lblTQ_WOUOM.HelpCaption = Nothing
         Me.lblTQ_WOUOM.HelpURL = Nothing
-        Me.lblTQ_WOUOM.Location = New System.Drawing.Point(128, D_LV_COUNTRY_ORIGIN)
+        Me.lblTQ_WOUOM.Location = New System.Drawing.Point(128, 22)
         Me.lblTQ_WOUOM.Name = "lblTQ_WOUOM"
-        Me.lblTQ_WOUOM.Size = New System.Drawing.Size(97, D_LV_OWNER)
+        Me.lblTQ_WOUOM.Size = New System.Drawing.Size(97, 21)
         Me.lblTQ_WOUOM.Text = "uom"
         '
         'txtTQ_WOQtyOpen
@@ -370,7 +370,7 @@ Partial Public Class frmPicking
         Me.txtTQ_WOQtyOpen.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.txtTQ_WOQtyOpen.HelpCaption = Nothing
         Me.txtTQ_WOQtyOpen.HelpURL = Nothing
-        Me.txtTQ_WOQtyOpen.Location = New System.Drawing.Point(D_LV_SD_SERIAL_NO, D_LV_COUNTRY_ORIGIN)
+        Me.txtTQ_WOQtyOpen.Location = New System.Drawing.Point(60, 22)
         Me.txtTQ_WOQtyOpen.Name = "txtTQ_WOQtyOpen"
         Me.txtTQ_WOQtyOpen.ReadOnly = True
         Me.txtTQ_WOQtyOpen.Size = New System.Drawing.Size(62, 19)
@@ -385,7 +385,7 @@ Partial Public Class frmPicking
         Me.txtTQ_ItemNo.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.txtTQ_ItemNo.HelpCaption = Nothing
         Me.txtTQ_ItemNo.HelpURL = Nothing
-        Me.txtTQ_ItemNo.Location = New System.Drawing.Point(D_LV_SD_SERIAL_NO, 102)
+        Me.txtTQ_ItemNo.Location = New System.Drawing.Point(60, 102)
         Me.txtTQ_ItemNo.Name = "txtTQ_ItemNo"
         Me.txtTQ_ItemNo.Size = New System.Drawing.Size(165, 19)
         Me.txtTQ_ItemNo.TabIndex = 0
@@ -396,9 +396,9 @@ Partial Public Class frmPicking
         Me.CsLabel17.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.CsLabel17.HelpCaption = Nothing
         Me.CsLabel17.HelpURL = Nothing
-        Me.CsLabel17.Location = New System.Drawing.Point(4, D_LV_SO_UDF5)
+        Me.CsLabel17.Location = New System.Drawing.Point(4, 42)
         Me.CsLabel17.Name = "CsLabel17"
-        Me.CsLabel17.Size = New System.Drawing.Size(68, D_LV_OWNER)
+        Me.CsLabel17.Size = New System.Drawing.Size(68, 21)
         Me.CsLabel17.Text = "Grade"
         '
         'CsLabel18
@@ -408,7 +408,7 @@ Partial Public Class frmPicking
         Me.CsLabel18.HelpURL = Nothing
         Me.CsLabel18.Location = New System.Drawing.Point(3, 82)
         Me.CsLabel18.Name = "CsLabel18"
-        Me.CsLabel18.Size = New System.Drawing.Size(68, D_LV_OWNER)
+        Me.CsLabel18.Size = New System.Drawing.Size(68, 21)
         Me.CsLabel18.Text = "Pallet Fr"
         '
         'CsLabel19
@@ -418,7 +418,7 @@ Partial Public Class frmPicking
         Me.CsLabel19.HelpURL = Nothing
         Me.CsLabel19.Location = New System.Drawing.Point(4, 62)
         Me.CsLabel19.Name = "CsLabel19"
-        Me.CsLabel19.Size = New System.Drawing.Size(68, D_LV_OWNER)
+        Me.CsLabel19.Size = New System.Drawing.Size(68, 21)
         Me.CsLabel19.Text = "Loc Fr"
         '
         'CsLabel20
@@ -428,7 +428,7 @@ Partial Public Class frmPicking
         Me.CsLabel20.HelpURL = Nothing
         Me.CsLabel20.Location = New System.Drawing.Point(3, 122)
         Me.CsLabel20.Name = "CsLabel20"
-        Me.CsLabel20.Size = New System.Drawing.Size(68, D_LV_OWNER)
+        Me.CsLabel20.Size = New System.Drawing.Size(68, 21)
         Me.CsLabel20.Text = "Loc Fr"
         '
         'CsLabel35
@@ -438,7 +438,7 @@ Partial Public Class frmPicking
         Me.CsLabel35.HelpURL = Nothing
         Me.CsLabel35.Location = New System.Drawing.Point(3, 143)
         Me.CsLabel35.Name = "CsLabel35"
-        Me.CsLabel35.Size = New System.Drawing.Size(68, D_LV_OWNER)
+        Me.CsLabel35.Size = New System.Drawing.Size(68, 21)
         Me.CsLabel35.Text = "Pallet Fr"
         '
         'CsLabel16
@@ -448,7 +448,7 @@ Partial Public Class frmPicking
         Me.CsLabel16.HelpURL = Nothing
         Me.CsLabel16.Location = New System.Drawing.Point(3, 168)
         Me.CsLabel16.Name = "CsLabel16"
-        Me.CsLabel16.Size = New System.Drawing.Size(D_LV_EXPIRY_DATE, 19)
+        Me.CsLabel16.Size = New System.Drawing.Size(30, 19)
         Me.CsLabel16.Text = "Qty"
         '
         'btnTQ_ViewPallet
@@ -458,7 +458,7 @@ Partial Public Class frmPicking
         Me.btnTQ_ViewPallet.HelpURL = Nothing
         Me.btnTQ_ViewPallet.Location = New System.Drawing.Point(4, 3)
         Me.btnTQ_ViewPallet.Name = "btnTQ_ViewPallet"
-        Me.btnTQ_ViewPallet.Size = New System.Drawing.Size(D_LV_PH_UDF2, D_LV_SUPPLIER)
+        Me.btnTQ_ViewPallet.Size = New System.Drawing.Size(26, 20)
         Me.btnTQ_ViewPallet.TabIndex = 61
         Me.btnTQ_ViewPallet.Text = "P#"
         '
@@ -471,9 +471,9 @@ Partial Public Class frmPicking
         Me.cboTQ_PackPalletNo.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.cboTQ_PackPalletNo.HelpCaption = Nothing
         Me.cboTQ_PackPalletNo.HelpURL = Nothing
-        Me.cboTQ_PackPalletNo.Location = New System.Drawing.Point(D_LV_SD_SERIAL_NO, 3)
+        Me.cboTQ_PackPalletNo.Location = New System.Drawing.Point(60, 3)
         Me.cboTQ_PackPalletNo.Name = "cboTQ_PackPalletNo"
-        Me.cboTQ_PackPalletNo.Size = New System.Drawing.Size(162, D_LV_SUPPLIER)
+        Me.cboTQ_PackPalletNo.Size = New System.Drawing.Size(162, 20)
         Me.cboTQ_PackPalletNo.TabIndex = 0
         Me.cboTQ_PackPalletNo.Tag_Validating = ""
         '
@@ -482,10 +482,10 @@ Partial Public Class frmPicking
         Me.btnTQ_NewPallet.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.btnTQ_NewPallet.HelpCaption = Nothing
         Me.btnTQ_NewPallet.HelpURL = Nothing
-        Me.btnTQ_NewPallet.Location = New System.Drawing.Point(D_LV_SO_UDF3, 3)
+        Me.btnTQ_NewPallet.Location = New System.Drawing.Point(40, 3)
         Me.btnTQ_NewPallet.Name = "btnTQ_NewPallet"
-        Me.btnTQ_NewPallet.Size = New System.Drawing.Size(18, D_LV_SUPPLIER)
-        Me.btnTQ_NewPallet.TabIndex = D_LV_SD_SERIAL_NO
+        Me.btnTQ_NewPallet.Size = New System.Drawing.Size(18, 20)
+        Me.btnTQ_NewPallet.TabIndex = 60
         Me.btnTQ_NewPallet.Text = "N"
         '
         'btnTQ_Pick
@@ -496,7 +496,7 @@ Partial Public Class frmPicking
         Me.btnTQ_Pick.HelpURL = Nothing
         Me.btnTQ_Pick.Location = New System.Drawing.Point(173, 222)
         Me.btnTQ_Pick.Name = "btnTQ_Pick"
-        Me.btnTQ_Pick.Size = New System.Drawing.Size(D_LV_SD_UDF5, D_LV_SUPPLIER)
+        Me.btnTQ_Pick.Size = New System.Drawing.Size(52, 20)
         Me.btnTQ_Pick.TabIndex = 95
         Me.btnTQ_Pick.Text = "Pick"
         '
@@ -545,7 +545,7 @@ Partial Public Class frmPicking
         Me.txtTSK_ScanQtyTotal.ShowInvalidNumbersInRed = True
         Me.txtTSK_ScanQtyTotal.ShowInvalidNumericErrorMessage = True
         Me.txtTSK_ScanQtyTotal.ShowNegativeNumbersInRead = True
-        Me.txtTSK_ScanQtyTotal.Size = New System.Drawing.Size(D_LV_SO_UDF10, D_LV_OWNER)
+        Me.txtTSK_ScanQtyTotal.Size = New System.Drawing.Size(47, 21)
         Me.txtTSK_ScanQtyTotal.TabIndex = 189
         Me.txtTSK_ScanQtyTotal.Tag_Validating = ""
         '
@@ -555,7 +555,7 @@ Partial Public Class frmPicking
         Me.CsLabel36.HelpURL = Nothing
         Me.CsLabel36.Location = New System.Drawing.Point(115, 105)
         Me.CsLabel36.Name = "CsLabel36"
-        Me.CsLabel36.Size = New System.Drawing.Size(D_LV_SO_UDF5, 14)
+        Me.CsLabel36.Size = New System.Drawing.Size(42, 14)
         Me.CsLabel36.Text = "Total"
         '
         'cboTSK_ActionMode
@@ -569,14 +569,14 @@ Partial Public Class frmPicking
         Me.cboTSK_ActionMode.Items.Add("Remove SKU")
         Me.cboTSK_ActionMode.Location = New System.Drawing.Point(3, 105)
         Me.cboTSK_ActionMode.Name = "cboTSK_ActionMode"
-        Me.cboTSK_ActionMode.Size = New System.Drawing.Size(100, D_LV_COUNTRY_ORIGIN)
+        Me.cboTSK_ActionMode.Size = New System.Drawing.Size(100, 22)
         Me.cboTSK_ActionMode.TabIndex = 186
         Me.cboTSK_ActionMode.Tag_Validating = ""
         '
         'lvwTSK_Listview
         '
         Me.lvwTSK_Listview.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
-        Me.lvwTSK_Listview.Location = New System.Drawing.Point(3, D_LV_PPQ_QTY)
+        Me.lvwTSK_Listview.Location = New System.Drawing.Point(3, 24)
         Me.lvwTSK_Listview.Name = "lvwTSK_Listview"
         Me.lvwTSK_Listview.Size = New System.Drawing.Size(230, 79)
         Me.lvwTSK_Listview.TabIndex = 185
@@ -590,7 +590,7 @@ Partial Public Class frmPicking
         Me.txtTSK_SkuNo.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.txtTSK_SkuNo.HelpCaption = Nothing
         Me.txtTSK_SkuNo.HelpURL = Nothing
-        Me.txtTSK_SkuNo.Location = New System.Drawing.Point(D_LV_SERIAL_NO_FLAG, 3)
+        Me.txtTSK_SkuNo.Location = New System.Drawing.Point(59, 3)
         Me.txtTSK_SkuNo.Name = "txtTSK_SkuNo"
         Me.txtTSK_SkuNo.Size = New System.Drawing.Size(173, 19)
         Me.txtTSK_SkuNo.TabIndex = 182
@@ -603,7 +603,7 @@ Partial Public Class frmPicking
         Me.CsLabel37.HelpURL = Nothing
         Me.CsLabel37.Location = New System.Drawing.Point(6, 3)
         Me.CsLabel37.Name = "CsLabel37"
-        Me.CsLabel37.Size = New System.Drawing.Size(68, D_LV_OWNER)
+        Me.CsLabel37.Size = New System.Drawing.Size(68, 21)
         Me.CsLabel37.Text = "SKU #"
         '
         'btnTSK_Attr
@@ -614,7 +614,7 @@ Partial Public Class frmPicking
         Me.btnTSK_Attr.HelpURL = Nothing
         Me.btnTSK_Attr.Location = New System.Drawing.Point(66, 222)
         Me.btnTSK_Attr.Name = "btnTSK_Attr"
-        Me.btnTSK_Attr.Size = New System.Drawing.Size(15, D_LV_SUPPLIER)
+        Me.btnTSK_Attr.Size = New System.Drawing.Size(15, 20)
         Me.btnTSK_Attr.TabIndex = 153
         Me.btnTSK_Attr.Text = "A"
         '
@@ -624,9 +624,9 @@ Partial Public Class frmPicking
         Me.btnTSK_Details.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
         Me.btnTSK_Details.HelpCaption = Nothing
         Me.btnTSK_Details.HelpURL = Nothing
-        Me.btnTSK_Details.Location = New System.Drawing.Point(D_LV_SO_UDF9, 222)
+        Me.btnTSK_Details.Location = New System.Drawing.Point(46, 222)
         Me.btnTSK_Details.Name = "btnTSK_Details"
-        Me.btnTSK_Details.Size = New System.Drawing.Size(15, D_LV_SUPPLIER)
+        Me.btnTSK_Details.Size = New System.Drawing.Size(15, 20)
         Me.btnTSK_Details.TabIndex = 152
         Me.btnTSK_Details.Text = "D"
         '
@@ -636,9 +636,9 @@ Partial Public Class frmPicking
         Me.btnTSK_Header.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
         Me.btnTSK_Header.HelpCaption = Nothing
         Me.btnTSK_Header.HelpURL = Nothing
-        Me.btnTSK_Header.Location = New System.Drawing.Point(D_LV_PH_UDF2, 222)
+        Me.btnTSK_Header.Location = New System.Drawing.Point(26, 222)
         Me.btnTSK_Header.Name = "btnTSK_Header"
-        Me.btnTSK_Header.Size = New System.Drawing.Size(15, D_LV_SUPPLIER)
+        Me.btnTSK_Header.Size = New System.Drawing.Size(15, 20)
         Me.btnTSK_Header.TabIndex = 151
         Me.btnTSK_Header.Text = "H"
         '
@@ -650,7 +650,7 @@ Partial Public Class frmPicking
         Me.btnTSK_Back.HelpURL = Nothing
         Me.btnTSK_Back.Location = New System.Drawing.Point(6, 222)
         Me.btnTSK_Back.Name = "btnTSK_Back"
-        Me.btnTSK_Back.Size = New System.Drawing.Size(15, D_LV_SUPPLIER)
+        Me.btnTSK_Back.Size = New System.Drawing.Size(15, 20)
         Me.btnTSK_Back.TabIndex = 150
         Me.btnTSK_Back.Text = "<"
         '
@@ -662,7 +662,7 @@ Partial Public Class frmPicking
         Me.btnTSK_Clear.HelpURL = Nothing
         Me.btnTSK_Clear.Location = New System.Drawing.Point(107, 222)
         Me.btnTSK_Clear.Name = "btnTSK_Clear"
-        Me.btnTSK_Clear.Size = New System.Drawing.Size(D_LV_SO_UDF7, D_LV_SUPPLIER)
+        Me.btnTSK_Clear.Size = New System.Drawing.Size(44, 20)
         Me.btnTSK_Clear.TabIndex = 149
         Me.btnTSK_Clear.Text = "Clear"
         '
@@ -679,7 +679,7 @@ Partial Public Class frmPicking
         Me.Panel2.Controls.Add(Me.txtTSK_PalletNo)
         Me.Panel2.Controls.Add(Me.btnTSK_Location)
         Me.Panel2.Controls.Add(Me.txtTSK_Location)
-        Me.Panel2.Location = New System.Drawing.Point(0, D_LV_PH_UDF1)
+        Me.Panel2.Location = New System.Drawing.Point(0, 25)
         Me.Panel2.Name = "Panel2"
         Me.Panel2.Size = New System.Drawing.Size(232, 64)
         '
@@ -689,9 +689,9 @@ Partial Public Class frmPicking
         Me.btnTSK_AbortScan.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
         Me.btnTSK_AbortScan.HelpCaption = Nothing
         Me.btnTSK_AbortScan.HelpURL = Nothing
-        Me.btnTSK_AbortScan.Location = New System.Drawing.Point(91, D_LV_SO_UDF5)
+        Me.btnTSK_AbortScan.Location = New System.Drawing.Point(91, 42)
         Me.btnTSK_AbortScan.Name = "btnTSK_AbortScan"
-        Me.btnTSK_AbortScan.Size = New System.Drawing.Size(62, D_LV_SUPPLIER)
+        Me.btnTSK_AbortScan.Size = New System.Drawing.Size(62, 20)
         Me.btnTSK_AbortScan.TabIndex = 193
         Me.btnTSK_AbortScan.Text = "Abort"
         '
@@ -701,9 +701,9 @@ Partial Public Class frmPicking
         Me.btnTSK_StartScan.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
         Me.btnTSK_StartScan.HelpCaption = Nothing
         Me.btnTSK_StartScan.HelpURL = Nothing
-        Me.btnTSK_StartScan.Location = New System.Drawing.Point(6, D_LV_SO_UDF5)
+        Me.btnTSK_StartScan.Location = New System.Drawing.Point(6, 42)
         Me.btnTSK_StartScan.Name = "btnTSK_StartScan"
-        Me.btnTSK_StartScan.Size = New System.Drawing.Size(62, D_LV_SUPPLIER)
+        Me.btnTSK_StartScan.Size = New System.Drawing.Size(62, 20)
         Me.btnTSK_StartScan.TabIndex = 192
         Me.btnTSK_StartScan.Text = "Start"
         '
@@ -713,9 +713,9 @@ Partial Public Class frmPicking
         Me.btnTSK_PostTrx.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
         Me.btnTSK_PostTrx.HelpCaption = Nothing
         Me.btnTSK_PostTrx.HelpURL = Nothing
-        Me.btnTSK_PostTrx.Location = New System.Drawing.Point(173, D_LV_SO_UDF5)
+        Me.btnTSK_PostTrx.Location = New System.Drawing.Point(173, 42)
         Me.btnTSK_PostTrx.Name = "btnTSK_PostTrx"
-        Me.btnTSK_PostTrx.Size = New System.Drawing.Size(62, D_LV_SUPPLIER)
+        Me.btnTSK_PostTrx.Size = New System.Drawing.Size(62, 20)
         Me.btnTSK_PostTrx.TabIndex = 191
         Me.btnTSK_PostTrx.Text = "Post Trx"
         '
@@ -724,9 +724,9 @@ Partial Public Class frmPicking
         Me.btnTSK_PalletFrom.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.btnTSK_PalletFrom.HelpCaption = Nothing
         Me.btnTSK_PalletFrom.HelpURL = Nothing
-        Me.btnTSK_PalletFrom.Location = New System.Drawing.Point(4, D_LV_COUNTRY_ORIGIN)
+        Me.btnTSK_PalletFrom.Location = New System.Drawing.Point(4, 22)
         Me.btnTSK_PalletFrom.Name = "btnTSK_PalletFrom"
-        Me.btnTSK_PalletFrom.Size = New System.Drawing.Size(D_LV_SD_UDF7, 19)
+        Me.btnTSK_PalletFrom.Size = New System.Drawing.Size(54, 19)
         Me.btnTSK_PalletFrom.TabIndex = 188
         Me.btnTSK_PalletFrom.Text = "Pallet Fr"
         '

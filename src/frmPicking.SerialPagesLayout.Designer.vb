@@ -30,7 +30,7 @@ Partial Public Class frmPicking
         Me.txtTSK_PalletNo.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.txtTSK_PalletNo.HelpCaption = Nothing
         Me.txtTSK_PalletNo.HelpURL = Nothing
-        Me.txtTSK_PalletNo.Location = New System.Drawing.Point(D_LV_SERIAL_NO_FLAG, D_LV_COUNTRY_ORIGIN)
+        Me.txtTSK_PalletNo.Location = New System.Drawing.Point(59, 22)
         Me.txtTSK_PalletNo.Name = "txtTSK_PalletNo"
         Me.txtTSK_PalletNo.Size = New System.Drawing.Size(166, 19)
         Me.txtTSK_PalletNo.TabIndex = 2
@@ -43,7 +43,7 @@ Partial Public Class frmPicking
         Me.btnTSK_Location.HelpURL = Nothing
         Me.btnTSK_Location.Location = New System.Drawing.Point(4, 2)
         Me.btnTSK_Location.Name = "btnTSK_Location"
-        Me.btnTSK_Location.Size = New System.Drawing.Size(D_LV_SD_UDF7, 19)
+        Me.btnTSK_Location.Size = New System.Drawing.Size(54, 19)
         Me.btnTSK_Location.TabIndex = 117
         Me.btnTSK_Location.Text = "Loc Fr"
         '
@@ -56,7 +56,7 @@ Partial Public Class frmPicking
         Me.txtTSK_Location.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.txtTSK_Location.HelpCaption = Nothing
         Me.txtTSK_Location.HelpURL = Nothing
-        Me.txtTSK_Location.Location = New System.Drawing.Point(D_LV_SERIAL_NO_FLAG, 2)
+        Me.txtTSK_Location.Location = New System.Drawing.Point(59, 2)
         Me.txtTSK_Location.Name = "txtTSK_Location"
         Me.txtTSK_Location.Size = New System.Drawing.Size(77, 19)
         Me.txtTSK_Location.TabIndex = 1
@@ -69,7 +69,7 @@ Partial Public Class frmPicking
         Me.btnTSK_ViewPallet.HelpURL = Nothing
         Me.btnTSK_ViewPallet.Location = New System.Drawing.Point(4, 3)
         Me.btnTSK_ViewPallet.Name = "btnTSK_ViewPallet"
-        Me.btnTSK_ViewPallet.Size = New System.Drawing.Size(D_LV_PH_UDF2, D_LV_SUPPLIER)
+        Me.btnTSK_ViewPallet.Size = New System.Drawing.Size(26, 20)
         Me.btnTSK_ViewPallet.TabIndex = 64
         Me.btnTSK_ViewPallet.Text = "P#"
         '
@@ -82,9 +82,9 @@ Partial Public Class frmPicking
         Me.cboTSK_PackPalletNo.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.cboTSK_PackPalletNo.HelpCaption = Nothing
         Me.cboTSK_PackPalletNo.HelpURL = Nothing
-        Me.cboTSK_PackPalletNo.Location = New System.Drawing.Point(D_LV_SD_SERIAL_NO, 3)
+        Me.cboTSK_PackPalletNo.Location = New System.Drawing.Point(60, 3)
         Me.cboTSK_PackPalletNo.Name = "cboTSK_PackPalletNo"
-        Me.cboTSK_PackPalletNo.Size = New System.Drawing.Size(162, D_LV_SUPPLIER)
+        Me.cboTSK_PackPalletNo.Size = New System.Drawing.Size(162, 20)
         Me.cboTSK_PackPalletNo.TabIndex = 62
         Me.cboTSK_PackPalletNo.Tag_Validating = ""
         '
@@ -93,9 +93,9 @@ Partial Public Class frmPicking
         Me.btnTSK_NewPallet.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.btnTSK_NewPallet.HelpCaption = Nothing
         Me.btnTSK_NewPallet.HelpURL = Nothing
-        Me.btnTSK_NewPallet.Location = New System.Drawing.Point(D_LV_SO_UDF3, 3)
+        Me.btnTSK_NewPallet.Location = New System.Drawing.Point(40, 3)
         Me.btnTSK_NewPallet.Name = "btnTSK_NewPallet"
-        Me.btnTSK_NewPallet.Size = New System.Drawing.Size(18, D_LV_SUPPLIER)
+        Me.btnTSK_NewPallet.Size = New System.Drawing.Size(18, 20)
         Me.btnTSK_NewPallet.TabIndex = 63
         Me.btnTSK_NewPallet.Text = "N"
         '
@@ -121,7 +121,7 @@ Partial Public Class frmPicking
         Me.Panel_TS.Controls.Add(Me.cboTS_ActionMode)
         Me.Panel_TS.Controls.Add(Me.lblTS_SerialNo)
         Me.Panel_TS.Controls.Add(Me.txtTS_SerialNo)
-        Me.Panel_TS.Location = New System.Drawing.Point(1, D_LV_SO_UDF10)
+        Me.Panel_TS.Location = New System.Drawing.Point(1, 47)
         Me.Panel_TS.Name = "Panel_TS"
         Me.Panel_TS.Size = New System.Drawing.Size(236, 193)
         '
@@ -131,7 +131,7 @@ Partial Public Class frmPicking
         Me.lblTS_TotalQty.HelpURL = Nothing
         Me.lblTS_TotalQty.Location = New System.Drawing.Point(135, 168)
         Me.lblTS_TotalQty.Name = "lblTS_TotalQty"
-        Me.lblTS_TotalQty.Size = New System.Drawing.Size(D_LV_SO_UDF5, 14)
+        Me.lblTS_TotalQty.Size = New System.Drawing.Size(42, 14)
         Me.lblTS_TotalQty.Text = "Total"
         '
         'txtTS_ScanQtyTotal
@@ -149,13 +149,13 @@ Partial Public Class frmPicking
         Me.txtTS_ScanQtyTotal.ShowInvalidNumbersInRed = True
         Me.txtTS_ScanQtyTotal.ShowInvalidNumericErrorMessage = True
         Me.txtTS_ScanQtyTotal.ShowNegativeNumbersInRead = True
-        Me.txtTS_ScanQtyTotal.Size = New System.Drawing.Size(D_LV_SO_UDF10, D_LV_OWNER)
+        Me.txtTS_ScanQtyTotal.Size = New System.Drawing.Size(47, 21)
         Me.txtTS_ScanQtyTotal.TabIndex = 69
         Me.txtTS_ScanQtyTotal.Tag_Validating = ""
         '
         'lvwTS_Listview
         '
-        Me.lvwTS_Listview.Location = New System.Drawing.Point(3, D_LV_PH_UDF3)
+        Me.lvwTS_Listview.Location = New System.Drawing.Point(3, 27)
         Me.lvwTS_Listview.Name = "lvwTS_Listview"
         Me.lvwTS_Listview.Size = New System.Drawing.Size(230, 138)
         Me.lvwTS_Listview.TabIndex = 67
@@ -172,7 +172,7 @@ Partial Public Class frmPicking
         Me.cboTS_ActionMode.Items.Add("Remove Serial")
         Me.cboTS_ActionMode.Location = New System.Drawing.Point(5, 168)
         Me.cboTS_ActionMode.Name = "cboTS_ActionMode"
-        Me.cboTS_ActionMode.Size = New System.Drawing.Size(100, D_LV_COUNTRY_ORIGIN)
+        Me.cboTS_ActionMode.Size = New System.Drawing.Size(100, 22)
         Me.cboTS_ActionMode.TabIndex = 64
         Me.cboTS_ActionMode.Tag_Validating = ""
         '
@@ -182,7 +182,7 @@ Partial Public Class frmPicking
         Me.lblTS_SerialNo.HelpURL = Nothing
         Me.lblTS_SerialNo.Location = New System.Drawing.Point(5, 3)
         Me.lblTS_SerialNo.Name = "lblTS_SerialNo"
-        Me.lblTS_SerialNo.Size = New System.Drawing.Size(D_LV_SD_UDF5, 14)
+        Me.lblTS_SerialNo.Size = New System.Drawing.Size(52, 14)
         Me.lblTS_SerialNo.Text = "Serial #"
         '
         'txtTS_SerialNo
@@ -192,7 +192,7 @@ Partial Public Class frmPicking
         Me.txtTS_SerialNo.HelpURL = Nothing
         Me.txtTS_SerialNo.Location = New System.Drawing.Point(65, 3)
         Me.txtTS_SerialNo.Name = "txtTS_SerialNo"
-        Me.txtTS_SerialNo.Size = New System.Drawing.Size(168, D_LV_OWNER)
+        Me.txtTS_SerialNo.Size = New System.Drawing.Size(168, 21)
         Me.txtTS_SerialNo.TabIndex = 62
         Me.txtTS_SerialNo.Tag_Validating = ""
         '
@@ -220,9 +220,9 @@ Partial Public Class frmPicking
         Me.btnTS_AbortScan.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
         Me.btnTS_AbortScan.HelpCaption = Nothing
         Me.btnTS_AbortScan.HelpURL = Nothing
-        Me.btnTS_AbortScan.Location = New System.Drawing.Point(90, D_LV_OWNER)
+        Me.btnTS_AbortScan.Location = New System.Drawing.Point(90, 21)
         Me.btnTS_AbortScan.Name = "btnTS_AbortScan"
-        Me.btnTS_AbortScan.Size = New System.Drawing.Size(62, D_LV_SUPPLIER)
+        Me.btnTS_AbortScan.Size = New System.Drawing.Size(62, 20)
         Me.btnTS_AbortScan.TabIndex = 76
         Me.btnTS_AbortScan.Text = "Abort"
         '
@@ -232,9 +232,9 @@ Partial Public Class frmPicking
         Me.btnTS_StartScan.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
         Me.btnTS_StartScan.HelpCaption = Nothing
         Me.btnTS_StartScan.HelpURL = Nothing
-        Me.btnTS_StartScan.Location = New System.Drawing.Point(5, D_LV_OWNER)
+        Me.btnTS_StartScan.Location = New System.Drawing.Point(5, 21)
         Me.btnTS_StartScan.Name = "btnTS_StartScan"
-        Me.btnTS_StartScan.Size = New System.Drawing.Size(62, D_LV_SUPPLIER)
+        Me.btnTS_StartScan.Size = New System.Drawing.Size(62, 20)
         Me.btnTS_StartScan.TabIndex = 75
         Me.btnTS_StartScan.Text = "Start"
         '
@@ -244,9 +244,9 @@ Partial Public Class frmPicking
         Me.btnTS_PostTrx.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
         Me.btnTS_PostTrx.HelpCaption = Nothing
         Me.btnTS_PostTrx.HelpURL = Nothing
-        Me.btnTS_PostTrx.Location = New System.Drawing.Point(172, D_LV_OWNER)
+        Me.btnTS_PostTrx.Location = New System.Drawing.Point(172, 21)
         Me.btnTS_PostTrx.Name = "btnTS_PostTrx"
-        Me.btnTS_PostTrx.Size = New System.Drawing.Size(62, D_LV_SUPPLIER)
+        Me.btnTS_PostTrx.Size = New System.Drawing.Size(62, 20)
         Me.btnTS_PostTrx.TabIndex = 74
         Me.btnTS_PostTrx.Text = "Post Trx"
         '
@@ -290,7 +290,7 @@ Partial Public Class frmPicking
         Me.txtTIS_SerialNo.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.txtTIS_SerialNo.HelpCaption = Nothing
         Me.txtTIS_SerialNo.HelpURL = Nothing
-        Me.txtTIS_SerialNo.Location = New System.Drawing.Point(D_LV_SERIAL_NO_FLAG, D_LV_PH_UDF1)
+        Me.txtTIS_SerialNo.Location = New System.Drawing.Point(59, 25)
         Me.txtTIS_SerialNo.Name = "txtTIS_SerialNo"
         Me.txtTIS_SerialNo.Size = New System.Drawing.Size(173, 19)
         Me.txtTIS_SerialNo.TabIndex = 192
@@ -311,7 +311,7 @@ Partial Public Class frmPicking
         Me.txtTIS_ScanQtyTotal.ShowInvalidNumbersInRed = True
         Me.txtTIS_ScanQtyTotal.ShowInvalidNumericErrorMessage = True
         Me.txtTIS_ScanQtyTotal.ShowNegativeNumbersInRead = True
-        Me.txtTIS_ScanQtyTotal.Size = New System.Drawing.Size(D_LV_SO_UDF10, D_LV_OWNER)
+        Me.txtTIS_ScanQtyTotal.Size = New System.Drawing.Size(47, 21)
         Me.txtTIS_ScanQtyTotal.TabIndex = 189
         Me.txtTIS_ScanQtyTotal.Tag_Validating = ""
         '
@@ -321,7 +321,7 @@ Partial Public Class frmPicking
         Me.CsLabel38.HelpURL = Nothing
         Me.CsLabel38.Location = New System.Drawing.Point(112, 132)
         Me.CsLabel38.Name = "CsLabel38"
-        Me.CsLabel38.Size = New System.Drawing.Size(D_LV_SO_UDF5, 14)
+        Me.CsLabel38.Size = New System.Drawing.Size(42, 14)
         Me.CsLabel38.Text = "Total"
         '
         'cboTIS_ActionMode
@@ -335,14 +335,14 @@ Partial Public Class frmPicking
         Me.cboTIS_ActionMode.Items.Add("Remove ItemSerial")
         Me.cboTIS_ActionMode.Location = New System.Drawing.Point(0, 132)
         Me.cboTIS_ActionMode.Name = "cboTIS_ActionMode"
-        Me.cboTIS_ActionMode.Size = New System.Drawing.Size(100, D_LV_COUNTRY_ORIGIN)
+        Me.cboTIS_ActionMode.Size = New System.Drawing.Size(100, 22)
         Me.cboTIS_ActionMode.TabIndex = 186
         Me.cboTIS_ActionMode.Tag_Validating = ""
         '
         'lvwTIS_Listview
         '
         Me.lvwTIS_Listview.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
-        Me.lvwTIS_Listview.Location = New System.Drawing.Point(4, D_LV_SD_UDF1)
+        Me.lvwTIS_Listview.Location = New System.Drawing.Point(4, 48)
         Me.lvwTIS_Listview.Name = "lvwTIS_Listview"
         Me.lvwTIS_Listview.Size = New System.Drawing.Size(230, 81)
         Me.lvwTIS_Listview.TabIndex = 185
@@ -356,7 +356,7 @@ Partial Public Class frmPicking
         Me.txtTIS_ItemNo.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.txtTIS_ItemNo.HelpCaption = Nothing
         Me.txtTIS_ItemNo.HelpURL = Nothing
-        Me.txtTIS_ItemNo.Location = New System.Drawing.Point(D_LV_SERIAL_NO_FLAG, 3)
+        Me.txtTIS_ItemNo.Location = New System.Drawing.Point(59, 3)
         Me.txtTIS_ItemNo.Name = "txtTIS_ItemNo"
         Me.txtTIS_ItemNo.Size = New System.Drawing.Size(173, 19)
         Me.txtTIS_ItemNo.TabIndex = 182
@@ -369,7 +369,7 @@ Partial Public Class frmPicking
         Me.CsLabel39.HelpURL = Nothing
         Me.CsLabel39.Location = New System.Drawing.Point(6, 3)
         Me.CsLabel39.Name = "CsLabel39"
-        Me.CsLabel39.Size = New System.Drawing.Size(68, D_LV_OWNER)
+        Me.CsLabel39.Size = New System.Drawing.Size(68, 21)
         Me.CsLabel39.Text = "Item #"
         '
         'CsLabel40
@@ -377,9 +377,9 @@ Partial Public Class frmPicking
         Me.CsLabel40.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.CsLabel40.HelpCaption = Nothing
         Me.CsLabel40.HelpURL = Nothing
-        Me.CsLabel40.Location = New System.Drawing.Point(4, D_LV_PPQ_QTY)
+        Me.CsLabel40.Location = New System.Drawing.Point(4, 24)
         Me.CsLabel40.Name = "CsLabel40"
-        Me.CsLabel40.Size = New System.Drawing.Size(68, D_LV_OWNER)
+        Me.CsLabel40.Size = New System.Drawing.Size(68, 21)
         Me.CsLabel40.Text = "Serial #"
         '
         'Panel3
@@ -395,7 +395,7 @@ Partial Public Class frmPicking
         Me.Panel3.Controls.Add(Me.txtTIS_PalletNo)
         Me.Panel3.Controls.Add(Me.btnTIS_Location)
         Me.Panel3.Controls.Add(Me.txtTIS_Location)
-        Me.Panel3.Location = New System.Drawing.Point(0, D_LV_PH_UDF1)
+        Me.Panel3.Location = New System.Drawing.Point(0, 25)
         Me.Panel3.Name = "Panel3"
         Me.Panel3.Size = New System.Drawing.Size(240, 64)
         '
@@ -405,9 +405,9 @@ Partial Public Class frmPicking
         Me.btnTIS_AbortScan.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
         Me.btnTIS_AbortScan.HelpCaption = Nothing
         Me.btnTIS_AbortScan.HelpURL = Nothing
-        Me.btnTIS_AbortScan.Location = New System.Drawing.Point(91, D_LV_SO_UDF5)
+        Me.btnTIS_AbortScan.Location = New System.Drawing.Point(91, 42)
         Me.btnTIS_AbortScan.Name = "btnTIS_AbortScan"
-        Me.btnTIS_AbortScan.Size = New System.Drawing.Size(62, D_LV_SUPPLIER)
+        Me.btnTIS_AbortScan.Size = New System.Drawing.Size(62, 20)
         Me.btnTIS_AbortScan.TabIndex = 193
         Me.btnTIS_AbortScan.Text = "Abort"
         '
@@ -417,9 +417,9 @@ Partial Public Class frmPicking
         Me.btnTIS_StartScan.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
         Me.btnTIS_StartScan.HelpCaption = Nothing
         Me.btnTIS_StartScan.HelpURL = Nothing
-        Me.btnTIS_StartScan.Location = New System.Drawing.Point(6, D_LV_SO_UDF5)
+        Me.btnTIS_StartScan.Location = New System.Drawing.Point(6, 42)
         Me.btnTIS_StartScan.Name = "btnTIS_StartScan"
-        Me.btnTIS_StartScan.Size = New System.Drawing.Size(62, D_LV_SUPPLIER)
+        Me.btnTIS_StartScan.Size = New System.Drawing.Size(62, 20)
         Me.btnTIS_StartScan.TabIndex = 192
         Me.btnTIS_StartScan.Text = "Start"
         '
@@ -429,9 +429,9 @@ Partial Public Class frmPicking
         Me.btnTIS_PostTrx.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
         Me.btnTIS_PostTrx.HelpCaption = Nothing
         Me.btnTIS_PostTrx.HelpURL = Nothing
-        Me.btnTIS_PostTrx.Location = New System.Drawing.Point(173, D_LV_SO_UDF5)
+        Me.btnTIS_PostTrx.Location = New System.Drawing.Point(173, 42)
         Me.btnTIS_PostTrx.Name = "btnTIS_PostTrx"
-        Me.btnTIS_PostTrx.Size = New System.Drawing.Size(62, D_LV_SUPPLIER)
+        Me.btnTIS_PostTrx.Size = New System.Drawing.Size(62, 20)
         Me.btnTIS_PostTrx.TabIndex = 191
         Me.btnTIS_PostTrx.Text = "Post Trx"
         '
@@ -440,9 +440,9 @@ Partial Public Class frmPicking
         Me.btnTIS_PalletFrom.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.btnTIS_PalletFrom.HelpCaption = Nothing
         Me.btnTIS_PalletFrom.HelpURL = Nothing
-        Me.btnTIS_PalletFrom.Location = New System.Drawing.Point(4, D_LV_COUNTRY_ORIGIN)
+        Me.btnTIS_PalletFrom.Location = New System.Drawing.Point(4, 22)
         Me.btnTIS_PalletFrom.Name = "btnTIS_PalletFrom"
-        Me.btnTIS_PalletFrom.Size = New System.Drawing.Size(D_LV_SD_UDF7, 19)
+        Me.btnTIS_PalletFrom.Size = New System.Drawing.Size(54, 19)
         Me.btnTIS_PalletFrom.TabIndex = 188
         Me.btnTIS_PalletFrom.Text = "Pallet Fr"
         '
@@ -471,7 +471,7 @@ Partial Public Class frmPicking
         Me.txtTIS_PalletNo.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.txtTIS_PalletNo.HelpCaption = Nothing
         Me.txtTIS_PalletNo.HelpURL = Nothing
-        Me.txtTIS_PalletNo.Location = New System.Drawing.Point(D_LV_SERIAL_NO_FLAG, D_LV_COUNTRY_ORIGIN)
+        Me.txtTIS_PalletNo.Location = New System.Drawing.Point(59, 22)
         Me.txtTIS_PalletNo.Name = "txtTIS_PalletNo"
         Me.txtTIS_PalletNo.Size = New System.Drawing.Size(174, 19)
         Me.txtTIS_PalletNo.TabIndex = 2
@@ -484,7 +484,7 @@ Partial Public Class frmPicking
         Me.btnTIS_Location.HelpURL = Nothing
         Me.btnTIS_Location.Location = New System.Drawing.Point(4, 2)
         Me.btnTIS_Location.Name = "btnTIS_Location"
-        Me.btnTIS_Location.Size = New System.Drawing.Size(D_LV_SD_UDF7, 19)
+        Me.btnTIS_Location.Size = New System.Drawing.Size(54, 19)
         Me.btnTIS_Location.TabIndex = 117
         Me.btnTIS_Location.Text = "Loc Fr"
         '
@@ -497,7 +497,7 @@ Partial Public Class frmPicking
         Me.txtTIS_Location.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.txtTIS_Location.HelpCaption = Nothing
         Me.txtTIS_Location.HelpURL = Nothing
-        Me.txtTIS_Location.Location = New System.Drawing.Point(D_LV_SERIAL_NO_FLAG, 2)
+        Me.txtTIS_Location.Location = New System.Drawing.Point(59, 2)
         Me.txtTIS_Location.Name = "txtTIS_Location"
         Me.txtTIS_Location.Size = New System.Drawing.Size(85, 19)
         Me.txtTIS_Location.TabIndex = 1
@@ -510,7 +510,7 @@ Partial Public Class frmPicking
         Me.btnTIS_ViewPallet.HelpURL = Nothing
         Me.btnTIS_ViewPallet.Location = New System.Drawing.Point(4, 3)
         Me.btnTIS_ViewPallet.Name = "btnTIS_ViewPallet"
-        Me.btnTIS_ViewPallet.Size = New System.Drawing.Size(D_LV_PH_UDF2, D_LV_SUPPLIER)
+        Me.btnTIS_ViewPallet.Size = New System.Drawing.Size(26, 20)
         Me.btnTIS_ViewPallet.TabIndex = 67
         Me.btnTIS_ViewPallet.Text = "P#"
         '
@@ -523,9 +523,9 @@ Partial Public Class frmPicking
         Me.cboTIS_PackPalletNo.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.cboTIS_PackPalletNo.HelpCaption = Nothing
         Me.cboTIS_PackPalletNo.HelpURL = Nothing
-        Me.cboTIS_PackPalletNo.Location = New System.Drawing.Point(D_LV_SD_SERIAL_NO, 3)
+        Me.cboTIS_PackPalletNo.Location = New System.Drawing.Point(60, 3)
         Me.cboTIS_PackPalletNo.Name = "cboTIS_PackPalletNo"
-        Me.cboTIS_PackPalletNo.Size = New System.Drawing.Size(170, D_LV_SUPPLIER)
+        Me.cboTIS_PackPalletNo.Size = New System.Drawing.Size(170, 20)
         Me.cboTIS_PackPalletNo.TabIndex = 65
         Me.cboTIS_PackPalletNo.Tag_Validating = ""
         '
@@ -534,9 +534,9 @@ Partial Public Class frmPicking
         Me.btnTIS_NewPallet.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.btnTIS_NewPallet.HelpCaption = Nothing
         Me.btnTIS_NewPallet.HelpURL = Nothing
-        Me.btnTIS_NewPallet.Location = New System.Drawing.Point(D_LV_SO_UDF3, 3)
+        Me.btnTIS_NewPallet.Location = New System.Drawing.Point(40, 3)
         Me.btnTIS_NewPallet.Name = "btnTIS_NewPallet"
-        Me.btnTIS_NewPallet.Size = New System.Drawing.Size(18, D_LV_SUPPLIER)
+        Me.btnTIS_NewPallet.Size = New System.Drawing.Size(18, 20)
         Me.btnTIS_NewPallet.TabIndex = 66
         Me.btnTIS_NewPallet.Text = "N"
         '
@@ -548,7 +548,7 @@ Partial Public Class frmPicking
         Me.CsButton8.HelpURL = Nothing
         Me.CsButton8.Location = New System.Drawing.Point(66, 222)
         Me.CsButton8.Name = "CsButton8"
-        Me.CsButton8.Size = New System.Drawing.Size(15, D_LV_SUPPLIER)
+        Me.CsButton8.Size = New System.Drawing.Size(15, 20)
         Me.CsButton8.TabIndex = 158
         Me.CsButton8.Text = "A"
         '
@@ -558,9 +558,9 @@ Partial Public Class frmPicking
         Me.CsButton9.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
         Me.CsButton9.HelpCaption = Nothing
         Me.CsButton9.HelpURL = Nothing
-        Me.CsButton9.Location = New System.Drawing.Point(D_LV_SO_UDF9, 222)
+        Me.CsButton9.Location = New System.Drawing.Point(46, 222)
         Me.CsButton9.Name = "CsButton9"
-        Me.CsButton9.Size = New System.Drawing.Size(15, D_LV_SUPPLIER)
+        Me.CsButton9.Size = New System.Drawing.Size(15, 20)
         Me.CsButton9.TabIndex = 157
         Me.CsButton9.Text = "D"
         '
@@ -570,9 +570,9 @@ Partial Public Class frmPicking
         Me.CsButton10.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
         Me.CsButton10.HelpCaption = Nothing
         Me.CsButton10.HelpURL = Nothing
-        Me.CsButton10.Location = New System.Drawing.Point(D_LV_PH_UDF2, 222)
+        Me.CsButton10.Location = New System.Drawing.Point(26, 222)
         Me.CsButton10.Name = "CsButton10"
-        Me.CsButton10.Size = New System.Drawing.Size(15, D_LV_SUPPLIER)
+        Me.CsButton10.Size = New System.Drawing.Size(15, 20)
         Me.CsButton10.TabIndex = 156
         Me.CsButton10.Text = "H"
         '
@@ -584,7 +584,7 @@ Partial Public Class frmPicking
         Me.CsButton11.HelpURL = Nothing
         Me.CsButton11.Location = New System.Drawing.Point(6, 222)
         Me.CsButton11.Name = "CsButton11"
-        Me.CsButton11.Size = New System.Drawing.Size(15, D_LV_SUPPLIER)
+        Me.CsButton11.Size = New System.Drawing.Size(15, 20)
         Me.CsButton11.TabIndex = 155
         Me.CsButton11.Text = "<"
         '
@@ -596,7 +596,7 @@ Partial Public Class frmPicking
         Me.CsButton12.HelpURL = Nothing
         Me.CsButton12.Location = New System.Drawing.Point(115, 222)
         Me.CsButton12.Name = "CsButton12"
-        Me.CsButton12.Size = New System.Drawing.Size(D_LV_SO_UDF7, D_LV_SUPPLIER)
+        Me.CsButton12.Size = New System.Drawing.Size(44, 20)
         Me.CsButton12.TabIndex = 154
         Me.CsButton12.Text = "Clear"
         '
@@ -631,7 +631,7 @@ Partial Public Class frmPicking
         Me.Panel5.Controls.Add(Me.UpperCaseTextBox5)
         Me.Panel5.Controls.Add(Me.CsButton17)
         Me.Panel5.Controls.Add(Me.UpperCaseTextBox6)
-        Me.Panel5.Location = New System.Drawing.Point(0, D_LV_PH_UDF1)
+        Me.Panel5.Location = New System.Drawing.Point(0, 25)
         Me.Panel5.Name = "Panel5"
         Me.Panel5.Size = New System.Drawing.Size(240, 64)
         '
@@ -641,9 +641,9 @@ Partial Public Class frmPicking
         Me.CsButton1.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
         Me.CsButton1.HelpCaption = Nothing
         Me.CsButton1.HelpURL = Nothing
-        Me.CsButton1.Location = New System.Drawing.Point(91, D_LV_SO_UDF5)
+        Me.CsButton1.Location = New System.Drawing.Point(91, 42)
         Me.CsButton1.Name = "CsButton1"
-        Me.CsButton1.Size = New System.Drawing.Size(62, D_LV_SUPPLIER)
+        Me.CsButton1.Size = New System.Drawing.Size(62, 20)
         Me.CsButton1.TabIndex = 193
         Me.CsButton1.Text = "Abort"
         '
@@ -653,9 +653,9 @@ Partial Public Class frmPicking
         Me.CsButton4.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
         Me.CsButton4.HelpCaption = Nothing
         Me.CsButton4.HelpURL = Nothing
-        Me.CsButton4.Location = New System.Drawing.Point(6, D_LV_SO_UDF5)
+        Me.CsButton4.Location = New System.Drawing.Point(6, 42)
         Me.CsButton4.Name = "CsButton4"
-        Me.CsButton4.Size = New System.Drawing.Size(62, D_LV_SUPPLIER)
+        Me.CsButton4.Size = New System.Drawing.Size(62, 20)
         Me.CsButton4.TabIndex = 192
         Me.CsButton4.Text = "Start"
         '
@@ -665,9 +665,9 @@ Partial Public Class frmPicking
         Me.CsButton13.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
         Me.CsButton13.HelpCaption = Nothing
         Me.CsButton13.HelpURL = Nothing
-        Me.CsButton13.Location = New System.Drawing.Point(173, D_LV_SO_UDF5)
+        Me.CsButton13.Location = New System.Drawing.Point(173, 42)
         Me.CsButton13.Name = "CsButton13"
-        Me.CsButton13.Size = New System.Drawing.Size(62, D_LV_SUPPLIER)
+        Me.CsButton13.Size = New System.Drawing.Size(62, 20)
         Me.CsButton13.TabIndex = 191
         Me.CsButton13.Text = "Post Trx"
         '
@@ -676,9 +676,9 @@ Partial Public Class frmPicking
         Me.CsButton15.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.CsButton15.HelpCaption = Nothing
         Me.CsButton15.HelpURL = Nothing
-        Me.CsButton15.Location = New System.Drawing.Point(4, D_LV_COUNTRY_ORIGIN)
+        Me.CsButton15.Location = New System.Drawing.Point(4, 22)
         Me.CsButton15.Name = "CsButton15"
-        Me.CsButton15.Size = New System.Drawing.Size(D_LV_SD_UDF7, 19)
+        Me.CsButton15.Size = New System.Drawing.Size(54, 19)
         Me.CsButton15.TabIndex = 188
         Me.CsButton15.Text = "Pallet Fr"
         '
@@ -707,7 +707,7 @@ Partial Public Class frmPicking
         Me.UpperCaseTextBox5.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.UpperCaseTextBox5.HelpCaption = Nothing
         Me.UpperCaseTextBox5.HelpURL = Nothing
-        Me.UpperCaseTextBox5.Location = New System.Drawing.Point(D_LV_SERIAL_NO_FLAG, D_LV_COUNTRY_ORIGIN)
+        Me.UpperCaseTextBox5.Location = New System.Drawing.Point(59, 22)
         Me.UpperCaseTextBox5.Name = "UpperCaseTextBox5"
         Me.UpperCaseTextBox5.Size = New System.Drawing.Size(174, 19)
         Me.UpperCaseTextBox5.TabIndex = 2

@@ -8,10 +8,10 @@ Partial Public Class frmPicking
         '
         'txtSD_UDF8
         '
-        Me.txtSD_UDF8.Location = New System.Drawing.Point(D_LV_SD_UDF8, 173)
+        Me.txtSD_UDF8.Location = New System.Drawing.Point(55, 173)
         Me.txtSD_UDF8.Name = "txtSD_UDF8"
         Me.txtSD_UDF8.ReadOnly = True
-        Me.txtSD_UDF8.Size = New System.Drawing.Size(170, D_LV_OWNER)
+        Me.txtSD_UDF8.Size = New System.Drawing.Size(170, 21)
         Me.txtSD_UDF8.TabIndex = 146
         Me.txtSD_UDF8.Tag_Validating = ""
         '
@@ -23,10 +23,10 @@ Partial Public Class frmPicking
         Me.txtSD_UDF7.EscCodeEnabled = False
         Me.txtSD_UDF7.HelpCaption = Nothing
         Me.txtSD_UDF7.HelpURL = Nothing
-        Me.txtSD_UDF7.Location = New System.Drawing.Point(D_LV_SD_UDF8, 149)
+        Me.txtSD_UDF7.Location = New System.Drawing.Point(55, 149)
         Me.txtSD_UDF7.Name = "txtSD_UDF7"
         Me.txtSD_UDF7.ReadOnly = True
-        Me.txtSD_UDF7.Size = New System.Drawing.Size(170, D_LV_OWNER)
+        Me.txtSD_UDF7.Size = New System.Drawing.Size(170, 21)
         Me.txtSD_UDF7.TabIndex = 145
         Me.txtSD_UDF7.Tag_Validating = ""
         '
@@ -38,10 +38,10 @@ Partial Public Class frmPicking
         Me.txtSD_UDF6.EscCodeEnabled = False
         Me.txtSD_UDF6.HelpCaption = Nothing
         Me.txtSD_UDF6.HelpURL = Nothing
-        Me.txtSD_UDF6.Location = New System.Drawing.Point(D_LV_SD_UDF8, 125)
+        Me.txtSD_UDF6.Location = New System.Drawing.Point(55, 125)
         Me.txtSD_UDF6.Name = "txtSD_UDF6"
         Me.txtSD_UDF6.ReadOnly = True
-        Me.txtSD_UDF6.Size = New System.Drawing.Size(170, D_LV_OWNER)
+        Me.txtSD_UDF6.Size = New System.Drawing.Size(170, 21)
         Me.txtSD_UDF6.TabIndex = 144
         Me.txtSD_UDF6.Tag_Validating = ""
         '
@@ -53,10 +53,10 @@ Partial Public Class frmPicking
         Me.txtSD_UDF5.EscCodeEnabled = False
         Me.txtSD_UDF5.HelpCaption = Nothing
         Me.txtSD_UDF5.HelpURL = Nothing
-        Me.txtSD_UDF5.Location = New System.Drawing.Point(D_LV_SD_UDF8, 101)
+        Me.txtSD_UDF5.Location = New System.Drawing.Point(55, 101)
         Me.txtSD_UDF5.Name = "txtSD_UDF5"
         Me.txtSD_UDF5.ReadOnly = True
-        Me.txtSD_UDF5.Size = New System.Drawing.Size(170, D_LV_OWNER)
+        Me.txtSD_UDF5.Size = New System.Drawing.Size(170, 21)
         Me.txtSD_UDF5.TabIndex = 143
         Me.txtSD_UDF5.Tag_Validating = ""
         '
@@ -68,10 +68,10 @@ Partial Public Class frmPicking
         Me.txtSD_UDF4.EscCodeEnabled = False
         Me.txtSD_UDF4.HelpCaption = Nothing
         Me.txtSD_UDF4.HelpURL = Nothing
-        Me.txtSD_UDF4.Location = New System.Drawing.Point(D_LV_SD_UDF8, 77)
+        Me.txtSD_UDF4.Location = New System.Drawing.Point(55, 77)
         Me.txtSD_UDF4.Name = "txtSD_UDF4"
         Me.txtSD_UDF4.ReadOnly = True
-        Me.txtSD_UDF4.Size = New System.Drawing.Size(170, D_LV_OWNER)
+        Me.txtSD_UDF4.Size = New System.Drawing.Size(170, 21)
         Me.txtSD_UDF4.TabIndex = 142
         Me.txtSD_UDF4.Tag_Validating = ""
         '
@@ -83,10 +83,10 @@ Partial Public Class frmPicking
         Me.txtSD_UDF3.EscCodeEnabled = False
         Me.txtSD_UDF3.HelpCaption = Nothing
         Me.txtSD_UDF3.HelpURL = Nothing
-        Me.txtSD_UDF3.Location = New System.Drawing.Point(D_LV_SD_UDF8, D_LV_SD_UDF6)
+        Me.txtSD_UDF3.Location = New System.Drawing.Point(55, 53)
         Me.txtSD_UDF3.Name = "txtSD_UDF3"
         Me.txtSD_UDF3.ReadOnly = True
-        Me.txtSD_UDF3.Size = New System.Drawing.Size(170, D_LV_OWNER)
+        Me.txtSD_UDF3.Size = New System.Drawing.Size(170, 21)
         Me.txtSD_UDF3.TabIndex = 141
         Me.txtSD_UDF3.Tag_Validating = ""
         '
@@ -98,10 +98,10 @@ Partial Public Class frmPicking
         Me.txtSD_UDF2.EscCodeEnabled = False
         Me.txtSD_UDF2.HelpCaption = Nothing
         Me.txtSD_UDF2.HelpURL = Nothing
-        Me.txtSD_UDF2.Location = New System.Drawing.Point(D_LV_SD_UDF8, D_LV_PH_UDF5)
+        Me.txtSD_UDF2.Location = New System.Drawing.Point(55, 29)
         Me.txtSD_UDF2.Name = "txtSD_UDF2"
         Me.txtSD_UDF2.ReadOnly = True
-        Me.txtSD_UDF2.Size = New System.Drawing.Size(170, D_LV_OWNER)
+        Me.txtSD_UDF2.Size = New System.Drawing.Size(170, 21)
         Me.txtSD_UDF2.TabIndex = 140
         Me.txtSD_UDF2.Tag_Validating = ""
         '
@@ -113,10 +113,10 @@ Partial Public Class frmPicking
         Me.txtSD_UDF1.EscCodeEnabled = False
         Me.txtSD_UDF1.HelpCaption = Nothing
         Me.txtSD_UDF1.HelpURL = Nothing
-        Me.txtSD_UDF1.Location = New System.Drawing.Point(D_LV_SD_UDF8, 5)
+        Me.txtSD_UDF1.Location = New System.Drawing.Point(55, 5)
         Me.txtSD_UDF1.Name = "txtSD_UDF1"
         Me.txtSD_UDF1.ReadOnly = True
-        Me.txtSD_UDF1.Size = New System.Drawing.Size(170, D_LV_OWNER)
+        Me.txtSD_UDF1.Size = New System.Drawing.Size(170, 21)
         Me.txtSD_UDF1.TabIndex = 139
         Me.txtSD_UDF1.Tag_Validating = ""
         '
@@ -126,7 +126,7 @@ Partial Public Class frmPicking
         Me.CsLabel51.HelpURL = Nothing
         Me.CsLabel51.Location = New System.Drawing.Point(3, 220)
         Me.CsLabel51.Name = "CsLabel51"
-        Me.CsLabel51.Size = New System.Drawing.Size(D_LV_SERIAL_NO_FLAG, D_LV_OWNER)
+        Me.CsLabel51.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel51.Text = "UDF 10"
         '
         'CsLabel52
@@ -135,7 +135,7 @@ Partial Public Class frmPicking
         Me.CsLabel52.HelpURL = Nothing
         Me.CsLabel52.Location = New System.Drawing.Point(3, 196)
         Me.CsLabel52.Name = "CsLabel52"
-        Me.CsLabel52.Size = New System.Drawing.Size(D_LV_SERIAL_NO_FLAG, D_LV_OWNER)
+        Me.CsLabel52.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel52.Text = "UDF 9"
         '
         'CsLabel53
@@ -144,7 +144,7 @@ Partial Public Class frmPicking
         Me.CsLabel53.HelpURL = Nothing
         Me.CsLabel53.Location = New System.Drawing.Point(3, 172)
         Me.CsLabel53.Name = "CsLabel53"
-        Me.CsLabel53.Size = New System.Drawing.Size(D_LV_SERIAL_NO_FLAG, D_LV_OWNER)
+        Me.CsLabel53.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel53.Text = "UDF 8"
         '
         'CsLabel54
@@ -153,7 +153,7 @@ Partial Public Class frmPicking
         Me.CsLabel54.HelpURL = Nothing
         Me.CsLabel54.Location = New System.Drawing.Point(3, 148)
         Me.CsLabel54.Name = "CsLabel54"
-        Me.CsLabel54.Size = New System.Drawing.Size(D_LV_SERIAL_NO_FLAG, D_LV_OWNER)
+        Me.CsLabel54.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel54.Text = "UDF 7"
         '
         'CsLabel55
@@ -162,7 +162,7 @@ Partial Public Class frmPicking
         Me.CsLabel55.HelpURL = Nothing
         Me.CsLabel55.Location = New System.Drawing.Point(3, 124)
         Me.CsLabel55.Name = "CsLabel55"
-        Me.CsLabel55.Size = New System.Drawing.Size(D_LV_SERIAL_NO_FLAG, D_LV_OWNER)
+        Me.CsLabel55.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel55.Text = "UDF 6"
         '
         'CsLabel56
@@ -171,7 +171,7 @@ Partial Public Class frmPicking
         Me.CsLabel56.HelpURL = Nothing
         Me.CsLabel56.Location = New System.Drawing.Point(3, 100)
         Me.CsLabel56.Name = "CsLabel56"
-        Me.CsLabel56.Size = New System.Drawing.Size(D_LV_SERIAL_NO_FLAG, D_LV_OWNER)
+        Me.CsLabel56.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel56.Text = "UDF 5"
         '
         'CsLabel57
@@ -180,25 +180,25 @@ Partial Public Class frmPicking
         Me.CsLabel57.HelpURL = Nothing
         Me.CsLabel57.Location = New System.Drawing.Point(3, 76)
         Me.CsLabel57.Name = "CsLabel57"
-        Me.CsLabel57.Size = New System.Drawing.Size(D_LV_SERIAL_NO_FLAG, D_LV_OWNER)
+        Me.CsLabel57.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel57.Text = "UDF 4"
         '
         'CsLabel58
         '
         Me.CsLabel58.HelpCaption = Nothing
         Me.CsLabel58.HelpURL = Nothing
-        Me.CsLabel58.Location = New System.Drawing.Point(3, D_LV_SD_UDF5)
+        Me.CsLabel58.Location = New System.Drawing.Point(3, 52)
         Me.CsLabel58.Name = "CsLabel58"
-        Me.CsLabel58.Size = New System.Drawing.Size(D_LV_SERIAL_NO_FLAG, D_LV_OWNER)
+        Me.CsLabel58.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel58.Text = "UDF 3"
         '
         'CsLabel59
         '
         Me.CsLabel59.HelpCaption = Nothing
         Me.CsLabel59.HelpURL = Nothing
-        Me.CsLabel59.Location = New System.Drawing.Point(3, D_LV_PH_UDF4)
+        Me.CsLabel59.Location = New System.Drawing.Point(3, 28)
         Me.CsLabel59.Name = "CsLabel59"
-        Me.CsLabel59.Size = New System.Drawing.Size(D_LV_SERIAL_NO_FLAG, D_LV_OWNER)
+        Me.CsLabel59.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel59.Text = "UDF 2"
         '
         'CsLabel60
@@ -207,7 +207,7 @@ Partial Public Class frmPicking
         Me.CsLabel60.HelpURL = Nothing
         Me.CsLabel60.Location = New System.Drawing.Point(3, 4)
         Me.CsLabel60.Name = "CsLabel60"
-        Me.CsLabel60.Size = New System.Drawing.Size(D_LV_SERIAL_NO_FLAG, D_LV_OWNER)
+        Me.CsLabel60.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel60.Text = "UDF 1"
         '
         'tabShipment1
@@ -246,7 +246,7 @@ Partial Public Class frmPicking
         Me.txtS1_Supplier.Location = New System.Drawing.Point(78, 218)
         Me.txtS1_Supplier.Name = "txtS1_Supplier"
         Me.txtS1_Supplier.ReadOnly = True
-        Me.txtS1_Supplier.Size = New System.Drawing.Size(150, D_LV_OWNER)
+        Me.txtS1_Supplier.Size = New System.Drawing.Size(150, 21)
         Me.txtS1_Supplier.TabIndex = 71
         Me.txtS1_Supplier.Tag_Validating = ""
         '
@@ -270,7 +270,7 @@ Partial Public Class frmPicking
         Me.txtS1_ContainerNo.Location = New System.Drawing.Point(78, 191)
         Me.txtS1_ContainerNo.Name = "txtS1_ContainerNo"
         Me.txtS1_ContainerNo.ReadOnly = True
-        Me.txtS1_ContainerNo.Size = New System.Drawing.Size(150, D_LV_OWNER)
+        Me.txtS1_ContainerNo.Size = New System.Drawing.Size(150, 21)
         Me.txtS1_ContainerNo.TabIndex = 70
         Me.txtS1_ContainerNo.Tag_Validating = ""
         '
@@ -294,7 +294,7 @@ Partial Public Class frmPicking
         Me.txtS1_VesselNo.Location = New System.Drawing.Point(78, 164)
         Me.txtS1_VesselNo.Name = "txtS1_VesselNo"
         Me.txtS1_VesselNo.ReadOnly = True
-        Me.txtS1_VesselNo.Size = New System.Drawing.Size(150, D_LV_OWNER)
+        Me.txtS1_VesselNo.Size = New System.Drawing.Size(150, 21)
         Me.txtS1_VesselNo.TabIndex = 69
         Me.txtS1_VesselNo.Tag_Validating = ""
         '
@@ -318,7 +318,7 @@ Partial Public Class frmPicking
         Me.txtS1_VehicleNo.Location = New System.Drawing.Point(78, 137)
         Me.txtS1_VehicleNo.Name = "txtS1_VehicleNo"
         Me.txtS1_VehicleNo.ReadOnly = True
-        Me.txtS1_VehicleNo.Size = New System.Drawing.Size(150, D_LV_OWNER)
+        Me.txtS1_VehicleNo.Size = New System.Drawing.Size(150, 21)
         Me.txtS1_VehicleNo.TabIndex = 68
         Me.txtS1_VehicleNo.Tag_Validating = ""
         '
@@ -342,7 +342,7 @@ Partial Public Class frmPicking
         Me.txtS1_Trucker.Location = New System.Drawing.Point(78, 110)
         Me.txtS1_Trucker.Name = "txtS1_Trucker"
         Me.txtS1_Trucker.ReadOnly = True
-        Me.txtS1_Trucker.Size = New System.Drawing.Size(150, D_LV_OWNER)
+        Me.txtS1_Trucker.Size = New System.Drawing.Size(150, 21)
         Me.txtS1_Trucker.TabIndex = 67
         Me.txtS1_Trucker.Tag_Validating = ""
         '
@@ -366,7 +366,7 @@ Partial Public Class frmPicking
         Me.txtS1_Carrier.Location = New System.Drawing.Point(78, 86)
         Me.txtS1_Carrier.Name = "txtS1_Carrier"
         Me.txtS1_Carrier.ReadOnly = True
-        Me.txtS1_Carrier.Size = New System.Drawing.Size(150, D_LV_OWNER)
+        Me.txtS1_Carrier.Size = New System.Drawing.Size(150, 21)
         Me.txtS1_Carrier.TabIndex = 66
         Me.txtS1_Carrier.Tag_Validating = ""
         '
@@ -387,10 +387,10 @@ Partial Public Class frmPicking
         Me.txtS1_ShippingMode.EscCodeEnabled = False
         Me.txtS1_ShippingMode.HelpCaption = Nothing
         Me.txtS1_ShippingMode.HelpURL = Nothing
-        Me.txtS1_ShippingMode.Location = New System.Drawing.Point(78, D_LV_SERIAL_NO_FLAG)
+        Me.txtS1_ShippingMode.Location = New System.Drawing.Point(78, 59)
         Me.txtS1_ShippingMode.Name = "txtS1_ShippingMode"
         Me.txtS1_ShippingMode.ReadOnly = True
-        Me.txtS1_ShippingMode.Size = New System.Drawing.Size(150, D_LV_OWNER)
+        Me.txtS1_ShippingMode.Size = New System.Drawing.Size(150, 21)
         Me.txtS1_ShippingMode.TabIndex = 65
         Me.txtS1_ShippingMode.Tag_Validating = ""
         '
@@ -398,7 +398,7 @@ Partial Public Class frmPicking
         '
         Me.lblS1_ShippingMode.HelpCaption = Nothing
         Me.lblS1_ShippingMode.HelpURL = Nothing
-        Me.lblS1_ShippingMode.Location = New System.Drawing.Point(5, D_LV_SERIAL_NO_FLAG)
+        Me.lblS1_ShippingMode.Location = New System.Drawing.Point(5, 59)
         Me.lblS1_ShippingMode.Name = "lblS1_ShippingMode"
         Me.lblS1_ShippingMode.Size = New System.Drawing.Size(75, 19)
         Me.lblS1_ShippingMode.Text = "Ship Mode"
@@ -414,7 +414,7 @@ Partial Public Class frmPicking
         Me.txtS1_ETADate.Location = New System.Drawing.Point(78, 32)
         Me.txtS1_ETADate.Name = "txtS1_ETADate"
         Me.txtS1_ETADate.ReadOnly = True
-        Me.txtS1_ETADate.Size = New System.Drawing.Size(150, D_LV_OWNER)
+        Me.txtS1_ETADate.Size = New System.Drawing.Size(150, 21)
         Me.txtS1_ETADate.TabIndex = 64
         Me.txtS1_ETADate.Tag_Validating = ""
         '
@@ -438,7 +438,7 @@ Partial Public Class frmPicking
         Me.txtS1_ShipmentNo.Location = New System.Drawing.Point(78, 5)
         Me.txtS1_ShipmentNo.Name = "txtS1_ShipmentNo"
         Me.txtS1_ShipmentNo.ReadOnly = True
-        Me.txtS1_ShipmentNo.Size = New System.Drawing.Size(150, D_LV_OWNER)
+        Me.txtS1_ShipmentNo.Size = New System.Drawing.Size(150, 21)
         Me.txtS1_ShipmentNo.TabIndex = 63
         Me.txtS1_ShipmentNo.Tag_Validating = ""
         '
@@ -479,7 +479,7 @@ Partial Public Class frmPicking
         Me.txtS2_SODespatchStation.Location = New System.Drawing.Point(79, 108)
         Me.txtS2_SODespatchStation.Name = "txtS2_SODespatchStation"
         Me.txtS2_SODespatchStation.ReadOnly = True
-        Me.txtS2_SODespatchStation.Size = New System.Drawing.Size(150, D_LV_OWNER)
+        Me.txtS2_SODespatchStation.Size = New System.Drawing.Size(150, 21)
         Me.txtS2_SODespatchStation.TabIndex = 61
         Me.txtS2_SODespatchStation.Tag_Validating = ""
         '
@@ -503,8 +503,8 @@ Partial Public Class frmPicking
         Me.txtS2_SOWarehouse.Location = New System.Drawing.Point(79, 84)
         Me.txtS2_SOWarehouse.Name = "txtS2_SOWarehouse"
         Me.txtS2_SOWarehouse.ReadOnly = True
-        Me.txtS2_SOWarehouse.Size = New System.Drawing.Size(150, D_LV_OWNER)
-        Me.txtS2_SOWarehouse.TabIndex = D_LV_SD_SERIAL_NO
+        Me.txtS2_SOWarehouse.Size = New System.Drawing.Size(150, 21)
+        Me.txtS2_SOWarehouse.TabIndex = 60
         Me.txtS2_SOWarehouse.Tag_Validating = ""
         '
         'lblS2_RcWarehouse
@@ -524,18 +524,18 @@ Partial Public Class frmPicking
         Me.txtS2_BOLNo.EscCodeEnabled = False
         Me.txtS2_BOLNo.HelpCaption = Nothing
         Me.txtS2_BOLNo.HelpURL = Nothing
-        Me.txtS2_BOLNo.Location = New System.Drawing.Point(79, D_LV_SD_UDF10)
+        Me.txtS2_BOLNo.Location = New System.Drawing.Point(79, 57)
         Me.txtS2_BOLNo.Name = "txtS2_BOLNo"
         Me.txtS2_BOLNo.ReadOnly = True
-        Me.txtS2_BOLNo.Size = New System.Drawing.Size(150, D_LV_OWNER)
-        Me.txtS2_BOLNo.TabIndex = D_LV_SERIAL_NO_FLAG
+        Me.txtS2_BOLNo.Size = New System.Drawing.Size(150, 21)
+        Me.txtS2_BOLNo.TabIndex = 59
         Me.txtS2_BOLNo.Tag_Validating = ""
         '
         'lblS2_BOLNo
         '
         Me.lblS2_BOLNo.HelpCaption = Nothing
         Me.lblS2_BOLNo.HelpURL = Nothing
-        Me.lblS2_BOLNo.Location = New System.Drawing.Point(6, D_LV_SD_UDF10)
+        Me.lblS2_BOLNo.Location = New System.Drawing.Point(6, 57)
         Me.lblS2_BOLNo.Name = "lblS2_BOLNo"
         Me.lblS2_BOLNo.Size = New System.Drawing.Size(75, 19)
         Me.lblS2_BOLNo.Text = "BOL #"
@@ -548,18 +548,18 @@ Partial Public Class frmPicking
         Me.txtS2_HAWBNo.EscCodeEnabled = False
         Me.txtS2_HAWBNo.HelpCaption = Nothing
         Me.txtS2_HAWBNo.HelpURL = Nothing
-        Me.txtS2_HAWBNo.Location = New System.Drawing.Point(79, D_LV_EXPIRY_DATE)
+        Me.txtS2_HAWBNo.Location = New System.Drawing.Point(79, 30)
         Me.txtS2_HAWBNo.Name = "txtS2_HAWBNo"
         Me.txtS2_HAWBNo.ReadOnly = True
-        Me.txtS2_HAWBNo.Size = New System.Drawing.Size(150, D_LV_OWNER)
-        Me.txtS2_HAWBNo.TabIndex = D_LV_RECEIPT_NO
+        Me.txtS2_HAWBNo.Size = New System.Drawing.Size(150, 21)
+        Me.txtS2_HAWBNo.TabIndex = 58
         Me.txtS2_HAWBNo.Tag_Validating = ""
         '
         'lblS2_HAWBNo
         '
         Me.lblS2_HAWBNo.HelpCaption = Nothing
         Me.lblS2_HAWBNo.HelpURL = Nothing
-        Me.lblS2_HAWBNo.Location = New System.Drawing.Point(6, D_LV_EXPIRY_DATE)
+        Me.lblS2_HAWBNo.Location = New System.Drawing.Point(6, 30)
         Me.lblS2_HAWBNo.Name = "lblS2_HAWBNo"
         Me.lblS2_HAWBNo.Size = New System.Drawing.Size(75, 19)
         Me.lblS2_HAWBNo.Text = "HAWB #"
@@ -575,8 +575,8 @@ Partial Public Class frmPicking
         Me.txtS2_AWBNo.Location = New System.Drawing.Point(79, 3)
         Me.txtS2_AWBNo.Name = "txtS2_AWBNo"
         Me.txtS2_AWBNo.ReadOnly = True
-        Me.txtS2_AWBNo.Size = New System.Drawing.Size(150, D_LV_OWNER)
-        Me.txtS2_AWBNo.TabIndex = D_LV_SD_UDF10
+        Me.txtS2_AWBNo.Size = New System.Drawing.Size(150, 21)
+        Me.txtS2_AWBNo.TabIndex = 57
         Me.txtS2_AWBNo.Tag_Validating = ""
         '
         'lblS2_AWBNo
@@ -605,7 +605,7 @@ Partial Public Class frmPicking
         Me.txtI_Instructions.EscCodeEnabled = False
         Me.txtI_Instructions.HelpCaption = Nothing
         Me.txtI_Instructions.HelpURL = Nothing
-        Me.txtI_Instructions.Location = New System.Drawing.Point(7, D_LV_WO_SO_LINE_NO)
+        Me.txtI_Instructions.Location = New System.Drawing.Point(7, 37)
         Me.txtI_Instructions.Multiline = True
         Me.txtI_Instructions.Name = "txtI_Instructions"
         Me.txtI_Instructions.ReadOnly = True
@@ -617,7 +617,7 @@ Partial Public Class frmPicking
         '
         Me.rbI_DeliveryInstructions.Location = New System.Drawing.Point(159, 7)
         Me.rbI_DeliveryInstructions.Name = "rbI_DeliveryInstructions"
-        Me.rbI_DeliveryInstructions.Size = New System.Drawing.Size(74, D_LV_SUPPLIER)
+        Me.rbI_DeliveryInstructions.Size = New System.Drawing.Size(74, 20)
         Me.rbI_DeliveryInstructions.TabIndex = 2
         Me.rbI_DeliveryInstructions.TabStop = False
         Me.rbI_DeliveryInstructions.Text = "Delivery"
@@ -626,7 +626,7 @@ Partial Public Class frmPicking
         '
         Me.rbI_PackingInstructions.Location = New System.Drawing.Point(83, 7)
         Me.rbI_PackingInstructions.Name = "rbI_PackingInstructions"
-        Me.rbI_PackingInstructions.Size = New System.Drawing.Size(66, D_LV_SUPPLIER)
+        Me.rbI_PackingInstructions.Size = New System.Drawing.Size(66, 20)
         Me.rbI_PackingInstructions.TabIndex = 1
         Me.rbI_PackingInstructions.TabStop = False
         Me.rbI_PackingInstructions.Text = "Packing"
@@ -636,7 +636,7 @@ Partial Public Class frmPicking
         Me.rbI_PickingInstructions.Checked = True
         Me.rbI_PickingInstructions.Location = New System.Drawing.Point(7, 7)
         Me.rbI_PickingInstructions.Name = "rbI_PickingInstructions"
-        Me.rbI_PickingInstructions.Size = New System.Drawing.Size(66, D_LV_SUPPLIER)
+        Me.rbI_PickingInstructions.Size = New System.Drawing.Size(66, 20)
         Me.rbI_PickingInstructions.TabIndex = 0
         Me.rbI_PickingInstructions.Text = "Picking"
         '
@@ -664,7 +664,7 @@ Partial Public Class frmPicking
         Me.lblTH_UOM.HelpURL = Nothing
         Me.lblTH_UOM.Location = New System.Drawing.Point(161, 196)
         Me.lblTH_UOM.Name = "lblTH_UOM"
-        Me.lblTH_UOM.Size = New System.Drawing.Size(64, D_LV_OWNER)
+        Me.lblTH_UOM.Size = New System.Drawing.Size(64, 21)
         Me.lblTH_UOM.Text = "uom"
         '
         'Label3
@@ -673,7 +673,7 @@ Partial Public Class frmPicking
         Me.Label3.HelpURL = Nothing
         Me.Label3.Location = New System.Drawing.Point(8, 147)
         Me.Label3.Name = "Label3"
-        Me.Label3.Size = New System.Drawing.Size(D_LV_SD_UDF6, D_LV_OWNER)
+        Me.Label3.Size = New System.Drawing.Size(53, 21)
         Me.Label3.Text = "WO #"
         '
         'Label4
@@ -682,7 +682,7 @@ Partial Public Class frmPicking
         Me.Label4.HelpURL = Nothing
         Me.Label4.Location = New System.Drawing.Point(8, 196)
         Me.Label4.Name = "Label4"
-        Me.Label4.Size = New System.Drawing.Size(D_LV_SD_UDF6, D_LV_OWNER)
+        Me.Label4.Size = New System.Drawing.Size(53, 21)
         Me.Label4.Text = "Qty"
         '
         'Label6
@@ -691,7 +691,7 @@ Partial Public Class frmPicking
         Me.Label6.HelpURL = Nothing
         Me.Label6.Location = New System.Drawing.Point(7, 171)
         Me.Label6.Name = "Label6"
-        Me.Label6.Size = New System.Drawing.Size(D_LV_SD_UDF6, D_LV_OWNER)
+        Me.Label6.Size = New System.Drawing.Size(53, 21)
         Me.Label6.Text = "Item"
         '
         'txtTH_WONo
@@ -705,8 +705,8 @@ Partial Public Class frmPicking
         Me.txtTH_WONo.Location = New System.Drawing.Point(66, 147)
         Me.txtTH_WONo.Name = "txtTH_WONo"
         Me.txtTH_WONo.ReadOnly = True
-        Me.txtTH_WONo.Size = New System.Drawing.Size(159, D_LV_OWNER)
-        Me.txtTH_WONo.TabIndex = D_LV_SO_UDF8
+        Me.txtTH_WONo.Size = New System.Drawing.Size(159, 21)
+        Me.txtTH_WONo.TabIndex = 45
         Me.txtTH_WONo.Tag_Validating = ""
         '
         'txtTH_Qty
@@ -720,8 +720,8 @@ Partial Public Class frmPicking
         Me.txtTH_Qty.Location = New System.Drawing.Point(66, 196)
         Me.txtTH_Qty.Name = "txtTH_Qty"
         Me.txtTH_Qty.ReadOnly = True
-        Me.txtTH_Qty.Size = New System.Drawing.Size(89, D_LV_OWNER)
-        Me.txtTH_Qty.TabIndex = D_LV_SO_UDF7
+        Me.txtTH_Qty.Size = New System.Drawing.Size(89, 21)
+        Me.txtTH_Qty.TabIndex = 44
         Me.txtTH_Qty.Tag_Validating = ""
         '
         'txtTH_ItemNo
@@ -735,8 +735,8 @@ Partial Public Class frmPicking
         Me.txtTH_ItemNo.Location = New System.Drawing.Point(66, 171)
         Me.txtTH_ItemNo.Name = "txtTH_ItemNo"
         Me.txtTH_ItemNo.ReadOnly = True
-        Me.txtTH_ItemNo.Size = New System.Drawing.Size(159, D_LV_OWNER)
-        Me.txtTH_ItemNo.TabIndex = D_LV_SO_UDF6
+        Me.txtTH_ItemNo.Size = New System.Drawing.Size(159, 21)
+        Me.txtTH_ItemNo.TabIndex = 43
         Me.txtTH_ItemNo.Tag_Validating = ""
         '
         'txtTH_SCPNo
@@ -750,8 +750,8 @@ Partial Public Class frmPicking
         Me.txtTH_SCPNo.Location = New System.Drawing.Point(66, 220)
         Me.txtTH_SCPNo.Name = "txtTH_SCPNo"
         Me.txtTH_SCPNo.ReadOnly = True
-        Me.txtTH_SCPNo.Size = New System.Drawing.Size(159, D_LV_OWNER)
-        Me.txtTH_SCPNo.TabIndex = D_LV_SO_UDF5
+        Me.txtTH_SCPNo.Size = New System.Drawing.Size(159, 21)
+        Me.txtTH_SCPNo.TabIndex = 42
         Me.txtTH_SCPNo.Tag_Validating = ""
         '
         'lblTH_SCPType
@@ -760,7 +760,7 @@ Partial Public Class frmPicking
         Me.lblTH_SCPType.HelpURL = Nothing
         Me.lblTH_SCPType.Location = New System.Drawing.Point(7, 220)
         Me.lblTH_SCPType.Name = "lblTH_SCPType"
-        Me.lblTH_SCPType.Size = New System.Drawing.Size(D_LV_SD_UDF6, D_LV_OWNER)
+        Me.lblTH_SCPType.Size = New System.Drawing.Size(53, 21)
         Me.lblTH_SCPType.Text = "S/C/P #"
         '
         'lvwTH_Listview

@@ -10,7 +10,7 @@ Partial Public Class frmPicking
         '
         'lblU_SerialNo
         '
-        Me.lblU_SerialNo.Size = New System.Drawing.Size(D_LV_SO_UDF9, 19)
+        Me.lblU_SerialNo.Size = New System.Drawing.Size(46, 19)
         Me.lblU_SerialNo.Text = "Serial"
         Me.lblU_SerialNo.Visible = False
         '
@@ -21,7 +21,7 @@ Partial Public Class frmPicking
         Me.lblU_PalletNo.HelpURL = Nothing
         Me.lblU_PalletNo.Location = New System.Drawing.Point(4, 86)
         Me.lblU_PalletNo.Name = "lblU_PalletNo"
-        Me.lblU_PalletNo.Size = New System.Drawing.Size(D_LV_SO_UDF9, 19)
+        Me.lblU_PalletNo.Size = New System.Drawing.Size(46, 19)
         Me.lblU_PalletNo.Text = "Pallet"
         Me.lblU_PalletNo.Visible = False
         '
@@ -34,10 +34,10 @@ Partial Public Class frmPicking
         Me.txtU_PalletQty.EscCodeEnabled = False
         Me.txtU_PalletQty.HelpCaption = Nothing
         Me.txtU_PalletQty.HelpURL = Nothing
-        Me.txtU_PalletQty.Location = New System.Drawing.Point(D_LV_SD_SERIAL_NO, 113)
+        Me.txtU_PalletQty.Location = New System.Drawing.Point(60, 113)
         Me.txtU_PalletQty.Name = "txtU_PalletQty"
         Me.txtU_PalletQty.ReadOnly = True
-        Me.txtU_PalletQty.Size = New System.Drawing.Size(111, D_LV_OWNER)
+        Me.txtU_PalletQty.Size = New System.Drawing.Size(111, 21)
         Me.txtU_PalletQty.TabIndex = 114
         Me.txtU_PalletQty.Tag_Validating = ""
         Me.txtU_PalletQty.Visible = False
@@ -49,7 +49,7 @@ Partial Public Class frmPicking
         Me.lblU_PalletQty.HelpURL = Nothing
         Me.lblU_PalletQty.Location = New System.Drawing.Point(4, 115)
         Me.lblU_PalletQty.Name = "lblU_PalletQty"
-        Me.lblU_PalletQty.Size = New System.Drawing.Size(D_LV_SO_UDF9, 19)
+        Me.lblU_PalletQty.Size = New System.Drawing.Size(46, 19)
         Me.lblU_PalletQty.Text = "Plt Qty"
         Me.lblU_PalletQty.Visible = False
         '
@@ -62,10 +62,10 @@ Partial Public Class frmPicking
         Me.txtU_SerialNo.EscCodeEnabled = False
         Me.txtU_SerialNo.HelpCaption = Nothing
         Me.txtU_SerialNo.HelpURL = Nothing
-        Me.txtU_SerialNo.Location = New System.Drawing.Point(D_LV_SD_SERIAL_NO, 5)
+        Me.txtU_SerialNo.Location = New System.Drawing.Point(60, 5)
         Me.txtU_SerialNo.Name = "txtU_SerialNo"
         Me.txtU_SerialNo.ReadOnly = True
-        Me.txtU_SerialNo.Size = New System.Drawing.Size(170, D_LV_OWNER)
+        Me.txtU_SerialNo.Size = New System.Drawing.Size(170, 21)
         Me.txtU_SerialNo.TabIndex = 108
         Me.txtU_SerialNo.Tag_Validating = ""
         Me.txtU_SerialNo.Visible = False
@@ -76,7 +76,7 @@ Partial Public Class frmPicking
         Me.lblU_CartonNo.HelpURL = Nothing
         Me.lblU_CartonNo.Location = New System.Drawing.Point(3, 32)
         Me.lblU_CartonNo.Name = "lblU_CartonNo"
-        Me.lblU_CartonNo.Size = New System.Drawing.Size(D_LV_SO_UDF9, 19)
+        Me.lblU_CartonNo.Size = New System.Drawing.Size(46, 19)
         Me.lblU_CartonNo.Text = "Carton"
         '
         'txtU_PalletNo
@@ -88,9 +88,9 @@ Partial Public Class frmPicking
         Me.txtU_PalletNo.EscCodeEnabled = False
         Me.txtU_PalletNo.HelpCaption = Nothing
         Me.txtU_PalletNo.HelpURL = Nothing
-        Me.txtU_PalletNo.Location = New System.Drawing.Point(D_LV_SD_SERIAL_NO, 86)
+        Me.txtU_PalletNo.Location = New System.Drawing.Point(60, 86)
         Me.txtU_PalletNo.Name = "txtU_PalletNo"
-        Me.txtU_PalletNo.Size = New System.Drawing.Size(170, D_LV_OWNER)
+        Me.txtU_PalletNo.Size = New System.Drawing.Size(170, 21)
         Me.txtU_PalletNo.TabIndex = 113
         Me.txtU_PalletNo.Tag_Validating = ""
         Me.txtU_PalletNo.Visible = False
@@ -103,10 +103,10 @@ Partial Public Class frmPicking
         Me.txtU_CartonNo.EscCodeEnabled = False
         Me.txtU_CartonNo.HelpCaption = Nothing
         Me.txtU_CartonNo.HelpURL = Nothing
-        Me.txtU_CartonNo.Location = New System.Drawing.Point(D_LV_SD_SERIAL_NO, 32)
+        Me.txtU_CartonNo.Location = New System.Drawing.Point(60, 32)
         Me.txtU_CartonNo.Name = "txtU_CartonNo"
         Me.txtU_CartonNo.ReadOnly = True
-        Me.txtU_CartonNo.Size = New System.Drawing.Size(170, D_LV_OWNER)
+        Me.txtU_CartonNo.Size = New System.Drawing.Size(170, 21)
         Me.txtU_CartonNo.TabIndex = 109
         Me.txtU_CartonNo.Tag_Validating = ""
         '
@@ -114,9 +114,9 @@ Partial Public Class frmPicking
         '
         Me.lblU_CartonQty.HelpCaption = Nothing
         Me.lblU_CartonQty.HelpURL = Nothing
-        Me.lblU_CartonQty.Location = New System.Drawing.Point(4, D_LV_SERIAL_NO_FLAG)
+        Me.lblU_CartonQty.Location = New System.Drawing.Point(4, 59)
         Me.lblU_CartonQty.Name = "lblU_CartonQty"
-        Me.lblU_CartonQty.Size = New System.Drawing.Size(D_LV_SO_UDF9, 19)
+        Me.lblU_CartonQty.Size = New System.Drawing.Size(46, 19)
         Me.lblU_CartonQty.Text = "Ctn Qty"
         '
         'txtU_CartonQty
@@ -127,10 +127,10 @@ Partial Public Class frmPicking
         Me.txtU_CartonQty.EscCodeEnabled = False
         Me.txtU_CartonQty.HelpCaption = Nothing
         Me.txtU_CartonQty.HelpURL = Nothing
-        Me.txtU_CartonQty.Location = New System.Drawing.Point(D_LV_SD_SERIAL_NO, D_LV_SERIAL_NO_FLAG)
+        Me.txtU_CartonQty.Location = New System.Drawing.Point(60, 59)
         Me.txtU_CartonQty.Name = "txtU_CartonQty"
         Me.txtU_CartonQty.ReadOnly = True
-        Me.txtU_CartonQty.Size = New System.Drawing.Size(111, D_LV_OWNER)
+        Me.txtU_CartonQty.Size = New System.Drawing.Size(111, 21)
         Me.txtU_CartonQty.TabIndex = 110
         Me.txtU_CartonQty.Tag_Validating = ""
         '
@@ -145,7 +145,7 @@ Partial Public Class frmPicking
         Me.txtU_PackPalletNo.Location = New System.Drawing.Point(63, 3)
         Me.txtU_PackPalletNo.Name = "txtU_PackPalletNo"
         Me.txtU_PackPalletNo.ReadOnly = True
-        Me.txtU_PackPalletNo.Size = New System.Drawing.Size(162, D_LV_OWNER)
+        Me.txtU_PackPalletNo.Size = New System.Drawing.Size(162, 21)
         Me.txtU_PackPalletNo.TabIndex = 120
         Me.txtU_PackPalletNo.Tag_Validating = ""
         '

@@ -492,17 +492,17 @@ Partial Public Class frmPicking
         '
         'rbH_PickByWO
         '
-        Me.rbH_PickByWO.Location = New System.Drawing.Point(210, D_LV_SD_SERIAL_NO)
+        Me.rbH_PickByWO.Location = New System.Drawing.Point(210, 60)
         Me.rbH_PickByWO.Name = "rbH_PickByWO"
-        Me.rbH_PickByWO.Size = New System.Drawing.Size(19, D_LV_OWNER)
+        Me.rbH_PickByWO.Size = New System.Drawing.Size(19, 21)
         Me.rbH_PickByWO.TabIndex = 123
         Me.rbH_PickByWO.Text = "RadioButton2"
         '
         'rbH_PickBySO
         '
-        Me.rbH_PickBySO.Location = New System.Drawing.Point(210, D_LV_TASK_NO)
+        Me.rbH_PickBySO.Location = New System.Drawing.Point(210, 33)
         Me.rbH_PickBySO.Name = "rbH_PickBySO"
-        Me.rbH_PickBySO.Size = New System.Drawing.Size(19, D_LV_OWNER)
+        Me.rbH_PickBySO.Size = New System.Drawing.Size(19, 21)
         Me.rbH_PickBySO.TabIndex = 122
         Me.rbH_PickBySO.Text = "RadioButton1"
         '
@@ -511,9 +511,9 @@ Partial Public Class frmPicking
         Me.btnH_SONo.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
         Me.btnH_SONo.HelpCaption = Nothing
         Me.btnH_SONo.HelpURL = Nothing
-        Me.btnH_SONo.Location = New System.Drawing.Point(7, D_LV_ACTIVITY_NO)
+        Me.btnH_SONo.Location = New System.Drawing.Point(7, 34)
         Me.btnH_SONo.Name = "btnH_SONo"
-        Me.btnH_SONo.Size = New System.Drawing.Size(65, D_LV_OWNER)
+        Me.btnH_SONo.Size = New System.Drawing.Size(65, 21)
         Me.btnH_SONo.TabIndex = 121
         Me.btnH_SONo.Text = "SO #"
         '
@@ -524,9 +524,9 @@ Partial Public Class frmPicking
         Me.txtH_SONo.EscCodeEnabled = False
         Me.txtH_SONo.HelpCaption = Nothing
         Me.txtH_SONo.HelpURL = Nothing
-        Me.txtH_SONo.Location = New System.Drawing.Point(78, D_LV_ACTIVITY_NO)
+        Me.txtH_SONo.Location = New System.Drawing.Point(78, 34)
         Me.txtH_SONo.Name = "txtH_SONo"
-        Me.txtH_SONo.Size = New System.Drawing.Size(126, D_LV_OWNER)
+        Me.txtH_SONo.Size = New System.Drawing.Size(126, 21)
         Me.txtH_SONo.TabIndex = 1
         Me.txtH_SONo.Tag_Validating = ""
         '
@@ -538,7 +538,7 @@ Partial Public Class frmPicking
         Me.btnH_ClosePick.HelpURL = Nothing
         Me.btnH_ClosePick.Location = New System.Drawing.Point(79, 208)
         Me.btnH_ClosePick.Name = "btnH_ClosePick"
-        Me.btnH_ClosePick.Size = New System.Drawing.Size(71, D_LV_SUPPLIER)
+        Me.btnH_ClosePick.Size = New System.Drawing.Size(71, 20)
         Me.btnH_ClosePick.TabIndex = 7
         Me.btnH_ClosePick.Text = "Close Pick"
         '
@@ -553,7 +553,7 @@ Partial Public Class frmPicking
         Me.txtH_CustomerName.Location = New System.Drawing.Point(9, 142)
         Me.txtH_CustomerName.Name = "txtH_CustomerName"
         Me.txtH_CustomerName.ReadOnly = True
-        Me.txtH_CustomerName.Size = New System.Drawing.Size(225, D_LV_OWNER)
+        Me.txtH_CustomerName.Size = New System.Drawing.Size(225, 21)
         Me.txtH_CustomerName.TabIndex = 5
         Me.txtH_CustomerName.Tag_Validating = ""
         Me.txtH_CustomerName.WordWrap = False
@@ -565,7 +565,7 @@ Partial Public Class frmPicking
         Me.dtpH_DlvrDate.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
         Me.dtpH_DlvrDate.Location = New System.Drawing.Point(79, 169)
         Me.dtpH_DlvrDate.Name = "dtpH_DlvrDate"
-        Me.dtpH_DlvrDate.Size = New System.Drawing.Size(155, D_LV_COUNTRY_ORIGIN)
+        Me.dtpH_DlvrDate.Size = New System.Drawing.Size(155, 22)
         Me.dtpH_DlvrDate.TabIndex = 6
         '
         'Label10
@@ -588,7 +588,7 @@ Partial Public Class frmPicking
         Me.txtH_Customer.Location = New System.Drawing.Point(78, 115)
         Me.txtH_Customer.Name = "txtH_Customer"
         Me.txtH_Customer.ReadOnly = True
-        Me.txtH_Customer.Size = New System.Drawing.Size(155, D_LV_OWNER)
+        Me.txtH_Customer.Size = New System.Drawing.Size(155, 21)
         Me.txtH_Customer.TabIndex = 4
         Me.txtH_Customer.Tag_Validating = ""
         '
@@ -612,7 +612,7 @@ Partial Public Class frmPicking
         Me.txtH_Status.Location = New System.Drawing.Point(78, 88)
         Me.txtH_Status.Name = "txtH_Status"
         Me.txtH_Status.ReadOnly = True
-        Me.txtH_Status.Size = New System.Drawing.Size(155, D_LV_OWNER)
+        Me.txtH_Status.Size = New System.Drawing.Size(155, 21)
         Me.txtH_Status.TabIndex = 3
         Me.txtH_Status.Tag_Validating = ""
         '
@@ -634,7 +634,7 @@ Partial Public Class frmPicking
         Me.txtH_WONo.HelpURL = Nothing
         Me.txtH_WONo.Location = New System.Drawing.Point(79, 61)
         Me.txtH_WONo.Name = "txtH_WONo"
-        Me.txtH_WONo.Size = New System.Drawing.Size(125, D_LV_OWNER)
+        Me.txtH_WONo.Size = New System.Drawing.Size(125, 21)
         Me.txtH_WONo.TabIndex = 2
         Me.txtH_WONo.Tag_Validating = ""
         '
@@ -645,8 +645,8 @@ Partial Public Class frmPicking
         Me.btnH_WONo.HelpURL = Nothing
         Me.btnH_WONo.Location = New System.Drawing.Point(8, 61)
         Me.btnH_WONo.Name = "btnH_WONo"
-        Me.btnH_WONo.Size = New System.Drawing.Size(65, D_LV_OWNER)
-        Me.btnH_WONo.TabIndex = D_LV_SD_UDF4
+        Me.btnH_WONo.Size = New System.Drawing.Size(65, 21)
+        Me.btnH_WONo.TabIndex = 51
         Me.btnH_WONo.Text = "WO #"
         '
         'txtH_Client
@@ -658,7 +658,7 @@ Partial Public Class frmPicking
         Me.txtH_Client.HelpURL = Nothing
         Me.txtH_Client.Location = New System.Drawing.Point(78, 7)
         Me.txtH_Client.Name = "txtH_Client"
-        Me.txtH_Client.Size = New System.Drawing.Size(155, D_LV_OWNER)
+        Me.txtH_Client.Size = New System.Drawing.Size(155, 21)
         Me.txtH_Client.TabIndex = 0
         Me.txtH_Client.Tag_Validating = ""
         '
@@ -669,8 +669,8 @@ Partial Public Class frmPicking
         Me.btnH_Client.HelpURL = Nothing
         Me.btnH_Client.Location = New System.Drawing.Point(7, 7)
         Me.btnH_Client.Name = "btnH_Client"
-        Me.btnH_Client.Size = New System.Drawing.Size(65, D_LV_OWNER)
-        Me.btnH_Client.TabIndex = D_LV_EXPIRY_DATE
+        Me.btnH_Client.Size = New System.Drawing.Size(65, 21)
+        Me.btnH_Client.TabIndex = 30
         Me.btnH_Client.Text = "Client"
         '
         'PanelB
@@ -678,7 +678,7 @@ Partial Public Class frmPicking
         Me.PanelB.Controls.Add(Me.btnH_Get)
         Me.PanelB.Location = New System.Drawing.Point(172, 208)
         Me.PanelB.Name = "PanelB"
-        Me.PanelB.Size = New System.Drawing.Size(61, D_LV_PPQ_QTY)
+        Me.PanelB.Size = New System.Drawing.Size(61, 24)
         '
         'btnH_Get
         '
@@ -688,7 +688,7 @@ Partial Public Class frmPicking
         Me.btnH_Get.HelpURL = Nothing
         Me.btnH_Get.Location = New System.Drawing.Point(0, 0)
         Me.btnH_Get.Name = "btnH_Get"
-        Me.btnH_Get.Size = New System.Drawing.Size(D_LV_SD_UDF7, D_LV_OWNER)
+        Me.btnH_Get.Size = New System.Drawing.Size(54, 21)
         Me.btnH_Get.TabIndex = 69
         Me.btnH_Get.Text = "Get"
         '
@@ -697,7 +697,7 @@ Partial Public Class frmPicking
         Me.PanelA.Controls.Add(Me.btnH_Clear)
         Me.PanelA.Location = New System.Drawing.Point(7, 208)
         Me.PanelA.Name = "PanelA"
-        Me.PanelA.Size = New System.Drawing.Size(61, D_LV_PPQ_QTY)
+        Me.PanelA.Size = New System.Drawing.Size(61, 24)
         '
         'btnH_Clear
         '
@@ -706,7 +706,7 @@ Partial Public Class frmPicking
         Me.btnH_Clear.HelpURL = Nothing
         Me.btnH_Clear.Location = New System.Drawing.Point(0, 0)
         Me.btnH_Clear.Name = "btnH_Clear"
-        Me.btnH_Clear.Size = New System.Drawing.Size(D_LV_SD_SERIAL_NO, D_LV_OWNER)
+        Me.btnH_Clear.Size = New System.Drawing.Size(60, 21)
         Me.btnH_Clear.TabIndex = 69
         Me.btnH_Clear.Text = "Clear"
         '
@@ -745,7 +745,7 @@ Partial Public Class frmPicking
         Me.btnD_DescriptionToggle.HelpURL = Nothing
         Me.btnD_DescriptionToggle.Location = New System.Drawing.Point(194, 185)
         Me.btnD_DescriptionToggle.Name = "btnD_DescriptionToggle"
-        Me.btnD_DescriptionToggle.Size = New System.Drawing.Size(D_LV_MFG_DATE, D_LV_SUPPLIER)
+        Me.btnD_DescriptionToggle.Size = New System.Drawing.Size(31, 20)
         Me.btnD_DescriptionToggle.TabIndex = 105
         Me.btnD_DescriptionToggle.Text = "..."
         '
@@ -760,7 +760,7 @@ Partial Public Class frmPicking
         Me.txtD_ItemDescription.Location = New System.Drawing.Point(69, 165)
         Me.txtD_ItemDescription.Name = "txtD_ItemDescription"
         Me.txtD_ItemDescription.ReadOnly = True
-        Me.txtD_ItemDescription.Size = New System.Drawing.Size(156, D_LV_OWNER)
+        Me.txtD_ItemDescription.Size = New System.Drawing.Size(156, 21)
         Me.txtD_ItemDescription.TabIndex = 134
         Me.txtD_ItemDescription.Tag_Validating = ""
         Me.txtD_ItemDescription.WordWrap = False
@@ -776,7 +776,7 @@ Partial Public Class frmPicking
         Me.cboD_ItemDisplayMode.HelpURL = Nothing
         Me.cboD_ItemDisplayMode.Location = New System.Drawing.Point(3, 3)
         Me.cboD_ItemDisplayMode.Name = "cboD_ItemDisplayMode"
-        Me.cboD_ItemDisplayMode.Size = New System.Drawing.Size(145, D_LV_SUPPLIER)
+        Me.cboD_ItemDisplayMode.Size = New System.Drawing.Size(145, 20)
         Me.cboD_ItemDisplayMode.TabIndex = 118
         Me.cboD_ItemDisplayMode.Tag_Validating = ""
         '
@@ -788,7 +788,7 @@ Partial Public Class frmPicking
         Me.btnD_Select.HelpURL = Nothing
         Me.btnD_Select.Location = New System.Drawing.Point(164, 222)
         Me.btnD_Select.Name = "btnD_Select"
-        Me.btnD_Select.Size = New System.Drawing.Size(61, D_LV_SUPPLIER)
+        Me.btnD_Select.Size = New System.Drawing.Size(61, 20)
         Me.btnD_Select.TabIndex = 110
         Me.btnD_Select.Text = "Select"
         '

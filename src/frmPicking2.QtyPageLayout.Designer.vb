@@ -7,7 +7,7 @@ Partial Public Class frmPicking2
 
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponentPart2()
         Me.lvwOI_Listview.FullRowSelect = True
-        Me.lvwOI_Listview.Location = New System.Drawing.Point(0, D_LV_UDF3)
+        Me.lvwOI_Listview.Location = New System.Drawing.Point(0, 27)
         Me.lvwOI_Listview.Name = "lvwOI_Listview"
         Me.lvwOI_Listview.Size = New System.Drawing.Size(240, 134)
         Me.lvwOI_Listview.TabIndex = 106
@@ -18,7 +18,7 @@ Partial Public Class frmPicking2
         Me.lblOI_UOM.HelpURL = Nothing
         Me.lblOI_UOM.Location = New System.Drawing.Point(168, 225)
         Me.lblOI_UOM.Name = "lblOI_UOM"
-        Me.lblOI_UOM.Size = New System.Drawing.Size(61, D_LV_ITEM_CLASS)
+        Me.lblOI_UOM.Size = New System.Drawing.Size(61, 19)
         Me.lblOI_UOM.Text = "uom"
         '
         'tabOrderItemDetails
@@ -64,9 +64,9 @@ Partial Public Class frmPicking2
         Me.txtTQ_Value.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.txtTQ_Value.HelpCaption = Nothing
         Me.txtTQ_Value.HelpURL = Nothing
-        Me.txtTQ_Value.Location = New System.Drawing.Point(60, D_LV_UDF5)
+        Me.txtTQ_Value.Location = New System.Drawing.Point(60, 29)
         Me.txtTQ_Value.Name = "txtTQ_Value"
-        Me.txtTQ_Value.Size = New System.Drawing.Size(173, D_LV_ITEM_CLASS)
+        Me.txtTQ_Value.Size = New System.Drawing.Size(173, 19)
         Me.txtTQ_Value.TabIndex = 158
         Me.txtTQ_Value.Tag_Validating = ""
         '
@@ -76,9 +76,9 @@ Partial Public Class frmPicking2
         Me.btnTQ_Param.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
         Me.btnTQ_Param.HelpCaption = Nothing
         Me.btnTQ_Param.HelpURL = Nothing
-        Me.btnTQ_Param.Location = New System.Drawing.Point(4, D_LV_UDF5)
+        Me.btnTQ_Param.Location = New System.Drawing.Point(4, 29)
         Me.btnTQ_Param.Name = "btnTQ_Param"
-        Me.btnTQ_Param.Size = New System.Drawing.Size(54, D_LV_ITEM_CLASS)
+        Me.btnTQ_Param.Size = New System.Drawing.Size(54, 19)
         Me.btnTQ_Param.TabIndex = 157
         Me.btnTQ_Param.Text = "?"
         '
@@ -101,7 +101,7 @@ Partial Public Class frmPicking2
         Me.btnTQ_ViewPallet.HelpURL = Nothing
         Me.btnTQ_ViewPallet.Location = New System.Drawing.Point(4, 3)
         Me.btnTQ_ViewPallet.Name = "btnTQ_ViewPallet"
-        Me.btnTQ_ViewPallet.Size = New System.Drawing.Size(D_LV_UDF2, D_LV_SUPPLIER)
+        Me.btnTQ_ViewPallet.Size = New System.Drawing.Size(26, 20)
         Me.btnTQ_ViewPallet.TabIndex = 61
         Me.btnTQ_ViewPallet.Text = "P#"
         '
@@ -113,7 +113,7 @@ Partial Public Class frmPicking2
         Me.btnTQ_Clear.HelpURL = Nothing
         Me.btnTQ_Clear.Location = New System.Drawing.Point(7, 222)
         Me.btnTQ_Clear.Name = "btnTQ_Clear"
-        Me.btnTQ_Clear.Size = New System.Drawing.Size(44, D_LV_SUPPLIER)
+        Me.btnTQ_Clear.Size = New System.Drawing.Size(44, 20)
         Me.btnTQ_Clear.TabIndex = 96
         Me.btnTQ_Clear.Text = "Clear"
         '
@@ -128,7 +128,7 @@ Partial Public Class frmPicking2
         Me.cboTQ_PackPalletNo.HelpURL = Nothing
         Me.cboTQ_PackPalletNo.Location = New System.Drawing.Point(60, 3)
         Me.cboTQ_PackPalletNo.Name = "cboTQ_PackPalletNo"
-        Me.cboTQ_PackPalletNo.Size = New System.Drawing.Size(173, D_LV_SUPPLIER)
+        Me.cboTQ_PackPalletNo.Size = New System.Drawing.Size(173, 20)
         Me.cboTQ_PackPalletNo.TabIndex = 0
         Me.cboTQ_PackPalletNo.Tag_Validating = ""
         '
@@ -139,7 +139,7 @@ Partial Public Class frmPicking2
         Me.btnTQ_NewPallet.HelpURL = Nothing
         Me.btnTQ_NewPallet.Location = New System.Drawing.Point(40, 3)
         Me.btnTQ_NewPallet.Name = "btnTQ_NewPallet"
-        Me.btnTQ_NewPallet.Size = New System.Drawing.Size(D_LV_ITEM_COLOR, D_LV_SUPPLIER)
+        Me.btnTQ_NewPallet.Size = New System.Drawing.Size(18, 20)
         Me.btnTQ_NewPallet.TabIndex = 60
         Me.btnTQ_NewPallet.Text = "N"
         '
@@ -151,7 +151,7 @@ Partial Public Class frmPicking2
         Me.btnTQ_Pick.HelpURL = Nothing
         Me.btnTQ_Pick.Location = New System.Drawing.Point(189, 222)
         Me.btnTQ_Pick.Name = "btnTQ_Pick"
-        Me.btnTQ_Pick.Size = New System.Drawing.Size(52, D_LV_SUPPLIER)
+        Me.btnTQ_Pick.Size = New System.Drawing.Size(52, 20)
         Me.btnTQ_Pick.TabIndex = 95
         Me.btnTQ_Pick.Text = "Pick"
         '
@@ -175,7 +175,7 @@ Partial Public Class frmPicking2
         Me.btnTQ_Attr.HelpURL = Nothing
         Me.btnTQ_Attr.Location = New System.Drawing.Point(66, 222)
         Me.btnTQ_Attr.Name = "btnTQ_Attr"
-        Me.btnTQ_Attr.Size = New System.Drawing.Size(15, D_LV_SUPPLIER)
+        Me.btnTQ_Attr.Size = New System.Drawing.Size(15, 20)
         Me.btnTQ_Attr.TabIndex = 147
         Me.btnTQ_Attr.Text = "A"
         '
@@ -187,7 +187,7 @@ Partial Public Class frmPicking2
         Me.btnTQ_Details.HelpURL = Nothing
         Me.btnTQ_Details.Location = New System.Drawing.Point(46, 222)
         Me.btnTQ_Details.Name = "btnTQ_Details"
-        Me.btnTQ_Details.Size = New System.Drawing.Size(15, D_LV_SUPPLIER)
+        Me.btnTQ_Details.Size = New System.Drawing.Size(15, 20)
         Me.btnTQ_Details.TabIndex = 116
         Me.btnTQ_Details.Text = "D"
         '
@@ -197,9 +197,9 @@ Partial Public Class frmPicking2
         Me.btnTQ_Header.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
         Me.btnTQ_Header.HelpCaption = Nothing
         Me.btnTQ_Header.HelpURL = Nothing
-        Me.btnTQ_Header.Location = New System.Drawing.Point(D_LV_UDF2, 222)
+        Me.btnTQ_Header.Location = New System.Drawing.Point(26, 222)
         Me.btnTQ_Header.Name = "btnTQ_Header"
-        Me.btnTQ_Header.Size = New System.Drawing.Size(15, D_LV_SUPPLIER)
+        Me.btnTQ_Header.Size = New System.Drawing.Size(15, 20)
         Me.btnTQ_Header.TabIndex = 115
         Me.btnTQ_Header.Text = "H"
         '
@@ -211,7 +211,7 @@ Partial Public Class frmPicking2
         Me.btnTQ_Back.HelpURL = Nothing
         Me.btnTQ_Back.Location = New System.Drawing.Point(6, 222)
         Me.btnTQ_Back.Name = "btnTQ_Back"
-        Me.btnTQ_Back.Size = New System.Drawing.Size(15, D_LV_SUPPLIER)
+        Me.btnTQ_Back.Size = New System.Drawing.Size(15, 20)
         Me.btnTQ_Back.TabIndex = 97
         Me.btnTQ_Back.Text = "<"
         '
@@ -244,7 +244,7 @@ Partial Public Class frmPicking2
         Me.Panel1.Controls.Add(Me.CsLabel20)
         Me.Panel1.Controls.Add(Me.CsLabel35)
         Me.Panel1.Controls.Add(Me.CsLabel16)
-        Me.Panel1.Location = New System.Drawing.Point(0, D_LV_UDF1)
+        Me.Panel1.Location = New System.Drawing.Point(0, 25)
         Me.Panel1.Name = "Panel1"
         Me.Panel1.Size = New System.Drawing.Size(240, 190)
         '
@@ -255,7 +255,7 @@ Partial Public Class frmPicking2
         Me.btnTQ_Serial.HelpURL = Nothing
         Me.btnTQ_Serial.Location = New System.Drawing.Point(100, 168)
         Me.btnTQ_Serial.Name = "btnTQ_Serial"
-        Me.btnTQ_Serial.Size = New System.Drawing.Size(D_LV_ITEM_COLOR, D_LV_ITEM_CLASS)
+        Me.btnTQ_Serial.Size = New System.Drawing.Size(18, 19)
         Me.btnTQ_Serial.TabIndex = 181
         Me.btnTQ_Serial.Text = "S"
         Me.btnTQ_Serial.Visible = False
@@ -272,7 +272,7 @@ Partial Public Class frmPicking2
         Me.txtTQ_WOZoneFrom.Location = New System.Drawing.Point(150, 62)
         Me.txtTQ_WOZoneFrom.Name = "txtTQ_WOZoneFrom"
         Me.txtTQ_WOZoneFrom.ReadOnly = True
-        Me.txtTQ_WOZoneFrom.Size = New System.Drawing.Size(83, D_LV_ITEM_CLASS)
+        Me.txtTQ_WOZoneFrom.Size = New System.Drawing.Size(83, 19)
         Me.txtTQ_WOZoneFrom.TabIndex = 173
         Me.txtTQ_WOZoneFrom.Tag_Validating = ""
         '
@@ -281,9 +281,9 @@ Partial Public Class frmPicking2
         Me.btnTQ_QtyBal.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.btnTQ_QtyBal.HelpCaption = Nothing
         Me.btnTQ_QtyBal.HelpURL = Nothing
-        Me.btnTQ_QtyBal.Location = New System.Drawing.Point(3, D_LV_COUNTRY_ORIGIN)
+        Me.btnTQ_QtyBal.Location = New System.Drawing.Point(3, 22)
         Me.btnTQ_QtyBal.Name = "btnTQ_QtyBal"
-        Me.btnTQ_QtyBal.Size = New System.Drawing.Size(54, D_LV_ITEM_CLASS)
+        Me.btnTQ_QtyBal.Size = New System.Drawing.Size(54, 19)
         Me.btnTQ_QtyBal.TabIndex = 165
         Me.btnTQ_QtyBal.Text = "Qty Bal"
         '
@@ -295,7 +295,7 @@ Partial Public Class frmPicking2
         Me.btnTQ_Item.HelpURL = Nothing
         Me.btnTQ_Item.Location = New System.Drawing.Point(3, 102)
         Me.btnTQ_Item.Name = "btnTQ_Item"
-        Me.btnTQ_Item.Size = New System.Drawing.Size(54, D_LV_ITEM_CLASS)
+        Me.btnTQ_Item.Size = New System.Drawing.Size(54, 19)
         Me.btnTQ_Item.TabIndex = 156
         Me.btnTQ_Item.Text = "Item"
         '
@@ -310,7 +310,7 @@ Partial Public Class frmPicking2
         Me.txtTQ_PalletNo.HelpURL = Nothing
         Me.txtTQ_PalletNo.Location = New System.Drawing.Point(59, 143)
         Me.txtTQ_PalletNo.Name = "txtTQ_PalletNo"
-        Me.txtTQ_PalletNo.Size = New System.Drawing.Size(174, D_LV_ITEM_CLASS)
+        Me.txtTQ_PalletNo.Size = New System.Drawing.Size(174, 19)
         Me.txtTQ_PalletNo.TabIndex = 2
         Me.txtTQ_PalletNo.Tag_Validating = ""
         '
@@ -326,7 +326,7 @@ Partial Public Class frmPicking2
         Me.txtTQ_WOPalletFrom.Location = New System.Drawing.Point(59, 82)
         Me.txtTQ_WOPalletFrom.Name = "txtTQ_WOPalletFrom"
         Me.txtTQ_WOPalletFrom.ReadOnly = True
-        Me.txtTQ_WOPalletFrom.Size = New System.Drawing.Size(174, D_LV_ITEM_CLASS)
+        Me.txtTQ_WOPalletFrom.Size = New System.Drawing.Size(174, 19)
         Me.txtTQ_WOPalletFrom.TabIndex = 136
         Me.txtTQ_WOPalletFrom.Tag_Validating = ""
         '
@@ -340,7 +340,7 @@ Partial Public Class frmPicking2
         Me.txtTQ_UOM.HelpURL = Nothing
         Me.txtTQ_UOM.Location = New System.Drawing.Point(178, 168)
         Me.txtTQ_UOM.Name = "txtTQ_UOM"
-        Me.txtTQ_UOM.Size = New System.Drawing.Size(55, D_LV_ITEM_CLASS)
+        Me.txtTQ_UOM.Size = New System.Drawing.Size(55, 19)
         Me.txtTQ_UOM.TabIndex = 4
         Me.txtTQ_UOM.Tag_Validating = ""
         '
@@ -351,7 +351,7 @@ Partial Public Class frmPicking2
         Me.btnTQ_UOM.HelpURL = Nothing
         Me.btnTQ_UOM.Location = New System.Drawing.Point(140, 168)
         Me.btnTQ_UOM.Name = "btnTQ_UOM"
-        Me.btnTQ_UOM.Size = New System.Drawing.Size(D_LV_REMARK, D_LV_ITEM_CLASS)
+        Me.btnTQ_UOM.Size = New System.Drawing.Size(35, 19)
         Me.btnTQ_UOM.TabIndex = 126
         Me.btnTQ_UOM.Text = "UOM"
         '
@@ -362,7 +362,7 @@ Partial Public Class frmPicking2
         Me.btnTQ_Location.HelpURL = Nothing
         Me.btnTQ_Location.Location = New System.Drawing.Point(40, 62)
         Me.btnTQ_Location.Name = "btnTQ_Location"
-        Me.btnTQ_Location.Size = New System.Drawing.Size(D_LV_ITEM_COLOR, D_LV_ITEM_CLASS)
+        Me.btnTQ_Location.Size = New System.Drawing.Size(18, 19)
         Me.btnTQ_Location.TabIndex = 117
         Me.btnTQ_Location.Text = "?"
         Me.btnTQ_Location.Visible = False
@@ -378,7 +378,7 @@ Partial Public Class frmPicking2
         Me.txtTQ_Location.HelpURL = Nothing
         Me.txtTQ_Location.Location = New System.Drawing.Point(59, 122)
         Me.txtTQ_Location.Name = "txtTQ_Location"
-        Me.txtTQ_Location.Size = New System.Drawing.Size(149, D_LV_ITEM_CLASS)
+        Me.txtTQ_Location.Size = New System.Drawing.Size(149, 19)
         Me.txtTQ_Location.TabIndex = 1
         Me.txtTQ_Location.Tag_Validating = ""
         '
@@ -394,7 +394,7 @@ Partial Public Class frmPicking2
         Me.txtTQ_WOLocationFrom.Location = New System.Drawing.Point(60, 62)
         Me.txtTQ_WOLocationFrom.Name = "txtTQ_WOLocationFrom"
         Me.txtTQ_WOLocationFrom.ReadOnly = True
-        Me.txtTQ_WOLocationFrom.Size = New System.Drawing.Size(84, D_LV_ITEM_CLASS)
+        Me.txtTQ_WOLocationFrom.Size = New System.Drawing.Size(84, 19)
         Me.txtTQ_WOLocationFrom.TabIndex = 109
         Me.txtTQ_WOLocationFrom.Tag_Validating = ""
         '
@@ -410,7 +410,7 @@ Partial Public Class frmPicking2
         Me.txtTQ_ItemDescription.Location = New System.Drawing.Point(3, 2)
         Me.txtTQ_ItemDescription.Name = "txtTQ_ItemDescription"
         Me.txtTQ_ItemDescription.ReadOnly = True
-        Me.txtTQ_ItemDescription.Size = New System.Drawing.Size(230, D_LV_ITEM_CLASS)
+        Me.txtTQ_ItemDescription.Size = New System.Drawing.Size(230, 19)
         Me.txtTQ_ItemDescription.TabIndex = 101
         Me.txtTQ_ItemDescription.Tag_Validating = Nothing
         Me.txtTQ_ItemDescription.WordWrap = False
@@ -421,7 +421,7 @@ Partial Public Class frmPicking2
         Me.chkTQ_BondedStatus.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.chkTQ_BondedStatus.Location = New System.Drawing.Point(150, 42)
         Me.chkTQ_BondedStatus.Name = "chkTQ_BondedStatus"
-        Me.chkTQ_BondedStatus.Size = New System.Drawing.Size(74, D_LV_SUPPLIER)
+        Me.chkTQ_BondedStatus.Size = New System.Drawing.Size(74, 20)
         Me.chkTQ_BondedStatus.TabIndex = 98
         Me.chkTQ_BondedStatus.Text = "Bonded"
         '
@@ -437,7 +437,7 @@ Partial Public Class frmPicking2
         Me.txtTQ_Grade.Location = New System.Drawing.Point(60, 42)
         Me.txtTQ_Grade.Name = "txtTQ_Grade"
         Me.txtTQ_Grade.ReadOnly = True
-        Me.txtTQ_Grade.Size = New System.Drawing.Size(84, D_LV_ITEM_CLASS)
+        Me.txtTQ_Grade.Size = New System.Drawing.Size(84, 19)
         Me.txtTQ_Grade.TabIndex = 93
         Me.txtTQ_Grade.Tag_Validating = ""
         '
@@ -452,12 +452,12 @@ Partial Public Class frmPicking2
         Me.txtTQ_Qty.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.txtTQ_Qty.HelpCaption = Nothing
         Me.txtTQ_Qty.HelpURL = Nothing
-        Me.txtTQ_Qty.Location = New System.Drawing.Point(D_LV_UDF2, 168)
+        Me.txtTQ_Qty.Location = New System.Drawing.Point(26, 168)
         Me.txtTQ_Qty.Name = "txtTQ_Qty"
         Me.txtTQ_Qty.ShowInvalidNumbersInRed = True
         Me.txtTQ_Qty.ShowInvalidNumericErrorMessage = True
         Me.txtTQ_Qty.ShowNegativeNumbersInRead = True
-        Me.txtTQ_Qty.Size = New System.Drawing.Size(71, D_LV_ITEM_CLASS)
+        Me.txtTQ_Qty.Size = New System.Drawing.Size(71, 19)
         Me.txtTQ_Qty.TabIndex = 3
         Me.txtTQ_Qty.Tag_Validating = ""
         '
@@ -467,9 +467,9 @@ Partial Public Class frmPicking2
         Me.lblTQ_WOUOM.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.lblTQ_WOUOM.HelpCaption = Nothing
         Me.lblTQ_WOUOM.HelpURL = Nothing
-        Me.lblTQ_WOUOM.Location = New System.Drawing.Point(172, D_LV_COUNTRY_ORIGIN)
+        Me.lblTQ_WOUOM.Location = New System.Drawing.Point(172, 22)
         Me.lblTQ_WOUOM.Name = "lblTQ_WOUOM"
-        Me.lblTQ_WOUOM.Size = New System.Drawing.Size(61, D_LV_OWNER)
+        Me.lblTQ_WOUOM.Size = New System.Drawing.Size(61, 21)
         Me.lblTQ_WOUOM.Text = "uom"
         '
         'txtTQ_WOQtyOpen
@@ -481,10 +481,10 @@ Partial Public Class frmPicking2
         Me.txtTQ_WOQtyOpen.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.txtTQ_WOQtyOpen.HelpCaption = Nothing
         Me.txtTQ_WOQtyOpen.HelpURL = Nothing
-        Me.txtTQ_WOQtyOpen.Location = New System.Drawing.Point(60, D_LV_COUNTRY_ORIGIN)
+        Me.txtTQ_WOQtyOpen.Location = New System.Drawing.Point(60, 22)
         Me.txtTQ_WOQtyOpen.Name = "txtTQ_WOQtyOpen"
         Me.txtTQ_WOQtyOpen.ReadOnly = True
-        Me.txtTQ_WOQtyOpen.Size = New System.Drawing.Size(84, D_LV_ITEM_CLASS)
+        Me.txtTQ_WOQtyOpen.Size = New System.Drawing.Size(84, 19)
         Me.txtTQ_WOQtyOpen.TabIndex = 87
         Me.txtTQ_WOQtyOpen.Tag_Validating = ""
         '
@@ -498,7 +498,7 @@ Partial Public Class frmPicking2
         Me.txtTQ_ItemNo.HelpURL = Nothing
         Me.txtTQ_ItemNo.Location = New System.Drawing.Point(60, 102)
         Me.txtTQ_ItemNo.Name = "txtTQ_ItemNo"
-        Me.txtTQ_ItemNo.Size = New System.Drawing.Size(173, D_LV_ITEM_CLASS)
+        Me.txtTQ_ItemNo.Size = New System.Drawing.Size(173, 19)
         Me.txtTQ_ItemNo.TabIndex = 0
         Me.txtTQ_ItemNo.Tag_Validating = ""
         '
@@ -509,7 +509,7 @@ Partial Public Class frmPicking2
         Me.CsLabel17.HelpURL = Nothing
         Me.CsLabel17.Location = New System.Drawing.Point(4, 42)
         Me.CsLabel17.Name = "CsLabel17"
-        Me.CsLabel17.Size = New System.Drawing.Size(68, D_LV_OWNER)
+        Me.CsLabel17.Size = New System.Drawing.Size(68, 21)
         Me.CsLabel17.Text = "Grade"
         '
         'CsLabel18
@@ -519,7 +519,7 @@ Partial Public Class frmPicking2
         Me.CsLabel18.HelpURL = Nothing
         Me.CsLabel18.Location = New System.Drawing.Point(3, 82)
         Me.CsLabel18.Name = "CsLabel18"
-        Me.CsLabel18.Size = New System.Drawing.Size(68, D_LV_OWNER)
+        Me.CsLabel18.Size = New System.Drawing.Size(68, 21)
         Me.CsLabel18.Text = "Pallet Fr"
         '
         'CsLabel19
@@ -529,7 +529,7 @@ Partial Public Class frmPicking2
         Me.CsLabel19.HelpURL = Nothing
         Me.CsLabel19.Location = New System.Drawing.Point(4, 62)
         Me.CsLabel19.Name = "CsLabel19"
-        Me.CsLabel19.Size = New System.Drawing.Size(68, D_LV_OWNER)
+        Me.CsLabel19.Size = New System.Drawing.Size(68, 21)
         Me.CsLabel19.Text = "Loc Fr"
         '
         'CsLabel20
@@ -539,7 +539,7 @@ Partial Public Class frmPicking2
         Me.CsLabel20.HelpURL = Nothing
         Me.CsLabel20.Location = New System.Drawing.Point(3, 122)
         Me.CsLabel20.Name = "CsLabel20"
-        Me.CsLabel20.Size = New System.Drawing.Size(68, D_LV_OWNER)
+        Me.CsLabel20.Size = New System.Drawing.Size(68, 21)
         Me.CsLabel20.Text = "Loc Fr"
         '
         'CsLabel35
@@ -549,7 +549,7 @@ Partial Public Class frmPicking2
         Me.CsLabel35.HelpURL = Nothing
         Me.CsLabel35.Location = New System.Drawing.Point(3, 143)
         Me.CsLabel35.Name = "CsLabel35"
-        Me.CsLabel35.Size = New System.Drawing.Size(68, D_LV_OWNER)
+        Me.CsLabel35.Size = New System.Drawing.Size(68, 21)
         Me.CsLabel35.Text = "Pallet Fr"
         '
         'CsLabel16
@@ -559,7 +559,7 @@ Partial Public Class frmPicking2
         Me.CsLabel16.HelpURL = Nothing
         Me.CsLabel16.Location = New System.Drawing.Point(3, 168)
         Me.CsLabel16.Name = "CsLabel16"
-        Me.CsLabel16.Size = New System.Drawing.Size(D_LV_EXPIRY_DATE, D_LV_ITEM_CLASS)
+        Me.CsLabel16.Size = New System.Drawing.Size(30, 19)
         Me.CsLabel16.Text = "Qty"
         '
         'tabAttribute1
@@ -597,7 +597,7 @@ Partial Public Class frmPicking2
         Me.chkA1_Acknowledge.BackColor = System.Drawing.Color.GreenYellow
         Me.chkA1_Acknowledge.Location = New System.Drawing.Point(125, 221)
         Me.chkA1_Acknowledge.Name = "chkA1_Acknowledge"
-        Me.chkA1_Acknowledge.Size = New System.Drawing.Size(107, D_LV_SUPPLIER)
+        Me.chkA1_Acknowledge.Size = New System.Drawing.Size(107, 20)
         Me.chkA1_Acknowledge.TabIndex = 136
         Me.chkA1_Acknowledge.Text = "Acknowledge"
         '
@@ -612,7 +612,7 @@ Partial Public Class frmPicking2
         Me.txtA1_CustomLotNo.Location = New System.Drawing.Point(68, 187)
         Me.txtA1_CustomLotNo.Name = "txtA1_CustomLotNo"
         Me.txtA1_CustomLotNo.ReadOnly = True
-        Me.txtA1_CustomLotNo.Size = New System.Drawing.Size(157, D_LV_OWNER)
+        Me.txtA1_CustomLotNo.Size = New System.Drawing.Size(157, 21)
         Me.txtA1_CustomLotNo.TabIndex = 126
         Me.txtA1_CustomLotNo.Tag_Validating = ""
         '
@@ -624,7 +624,7 @@ Partial Public Class frmPicking2
         Me.btnA1_Trx.HelpURL = Nothing
         Me.btnA1_Trx.Location = New System.Drawing.Point(66, 222)
         Me.btnA1_Trx.Name = "btnA1_Trx"
-        Me.btnA1_Trx.Size = New System.Drawing.Size(15, D_LV_SUPPLIER)
+        Me.btnA1_Trx.Size = New System.Drawing.Size(15, 20)
         Me.btnA1_Trx.TabIndex = 116
         Me.btnA1_Trx.Text = "T"
         '
@@ -636,7 +636,7 @@ Partial Public Class frmPicking2
         Me.btnA1_Details.HelpURL = Nothing
         Me.btnA1_Details.Location = New System.Drawing.Point(46, 222)
         Me.btnA1_Details.Name = "btnA1_Details"
-        Me.btnA1_Details.Size = New System.Drawing.Size(15, D_LV_SUPPLIER)
+        Me.btnA1_Details.Size = New System.Drawing.Size(15, 20)
         Me.btnA1_Details.TabIndex = 115
         Me.btnA1_Details.Text = "D"
         '
@@ -646,9 +646,9 @@ Partial Public Class frmPicking2
         Me.btnA1_Header.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
         Me.btnA1_Header.HelpCaption = Nothing
         Me.btnA1_Header.HelpURL = Nothing
-        Me.btnA1_Header.Location = New System.Drawing.Point(D_LV_UDF2, 222)
+        Me.btnA1_Header.Location = New System.Drawing.Point(26, 222)
         Me.btnA1_Header.Name = "btnA1_Header"
-        Me.btnA1_Header.Size = New System.Drawing.Size(15, D_LV_SUPPLIER)
+        Me.btnA1_Header.Size = New System.Drawing.Size(15, 20)
         Me.btnA1_Header.TabIndex = 99
         Me.btnA1_Header.Text = "H"
         '
@@ -658,7 +658,7 @@ Partial Public Class frmPicking2
         Me.CsLabel9.HelpURL = Nothing
         Me.CsLabel9.Location = New System.Drawing.Point(6, 187)
         Me.CsLabel9.Name = "CsLabel9"
-        Me.CsLabel9.Size = New System.Drawing.Size(59, D_LV_OWNER)
+        Me.CsLabel9.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel9.Text = "C. Lot #"
         '
         'CsLabel7
@@ -667,7 +667,7 @@ Partial Public Class frmPicking2
         Me.CsLabel7.HelpURL = Nothing
         Me.CsLabel7.Location = New System.Drawing.Point(5, 165)
         Me.CsLabel7.Name = "CsLabel7"
-        Me.CsLabel7.Size = New System.Drawing.Size(59, D_LV_OWNER)
+        Me.CsLabel7.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel7.Text = "Country"
         '
         'txtA1_CountryOrigin
@@ -681,7 +681,7 @@ Partial Public Class frmPicking2
         Me.txtA1_CountryOrigin.Location = New System.Drawing.Point(68, 164)
         Me.txtA1_CountryOrigin.Name = "txtA1_CountryOrigin"
         Me.txtA1_CountryOrigin.ReadOnly = True
-        Me.txtA1_CountryOrigin.Size = New System.Drawing.Size(157, D_LV_OWNER)
+        Me.txtA1_CountryOrigin.Size = New System.Drawing.Size(157, 21)
         Me.txtA1_CountryOrigin.TabIndex = 64
         Me.txtA1_CountryOrigin.Tag_Validating = ""
         '
@@ -693,7 +693,7 @@ Partial Public Class frmPicking2
         Me.btnA1_Back.HelpURL = Nothing
         Me.btnA1_Back.Location = New System.Drawing.Point(6, 222)
         Me.btnA1_Back.Name = "btnA1_Back"
-        Me.btnA1_Back.Size = New System.Drawing.Size(15, D_LV_SUPPLIER)
+        Me.btnA1_Back.Size = New System.Drawing.Size(15, 20)
         Me.btnA1_Back.TabIndex = 67
         Me.btnA1_Back.Text = "<"
         '
@@ -703,7 +703,7 @@ Partial Public Class frmPicking2
         Me.CsLabel6.HelpURL = Nothing
         Me.CsLabel6.Location = New System.Drawing.Point(5, 141)
         Me.CsLabel6.Name = "CsLabel6"
-        Me.CsLabel6.Size = New System.Drawing.Size(59, D_LV_OWNER)
+        Me.CsLabel6.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel6.Text = "Class"
         '
         'txtA1_ItemSize
@@ -717,7 +717,7 @@ Partial Public Class frmPicking2
         Me.txtA1_ItemSize.Location = New System.Drawing.Point(68, 95)
         Me.txtA1_ItemSize.Name = "txtA1_ItemSize"
         Me.txtA1_ItemSize.ReadOnly = True
-        Me.txtA1_ItemSize.Size = New System.Drawing.Size(157, D_LV_OWNER)
+        Me.txtA1_ItemSize.Size = New System.Drawing.Size(157, 21)
         Me.txtA1_ItemSize.TabIndex = 63
         Me.txtA1_ItemSize.Tag_Validating = ""
         '

@@ -87,7 +87,7 @@ Partial Public Class frmPicking2
         Me.btnTSK_ViewPallet.HelpURL = Nothing
         Me.btnTSK_ViewPallet.Location = New System.Drawing.Point(4, 3)
         Me.btnTSK_ViewPallet.Name = "btnTSK_ViewPallet"
-        Me.btnTSK_ViewPallet.Size = New System.Drawing.Size(D_LV_UDF2, 20)
+        Me.btnTSK_ViewPallet.Size = New System.Drawing.Size(26, 20)
         Me.btnTSK_ViewPallet.TabIndex = 64
         Me.btnTSK_ViewPallet.Text = "P#"
         Me.cboTSK_PackPalletNo.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
@@ -149,7 +149,7 @@ Partial Public Class frmPicking2
         Me.txtTS_ScanQtyTotal.ShowInvalidNumbersInRed = True
         Me.txtTS_ScanQtyTotal.ShowInvalidNumericErrorMessage = True
         Me.txtTS_ScanQtyTotal.ShowNegativeNumbersInRead = True
-        Me.txtTS_ScanQtyTotal.Size = New System.Drawing.Size(47, D_LV_OWNER)
+        Me.txtTS_ScanQtyTotal.Size = New System.Drawing.Size(47, 21)
         Me.txtTS_ScanQtyTotal.TabIndex = 69
         Me.txtTS_ScanQtyTotal.Tag_Validating = ""
         Me.lvwTS_Listview.Location = New System.Drawing.Point(3, 19)
@@ -181,7 +181,7 @@ Partial Public Class frmPicking2
         Me.txtTS_SerialNo.HelpURL = Nothing
         Me.txtTS_SerialNo.Location = New System.Drawing.Point(65, 3)
         Me.txtTS_SerialNo.Name = "txtTS_SerialNo"
-        Me.txtTS_SerialNo.Size = New System.Drawing.Size(168, D_LV_OWNER)
+        Me.txtTS_SerialNo.Size = New System.Drawing.Size(168, 21)
         Me.txtTS_SerialNo.TabIndex = 62
         Me.txtTS_SerialNo.Tag_Validating = ""
         Me.lblTS_SerialsFor.HelpCaption = Nothing
@@ -200,7 +200,7 @@ Partial Public Class frmPicking2
         Me.btnTS_AbortScan.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
         Me.btnTS_AbortScan.HelpCaption = Nothing
         Me.btnTS_AbortScan.HelpURL = Nothing
-        Me.btnTS_AbortScan.Location = New System.Drawing.Point(90, D_LV_OWNER)
+        Me.btnTS_AbortScan.Location = New System.Drawing.Point(90, 21)
         Me.btnTS_AbortScan.Name = "btnTS_AbortScan"
         Me.btnTS_AbortScan.Size = New System.Drawing.Size(62, 20)
         Me.btnTS_AbortScan.TabIndex = 76
@@ -209,7 +209,7 @@ Partial Public Class frmPicking2
         Me.btnTS_StartScan.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
         Me.btnTS_StartScan.HelpCaption = Nothing
         Me.btnTS_StartScan.HelpURL = Nothing
-        Me.btnTS_StartScan.Location = New System.Drawing.Point(5, D_LV_OWNER)
+        Me.btnTS_StartScan.Location = New System.Drawing.Point(5, 21)
         Me.btnTS_StartScan.Name = "btnTS_StartScan"
         Me.btnTS_StartScan.Size = New System.Drawing.Size(62, 20)
         Me.btnTS_StartScan.TabIndex = 75
@@ -218,7 +218,7 @@ Partial Public Class frmPicking2
         Me.btnTS_PostTrx.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
         Me.btnTS_PostTrx.HelpCaption = Nothing
         Me.btnTS_PostTrx.HelpURL = Nothing
-        Me.btnTS_PostTrx.Location = New System.Drawing.Point(172, D_LV_OWNER)
+        Me.btnTS_PostTrx.Location = New System.Drawing.Point(172, 21)
         Me.btnTS_PostTrx.Name = "btnTS_PostTrx"
         Me.btnTS_PostTrx.Size = New System.Drawing.Size(62, 20)
         Me.btnTS_PostTrx.TabIndex = 74
@@ -284,7 +284,7 @@ Partial Public Class frmPicking2
         Me.txtTIS_ScanQtyTotal.ShowInvalidNumbersInRed = True
         Me.txtTIS_ScanQtyTotal.ShowInvalidNumericErrorMessage = True
         Me.txtTIS_ScanQtyTotal.ShowNegativeNumbersInRead = True
-        Me.txtTIS_ScanQtyTotal.Size = New System.Drawing.Size(47, D_LV_OWNER)
+        Me.txtTIS_ScanQtyTotal.Size = New System.Drawing.Size(47, 21)
         Me.txtTIS_ScanQtyTotal.TabIndex = 189
         Me.txtTIS_ScanQtyTotal.Tag_Validating = ""
         Me.CsLabel38.HelpCaption = Nothing
@@ -328,14 +328,14 @@ Partial Public Class frmPicking2
         Me.CsLabel39.HelpURL = Nothing
         Me.CsLabel39.Location = New System.Drawing.Point(6, 3)
         Me.CsLabel39.Name = "CsLabel39"
-        Me.CsLabel39.Size = New System.Drawing.Size(68, D_LV_OWNER)
+        Me.CsLabel39.Size = New System.Drawing.Size(68, 21)
         Me.CsLabel39.Text = "Item #"
         Me.CsLabel40.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.CsLabel40.HelpCaption = Nothing
         Me.CsLabel40.HelpURL = Nothing
-        Me.CsLabel40.Location = New System.Drawing.Point(4, D_LV_PPQ_QTY)
+        Me.CsLabel40.Location = New System.Drawing.Point(4, 24)
         Me.CsLabel40.Name = "CsLabel40"
-        Me.CsLabel40.Size = New System.Drawing.Size(68, D_LV_OWNER)
+        Me.CsLabel40.Size = New System.Drawing.Size(68, 21)
         Me.CsLabel40.Text = "Serial #"
         Me.Panel3.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
@@ -436,7 +436,7 @@ Partial Public Class frmPicking2
         Me.btnTIS_ViewPallet.HelpURL = Nothing
         Me.btnTIS_ViewPallet.Location = New System.Drawing.Point(4, 3)
         Me.btnTIS_ViewPallet.Name = "btnTIS_ViewPallet"
-        Me.btnTIS_ViewPallet.Size = New System.Drawing.Size(D_LV_UDF2, 20)
+        Me.btnTIS_ViewPallet.Size = New System.Drawing.Size(26, 20)
         Me.btnTIS_ViewPallet.TabIndex = 67
         Me.btnTIS_ViewPallet.Text = "P#"
         Me.cboTIS_PackPalletNo.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
@@ -481,7 +481,7 @@ Partial Public Class frmPicking2
         Me.CsButton10.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
         Me.CsButton10.HelpCaption = Nothing
         Me.CsButton10.HelpURL = Nothing
-        Me.CsButton10.Location = New System.Drawing.Point(D_LV_UDF2, 222)
+        Me.CsButton10.Location = New System.Drawing.Point(26, 222)
         Me.CsButton10.Name = "CsButton10"
         Me.CsButton10.Size = New System.Drawing.Size(15, 20)
         Me.CsButton10.TabIndex = 156

@@ -12,7 +12,7 @@ Partial Public Class frmPicking2
 
 	<System.Diagnostics.DebuggerStepThrough()> _
 	Private Sub InitializeComponentPart6()
-        lblU_PalletNo.Size = New System.Drawing.Size(46, D_LV_ITEM_CLASS)
+        lblU_PalletNo.Size = New System.Drawing.Size(46, 19)
         lblU_PalletNo.Text = "Pallet"
         lblU_PalletNo.Visible = False
 
@@ -25,7 +25,7 @@ Partial Public Class frmPicking2
         txtU_PalletQty.Location = New System.Drawing.Point(60, 113)
         txtU_PalletQty.Name = "txtU_PalletQty"
         txtU_PalletQty.ReadOnly = True
-        txtU_PalletQty.Size = New System.Drawing.Size(111, D_LV_OWNER)
+        txtU_PalletQty.Size = New System.Drawing.Size(111, 21)
         txtU_PalletQty.TabIndex = 114
         txtU_PalletQty.Tag_Validating = ""
         txtU_PalletQty.Visible = False
@@ -35,7 +35,7 @@ Partial Public Class frmPicking2
         lblU_PalletQty.HelpURL = Nothing
         lblU_PalletQty.Location = New System.Drawing.Point(4, 115)
         lblU_PalletQty.Name = "lblU_PalletQty"
-        lblU_PalletQty.Size = New System.Drawing.Size(46, D_LV_ITEM_CLASS)
+        lblU_PalletQty.Size = New System.Drawing.Size(46, 19)
         lblU_PalletQty.Text = "Plt Qty"
         lblU_PalletQty.Visible = False
 
@@ -48,7 +48,7 @@ Partial Public Class frmPicking2
         txtU_SerialNo.Location = New System.Drawing.Point(60, 5)
         txtU_SerialNo.Name = "txtU_SerialNo"
         txtU_SerialNo.ReadOnly = True
-        txtU_SerialNo.Size = New System.Drawing.Size(170, D_LV_OWNER)
+        txtU_SerialNo.Size = New System.Drawing.Size(170, 21)
         txtU_SerialNo.TabIndex = 108
         txtU_SerialNo.Tag_Validating = ""
         txtU_SerialNo.Visible = False
@@ -57,7 +57,7 @@ Partial Public Class frmPicking2
         lblU_CartonNo.HelpURL = Nothing
         lblU_CartonNo.Location = New System.Drawing.Point(3, 32)
         lblU_CartonNo.Name = "lblU_CartonNo"
-        lblU_CartonNo.Size = New System.Drawing.Size(46, D_LV_ITEM_CLASS)
+        lblU_CartonNo.Size = New System.Drawing.Size(46, 19)
         lblU_CartonNo.Text = "Carton"
 
         txtU_PalletNo.Anchor = CType(System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right, System.Windows.Forms.AnchorStyles)
@@ -68,7 +68,7 @@ Partial Public Class frmPicking2
         txtU_PalletNo.HelpURL = Nothing
         txtU_PalletNo.Location = New System.Drawing.Point(60, 86)
         txtU_PalletNo.Name = "txtU_PalletNo"
-        txtU_PalletNo.Size = New System.Drawing.Size(170, D_LV_OWNER)
+        txtU_PalletNo.Size = New System.Drawing.Size(170, 21)
         txtU_PalletNo.TabIndex = 113
         txtU_PalletNo.Tag_Validating = ""
         txtU_PalletNo.Visible = False
@@ -81,7 +81,7 @@ Partial Public Class frmPicking2
         txtU_CartonNo.Location = New System.Drawing.Point(60, 32)
         txtU_CartonNo.Name = "txtU_CartonNo"
         txtU_CartonNo.ReadOnly = True
-        txtU_CartonNo.Size = New System.Drawing.Size(170, D_LV_OWNER)
+        txtU_CartonNo.Size = New System.Drawing.Size(170, 21)
         txtU_CartonNo.TabIndex = 109
         txtU_CartonNo.Tag_Validating = ""
 
@@ -89,7 +89,7 @@ Partial Public Class frmPicking2
         lblU_CartonQty.HelpURL = Nothing
         lblU_CartonQty.Location = New System.Drawing.Point(4, 59)
         lblU_CartonQty.Name = "lblU_CartonQty"
-        lblU_CartonQty.Size = New System.Drawing.Size(46, D_LV_ITEM_CLASS)
+        lblU_CartonQty.Size = New System.Drawing.Size(46, 19)
         lblU_CartonQty.Text = "Ctn Qty"
 
         txtU_CartonQty.Anchor = CType(System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right, System.Windows.Forms.AnchorStyles)
@@ -100,7 +100,7 @@ Partial Public Class frmPicking2
         txtU_CartonQty.Location = New System.Drawing.Point(60, 59)
         txtU_CartonQty.Name = "txtU_CartonQty"
         txtU_CartonQty.ReadOnly = True
-        txtU_CartonQty.Size = New System.Drawing.Size(111, D_LV_OWNER)
+        txtU_CartonQty.Size = New System.Drawing.Size(111, 21)
         txtU_CartonQty.TabIndex = 110
         txtU_CartonQty.Tag_Validating = ""
 
@@ -112,7 +112,7 @@ Partial Public Class frmPicking2
         txtU_PackPalletNo.Location = New System.Drawing.Point(63, 3)
         txtU_PackPalletNo.Name = "txtU_PackPalletNo"
         txtU_PackPalletNo.ReadOnly = True
-        txtU_PackPalletNo.Size = New System.Drawing.Size(162, D_LV_OWNER)
+        txtU_PackPalletNo.Size = New System.Drawing.Size(162, 21)
         txtU_PackPalletNo.TabIndex = 120
         txtU_PackPalletNo.Tag_Validating = ""
 
@@ -120,7 +120,7 @@ Partial Public Class frmPicking2
         Label34.HelpURL = Nothing
         Label34.Location = New System.Drawing.Point(3, 5)
         Label34.Name = "Label34"
-        Label34.Size = New System.Drawing.Size(71, D_LV_ITEM_CLASS)
+        Label34.Size = New System.Drawing.Size(71, 19)
         Label34.Text = "Pack Plt #"
 
         TabPage1.Controls.Add(txtTSK_UOM)
@@ -140,17 +140,17 @@ Partial Public Class frmPicking2
         txtTSK_UOM.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         txtTSK_UOM.HelpCaption = Nothing
         txtTSK_UOM.HelpURL = Nothing
-        txtTSK_UOM.Location = New System.Drawing.Point(D_LV_ACTIVITY_NO, D_LV_OWNER)
+        txtTSK_UOM.Location = New System.Drawing.Point(34, 21)
         txtTSK_UOM.Name = "txtTSK_UOM"
-        txtTSK_UOM.Size = New System.Drawing.Size(148, D_LV_ITEM_CLASS)
+        txtTSK_UOM.Size = New System.Drawing.Size(148, 19)
         txtTSK_UOM.TabIndex = 130
         txtTSK_UOM.Tag_Validating = ""
         btnTSK_UOM.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         btnTSK_UOM.HelpCaption = Nothing
         btnTSK_UOM.HelpURL = Nothing
-        btnTSK_UOM.Location = New System.Drawing.Point(D_LV_ACTIVITY_NO, 197)
+        btnTSK_UOM.Location = New System.Drawing.Point(34, 197)
         btnTSK_UOM.Name = "btnTSK_UOM"
-        btnTSK_UOM.Size = New System.Drawing.Size(156, D_LV_ITEM_CLASS)
+        btnTSK_UOM.Size = New System.Drawing.Size(156, 19)
         btnTSK_UOM.TabIndex = 135
         btnTSK_UOM.Text = "UOM"
         txtTSK_ItemDescription.Anchor = CType(System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right, System.Windows.Forms.AnchorStyles)
@@ -159,18 +159,18 @@ Partial Public Class frmPicking2
         txtTSK_ItemDescription.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         txtTSK_ItemDescription.HelpCaption = Nothing
         txtTSK_ItemDescription.HelpURL = Nothing
-        txtTSK_ItemDescription.Location = New System.Drawing.Point(D_LV_ACTIVITY_NO, 71)
+        txtTSK_ItemDescription.Location = New System.Drawing.Point(34, 71)
         txtTSK_ItemDescription.Name = "txtTSK_ItemDescription"
         txtTSK_ItemDescription.ReadOnly = True
-        txtTSK_ItemDescription.Size = New System.Drawing.Size(148, D_LV_ITEM_CLASS)
+        txtTSK_ItemDescription.Size = New System.Drawing.Size(148, 19)
         txtTSK_ItemDescription.TabIndex = 134
         txtTSK_ItemDescription.Tag_Validating = Nothing
         txtTSK_ItemDescription.WordWrap = False
         chkTSK_BondedStatus.Anchor = CType(System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right, System.Windows.Forms.AnchorStyles)
         chkTSK_BondedStatus.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
-        chkTSK_BondedStatus.Location = New System.Drawing.Point(D_LV_UDF2, 146)
+        chkTSK_BondedStatus.Location = New System.Drawing.Point(26, 146)
         chkTSK_BondedStatus.Name = "chkTSK_BondedStatus"
-        chkTSK_BondedStatus.Size = New System.Drawing.Size(156, D_LV_SUPPLIER)
+        chkTSK_BondedStatus.Size = New System.Drawing.Size(156, 20)
         chkTSK_BondedStatus.TabIndex = 133
         chkTSK_BondedStatus.Text = "Bonded"
         txtTSK_Grade.Anchor = CType(System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right, System.Windows.Forms.AnchorStyles)
@@ -179,10 +179,10 @@ Partial Public Class frmPicking2
         txtTSK_Grade.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         txtTSK_Grade.HelpCaption = Nothing
         txtTSK_Grade.HelpURL = Nothing
-        txtTSK_Grade.Location = New System.Drawing.Point(D_LV_ACTIVITY_NO, 121)
+        txtTSK_Grade.Location = New System.Drawing.Point(34, 121)
         txtTSK_Grade.Name = "txtTSK_Grade"
         txtTSK_Grade.ReadOnly = True
-        txtTSK_Grade.Size = New System.Drawing.Size(148, D_LV_ITEM_CLASS)
+        txtTSK_Grade.Size = New System.Drawing.Size(148, 19)
         txtTSK_Grade.TabIndex = 132
         txtTSK_Grade.Tag_Validating = ""
         txtTSK_Qty.AllowNegative = False
@@ -193,21 +193,21 @@ Partial Public Class frmPicking2
         txtTSK_Qty.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         txtTSK_Qty.HelpCaption = Nothing
         txtTSK_Qty.HelpURL = Nothing
-        txtTSK_Qty.Location = New System.Drawing.Point(D_LV_ACTIVITY_NO, 172)
+        txtTSK_Qty.Location = New System.Drawing.Point(34, 172)
         txtTSK_Qty.Name = "txtTSK_Qty"
         txtTSK_Qty.ShowInvalidNumbersInRed = True
         txtTSK_Qty.ShowInvalidNumericErrorMessage = True
         txtTSK_Qty.ShowNegativeNumbersInRead = True
-        txtTSK_Qty.Size = New System.Drawing.Size(148, D_LV_ITEM_CLASS)
+        txtTSK_Qty.Size = New System.Drawing.Size(148, 19)
         txtTSK_Qty.TabIndex = 129
         txtTSK_Qty.Tag_Validating = ""
         lblTSK_UOM.Anchor = CType(System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right, System.Windows.Forms.AnchorStyles)
         lblTSK_UOM.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         lblTSK_UOM.HelpCaption = Nothing
         lblTSK_UOM.HelpURL = Nothing
-        lblTSK_UOM.Location = New System.Drawing.Point(D_LV_UDF2, 219)
+        lblTSK_UOM.Location = New System.Drawing.Point(26, 219)
         lblTSK_UOM.Name = "lblTSK_UOM"
-        lblTSK_UOM.Size = New System.Drawing.Size(156, D_LV_OWNER)
+        lblTSK_UOM.Size = New System.Drawing.Size(156, 21)
         lblTSK_UOM.Text = "uom"
         txtTSK_WOQtyOpen.Anchor = CType(System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right, System.Windows.Forms.AnchorStyles)
         txtTSK_WOQtyOpen.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer))
@@ -215,10 +215,10 @@ Partial Public Class frmPicking2
         txtTSK_WOQtyOpen.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         txtTSK_WOQtyOpen.HelpCaption = Nothing
         txtTSK_WOQtyOpen.HelpURL = Nothing
-        txtTSK_WOQtyOpen.Location = New System.Drawing.Point(D_LV_ACTIVITY_NO, 96)
+        txtTSK_WOQtyOpen.Location = New System.Drawing.Point(34, 96)
         txtTSK_WOQtyOpen.Name = "txtTSK_WOQtyOpen"
         txtTSK_WOQtyOpen.ReadOnly = True
-        txtTSK_WOQtyOpen.Size = New System.Drawing.Size(148, D_LV_ITEM_CLASS)
+        txtTSK_WOQtyOpen.Size = New System.Drawing.Size(148, 19)
         txtTSK_WOQtyOpen.TabIndex = 131
         txtTSK_WOQtyOpen.Tag_Validating = ""
         txtTSK_ItemNo.Anchor = CType(System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right, System.Windows.Forms.AnchorStyles)
@@ -227,10 +227,10 @@ Partial Public Class frmPicking2
         txtTSK_ItemNo.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         txtTSK_ItemNo.HelpCaption = Nothing
         txtTSK_ItemNo.HelpURL = Nothing
-        txtTSK_ItemNo.Location = New System.Drawing.Point(D_LV_ACTIVITY_NO, 46)
+        txtTSK_ItemNo.Location = New System.Drawing.Point(34, 46)
         txtTSK_ItemNo.Name = "txtTSK_ItemNo"
         txtTSK_ItemNo.ReadOnly = True
-        txtTSK_ItemNo.Size = New System.Drawing.Size(148, D_LV_ITEM_CLASS)
+        txtTSK_ItemNo.Size = New System.Drawing.Size(148, 19)
         txtTSK_ItemNo.TabIndex = 128
         txtTSK_ItemNo.Tag_Validating = ""
         Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)

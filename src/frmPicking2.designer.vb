@@ -11,7 +11,7 @@ Partial Class frmPicking2
         '
         Me.CsLabel5.Location = New System.Drawing.Point(5, 118)
         Me.CsLabel5.Name = "CsLabel5"
-        Me.CsLabel5.Size = New System.Drawing.Size(59, D_LV_OWNER)
+        Me.CsLabel5.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel5.Text = "Color"
         '
         'txtA1_ItemColor
@@ -25,7 +25,7 @@ Partial Class frmPicking2
         Me.txtA1_ItemColor.Location = New System.Drawing.Point(68, 118)
         Me.txtA1_ItemColor.Name = "txtA1_ItemColor"
         Me.txtA1_ItemColor.ReadOnly = True
-        Me.txtA1_ItemColor.Size = New System.Drawing.Size(157, D_LV_OWNER)
+        Me.txtA1_ItemColor.Size = New System.Drawing.Size(157, 21)
         Me.txtA1_ItemColor.TabIndex = 62
         Me.txtA1_ItemColor.Tag_Validating = ""
         '
@@ -35,7 +35,7 @@ Partial Class frmPicking2
         Me.CsLabel4.HelpURL = Nothing
         Me.CsLabel4.Location = New System.Drawing.Point(5, 95)
         Me.CsLabel4.Name = "CsLabel4"
-        Me.CsLabel4.Size = New System.Drawing.Size(59, D_LV_OWNER)
+        Me.CsLabel4.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel4.Text = "Size"
         '
         'txtA1_ItemClass
@@ -49,7 +49,7 @@ Partial Class frmPicking2
         Me.txtA1_ItemClass.Location = New System.Drawing.Point(68, 141)
         Me.txtA1_ItemClass.Name = "txtA1_ItemClass"
         Me.txtA1_ItemClass.ReadOnly = True
-        Me.txtA1_ItemClass.Size = New System.Drawing.Size(157, D_LV_OWNER)
+        Me.txtA1_ItemClass.Size = New System.Drawing.Size(157, 21)
         Me.txtA1_ItemClass.TabIndex = 61
         Me.txtA1_ItemClass.Tag_Validating = ""
         '
@@ -59,7 +59,7 @@ Partial Class frmPicking2
         Me.CsLabel3.HelpURL = Nothing
         Me.CsLabel3.Location = New System.Drawing.Point(5, 72)
         Me.CsLabel3.Name = "CsLabel3"
-        Me.CsLabel3.Size = New System.Drawing.Size(59, D_LV_OWNER)
+        Me.CsLabel3.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel3.Text = "Mfg Date"
         '
         'txtA1_MfgDate
@@ -76,7 +76,7 @@ Partial Class frmPicking2
         Me.txtA1_MfgDate.Location = New System.Drawing.Point(68, 72)
         Me.txtA1_MfgDate.Name = "txtA1_MfgDate"
         Me.txtA1_MfgDate.ReadOnly = True
-        Me.txtA1_MfgDate.Size = New System.Drawing.Size(157, D_LV_OWNER)
+        Me.txtA1_MfgDate.Size = New System.Drawing.Size(157, 21)
         Me.txtA1_MfgDate.TabIndex = 60
         Me.txtA1_MfgDate.Tag_Validating = ""
         Me.txtA1_MfgDate.Text = "01/01/1900"
@@ -87,7 +87,7 @@ Partial Class frmPicking2
         Me.CsLabel2.HelpURL = Nothing
         Me.CsLabel2.Location = New System.Drawing.Point(5, 49)
         Me.CsLabel2.Name = "CsLabel2"
-        Me.CsLabel2.Size = New System.Drawing.Size(59, D_LV_OWNER)
+        Me.CsLabel2.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel2.Text = "Exp Date"
         '
         'txtA1_ExpiryDate
@@ -104,7 +104,7 @@ Partial Class frmPicking2
         Me.txtA1_ExpiryDate.Location = New System.Drawing.Point(68, 49)
         Me.txtA1_ExpiryDate.Name = "txtA1_ExpiryDate"
         Me.txtA1_ExpiryDate.ReadOnly = True
-        Me.txtA1_ExpiryDate.Size = New System.Drawing.Size(157, D_LV_OWNER)
+        Me.txtA1_ExpiryDate.Size = New System.Drawing.Size(157, 21)
         Me.txtA1_ExpiryDate.TabIndex = 59
         Me.txtA1_ExpiryDate.Tag_Validating = ""
         Me.txtA1_ExpiryDate.Text = "01/01/1900"
@@ -113,9 +113,9 @@ Partial Class frmPicking2
         '
         Me.CsLabel1.HelpCaption = Nothing
         Me.CsLabel1.HelpURL = Nothing
-        Me.CsLabel1.Location = New System.Drawing.Point(5, D_LV_UDF2)
+        Me.CsLabel1.Location = New System.Drawing.Point(5, 26)
         Me.CsLabel1.Name = "CsLabel1"
-        Me.CsLabel1.Size = New System.Drawing.Size(59, D_LV_OWNER)
+        Me.CsLabel1.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel1.Text = "Lot #"
         '
         'txtA1_LotNo
@@ -126,10 +126,10 @@ Partial Class frmPicking2
         Me.txtA1_LotNo.EscCodeEnabled = False
         Me.txtA1_LotNo.HelpCaption = Nothing
         Me.txtA1_LotNo.HelpURL = Nothing
-        Me.txtA1_LotNo.Location = New System.Drawing.Point(68, D_LV_UDF2)
+        Me.txtA1_LotNo.Location = New System.Drawing.Point(68, 26)
         Me.txtA1_LotNo.Name = "txtA1_LotNo"
         Me.txtA1_LotNo.ReadOnly = True
-        Me.txtA1_LotNo.Size = New System.Drawing.Size(157, D_LV_OWNER)
+        Me.txtA1_LotNo.Size = New System.Drawing.Size(157, 21)
         Me.txtA1_LotNo.TabIndex = 58
         Me.txtA1_LotNo.Tag_Validating = ""
         '
@@ -139,7 +139,7 @@ Partial Class frmPicking2
         Me.CsLabel8.HelpURL = Nothing
         Me.CsLabel8.Location = New System.Drawing.Point(5, 3)
         Me.CsLabel8.Name = "CsLabel8"
-        Me.CsLabel8.Size = New System.Drawing.Size(59, D_LV_OWNER)
+        Me.CsLabel8.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel8.Text = "Batch #"
         '
         'txtA1_BatchNo
@@ -153,7 +153,7 @@ Partial Class frmPicking2
         Me.txtA1_BatchNo.Location = New System.Drawing.Point(68, 3)
         Me.txtA1_BatchNo.Name = "txtA1_BatchNo"
         Me.txtA1_BatchNo.ReadOnly = True
-        Me.txtA1_BatchNo.Size = New System.Drawing.Size(157, D_LV_OWNER)
+        Me.txtA1_BatchNo.Size = New System.Drawing.Size(157, 21)
         Me.txtA1_BatchNo.TabIndex = 56
         Me.txtA1_BatchNo.Tag_Validating = ""
         '
@@ -197,7 +197,7 @@ Partial Class frmPicking2
         Me.chkA2_Acknowledge.BackColor = System.Drawing.Color.FromArgb(CType(CType(128, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer))
         Me.chkA2_Acknowledge.Location = New System.Drawing.Point(125, 221)
         Me.chkA2_Acknowledge.Name = "chkA2_Acknowledge"
-        Me.chkA2_Acknowledge.Size = New System.Drawing.Size(107, D_LV_SUPPLIER)
+        Me.chkA2_Acknowledge.Size = New System.Drawing.Size(107, 20)
         Me.chkA2_Acknowledge.TabIndex = 144
         Me.chkA2_Acknowledge.Text = "Acknowledge"
         '
@@ -212,7 +212,7 @@ Partial Class frmPicking2
         Me.txtA2_Owner.Location = New System.Drawing.Point(68, 187)
         Me.txtA2_Owner.Name = "txtA2_Owner"
         Me.txtA2_Owner.ReadOnly = True
-        Me.txtA2_Owner.Size = New System.Drawing.Size(157, D_LV_OWNER)
+        Me.txtA2_Owner.Size = New System.Drawing.Size(157, 21)
         Me.txtA2_Owner.TabIndex = 129
         Me.txtA2_Owner.Tag_Validating = ""
         '
@@ -224,7 +224,7 @@ Partial Class frmPicking2
         Me.btnA2_Trx.HelpURL = Nothing
         Me.btnA2_Trx.Location = New System.Drawing.Point(66, 222)
         Me.btnA2_Trx.Name = "btnA2_Trx"
-        Me.btnA2_Trx.Size = New System.Drawing.Size(15, D_LV_SUPPLIER)
+        Me.btnA2_Trx.Size = New System.Drawing.Size(15, 20)
         Me.btnA2_Trx.TabIndex = 114
         Me.btnA2_Trx.Text = "T"
         '
@@ -236,7 +236,7 @@ Partial Class frmPicking2
         Me.btnA2_Details.HelpURL = Nothing
         Me.btnA2_Details.Location = New System.Drawing.Point(46, 222)
         Me.btnA2_Details.Name = "btnA2_Details"
-        Me.btnA2_Details.Size = New System.Drawing.Size(15, D_LV_SUPPLIER)
+        Me.btnA2_Details.Size = New System.Drawing.Size(15, 20)
         Me.btnA2_Details.TabIndex = 113
         Me.btnA2_Details.Text = "D"
         '
@@ -246,9 +246,9 @@ Partial Class frmPicking2
         Me.btnA2_Header.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
         Me.btnA2_Header.HelpCaption = Nothing
         Me.btnA2_Header.HelpURL = Nothing
-        Me.btnA2_Header.Location = New System.Drawing.Point(D_LV_UDF2, 222)
+        Me.btnA2_Header.Location = New System.Drawing.Point(26, 222)
         Me.btnA2_Header.Name = "btnA2_Header"
-        Me.btnA2_Header.Size = New System.Drawing.Size(15, D_LV_SUPPLIER)
+        Me.btnA2_Header.Size = New System.Drawing.Size(15, 20)
         Me.btnA2_Header.TabIndex = 98
         Me.btnA2_Header.Text = "H"
         '
@@ -258,7 +258,7 @@ Partial Class frmPicking2
         Me.CsLabel22.HelpURL = Nothing
         Me.CsLabel22.Location = New System.Drawing.Point(4, 188)
         Me.CsLabel22.Name = "CsLabel22"
-        Me.CsLabel22.Size = New System.Drawing.Size(59, D_LV_OWNER)
+        Me.CsLabel22.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel22.Text = "Owner"
         '
         'btnA2_Back
@@ -269,7 +269,7 @@ Partial Class frmPicking2
         Me.btnA2_Back.HelpURL = Nothing
         Me.btnA2_Back.Location = New System.Drawing.Point(6, 222)
         Me.btnA2_Back.Name = "btnA2_Back"
-        Me.btnA2_Back.Size = New System.Drawing.Size(15, D_LV_SUPPLIER)
+        Me.btnA2_Back.Size = New System.Drawing.Size(15, 20)
         Me.btnA2_Back.TabIndex = 71
         Me.btnA2_Back.Text = "<"
         '
@@ -279,7 +279,7 @@ Partial Class frmPicking2
         Me.CsLabel10.HelpURL = Nothing
         Me.CsLabel10.Location = New System.Drawing.Point(4, 165)
         Me.CsLabel10.Name = "CsLabel10"
-        Me.CsLabel10.Size = New System.Drawing.Size(59, D_LV_OWNER)
+        Me.CsLabel10.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel10.Text = "Supplier"
         '
         'txtA2_Supplier
@@ -293,7 +293,7 @@ Partial Class frmPicking2
         Me.txtA2_Supplier.Location = New System.Drawing.Point(68, 164)
         Me.txtA2_Supplier.Name = "txtA2_Supplier"
         Me.txtA2_Supplier.ReadOnly = True
-        Me.txtA2_Supplier.Size = New System.Drawing.Size(157, D_LV_OWNER)
+        Me.txtA2_Supplier.Size = New System.Drawing.Size(157, 21)
         Me.txtA2_Supplier.TabIndex = 70
         Me.txtA2_Supplier.Tag_Validating = ""
         '
@@ -303,7 +303,7 @@ Partial Class frmPicking2
         Me.CsLabel23.HelpURL = Nothing
         Me.CsLabel23.Location = New System.Drawing.Point(210, 4)
         Me.CsLabel23.Name = "CsLabel23"
-        Me.CsLabel23.Size = New System.Drawing.Size(D_LV_UDF2, D_LV_OWNER)
+        Me.CsLabel23.Size = New System.Drawing.Size(26, 21)
         Me.CsLabel23.Text = "kg"
         '
         'CsLabel33
@@ -312,7 +312,7 @@ Partial Class frmPicking2
         Me.CsLabel33.HelpURL = Nothing
         Me.CsLabel33.Location = New System.Drawing.Point(210, 96)
         Me.CsLabel33.Name = "CsLabel33"
-        Me.CsLabel33.Size = New System.Drawing.Size(D_LV_UDF2, D_LV_OWNER)
+        Me.CsLabel33.Size = New System.Drawing.Size(26, 21)
         Me.CsLabel33.Text = "kg"
         '
         'CsLabel32
@@ -321,7 +321,7 @@ Partial Class frmPicking2
         Me.CsLabel32.HelpURL = Nothing
         Me.CsLabel32.Location = New System.Drawing.Point(210, 74)
         Me.CsLabel32.Name = "CsLabel32"
-        Me.CsLabel32.Size = New System.Drawing.Size(D_LV_UDF2, D_LV_OWNER)
+        Me.CsLabel32.Size = New System.Drawing.Size(26, 21)
         Me.CsLabel32.Text = "mm"
         '
         'CsLabel31
@@ -330,16 +330,16 @@ Partial Class frmPicking2
         Me.CsLabel31.HelpURL = Nothing
         Me.CsLabel31.Location = New System.Drawing.Point(210, 50)
         Me.CsLabel31.Name = "CsLabel31"
-        Me.CsLabel31.Size = New System.Drawing.Size(D_LV_UDF2, D_LV_OWNER)
+        Me.CsLabel31.Size = New System.Drawing.Size(26, 21)
         Me.CsLabel31.Text = "mm"
         '
         'CsLabel30
         '
         Me.CsLabel30.HelpCaption = Nothing
         Me.CsLabel30.HelpURL = Nothing
-        Me.CsLabel30.Location = New System.Drawing.Point(210, D_LV_UDF3)
+        Me.CsLabel30.Location = New System.Drawing.Point(210, 27)
         Me.CsLabel30.Name = "CsLabel30"
-        Me.CsLabel30.Size = New System.Drawing.Size(D_LV_UDF2, D_LV_OWNER)
+        Me.CsLabel30.Size = New System.Drawing.Size(26, 21)
         Me.CsLabel30.Text = "mm"
         '
         'CsLabel21
@@ -348,7 +348,7 @@ Partial Class frmPicking2
         Me.CsLabel21.HelpURL = Nothing
         Me.CsLabel21.Location = New System.Drawing.Point(4, 4)
         Me.CsLabel21.Name = "CsLabel21"
-        Me.CsLabel21.Size = New System.Drawing.Size(59, D_LV_OWNER)
+        Me.CsLabel21.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel21.Text = "Catch Wt"
         '
         'txtA2_CatchWeight
@@ -368,7 +368,7 @@ Partial Class frmPicking2
         Me.txtA2_CatchWeight.ShowInvalidNumbersInRed = True
         Me.txtA2_CatchWeight.ShowInvalidNumericErrorMessage = True
         Me.txtA2_CatchWeight.ShowNegativeNumbersInRead = True
-        Me.txtA2_CatchWeight.Size = New System.Drawing.Size(127, D_LV_OWNER)
+        Me.txtA2_CatchWeight.Size = New System.Drawing.Size(127, 21)
         Me.txtA2_CatchWeight.TabIndex = 63
         Me.txtA2_CatchWeight.Tag_Validating = ""
         '
@@ -378,7 +378,7 @@ Partial Class frmPicking2
         Me.CsLabel24.HelpURL = Nothing
         Me.CsLabel24.Location = New System.Drawing.Point(4, 142)
         Me.CsLabel24.Name = "CsLabel24"
-        Me.CsLabel24.Size = New System.Drawing.Size(59, D_LV_OWNER)
+        Me.CsLabel24.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel24.Text = "PPQ Qty"
         '
         'txtA2_PPQQty
@@ -398,7 +398,7 @@ Partial Class frmPicking2
         Me.txtA2_PPQQty.ShowInvalidNumbersInRed = True
         Me.txtA2_PPQQty.ShowInvalidNumericErrorMessage = True
         Me.txtA2_PPQQty.ShowNegativeNumbersInRead = True
-        Me.txtA2_PPQQty.Size = New System.Drawing.Size(157, D_LV_OWNER)
+        Me.txtA2_PPQQty.Size = New System.Drawing.Size(157, 21)
         Me.txtA2_PPQQty.TabIndex = 69
         Me.txtA2_PPQQty.Tag_Validating = ""
         '
@@ -408,7 +408,7 @@ Partial Class frmPicking2
         Me.CsLabel25.HelpURL = Nothing
         Me.CsLabel25.Location = New System.Drawing.Point(4, 119)
         Me.CsLabel25.Name = "CsLabel25"
-        Me.CsLabel25.Size = New System.Drawing.Size(59, D_LV_OWNER)
+        Me.CsLabel25.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel25.Text = "PPQ Pkg"
         '
         'txtA2_PPQPacking
@@ -422,7 +422,7 @@ Partial Class frmPicking2
         Me.txtA2_PPQPacking.Location = New System.Drawing.Point(68, 118)
         Me.txtA2_PPQPacking.Name = "txtA2_PPQPacking"
         Me.txtA2_PPQPacking.ReadOnly = True
-        Me.txtA2_PPQPacking.Size = New System.Drawing.Size(157, D_LV_OWNER)
+        Me.txtA2_PPQPacking.Size = New System.Drawing.Size(157, 21)
         Me.txtA2_PPQPacking.TabIndex = 68
         Me.txtA2_PPQPacking.Tag_Validating = ""
         '
@@ -432,7 +432,7 @@ Partial Class frmPicking2
         Me.CsLabel26.HelpURL = Nothing
         Me.CsLabel26.Location = New System.Drawing.Point(4, 96)
         Me.CsLabel26.Name = "CsLabel26"
-        Me.CsLabel26.Size = New System.Drawing.Size(59, D_LV_OWNER)
+        Me.CsLabel26.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel26.Text = "Weight"
         '
         'txtA2_ItemWeight
@@ -452,7 +452,7 @@ Partial Class frmPicking2
         Me.txtA2_ItemWeight.ShowInvalidNumbersInRed = True
         Me.txtA2_ItemWeight.ShowInvalidNumericErrorMessage = True
         Me.txtA2_ItemWeight.ShowNegativeNumbersInRead = True
-        Me.txtA2_ItemWeight.Size = New System.Drawing.Size(127, D_LV_OWNER)
+        Me.txtA2_ItemWeight.Size = New System.Drawing.Size(127, 21)
         Me.txtA2_ItemWeight.TabIndex = 67
         Me.txtA2_ItemWeight.Tag_Validating = ""
         '
@@ -462,7 +462,7 @@ Partial Class frmPicking2
         Me.CsLabel27.HelpURL = Nothing
         Me.CsLabel27.Location = New System.Drawing.Point(4, 73)
         Me.CsLabel27.Name = "CsLabel27"
-        Me.CsLabel27.Size = New System.Drawing.Size(59, D_LV_OWNER)
+        Me.CsLabel27.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel27.Text = "Depth"
         '
         'txtA2_ItemDepth
@@ -482,7 +482,7 @@ Partial Class frmPicking2
         Me.txtA2_ItemDepth.ShowInvalidNumbersInRed = True
         Me.txtA2_ItemDepth.ShowInvalidNumericErrorMessage = True
         Me.txtA2_ItemDepth.ShowNegativeNumbersInRead = True
-        Me.txtA2_ItemDepth.Size = New System.Drawing.Size(127, D_LV_OWNER)
+        Me.txtA2_ItemDepth.Size = New System.Drawing.Size(127, 21)
         Me.txtA2_ItemDepth.TabIndex = 66
         Me.txtA2_ItemDepth.Tag_Validating = ""
         '
@@ -492,7 +492,7 @@ Partial Class frmPicking2
         Me.CsLabel28.HelpURL = Nothing
         Me.CsLabel28.Location = New System.Drawing.Point(4, 50)
         Me.CsLabel28.Name = "CsLabel28"
-        Me.CsLabel28.Size = New System.Drawing.Size(59, D_LV_OWNER)
+        Me.CsLabel28.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel28.Text = "Width"
         '
         'txtA2_ItemWidth
@@ -512,7 +512,7 @@ Partial Class frmPicking2
         Me.txtA2_ItemWidth.ShowInvalidNumbersInRed = True
         Me.txtA2_ItemWidth.ShowInvalidNumericErrorMessage = True
         Me.txtA2_ItemWidth.ShowNegativeNumbersInRead = True
-        Me.txtA2_ItemWidth.Size = New System.Drawing.Size(127, D_LV_OWNER)
+        Me.txtA2_ItemWidth.Size = New System.Drawing.Size(127, 21)
         Me.txtA2_ItemWidth.TabIndex = 65
         Me.txtA2_ItemWidth.Tag_Validating = ""
         '
@@ -520,9 +520,9 @@ Partial Class frmPicking2
         '
         Me.CsLabel29.HelpCaption = Nothing
         Me.CsLabel29.HelpURL = Nothing
-        Me.CsLabel29.Location = New System.Drawing.Point(4, D_LV_UDF3)
+        Me.CsLabel29.Location = New System.Drawing.Point(4, 27)
         Me.CsLabel29.Name = "CsLabel29"
-        Me.CsLabel29.Size = New System.Drawing.Size(59, D_LV_OWNER)
+        Me.CsLabel29.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel29.Text = "Height"
         '
         'txtA2_ItemHeight
@@ -536,13 +536,13 @@ Partial Class frmPicking2
         Me.txtA2_ItemHeight.EscCodeEnabled = False
         Me.txtA2_ItemHeight.HelpCaption = Nothing
         Me.txtA2_ItemHeight.HelpURL = Nothing
-        Me.txtA2_ItemHeight.Location = New System.Drawing.Point(68, D_LV_UDF2)
+        Me.txtA2_ItemHeight.Location = New System.Drawing.Point(68, 26)
         Me.txtA2_ItemHeight.Name = "txtA2_ItemHeight"
         Me.txtA2_ItemHeight.ReadOnly = True
         Me.txtA2_ItemHeight.ShowInvalidNumbersInRed = True
         Me.txtA2_ItemHeight.ShowInvalidNumericErrorMessage = True
         Me.txtA2_ItemHeight.ShowNegativeNumbersInRead = True
-        Me.txtA2_ItemHeight.Size = New System.Drawing.Size(127, D_LV_OWNER)
+        Me.txtA2_ItemHeight.Size = New System.Drawing.Size(127, 21)
         Me.txtA2_ItemHeight.TabIndex = 64
         Me.txtA2_ItemHeight.Tag_Validating = ""
         '
@@ -573,7 +573,7 @@ Partial Class frmPicking2
         Me.chkA3_Acknowledge.BackColor = System.Drawing.Color.FromArgb(CType(CType(128, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer))
         Me.chkA3_Acknowledge.Location = New System.Drawing.Point(125, 221)
         Me.chkA3_Acknowledge.Name = "chkA3_Acknowledge"
-        Me.chkA3_Acknowledge.Size = New System.Drawing.Size(107, D_LV_SUPPLIER)
+        Me.chkA3_Acknowledge.Size = New System.Drawing.Size(107, 20)
         Me.chkA3_Acknowledge.TabIndex = 140
         Me.chkA3_Acknowledge.Text = "Acknowledge"
         '
@@ -585,7 +585,7 @@ Partial Class frmPicking2
         Me.btnA3_Trx.HelpURL = Nothing
         Me.btnA3_Trx.Location = New System.Drawing.Point(66, 222)
         Me.btnA3_Trx.Name = "btnA3_Trx"
-        Me.btnA3_Trx.Size = New System.Drawing.Size(15, D_LV_SUPPLIER)
+        Me.btnA3_Trx.Size = New System.Drawing.Size(15, 20)
         Me.btnA3_Trx.TabIndex = 134
         Me.btnA3_Trx.Text = "T"
         '
@@ -597,7 +597,7 @@ Partial Class frmPicking2
         Me.btnA3_Details.HelpURL = Nothing
         Me.btnA3_Details.Location = New System.Drawing.Point(46, 222)
         Me.btnA3_Details.Name = "btnA3_Details"
-        Me.btnA3_Details.Size = New System.Drawing.Size(15, D_LV_SUPPLIER)
+        Me.btnA3_Details.Size = New System.Drawing.Size(15, 20)
         Me.btnA3_Details.TabIndex = 133
         Me.btnA3_Details.Text = "D"
         '
@@ -607,9 +607,9 @@ Partial Class frmPicking2
         Me.btnA3_Header.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
         Me.btnA3_Header.HelpCaption = Nothing
         Me.btnA3_Header.HelpURL = Nothing
-        Me.btnA3_Header.Location = New System.Drawing.Point(D_LV_UDF2, 222)
+        Me.btnA3_Header.Location = New System.Drawing.Point(26, 222)
         Me.btnA3_Header.Name = "btnA3_Header"
-        Me.btnA3_Header.Size = New System.Drawing.Size(15, D_LV_SUPPLIER)
+        Me.btnA3_Header.Size = New System.Drawing.Size(15, 20)
         Me.btnA3_Header.TabIndex = 132
         Me.btnA3_Header.Text = "H"
         '
@@ -621,7 +621,7 @@ Partial Class frmPicking2
         Me.btnA3_Back.HelpURL = Nothing
         Me.btnA3_Back.Location = New System.Drawing.Point(6, 222)
         Me.btnA3_Back.Name = "btnA3_Back"
-        Me.btnA3_Back.Size = New System.Drawing.Size(15, D_LV_SUPPLIER)
+        Me.btnA3_Back.Size = New System.Drawing.Size(15, 20)
         Me.btnA3_Back.TabIndex = 131
         Me.btnA3_Back.Text = "<"
         '
@@ -636,7 +636,7 @@ Partial Class frmPicking2
         Me.txtA3_UDF5.Location = New System.Drawing.Point(8, 176)
         Me.txtA3_UDF5.Name = "txtA3_UDF5"
         Me.txtA3_UDF5.ReadOnly = True
-        Me.txtA3_UDF5.Size = New System.Drawing.Size(218, D_LV_OWNER)
+        Me.txtA3_UDF5.Size = New System.Drawing.Size(218, 21)
         Me.txtA3_UDF5.TabIndex = 130
         Me.txtA3_UDF5.Tag_Validating = ""
         '
@@ -651,7 +651,7 @@ Partial Class frmPicking2
         Me.txtA3_UDF4.Location = New System.Drawing.Point(8, 136)
         Me.txtA3_UDF4.Name = "txtA3_UDF4"
         Me.txtA3_UDF4.ReadOnly = True
-        Me.txtA3_UDF4.Size = New System.Drawing.Size(218, D_LV_OWNER)
+        Me.txtA3_UDF4.Size = New System.Drawing.Size(218, 21)
         Me.txtA3_UDF4.TabIndex = 129
         Me.txtA3_UDF4.Tag_Validating = ""
         '
@@ -666,7 +666,7 @@ Partial Class frmPicking2
         Me.txtA3_UDF3.Location = New System.Drawing.Point(8, 96)
         Me.txtA3_UDF3.Name = "txtA3_UDF3"
         Me.txtA3_UDF3.ReadOnly = True
-        Me.txtA3_UDF3.Size = New System.Drawing.Size(218, D_LV_OWNER)
+        Me.txtA3_UDF3.Size = New System.Drawing.Size(218, 21)
         Me.txtA3_UDF3.TabIndex = 128
         Me.txtA3_UDF3.Tag_Validating = ""
         '
@@ -681,7 +681,7 @@ Partial Class frmPicking2
         Me.txtA3_UDF2.Location = New System.Drawing.Point(8, 56)
         Me.txtA3_UDF2.Name = "txtA3_UDF2"
         Me.txtA3_UDF2.ReadOnly = True
-        Me.txtA3_UDF2.Size = New System.Drawing.Size(218, D_LV_OWNER)
+        Me.txtA3_UDF2.Size = New System.Drawing.Size(218, 21)
         Me.txtA3_UDF2.TabIndex = 127
         Me.txtA3_UDF2.Tag_Validating = ""
         '
@@ -696,7 +696,7 @@ Partial Class frmPicking2
         Me.txtA3_UDF1.Location = New System.Drawing.Point(8, 16)
         Me.txtA3_UDF1.Name = "txtA3_UDF1"
         Me.txtA3_UDF1.ReadOnly = True
-        Me.txtA3_UDF1.Size = New System.Drawing.Size(218, D_LV_OWNER)
+        Me.txtA3_UDF1.Size = New System.Drawing.Size(218, 21)
         Me.txtA3_UDF1.TabIndex = 126
         Me.txtA3_UDF1.Tag_Validating = ""
         '
@@ -706,7 +706,7 @@ Partial Class frmPicking2
         Me.lblA3_UDF1.HelpURL = Nothing
         Me.lblA3_UDF1.Location = New System.Drawing.Point(8, 1)
         Me.lblA3_UDF1.Name = "lblA3_UDF1"
-        Me.lblA3_UDF1.Size = New System.Drawing.Size(59, D_LV_OWNER)
+        Me.lblA3_UDF1.Size = New System.Drawing.Size(59, 21)
         Me.lblA3_UDF1.Text = "UDF1"
         '
         'lblA3_UDF2
@@ -715,7 +715,7 @@ Partial Class frmPicking2
         Me.lblA3_UDF2.HelpURL = Nothing
         Me.lblA3_UDF2.Location = New System.Drawing.Point(8, 41)
         Me.lblA3_UDF2.Name = "lblA3_UDF2"
-        Me.lblA3_UDF2.Size = New System.Drawing.Size(59, D_LV_OWNER)
+        Me.lblA3_UDF2.Size = New System.Drawing.Size(59, 21)
         Me.lblA3_UDF2.Text = "UDF2"
         '
         'lblA3_UDF3
@@ -724,7 +724,7 @@ Partial Class frmPicking2
         Me.lblA3_UDF3.HelpURL = Nothing
         Me.lblA3_UDF3.Location = New System.Drawing.Point(8, 81)
         Me.lblA3_UDF3.Name = "lblA3_UDF3"
-        Me.lblA3_UDF3.Size = New System.Drawing.Size(59, D_LV_OWNER)
+        Me.lblA3_UDF3.Size = New System.Drawing.Size(59, 21)
         Me.lblA3_UDF3.Text = "UDF3"
         '
         'lblA3_UDF4
@@ -733,7 +733,7 @@ Partial Class frmPicking2
         Me.lblA3_UDF4.HelpURL = Nothing
         Me.lblA3_UDF4.Location = New System.Drawing.Point(8, 121)
         Me.lblA3_UDF4.Name = "lblA3_UDF4"
-        Me.lblA3_UDF4.Size = New System.Drawing.Size(59, D_LV_OWNER)
+        Me.lblA3_UDF4.Size = New System.Drawing.Size(59, 21)
         Me.lblA3_UDF4.Text = "UDF4"
         '
         'lblA3_UDF5
@@ -742,7 +742,7 @@ Partial Class frmPicking2
         Me.lblA3_UDF5.HelpURL = Nothing
         Me.lblA3_UDF5.Location = New System.Drawing.Point(8, 161)
         Me.lblA3_UDF5.Name = "lblA3_UDF5"
-        Me.lblA3_UDF5.Size = New System.Drawing.Size(59, D_LV_OWNER)
+        Me.lblA3_UDF5.Size = New System.Drawing.Size(59, 21)
         Me.lblA3_UDF5.Text = "UDF5"
         '
         'tabAttribute4

@@ -185,19 +185,19 @@ Partial Class frmPickingAdhoc
         Me.btnH_CreateSOHeader.HelpURL = Nothing
         Me.btnH_CreateSOHeader.Location = New System.Drawing.Point(60, 138)
         Me.btnH_CreateSOHeader.Name = "btnH_CreateSOHeader"
-        Me.btnH_CreateSOHeader.Size = New System.Drawing.Size(149, D_LV_UDF1)
+        Me.btnH_CreateSOHeader.Size = New System.Drawing.Size(149, 24)
         Me.btnH_CreateSOHeader.TabIndex = 144
         Me.btnH_CreateSOHeader.Text = "Create SO Header"
         '
         'txtH_Customer
         '
-        Me.txtH_Customer.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtH_Customer.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtH_Customer.EscCodeEnabled = False
         Me.txtH_Customer.HelpCaption = Nothing
         Me.txtH_Customer.HelpURL = Nothing
         Me.txtH_Customer.Location = New System.Drawing.Point(60, 84)
         Me.txtH_Customer.Name = "txtH_Customer"
-        Me.txtH_Customer.Size = New System.Drawing.Size(173, D_LV_COUNTRY_ORIGIN)
+        Me.txtH_Customer.Size = New System.Drawing.Size(173, 21)
         Me.txtH_Customer.TabIndex = 139
         Me.txtH_Customer.Tag_Validating = ""
         '
@@ -208,7 +208,7 @@ Partial Class frmPickingAdhoc
         Me.btnH_Customer.HelpURL = Nothing
         Me.btnH_Customer.Location = New System.Drawing.Point(7, 84)
         Me.btnH_Customer.Name = "btnH_Customer"
-        Me.btnH_Customer.Size = New System.Drawing.Size(47, D_LV_COUNTRY_ORIGIN)
+        Me.btnH_Customer.Size = New System.Drawing.Size(47, 21)
         Me.btnH_Customer.TabIndex = 140
         Me.btnH_Customer.Text = "Cust"
         '
@@ -219,7 +219,7 @@ Partial Class frmPickingAdhoc
         Me.btnH_NewSONo.HelpURL = Nothing
         Me.btnH_NewSONo.Location = New System.Drawing.Point(215, 112)
         Me.btnH_NewSONo.Name = "btnH_NewSONo"
-        Me.btnH_NewSONo.Size = New System.Drawing.Size(D_LV_MFG_DATE, D_LV_OWNER)
+        Me.btnH_NewSONo.Size = New System.Drawing.Size(18, 20)
         Me.btnH_NewSONo.TabIndex = 135
         Me.btnH_NewSONo.Text = "N"
         '
@@ -230,25 +230,25 @@ Partial Class frmPickingAdhoc
         Me.btnH_SONo.HelpURL = Nothing
         Me.btnH_SONo.Location = New System.Drawing.Point(7, 111)
         Me.btnH_SONo.Name = "btnH_SONo"
-        Me.btnH_SONo.Size = New System.Drawing.Size(47, D_LV_COUNTRY_ORIGIN)
+        Me.btnH_SONo.Size = New System.Drawing.Size(47, 21)
         Me.btnH_SONo.TabIndex = 134
         Me.btnH_SONo.Text = "SO #"
         '
         'txtH_SONo
         '
-        Me.txtH_SONo.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtH_SONo.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtH_SONo.EscCodeEnabled = False
         Me.txtH_SONo.HelpCaption = Nothing
         Me.txtH_SONo.HelpURL = Nothing
         Me.txtH_SONo.Location = New System.Drawing.Point(60, 111)
         Me.txtH_SONo.Name = "txtH_SONo"
-        Me.txtH_SONo.Size = New System.Drawing.Size(149, D_LV_COUNTRY_ORIGIN)
+        Me.txtH_SONo.Size = New System.Drawing.Size(149, 21)
         Me.txtH_SONo.TabIndex = 133
         Me.txtH_SONo.Tag_Validating = ""
         '
         'txtH_MobileLocationStatus
         '
-        Me.txtH_MobileLocationStatus.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtH_MobileLocationStatus.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtH_MobileLocationStatus.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer))
         Me.txtH_MobileLocationStatus.EscCodeEnabled = False
         Me.txtH_MobileLocationStatus.HelpCaption = Nothing
@@ -256,7 +256,7 @@ Partial Class frmPickingAdhoc
         Me.txtH_MobileLocationStatus.Location = New System.Drawing.Point(109, 57)
         Me.txtH_MobileLocationStatus.Name = "txtH_MobileLocationStatus"
         Me.txtH_MobileLocationStatus.ReadOnly = True
-        Me.txtH_MobileLocationStatus.Size = New System.Drawing.Size(124, D_LV_COUNTRY_ORIGIN)
+        Me.txtH_MobileLocationStatus.Size = New System.Drawing.Size(124, 21)
         Me.txtH_MobileLocationStatus.TabIndex = 131
         Me.txtH_MobileLocationStatus.Tag_Validating = ""
         '
@@ -266,7 +266,7 @@ Partial Class frmPickingAdhoc
         Me.lblH_Status.HelpURL = Nothing
         Me.lblH_Status.Location = New System.Drawing.Point(6, 57)
         Me.lblH_Status.Name = "lblH_Status"
-        Me.lblH_Status.Size = New System.Drawing.Size(97, D_LV_SUPPLIER)
+        Me.lblH_Status.Size = New System.Drawing.Size(97, 19)
         Me.lblH_Status.Text = "Mob Loc Status"
         '
         'btnH_CreateSODetails
@@ -277,7 +277,7 @@ Partial Class frmPickingAdhoc
         Me.btnH_CreateSODetails.HelpURL = Nothing
         Me.btnH_CreateSODetails.Location = New System.Drawing.Point(60, 185)
         Me.btnH_CreateSODetails.Name = "btnH_CreateSODetails"
-        Me.btnH_CreateSODetails.Size = New System.Drawing.Size(149, D_LV_UDF1)
+        Me.btnH_CreateSODetails.Size = New System.Drawing.Size(149, 24)
         Me.btnH_CreateSODetails.TabIndex = 129
         Me.btnH_CreateSODetails.Text = "Create SO Details"
         '
@@ -286,7 +286,7 @@ Partial Class frmPickingAdhoc
         Me.PanelB.Controls.Add(Me.btnH_Get)
         Me.PanelB.Location = New System.Drawing.Point(172, 215)
         Me.PanelB.Name = "PanelB"
-        Me.PanelB.Size = New System.Drawing.Size(61, D_LV_UDF1)
+        Me.PanelB.Size = New System.Drawing.Size(61, 24)
         '
         'btnH_Get
         '
@@ -296,16 +296,16 @@ Partial Class frmPickingAdhoc
         Me.btnH_Get.HelpURL = Nothing
         Me.btnH_Get.Location = New System.Drawing.Point(0, 0)
         Me.btnH_Get.Name = "btnH_Get"
-        Me.btnH_Get.Size = New System.Drawing.Size(54, D_LV_COUNTRY_ORIGIN)
+        Me.btnH_Get.Size = New System.Drawing.Size(54, 21)
         Me.btnH_Get.TabIndex = 69
         Me.btnH_Get.Text = "Get"
         '
         'PanelA
         '
         Me.PanelA.Controls.Add(Me.btnH_Clear)
-        Me.PanelA.Location = New System.Drawing.Point(D_LV_LOT_NO, 215)
+        Me.PanelA.Location = New System.Drawing.Point(11, 215)
         Me.PanelA.Name = "PanelA"
-        Me.PanelA.Size = New System.Drawing.Size(61, D_LV_UDF1)
+        Me.PanelA.Size = New System.Drawing.Size(61, 24)
         '
         'btnH_Clear
         '
@@ -314,7 +314,7 @@ Partial Class frmPickingAdhoc
         Me.btnH_Clear.HelpURL = Nothing
         Me.btnH_Clear.Location = New System.Drawing.Point(0, 0)
         Me.btnH_Clear.Name = "btnH_Clear"
-        Me.btnH_Clear.Size = New System.Drawing.Size(60, D_LV_COUNTRY_ORIGIN)
+        Me.btnH_Clear.Size = New System.Drawing.Size(60, 21)
         Me.btnH_Clear.TabIndex = 69
         Me.btnH_Clear.Text = "Clear"
         '
@@ -327,7 +327,7 @@ Partial Class frmPickingAdhoc
         Me.btnH_NewDestPalletNo.HelpURL = Nothing
         Me.btnH_NewDestPalletNo.Location = New System.Drawing.Point(7, 185)
         Me.btnH_NewDestPalletNo.Name = "btnH_NewDestPalletNo"
-        Me.btnH_NewDestPalletNo.Size = New System.Drawing.Size(D_LV_MFG_DATE, D_LV_OWNER)
+        Me.btnH_NewDestPalletNo.Size = New System.Drawing.Size(18, 20)
         Me.btnH_NewDestPalletNo.TabIndex = 124
         Me.btnH_NewDestPalletNo.Text = "N"
         Me.btnH_NewDestPalletNo.Visible = False
@@ -339,31 +339,31 @@ Partial Class frmPickingAdhoc
         Me.btnH_MobileLocation.HelpURL = Nothing
         Me.btnH_MobileLocation.Location = New System.Drawing.Point(7, 30)
         Me.btnH_MobileLocation.Name = "btnH_MobileLocation"
-        Me.btnH_MobileLocation.Size = New System.Drawing.Size(96, D_LV_COUNTRY_ORIGIN)
+        Me.btnH_MobileLocation.Size = New System.Drawing.Size(96, 21)
         Me.btnH_MobileLocation.TabIndex = 123
         Me.btnH_MobileLocation.Text = "Mobile Location"
         '
         'txtH_MobileLocation
         '
-        Me.txtH_MobileLocation.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtH_MobileLocation.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtH_MobileLocation.EscCodeEnabled = False
         Me.txtH_MobileLocation.HelpCaption = Nothing
         Me.txtH_MobileLocation.HelpURL = Nothing
         Me.txtH_MobileLocation.Location = New System.Drawing.Point(109, 30)
         Me.txtH_MobileLocation.Name = "txtH_MobileLocation"
-        Me.txtH_MobileLocation.Size = New System.Drawing.Size(124, D_LV_COUNTRY_ORIGIN)
+        Me.txtH_MobileLocation.Size = New System.Drawing.Size(124, 21)
         Me.txtH_MobileLocation.TabIndex = 122
         Me.txtH_MobileLocation.Tag_Validating = ""
         '
         'txtH_Client
         '
-        Me.txtH_Client.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtH_Client.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtH_Client.EscCodeEnabled = False
         Me.txtH_Client.HelpCaption = Nothing
         Me.txtH_Client.HelpURL = Nothing
         Me.txtH_Client.Location = New System.Drawing.Point(60, 3)
         Me.txtH_Client.Name = "txtH_Client"
-        Me.txtH_Client.Size = New System.Drawing.Size(173, D_LV_COUNTRY_ORIGIN)
+        Me.txtH_Client.Size = New System.Drawing.Size(173, 21)
         Me.txtH_Client.TabIndex = 31
         Me.txtH_Client.Tag_Validating = ""
         '
@@ -374,7 +374,7 @@ Partial Class frmPickingAdhoc
         Me.btnH_Client.HelpURL = Nothing
         Me.btnH_Client.Location = New System.Drawing.Point(7, 3)
         Me.btnH_Client.Name = "btnH_Client"
-        Me.btnH_Client.Size = New System.Drawing.Size(47, D_LV_COUNTRY_ORIGIN)
+        Me.btnH_Client.Size = New System.Drawing.Size(47, 21)
         Me.btnH_Client.TabIndex = 32
         Me.btnH_Client.Text = "Client"
         '
@@ -396,7 +396,7 @@ Partial Class frmPickingAdhoc
         Me.btnD_Undo.HelpURL = Nothing
         Me.btnD_Undo.Location = New System.Drawing.Point(135, 221)
         Me.btnD_Undo.Name = "btnD_Undo"
-        Me.btnD_Undo.Size = New System.Drawing.Size(98, D_LV_OWNER)
+        Me.btnD_Undo.Size = New System.Drawing.Size(98, 20)
         Me.btnD_Undo.TabIndex = 188
         Me.btnD_Undo.Text = "Undo"
         '
@@ -406,7 +406,7 @@ Partial Class frmPickingAdhoc
         Me.CsLabel10.HelpURL = Nothing
         Me.CsLabel10.Location = New System.Drawing.Point(7, 4)
         Me.CsLabel10.Name = "CsLabel10"
-        Me.CsLabel10.Size = New System.Drawing.Size(226, D_LV_SUPPLIER)
+        Me.CsLabel10.Size = New System.Drawing.Size(226, 19)
         Me.CsLabel10.Text = "Mobile Pallet Contents"
         '
         'lvwD_MobilePalletContents
@@ -443,7 +443,7 @@ Partial Class frmPickingAdhoc
         Me.btnTL_PickCarton.HelpURL = Nothing
         Me.btnTL_PickCarton.Location = New System.Drawing.Point(83, 221)
         Me.btnTL_PickCarton.Name = "btnTL_PickCarton"
-        Me.btnTL_PickCarton.Size = New System.Drawing.Size(75, D_LV_OWNER)
+        Me.btnTL_PickCarton.Size = New System.Drawing.Size(75, 20)
         Me.btnTL_PickCarton.TabIndex = 193
         Me.btnTL_PickCarton.Text = "Pick Carton"
         '
@@ -453,19 +453,19 @@ Partial Class frmPickingAdhoc
         Me.lblTL_CartonNo.HelpURL = Nothing
         Me.lblTL_CartonNo.Location = New System.Drawing.Point(7, 195)
         Me.lblTL_CartonNo.Name = "lblTL_CartonNo"
-        Me.lblTL_CartonNo.Size = New System.Drawing.Size(45, D_LV_ITEM_SIZE)
+        Me.lblTL_CartonNo.Size = New System.Drawing.Size(45, 14)
         Me.lblTL_CartonNo.Text = "Ctn #"
         '
         'txtTL_CartonNo
         '
-        Me.txtTL_CartonNo.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtTL_CartonNo.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtTL_CartonNo.BackColor = System.Drawing.Color.White
         Me.txtTL_CartonNo.EscCodeEnabled = False
         Me.txtTL_CartonNo.HelpCaption = Nothing
         Me.txtTL_CartonNo.HelpURL = Nothing
         Me.txtTL_CartonNo.Location = New System.Drawing.Point(82, 195)
         Me.txtTL_CartonNo.Name = "txtTL_CartonNo"
-        Me.txtTL_CartonNo.Size = New System.Drawing.Size(153, D_LV_COUNTRY_ORIGIN)
+        Me.txtTL_CartonNo.Size = New System.Drawing.Size(153, 21)
         Me.txtTL_CartonNo.TabIndex = 190
         Me.txtTL_CartonNo.Tag_Validating = ""
         '
@@ -476,7 +476,7 @@ Partial Class frmPickingAdhoc
         Me.btnTL_PickPallet.HelpURL = Nothing
         Me.btnTL_PickPallet.Location = New System.Drawing.Point(7, 221)
         Me.btnTL_PickPallet.Name = "btnTL_PickPallet"
-        Me.btnTL_PickPallet.Size = New System.Drawing.Size(70, D_LV_OWNER)
+        Me.btnTL_PickPallet.Size = New System.Drawing.Size(70, 20)
         Me.btnTL_PickPallet.TabIndex = 188
         Me.btnTL_PickPallet.Text = "Pick Pallet"
         '
@@ -487,7 +487,7 @@ Partial Class frmPickingAdhoc
         Me.btnTL_PickItem.HelpURL = Nothing
         Me.btnTL_PickItem.Location = New System.Drawing.Point(164, 221)
         Me.btnTL_PickItem.Name = "btnTL_PickItem"
-        Me.btnTL_PickItem.Size = New System.Drawing.Size(71, D_LV_OWNER)
+        Me.btnTL_PickItem.Size = New System.Drawing.Size(71, 20)
         Me.btnTL_PickItem.TabIndex = 187
         Me.btnTL_PickItem.Text = "Pick Item"
         '
@@ -505,9 +505,9 @@ Partial Class frmPickingAdhoc
         Me.btnTL_SourcePalletNo.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
         Me.btnTL_SourcePalletNo.HelpCaption = Nothing
         Me.btnTL_SourcePalletNo.HelpURL = Nothing
-        Me.btnTL_SourcePalletNo.Location = New System.Drawing.Point(3, D_LV_UDF2)
+        Me.btnTL_SourcePalletNo.Location = New System.Drawing.Point(3, 25)
         Me.btnTL_SourcePalletNo.Name = "btnTL_SourcePalletNo"
-        Me.btnTL_SourcePalletNo.Size = New System.Drawing.Size(73, D_LV_OWNER)
+        Me.btnTL_SourcePalletNo.Size = New System.Drawing.Size(73, 20)
         Me.btnTL_SourcePalletNo.TabIndex = 86
         Me.btnTL_SourcePalletNo.Text = "Source Plt"
         '
@@ -517,9 +517,9 @@ Partial Class frmPickingAdhoc
         Me.txtTL_SourcePalletNo.EscCodeEnabled = False
         Me.txtTL_SourcePalletNo.HelpCaption = Nothing
         Me.txtTL_SourcePalletNo.HelpURL = Nothing
-        Me.txtTL_SourcePalletNo.Location = New System.Drawing.Point(82, D_LV_UDF2)
+        Me.txtTL_SourcePalletNo.Location = New System.Drawing.Point(82, 25)
         Me.txtTL_SourcePalletNo.Name = "txtTL_SourcePalletNo"
-        Me.txtTL_SourcePalletNo.Size = New System.Drawing.Size(153, D_LV_COUNTRY_ORIGIN)
+        Me.txtTL_SourcePalletNo.Size = New System.Drawing.Size(153, 21)
         Me.txtTL_SourcePalletNo.TabIndex = 85
         Me.txtTL_SourcePalletNo.Tag_Validating = ""
         Me.txtTL_SourcePalletNo.Text = "123456789012345678"
@@ -531,20 +531,20 @@ Partial Class frmPickingAdhoc
         Me.btnTL_SourceLocation.HelpURL = Nothing
         Me.btnTL_SourceLocation.Location = New System.Drawing.Point(3, 3)
         Me.btnTL_SourceLocation.Name = "btnTL_SourceLocation"
-        Me.btnTL_SourceLocation.Size = New System.Drawing.Size(74, D_LV_OWNER)
+        Me.btnTL_SourceLocation.Size = New System.Drawing.Size(74, 20)
         Me.btnTL_SourceLocation.TabIndex = 31
         Me.btnTL_SourceLocation.Text = "Source Loc"
         '
         'txtTL_SourceLocation
         '
-        Me.txtTL_SourceLocation.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtTL_SourceLocation.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtTL_SourceLocation.BackColor = System.Drawing.Color.White
         Me.txtTL_SourceLocation.EscCodeEnabled = False
         Me.txtTL_SourceLocation.HelpCaption = Nothing
         Me.txtTL_SourceLocation.HelpURL = Nothing
         Me.txtTL_SourceLocation.Location = New System.Drawing.Point(82, 3)
         Me.txtTL_SourceLocation.Name = "txtTL_SourceLocation"
-        Me.txtTL_SourceLocation.Size = New System.Drawing.Size(153, D_LV_COUNTRY_ORIGIN)
+        Me.txtTL_SourceLocation.Size = New System.Drawing.Size(153, 21)
         Me.txtTL_SourceLocation.TabIndex = 30
         Me.txtTL_SourceLocation.Tag_Validating = ""
         '
@@ -552,7 +552,7 @@ Partial Class frmPickingAdhoc
         '
         Me.chkTL_AutoPickCarton.Location = New System.Drawing.Point(55, 195)
         Me.chkTL_AutoPickCarton.Name = "chkTL_AutoPickCarton"
-        Me.chkTL_AutoPickCarton.Size = New System.Drawing.Size(D_LV_UDF4, D_LV_OWNER)
+        Me.chkTL_AutoPickCarton.Size = New System.Drawing.Size(27, 20)
         Me.chkTL_AutoPickCarton.TabIndex = 195
         '
         'tabTrx1
@@ -598,25 +598,25 @@ Partial Class frmPickingAdhoc
         Me.CsLabel18.HelpURL = Nothing
         Me.CsLabel18.Location = New System.Drawing.Point(3, 30)
         Me.CsLabel18.Name = "CsLabel18"
-        Me.CsLabel18.Size = New System.Drawing.Size(59, D_LV_ITEM_SIZE)
+        Me.CsLabel18.Size = New System.Drawing.Size(59, 14)
         Me.CsLabel18.Text = "Carton #"
         '
         'txtT_CartonNo
         '
-        Me.txtT_CartonNo.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtT_CartonNo.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtT_CartonNo.BackColor = System.Drawing.Color.White
         Me.txtT_CartonNo.EscCodeEnabled = False
         Me.txtT_CartonNo.HelpCaption = Nothing
         Me.txtT_CartonNo.HelpURL = Nothing
-        Me.txtT_CartonNo.Location = New System.Drawing.Point(73, D_LV_UDF4)
+        Me.txtT_CartonNo.Location = New System.Drawing.Point(73, 27)
         Me.txtT_CartonNo.Name = "txtT_CartonNo"
-        Me.txtT_CartonNo.Size = New System.Drawing.Size(153, D_LV_COUNTRY_ORIGIN)
+        Me.txtT_CartonNo.Size = New System.Drawing.Size(153, 21)
         Me.txtT_CartonNo.TabIndex = 230
         Me.txtT_CartonNo.Tag_Validating = ""
         '
         'txtT_Ptr
         '
-        Me.txtT_Ptr.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtT_Ptr.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtT_Ptr.BackColor = System.Drawing.Color.Red
         Me.txtT_Ptr.EscCodeEnabled = False
         Me.txtT_Ptr.HelpCaption = Nothing
@@ -624,7 +624,7 @@ Partial Class frmPickingAdhoc
         Me.txtT_Ptr.Location = New System.Drawing.Point(142, 5)
         Me.txtT_Ptr.Name = "txtT_Ptr"
         Me.txtT_Ptr.ReadOnly = True
-        Me.txtT_Ptr.Size = New System.Drawing.Size(84, D_LV_COUNTRY_ORIGIN)
+        Me.txtT_Ptr.Size = New System.Drawing.Size(84, 21)
         Me.txtT_Ptr.TabIndex = 220
         Me.txtT_Ptr.Tag_Validating = ""
         Me.txtT_Ptr.Visible = False
@@ -635,7 +635,7 @@ Partial Class frmPickingAdhoc
         Me.CsLabel16.HelpURL = Nothing
         Me.CsLabel16.Location = New System.Drawing.Point(3, 219)
         Me.CsLabel16.Name = "CsLabel16"
-        Me.CsLabel16.Size = New System.Drawing.Size(59, D_LV_ITEM_SIZE)
+        Me.CsLabel16.Size = New System.Drawing.Size(59, 14)
         Me.CsLabel16.Text = "Class"
         '
         'CsLabel15
@@ -644,7 +644,7 @@ Partial Class frmPickingAdhoc
         Me.CsLabel15.HelpURL = Nothing
         Me.CsLabel15.Location = New System.Drawing.Point(3, 195)
         Me.CsLabel15.Name = "CsLabel15"
-        Me.CsLabel15.Size = New System.Drawing.Size(59, D_LV_ITEM_SIZE)
+        Me.CsLabel15.Size = New System.Drawing.Size(59, 14)
         Me.CsLabel15.Text = "Color"
         '
         'CsLabel14
@@ -653,7 +653,7 @@ Partial Class frmPickingAdhoc
         Me.CsLabel14.HelpURL = Nothing
         Me.CsLabel14.Location = New System.Drawing.Point(3, 171)
         Me.CsLabel14.Name = "CsLabel14"
-        Me.CsLabel14.Size = New System.Drawing.Size(59, D_LV_ITEM_SIZE)
+        Me.CsLabel14.Size = New System.Drawing.Size(59, 14)
         Me.CsLabel14.Text = "Size"
         '
         'CsLabel13
@@ -662,7 +662,7 @@ Partial Class frmPickingAdhoc
         Me.CsLabel13.HelpURL = Nothing
         Me.CsLabel13.Location = New System.Drawing.Point(3, 147)
         Me.CsLabel13.Name = "CsLabel13"
-        Me.CsLabel13.Size = New System.Drawing.Size(59, D_LV_ITEM_SIZE)
+        Me.CsLabel13.Size = New System.Drawing.Size(59, 14)
         Me.CsLabel13.Text = "Batch #"
         '
         'CsLabel12
@@ -671,7 +671,7 @@ Partial Class frmPickingAdhoc
         Me.CsLabel12.HelpURL = Nothing
         Me.CsLabel12.Location = New System.Drawing.Point(3, 123)
         Me.CsLabel12.Name = "CsLabel12"
-        Me.CsLabel12.Size = New System.Drawing.Size(59, D_LV_ITEM_SIZE)
+        Me.CsLabel12.Size = New System.Drawing.Size(59, 14)
         Me.CsLabel12.Text = "Lot #"
         '
         'CsLabel11
@@ -680,12 +680,12 @@ Partial Class frmPickingAdhoc
         Me.CsLabel11.HelpURL = Nothing
         Me.CsLabel11.Location = New System.Drawing.Point(3, 99)
         Me.CsLabel11.Name = "CsLabel11"
-        Me.CsLabel11.Size = New System.Drawing.Size(59, D_LV_ITEM_SIZE)
+        Me.CsLabel11.Size = New System.Drawing.Size(59, 14)
         Me.CsLabel11.Text = "Grade"
         '
         'txtT_ItemClass
         '
-        Me.txtT_ItemClass.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtT_ItemClass.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtT_ItemClass.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer))
         Me.txtT_ItemClass.EscCodeEnabled = False
         Me.txtT_ItemClass.HelpCaption = Nothing
@@ -693,13 +693,13 @@ Partial Class frmPickingAdhoc
         Me.txtT_ItemClass.Location = New System.Drawing.Point(73, 216)
         Me.txtT_ItemClass.Name = "txtT_ItemClass"
         Me.txtT_ItemClass.ReadOnly = True
-        Me.txtT_ItemClass.Size = New System.Drawing.Size(153, D_LV_COUNTRY_ORIGIN)
+        Me.txtT_ItemClass.Size = New System.Drawing.Size(153, 21)
         Me.txtT_ItemClass.TabIndex = 207
         Me.txtT_ItemClass.Tag_Validating = ""
         '
         'txtT_ItemColor
         '
-        Me.txtT_ItemColor.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtT_ItemColor.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtT_ItemColor.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer))
         Me.txtT_ItemColor.EscCodeEnabled = False
         Me.txtT_ItemColor.HelpCaption = Nothing
@@ -707,13 +707,13 @@ Partial Class frmPickingAdhoc
         Me.txtT_ItemColor.Location = New System.Drawing.Point(73, 192)
         Me.txtT_ItemColor.Name = "txtT_ItemColor"
         Me.txtT_ItemColor.ReadOnly = True
-        Me.txtT_ItemColor.Size = New System.Drawing.Size(153, D_LV_COUNTRY_ORIGIN)
+        Me.txtT_ItemColor.Size = New System.Drawing.Size(153, 21)
         Me.txtT_ItemColor.TabIndex = 206
         Me.txtT_ItemColor.Tag_Validating = ""
         '
         'txtT_ItemSize
         '
-        Me.txtT_ItemSize.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtT_ItemSize.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtT_ItemSize.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer))
         Me.txtT_ItemSize.EscCodeEnabled = False
         Me.txtT_ItemSize.HelpCaption = Nothing
@@ -721,13 +721,13 @@ Partial Class frmPickingAdhoc
         Me.txtT_ItemSize.Location = New System.Drawing.Point(73, 168)
         Me.txtT_ItemSize.Name = "txtT_ItemSize"
         Me.txtT_ItemSize.ReadOnly = True
-        Me.txtT_ItemSize.Size = New System.Drawing.Size(153, D_LV_COUNTRY_ORIGIN)
+        Me.txtT_ItemSize.Size = New System.Drawing.Size(153, 21)
         Me.txtT_ItemSize.TabIndex = 205
         Me.txtT_ItemSize.Tag_Validating = ""
         '
         'txtT_BatchNo
         '
-        Me.txtT_BatchNo.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtT_BatchNo.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtT_BatchNo.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer))
         Me.txtT_BatchNo.EscCodeEnabled = False
         Me.txtT_BatchNo.HelpCaption = Nothing
@@ -735,13 +735,13 @@ Partial Class frmPickingAdhoc
         Me.txtT_BatchNo.Location = New System.Drawing.Point(73, 144)
         Me.txtT_BatchNo.Name = "txtT_BatchNo"
         Me.txtT_BatchNo.ReadOnly = True
-        Me.txtT_BatchNo.Size = New System.Drawing.Size(153, D_LV_COUNTRY_ORIGIN)
+        Me.txtT_BatchNo.Size = New System.Drawing.Size(153, 21)
         Me.txtT_BatchNo.TabIndex = 204
         Me.txtT_BatchNo.Tag_Validating = ""
         '
         'txtT_LotNo
         '
-        Me.txtT_LotNo.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtT_LotNo.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtT_LotNo.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer))
         Me.txtT_LotNo.EscCodeEnabled = False
         Me.txtT_LotNo.HelpCaption = Nothing
@@ -749,13 +749,13 @@ Partial Class frmPickingAdhoc
         Me.txtT_LotNo.Location = New System.Drawing.Point(73, 120)
         Me.txtT_LotNo.Name = "txtT_LotNo"
         Me.txtT_LotNo.ReadOnly = True
-        Me.txtT_LotNo.Size = New System.Drawing.Size(153, D_LV_COUNTRY_ORIGIN)
+        Me.txtT_LotNo.Size = New System.Drawing.Size(153, 21)
         Me.txtT_LotNo.TabIndex = 203
         Me.txtT_LotNo.Tag_Validating = ""
         '
         'txtT_Grade
         '
-        Me.txtT_Grade.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtT_Grade.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtT_Grade.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer))
         Me.txtT_Grade.EscCodeEnabled = False
         Me.txtT_Grade.HelpCaption = Nothing
@@ -763,7 +763,7 @@ Partial Class frmPickingAdhoc
         Me.txtT_Grade.Location = New System.Drawing.Point(73, 96)
         Me.txtT_Grade.Name = "txtT_Grade"
         Me.txtT_Grade.ReadOnly = True
-        Me.txtT_Grade.Size = New System.Drawing.Size(153, D_LV_COUNTRY_ORIGIN)
+        Me.txtT_Grade.Size = New System.Drawing.Size(153, 21)
         Me.txtT_Grade.TabIndex = 202
         Me.txtT_Grade.Tag_Validating = ""
         '
@@ -771,7 +771,7 @@ Partial Class frmPickingAdhoc
         '
         Me.rbT_Qty.Location = New System.Drawing.Point(9, 5)
         Me.rbT_Qty.Name = "rbT_Qty"
-        Me.rbT_Qty.Size = New System.Drawing.Size(D_LV_ITEM_COLOR, D_LV_ITEM_COLOR)
+        Me.rbT_Qty.Size = New System.Drawing.Size(15, 15)
         Me.rbT_Qty.TabIndex = 198
         '
         'btnT_PickQty
@@ -782,7 +782,7 @@ Partial Class frmPickingAdhoc
         Me.btnT_PickQty.HelpURL = Nothing
         Me.btnT_PickQty.Location = New System.Drawing.Point(174, 50)
         Me.btnT_PickQty.Name = "btnT_PickQty"
-        Me.btnT_PickQty.Size = New System.Drawing.Size(52, D_LV_OWNER)
+        Me.btnT_PickQty.Size = New System.Drawing.Size(52, 20)
         Me.btnT_PickQty.TabIndex = 194
         Me.btnT_PickQty.Text = "Pick"
         '
@@ -792,7 +792,7 @@ Partial Class frmPickingAdhoc
         Me.CsLabel5.HelpURL = Nothing
         Me.CsLabel5.Location = New System.Drawing.Point(3, 52)
         Me.CsLabel5.Name = "CsLabel5"
-        Me.CsLabel5.Size = New System.Drawing.Size(59, D_LV_ITEM_SIZE)
+        Me.CsLabel5.Size = New System.Drawing.Size(59, 14)
         Me.CsLabel5.Text = "Qty"
         '
         'CsLabel3
@@ -801,32 +801,32 @@ Partial Class frmPickingAdhoc
         Me.CsLabel3.HelpURL = Nothing
         Me.CsLabel3.Location = New System.Drawing.Point(3, 75)
         Me.CsLabel3.Name = "CsLabel3"
-        Me.CsLabel3.Size = New System.Drawing.Size(59, D_LV_ITEM_SIZE)
+        Me.CsLabel3.Size = New System.Drawing.Size(59, 14)
         Me.CsLabel3.Text = "Item #"
         '
         'txtT_Qty
         '
-        Me.txtT_Qty.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtT_Qty.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtT_Qty.EscCodeEnabled = False
         Me.txtT_Qty.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.txtT_Qty.HelpCaption = Nothing
         Me.txtT_Qty.HelpURL = Nothing
         Me.txtT_Qty.Location = New System.Drawing.Point(73, 50)
         Me.txtT_Qty.Name = "txtT_Qty"
-        Me.txtT_Qty.Size = New System.Drawing.Size(71, D_LV_SUPPLIER)
+        Me.txtT_Qty.Size = New System.Drawing.Size(71, 19)
         Me.txtT_Qty.TabIndex = 189
         Me.txtT_Qty.Tag_Validating = ""
         '
         'txtT_ItemNo
         '
-        Me.txtT_ItemNo.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtT_ItemNo.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtT_ItemNo.BackColor = System.Drawing.Color.White
         Me.txtT_ItemNo.EscCodeEnabled = False
         Me.txtT_ItemNo.HelpCaption = Nothing
         Me.txtT_ItemNo.HelpURL = Nothing
         Me.txtT_ItemNo.Location = New System.Drawing.Point(73, 72)
         Me.txtT_ItemNo.Name = "txtT_ItemNo"
-        Me.txtT_ItemNo.Size = New System.Drawing.Size(153, D_LV_COUNTRY_ORIGIN)
+        Me.txtT_ItemNo.Size = New System.Drawing.Size(153, 21)
         Me.txtT_ItemNo.TabIndex = 188
         Me.txtT_ItemNo.Tag_Validating = ""
         '
@@ -836,7 +836,7 @@ Partial Class frmPickingAdhoc
         Me.CsLabel1.HelpURL = Nothing
         Me.CsLabel1.Location = New System.Drawing.Point(77, 2)
         Me.CsLabel1.Name = "CsLabel1"
-        Me.CsLabel1.Size = New System.Drawing.Size(59, D_LV_ITEM_SIZE)
+        Me.CsLabel1.Size = New System.Drawing.Size(59, 14)
         Me.CsLabel1.Text = "Trx (Qty)"
         '
         'tabUndo
@@ -881,7 +881,7 @@ Partial Class frmPickingAdhoc
         Me.btnU_UndoCarton.HelpURL = Nothing
         Me.btnU_UndoCarton.Location = New System.Drawing.Point(83, 221)
         Me.btnU_UndoCarton.Name = "btnU_UndoCarton"
-        Me.btnU_UndoCarton.Size = New System.Drawing.Size(75, D_LV_OWNER)
+        Me.btnU_UndoCarton.Size = New System.Drawing.Size(75, 20)
         Me.btnU_UndoCarton.TabIndex = 287
         Me.btnU_UndoCarton.Text = "Undo Carton"
         '
@@ -890,23 +890,23 @@ Partial Class frmPickingAdhoc
         Me.btnU_NewDestPalletNo.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.btnU_NewDestPalletNo.HelpCaption = Nothing
         Me.btnU_NewDestPalletNo.HelpURL = Nothing
-        Me.btnU_NewDestPalletNo.Location = New System.Drawing.Point(215, D_LV_UDF3)
+        Me.btnU_NewDestPalletNo.Location = New System.Drawing.Point(215, 26)
         Me.btnU_NewDestPalletNo.Name = "btnU_NewDestPalletNo"
-        Me.btnU_NewDestPalletNo.Size = New System.Drawing.Size(D_LV_MFG_DATE, D_LV_OWNER)
+        Me.btnU_NewDestPalletNo.Size = New System.Drawing.Size(18, 20)
         Me.btnU_NewDestPalletNo.TabIndex = 277
         Me.btnU_NewDestPalletNo.Text = "N"
         '
         'txtU_Ptr
         '
-        Me.txtU_Ptr.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtU_Ptr.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtU_Ptr.BackColor = System.Drawing.Color.Red
         Me.txtU_Ptr.EscCodeEnabled = False
         Me.txtU_Ptr.HelpCaption = Nothing
         Me.txtU_Ptr.HelpURL = Nothing
-        Me.txtU_Ptr.Location = New System.Drawing.Point(D_LV_GRADE, 220)
+        Me.txtU_Ptr.Location = New System.Drawing.Point(10, 220)
         Me.txtU_Ptr.Name = "txtU_Ptr"
         Me.txtU_Ptr.ReadOnly = True
-        Me.txtU_Ptr.Size = New System.Drawing.Size(36, D_LV_COUNTRY_ORIGIN)
+        Me.txtU_Ptr.Size = New System.Drawing.Size(36, 21)
         Me.txtU_Ptr.TabIndex = 267
         Me.txtU_Ptr.Tag_Validating = ""
         Me.txtU_Ptr.Visible = False
@@ -919,7 +919,7 @@ Partial Class frmPickingAdhoc
         Me.btnU_UndoItem.HelpURL = Nothing
         Me.btnU_UndoItem.Location = New System.Drawing.Point(164, 221)
         Me.btnU_UndoItem.Name = "btnU_UndoItem"
-        Me.btnU_UndoItem.Size = New System.Drawing.Size(71, D_LV_OWNER)
+        Me.btnU_UndoItem.Size = New System.Drawing.Size(71, 20)
         Me.btnU_UndoItem.TabIndex = 257
         Me.btnU_UndoItem.Text = "Undo Item"
         '
@@ -928,14 +928,14 @@ Partial Class frmPickingAdhoc
         Me.CsLabel6.Font = New System.Drawing.Font("Tahoma", 7.0!, System.Drawing.FontStyle.Regular)
         Me.CsLabel6.HelpCaption = Nothing
         Me.CsLabel6.HelpURL = Nothing
-        Me.CsLabel6.Location = New System.Drawing.Point(D_LV_GRADE, 52)
+        Me.CsLabel6.Location = New System.Drawing.Point(10, 52)
         Me.CsLabel6.Name = "CsLabel6"
-        Me.CsLabel6.Size = New System.Drawing.Size(59, D_LV_ITEM_SIZE)
+        Me.CsLabel6.Size = New System.Drawing.Size(59, 14)
         Me.CsLabel6.Text = "Carton #"
         '
         'txtU_CartonNo
         '
-        Me.txtU_CartonNo.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtU_CartonNo.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtU_CartonNo.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer))
         Me.txtU_CartonNo.EscCodeEnabled = False
         Me.txtU_CartonNo.Font = New System.Drawing.Font("Tahoma", 7.0!, System.Drawing.FontStyle.Regular)
@@ -944,7 +944,7 @@ Partial Class frmPickingAdhoc
         Me.txtU_CartonNo.Location = New System.Drawing.Point(74, 50)
         Me.txtU_CartonNo.Name = "txtU_CartonNo"
         Me.txtU_CartonNo.ReadOnly = True
-        Me.txtU_CartonNo.Size = New System.Drawing.Size(161, D_LV_MFG_DATE)
+        Me.txtU_CartonNo.Size = New System.Drawing.Size(161, 18)
         Me.txtU_CartonNo.TabIndex = 248
         Me.txtU_CartonNo.Tag_Validating = ""
         '
@@ -953,9 +953,9 @@ Partial Class frmPickingAdhoc
         Me.CsLabel7.Font = New System.Drawing.Font("Tahoma", 7.0!, System.Drawing.FontStyle.Regular)
         Me.CsLabel7.HelpCaption = Nothing
         Me.CsLabel7.HelpURL = Nothing
-        Me.CsLabel7.Location = New System.Drawing.Point(D_LV_GRADE, 197)
+        Me.CsLabel7.Location = New System.Drawing.Point(10, 197)
         Me.CsLabel7.Name = "CsLabel7"
-        Me.CsLabel7.Size = New System.Drawing.Size(59, D_LV_ITEM_SIZE)
+        Me.CsLabel7.Size = New System.Drawing.Size(59, 14)
         Me.CsLabel7.Text = "Class"
         '
         'CsLabel19
@@ -963,9 +963,9 @@ Partial Class frmPickingAdhoc
         Me.CsLabel19.Font = New System.Drawing.Font("Tahoma", 7.0!, System.Drawing.FontStyle.Regular)
         Me.CsLabel19.HelpCaption = Nothing
         Me.CsLabel19.HelpURL = Nothing
-        Me.CsLabel19.Location = New System.Drawing.Point(D_LV_GRADE, 179)
+        Me.CsLabel19.Location = New System.Drawing.Point(10, 179)
         Me.CsLabel19.Name = "CsLabel19"
-        Me.CsLabel19.Size = New System.Drawing.Size(59, D_LV_ITEM_SIZE)
+        Me.CsLabel19.Size = New System.Drawing.Size(59, 14)
         Me.CsLabel19.Text = "Color"
         '
         'CsLabel20
@@ -973,9 +973,9 @@ Partial Class frmPickingAdhoc
         Me.CsLabel20.Font = New System.Drawing.Font("Tahoma", 7.0!, System.Drawing.FontStyle.Regular)
         Me.CsLabel20.HelpCaption = Nothing
         Me.CsLabel20.HelpURL = Nothing
-        Me.CsLabel20.Location = New System.Drawing.Point(D_LV_GRADE, 161)
+        Me.CsLabel20.Location = New System.Drawing.Point(10, 161)
         Me.CsLabel20.Name = "CsLabel20"
-        Me.CsLabel20.Size = New System.Drawing.Size(59, D_LV_ITEM_SIZE)
+        Me.CsLabel20.Size = New System.Drawing.Size(59, 14)
         Me.CsLabel20.Text = "Size"
         '
         'CsLabel21
@@ -983,9 +983,9 @@ Partial Class frmPickingAdhoc
         Me.CsLabel21.Font = New System.Drawing.Font("Tahoma", 7.0!, System.Drawing.FontStyle.Regular)
         Me.CsLabel21.HelpCaption = Nothing
         Me.CsLabel21.HelpURL = Nothing
-        Me.CsLabel21.Location = New System.Drawing.Point(D_LV_GRADE, 143)
+        Me.CsLabel21.Location = New System.Drawing.Point(10, 143)
         Me.CsLabel21.Name = "CsLabel21"
-        Me.CsLabel21.Size = New System.Drawing.Size(59, D_LV_ITEM_SIZE)
+        Me.CsLabel21.Size = New System.Drawing.Size(59, 14)
         Me.CsLabel21.Text = "Batch #"
         '
         'CsLabel22
@@ -993,9 +993,9 @@ Partial Class frmPickingAdhoc
         Me.CsLabel22.Font = New System.Drawing.Font("Tahoma", 7.0!, System.Drawing.FontStyle.Regular)
         Me.CsLabel22.HelpCaption = Nothing
         Me.CsLabel22.HelpURL = Nothing
-        Me.CsLabel22.Location = New System.Drawing.Point(D_LV_GRADE, 125)
+        Me.CsLabel22.Location = New System.Drawing.Point(10, 125)
         Me.CsLabel22.Name = "CsLabel22"
-        Me.CsLabel22.Size = New System.Drawing.Size(59, D_LV_ITEM_SIZE)
+        Me.CsLabel22.Size = New System.Drawing.Size(59, 14)
         Me.CsLabel22.Text = "Lot #"
         '
         'CsLabel23
@@ -1003,14 +1003,14 @@ Partial Class frmPickingAdhoc
         Me.CsLabel23.Font = New System.Drawing.Font("Tahoma", 7.0!, System.Drawing.FontStyle.Regular)
         Me.CsLabel23.HelpCaption = Nothing
         Me.CsLabel23.HelpURL = Nothing
-        Me.CsLabel23.Location = New System.Drawing.Point(D_LV_GRADE, 107)
+        Me.CsLabel23.Location = New System.Drawing.Point(10, 107)
         Me.CsLabel23.Name = "CsLabel23"
-        Me.CsLabel23.Size = New System.Drawing.Size(59, D_LV_ITEM_SIZE)
+        Me.CsLabel23.Size = New System.Drawing.Size(59, 14)
         Me.CsLabel23.Text = "Grade"
         '
         'txtU_ItemClass
         '
-        Me.txtU_ItemClass.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtU_ItemClass.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtU_ItemClass.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer))
         Me.txtU_ItemClass.EscCodeEnabled = False
         Me.txtU_ItemClass.Font = New System.Drawing.Font("Tahoma", 7.0!, System.Drawing.FontStyle.Regular)
@@ -1019,13 +1019,13 @@ Partial Class frmPickingAdhoc
         Me.txtU_ItemClass.Location = New System.Drawing.Point(74, 195)
         Me.txtU_ItemClass.Name = "txtU_ItemClass"
         Me.txtU_ItemClass.ReadOnly = True
-        Me.txtU_ItemClass.Size = New System.Drawing.Size(161, D_LV_MFG_DATE)
+        Me.txtU_ItemClass.Size = New System.Drawing.Size(161, 18)
         Me.txtU_ItemClass.TabIndex = 247
         Me.txtU_ItemClass.Tag_Validating = ""
         '
         'txtU_ItemColor
         '
-        Me.txtU_ItemColor.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtU_ItemColor.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtU_ItemColor.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer))
         Me.txtU_ItemColor.EscCodeEnabled = False
         Me.txtU_ItemColor.Font = New System.Drawing.Font("Tahoma", 7.0!, System.Drawing.FontStyle.Regular)
@@ -1034,13 +1034,13 @@ Partial Class frmPickingAdhoc
         Me.txtU_ItemColor.Location = New System.Drawing.Point(74, 177)
         Me.txtU_ItemColor.Name = "txtU_ItemColor"
         Me.txtU_ItemColor.ReadOnly = True
-        Me.txtU_ItemColor.Size = New System.Drawing.Size(161, D_LV_MFG_DATE)
+        Me.txtU_ItemColor.Size = New System.Drawing.Size(161, 18)
         Me.txtU_ItemColor.TabIndex = 246
         Me.txtU_ItemColor.Tag_Validating = ""
         '
         'txtU_ItemSize
         '
-        Me.txtU_ItemSize.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtU_ItemSize.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtU_ItemSize.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer))
         Me.txtU_ItemSize.EscCodeEnabled = False
         Me.txtU_ItemSize.Font = New System.Drawing.Font("Tahoma", 7.0!, System.Drawing.FontStyle.Regular)
@@ -1049,13 +1049,13 @@ Partial Class frmPickingAdhoc
         Me.txtU_ItemSize.Location = New System.Drawing.Point(74, 159)
         Me.txtU_ItemSize.Name = "txtU_ItemSize"
         Me.txtU_ItemSize.ReadOnly = True
-        Me.txtU_ItemSize.Size = New System.Drawing.Size(161, D_LV_MFG_DATE)
+        Me.txtU_ItemSize.Size = New System.Drawing.Size(161, 18)
         Me.txtU_ItemSize.TabIndex = 245
         Me.txtU_ItemSize.Tag_Validating = ""
         '
         'txtU_BatchNo
         '
-        Me.txtU_BatchNo.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtU_BatchNo.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtU_BatchNo.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer))
         Me.txtU_BatchNo.EscCodeEnabled = False
         Me.txtU_BatchNo.Font = New System.Drawing.Font("Tahoma", 7.0!, System.Drawing.FontStyle.Regular)
@@ -1064,13 +1064,13 @@ Partial Class frmPickingAdhoc
         Me.txtU_BatchNo.Location = New System.Drawing.Point(74, 141)
         Me.txtU_BatchNo.Name = "txtU_BatchNo"
         Me.txtU_BatchNo.ReadOnly = True
-        Me.txtU_BatchNo.Size = New System.Drawing.Size(161, D_LV_MFG_DATE)
+        Me.txtU_BatchNo.Size = New System.Drawing.Size(161, 18)
         Me.txtU_BatchNo.TabIndex = 244
         Me.txtU_BatchNo.Tag_Validating = ""
         '
         'txtU_LotNo
         '
-        Me.txtU_LotNo.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtU_LotNo.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtU_LotNo.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer))
         Me.txtU_LotNo.EscCodeEnabled = False
         Me.txtU_LotNo.Font = New System.Drawing.Font("Tahoma", 7.0!, System.Drawing.FontStyle.Regular)
@@ -1079,13 +1079,13 @@ Partial Class frmPickingAdhoc
         Me.txtU_LotNo.Location = New System.Drawing.Point(74, 123)
         Me.txtU_LotNo.Name = "txtU_LotNo"
         Me.txtU_LotNo.ReadOnly = True
-        Me.txtU_LotNo.Size = New System.Drawing.Size(161, D_LV_MFG_DATE)
+        Me.txtU_LotNo.Size = New System.Drawing.Size(161, 18)
         Me.txtU_LotNo.TabIndex = 243
         Me.txtU_LotNo.Tag_Validating = ""
         '
         'txtU_Grade
         '
-        Me.txtU_Grade.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtU_Grade.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtU_Grade.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer))
         Me.txtU_Grade.EscCodeEnabled = False
         Me.txtU_Grade.Font = New System.Drawing.Font("Tahoma", 7.0!, System.Drawing.FontStyle.Regular)
@@ -1094,7 +1094,7 @@ Partial Class frmPickingAdhoc
         Me.txtU_Grade.Location = New System.Drawing.Point(74, 105)
         Me.txtU_Grade.Name = "txtU_Grade"
         Me.txtU_Grade.ReadOnly = True
-        Me.txtU_Grade.Size = New System.Drawing.Size(161, D_LV_MFG_DATE)
+        Me.txtU_Grade.Size = New System.Drawing.Size(161, 18)
         Me.txtU_Grade.TabIndex = 242
         Me.txtU_Grade.Tag_Validating = ""
         '
@@ -1103,9 +1103,9 @@ Partial Class frmPickingAdhoc
         Me.CsLabel24.Font = New System.Drawing.Font("Tahoma", 7.0!, System.Drawing.FontStyle.Regular)
         Me.CsLabel24.HelpCaption = Nothing
         Me.CsLabel24.HelpURL = Nothing
-        Me.CsLabel24.Location = New System.Drawing.Point(D_LV_GRADE, 70)
+        Me.CsLabel24.Location = New System.Drawing.Point(10, 70)
         Me.CsLabel24.Name = "CsLabel24"
-        Me.CsLabel24.Size = New System.Drawing.Size(59, D_LV_ITEM_SIZE)
+        Me.CsLabel24.Size = New System.Drawing.Size(59, 14)
         Me.CsLabel24.Text = "Qty"
         '
         'CsLabel25
@@ -1113,16 +1113,16 @@ Partial Class frmPickingAdhoc
         Me.CsLabel25.Font = New System.Drawing.Font("Tahoma", 7.0!, System.Drawing.FontStyle.Regular)
         Me.CsLabel25.HelpCaption = Nothing
         Me.CsLabel25.HelpURL = Nothing
-        Me.CsLabel25.Location = New System.Drawing.Point(D_LV_GRADE, 89)
+        Me.CsLabel25.Location = New System.Drawing.Point(10, 89)
         Me.CsLabel25.Name = "CsLabel25"
-        Me.CsLabel25.Size = New System.Drawing.Size(59, D_LV_ITEM_SIZE)
+        Me.CsLabel25.Size = New System.Drawing.Size(59, 14)
         Me.CsLabel25.Text = "Item #"
         '
         'txtU_Qty
         '
         Me.txtU_Qty.AllowNegative = False
         Me.txtU_Qty.AllowSpace = False
-        Me.txtU_Qty.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtU_Qty.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtU_Qty.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer))
         Me.txtU_Qty.ClearIfInvalid = True
         Me.txtU_Qty.EscCodeEnabled = False
@@ -1135,13 +1135,13 @@ Partial Class frmPickingAdhoc
         Me.txtU_Qty.ShowInvalidNumbersInRed = True
         Me.txtU_Qty.ShowInvalidNumericErrorMessage = True
         Me.txtU_Qty.ShowNegativeNumbersInRead = True
-        Me.txtU_Qty.Size = New System.Drawing.Size(83, D_LV_SUPPLIER)
+        Me.txtU_Qty.Size = New System.Drawing.Size(83, 19)
         Me.txtU_Qty.TabIndex = 241
         Me.txtU_Qty.Tag_Validating = ""
         '
         'txtU_ItemNo
         '
-        Me.txtU_ItemNo.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtU_ItemNo.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtU_ItemNo.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer))
         Me.txtU_ItemNo.EscCodeEnabled = False
         Me.txtU_ItemNo.Font = New System.Drawing.Font("Tahoma", 7.0!, System.Drawing.FontStyle.Regular)
@@ -1150,7 +1150,7 @@ Partial Class frmPickingAdhoc
         Me.txtU_ItemNo.Location = New System.Drawing.Point(74, 87)
         Me.txtU_ItemNo.Name = "txtU_ItemNo"
         Me.txtU_ItemNo.ReadOnly = True
-        Me.txtU_ItemNo.Size = New System.Drawing.Size(161, D_LV_MFG_DATE)
+        Me.txtU_ItemNo.Size = New System.Drawing.Size(161, 18)
         Me.txtU_ItemNo.TabIndex = 240
         Me.txtU_ItemNo.Tag_Validating = ""
         '
@@ -1159,9 +1159,9 @@ Partial Class frmPickingAdhoc
         Me.btnU_DestPalletNo.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
         Me.btnU_DestPalletNo.HelpCaption = Nothing
         Me.btnU_DestPalletNo.HelpURL = Nothing
-        Me.btnU_DestPalletNo.Location = New System.Drawing.Point(3, D_LV_UDF2)
+        Me.btnU_DestPalletNo.Location = New System.Drawing.Point(3, 25)
         Me.btnU_DestPalletNo.Name = "btnU_DestPalletNo"
-        Me.btnU_DestPalletNo.Size = New System.Drawing.Size(65, D_LV_OWNER)
+        Me.btnU_DestPalletNo.Size = New System.Drawing.Size(65, 20)
         Me.btnU_DestPalletNo.TabIndex = 94
         Me.btnU_DestPalletNo.Text = "Dest Plt"
         '
@@ -1171,9 +1171,9 @@ Partial Class frmPickingAdhoc
         Me.txtU_DestPalletNo.EscCodeEnabled = False
         Me.txtU_DestPalletNo.HelpCaption = Nothing
         Me.txtU_DestPalletNo.HelpURL = Nothing
-        Me.txtU_DestPalletNo.Location = New System.Drawing.Point(75, D_LV_UDF2)
+        Me.txtU_DestPalletNo.Location = New System.Drawing.Point(75, 25)
         Me.txtU_DestPalletNo.Name = "txtU_DestPalletNo"
-        Me.txtU_DestPalletNo.Size = New System.Drawing.Size(136, D_LV_COUNTRY_ORIGIN)
+        Me.txtU_DestPalletNo.Size = New System.Drawing.Size(136, 21)
         Me.txtU_DestPalletNo.TabIndex = 93
         Me.txtU_DestPalletNo.Tag_Validating = ""
         Me.txtU_DestPalletNo.Text = "123456789012345678"
@@ -1185,20 +1185,20 @@ Partial Class frmPickingAdhoc
         Me.btnU_DestLocation.HelpURL = Nothing
         Me.btnU_DestLocation.Location = New System.Drawing.Point(3, 3)
         Me.btnU_DestLocation.Name = "btnU_DestLocation"
-        Me.btnU_DestLocation.Size = New System.Drawing.Size(66, D_LV_OWNER)
+        Me.btnU_DestLocation.Size = New System.Drawing.Size(66, 20)
         Me.btnU_DestLocation.TabIndex = 92
         Me.btnU_DestLocation.Text = "Dest Loc"
         '
         'txtU_DestLocation
         '
-        Me.txtU_DestLocation.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtU_DestLocation.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtU_DestLocation.BackColor = System.Drawing.Color.White
         Me.txtU_DestLocation.EscCodeEnabled = False
         Me.txtU_DestLocation.HelpCaption = Nothing
         Me.txtU_DestLocation.HelpURL = Nothing
         Me.txtU_DestLocation.Location = New System.Drawing.Point(75, 3)
         Me.txtU_DestLocation.Name = "txtU_DestLocation"
-        Me.txtU_DestLocation.Size = New System.Drawing.Size(158, D_LV_COUNTRY_ORIGIN)
+        Me.txtU_DestLocation.Size = New System.Drawing.Size(158, 21)
         Me.txtU_DestLocation.TabIndex = 91
         Me.txtU_DestLocation.Tag_Validating = ""
         '
@@ -1232,7 +1232,7 @@ Partial Class frmPickingAdhoc
         Me.lblT3_SerialCount.HelpURL = Nothing
         Me.lblT3_SerialCount.Location = New System.Drawing.Point(3, 55)
         Me.lblT3_SerialCount.Name = "lblT3_SerialCount"
-        Me.lblT3_SerialCount.Size = New System.Drawing.Size(35, D_LV_ITEM_SIZE)
+        Me.lblT3_SerialCount.Size = New System.Drawing.Size(35, 14)
         Me.lblT3_SerialCount.Text = "#"
         '
         'lblT3_LastSerialNo
@@ -1242,14 +1242,14 @@ Partial Class frmPickingAdhoc
         Me.lblT3_LastSerialNo.HelpURL = Nothing
         Me.lblT3_LastSerialNo.Location = New System.Drawing.Point(44, 55)
         Me.lblT3_LastSerialNo.Name = "lblT3_LastSerialNo"
-        Me.lblT3_LastSerialNo.Size = New System.Drawing.Size(124, D_LV_ITEM_SIZE)
+        Me.lblT3_LastSerialNo.Size = New System.Drawing.Size(124, 14)
         Me.lblT3_LastSerialNo.Text = "#"
         '
         'rbT3_Serial
         '
         Me.rbT3_Serial.Location = New System.Drawing.Point(8, 3)
         Me.rbT3_Serial.Name = "rbT3_Serial"
-        Me.rbT3_Serial.Size = New System.Drawing.Size(D_LV_ITEM_COLOR, D_LV_ITEM_COLOR)
+        Me.rbT3_Serial.Size = New System.Drawing.Size(15, 15)
         Me.rbT3_Serial.TabIndex = 199
         '
         'btnT3_PickSerial
@@ -1260,7 +1260,7 @@ Partial Class frmPickingAdhoc
         Me.btnT3_PickSerial.HelpURL = Nothing
         Me.btnT3_PickSerial.Location = New System.Drawing.Point(171, 49)
         Me.btnT3_PickSerial.Name = "btnT3_PickSerial"
-        Me.btnT3_PickSerial.Size = New System.Drawing.Size(52, D_LV_OWNER)
+        Me.btnT3_PickSerial.Size = New System.Drawing.Size(52, 20)
         Me.btnT3_PickSerial.TabIndex = 192
         Me.btnT3_PickSerial.Text = "Pick"
         '
@@ -1268,21 +1268,21 @@ Partial Class frmPickingAdhoc
         '
         Me.CsLabel8.HelpCaption = Nothing
         Me.CsLabel8.HelpURL = Nothing
-        Me.CsLabel8.Location = New System.Drawing.Point(5, D_LV_UDF3)
+        Me.CsLabel8.Location = New System.Drawing.Point(5, 26)
         Me.CsLabel8.Name = "CsLabel8"
-        Me.CsLabel8.Size = New System.Drawing.Size(59, D_LV_ITEM_SIZE)
+        Me.CsLabel8.Size = New System.Drawing.Size(59, 14)
         Me.CsLabel8.Text = "Serial #"
         '
         'txtT3_SerialNo
         '
-        Me.txtT3_SerialNo.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtT3_SerialNo.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtT3_SerialNo.BackColor = System.Drawing.Color.White
         Me.txtT3_SerialNo.EscCodeEnabled = False
         Me.txtT3_SerialNo.HelpCaption = Nothing
         Me.txtT3_SerialNo.HelpURL = Nothing
-        Me.txtT3_SerialNo.Location = New System.Drawing.Point(70, D_LV_UDF3)
+        Me.txtT3_SerialNo.Location = New System.Drawing.Point(70, 26)
         Me.txtT3_SerialNo.Name = "txtT3_SerialNo"
-        Me.txtT3_SerialNo.Size = New System.Drawing.Size(153, D_LV_COUNTRY_ORIGIN)
+        Me.txtT3_SerialNo.Size = New System.Drawing.Size(153, 21)
         Me.txtT3_SerialNo.TabIndex = 189
         Me.txtT3_SerialNo.Tag_Validating = ""
         '
@@ -1292,7 +1292,7 @@ Partial Class frmPickingAdhoc
         Me.CsLabel9.HelpURL = Nothing
         Me.CsLabel9.Location = New System.Drawing.Point(77, 2)
         Me.CsLabel9.Name = "CsLabel9"
-        Me.CsLabel9.Size = New System.Drawing.Size(79, D_LV_ITEM_SIZE)
+        Me.CsLabel9.Size = New System.Drawing.Size(79, 14)
         Me.CsLabel9.Text = "Trx (Serial)"
         '
         'Panel_SKU
@@ -1316,7 +1316,7 @@ Partial Class frmPickingAdhoc
         Me.lblT3_LastSKUNo.HelpURL = Nothing
         Me.lblT3_LastSKUNo.Location = New System.Drawing.Point(44, 55)
         Me.lblT3_LastSKUNo.Name = "lblT3_LastSKUNo"
-        Me.lblT3_LastSKUNo.Size = New System.Drawing.Size(124, D_LV_ITEM_SIZE)
+        Me.lblT3_LastSKUNo.Size = New System.Drawing.Size(124, 14)
         Me.lblT3_LastSKUNo.Text = "#"
         '
         'lblT3_SKUCount
@@ -1326,14 +1326,14 @@ Partial Class frmPickingAdhoc
         Me.lblT3_SKUCount.HelpURL = Nothing
         Me.lblT3_SKUCount.Location = New System.Drawing.Point(3, 55)
         Me.lblT3_SKUCount.Name = "lblT3_SKUCount"
-        Me.lblT3_SKUCount.Size = New System.Drawing.Size(35, D_LV_ITEM_SIZE)
+        Me.lblT3_SKUCount.Size = New System.Drawing.Size(35, 14)
         Me.lblT3_SKUCount.Text = "#"
         '
         'rbT3_SKU
         '
         Me.rbT3_SKU.Location = New System.Drawing.Point(8, 3)
         Me.rbT3_SKU.Name = "rbT3_SKU"
-        Me.rbT3_SKU.Size = New System.Drawing.Size(D_LV_ITEM_COLOR, D_LV_ITEM_COLOR)
+        Me.rbT3_SKU.Size = New System.Drawing.Size(15, 15)
         Me.rbT3_SKU.TabIndex = 199
         '
         'btnT3_PickSKU
@@ -1344,7 +1344,7 @@ Partial Class frmPickingAdhoc
         Me.btnT3_PickSKU.HelpURL = Nothing
         Me.btnT3_PickSKU.Location = New System.Drawing.Point(171, 49)
         Me.btnT3_PickSKU.Name = "btnT3_PickSKU"
-        Me.btnT3_PickSKU.Size = New System.Drawing.Size(52, D_LV_OWNER)
+        Me.btnT3_PickSKU.Size = New System.Drawing.Size(52, 20)
         Me.btnT3_PickSKU.TabIndex = 192
         Me.btnT3_PickSKU.Text = "Pick"
         '
@@ -1352,21 +1352,21 @@ Partial Class frmPickingAdhoc
         '
         Me.CsLabel4.HelpCaption = Nothing
         Me.CsLabel4.HelpURL = Nothing
-        Me.CsLabel4.Location = New System.Drawing.Point(5, D_LV_UDF3)
+        Me.CsLabel4.Location = New System.Drawing.Point(5, 26)
         Me.CsLabel4.Name = "CsLabel4"
-        Me.CsLabel4.Size = New System.Drawing.Size(59, D_LV_ITEM_SIZE)
+        Me.CsLabel4.Size = New System.Drawing.Size(59, 14)
         Me.CsLabel4.Text = "SKU #"
         '
         'txtT3_SKUNo
         '
-        Me.txtT3_SKUNo.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtT3_SKUNo.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtT3_SKUNo.BackColor = System.Drawing.Color.White
         Me.txtT3_SKUNo.EscCodeEnabled = False
         Me.txtT3_SKUNo.HelpCaption = Nothing
         Me.txtT3_SKUNo.HelpURL = Nothing
-        Me.txtT3_SKUNo.Location = New System.Drawing.Point(70, D_LV_UDF3)
+        Me.txtT3_SKUNo.Location = New System.Drawing.Point(70, 26)
         Me.txtT3_SKUNo.Name = "txtT3_SKUNo"
-        Me.txtT3_SKUNo.Size = New System.Drawing.Size(153, D_LV_COUNTRY_ORIGIN)
+        Me.txtT3_SKUNo.Size = New System.Drawing.Size(153, 21)
         Me.txtT3_SKUNo.TabIndex = 189
         Me.txtT3_SKUNo.Tag_Validating = ""
         '
@@ -1376,7 +1376,7 @@ Partial Class frmPickingAdhoc
         Me.CsLabel2.HelpURL = Nothing
         Me.CsLabel2.Location = New System.Drawing.Point(77, 2)
         Me.CsLabel2.Name = "CsLabel2"
-        Me.CsLabel2.Size = New System.Drawing.Size(59, D_LV_ITEM_SIZE)
+        Me.CsLabel2.Size = New System.Drawing.Size(59, 14)
         Me.CsLabel2.Text = "Trx (SKU)"
         '
         'frmPickingAdhoc

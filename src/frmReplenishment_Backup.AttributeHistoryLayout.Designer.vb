@@ -485,7 +485,7 @@ Partial Class frmReplenishment_Backup
         'lvwD_MobilePalletContents
         '
         Me.lvwD_MobilePalletContents.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
-        Me.lvwD_MobilePalletContents.Location = New System.Drawing.Point(5, D_LV_EXPIRY_DATE)
+        Me.lvwD_MobilePalletContents.Location = New System.Drawing.Point(5, 30)
         Me.lvwD_MobilePalletContents.Name = "lvwD_MobilePalletContents"
         Me.lvwD_MobilePalletContents.Size = New System.Drawing.Size(230, 189)
         Me.lvwD_MobilePalletContents.TabIndex = 190
@@ -697,7 +697,7 @@ Partial Class frmReplenishment_Backup
         Me.cboTSK_ActionMode.Items.Add("Remove Item")
         Me.cboTSK_ActionMode.Location = New System.Drawing.Point(3, 105)
         Me.cboTSK_ActionMode.Name = "cboTSK_ActionMode"
-        Me.cboTSK_ActionMode.Size = New System.Drawing.Size(100, D_LV_COUNTRY_ORIGIN)
+        Me.cboTSK_ActionMode.Size = New System.Drawing.Size(100, 22)
         Me.cboTSK_ActionMode.TabIndex = 186
         Me.cboTSK_ActionMode.Tag_Validating = ""
         Me.cboTSK_ActionMode.Text2 = ""
@@ -705,7 +705,7 @@ Partial Class frmReplenishment_Backup
         'lvwTSK_Listview
         '
         Me.lvwTSK_Listview.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
-        Me.lvwTSK_Listview.Location = New System.Drawing.Point(3, D_LV_PPQ_QTY)
+        Me.lvwTSK_Listview.Location = New System.Drawing.Point(3, 24)
         Me.lvwTSK_Listview.Name = "lvwTSK_Listview"
         Me.lvwTSK_Listview.Size = New System.Drawing.Size(230, 79)
         Me.lvwTSK_Listview.TabIndex = 185

@@ -9,7 +9,7 @@ Partial Public Class frmReplenishment_Backup
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponentPart2()
         Me.txtLF_WOZoneTypeFrom.ReadOnly = True
-        Me.txtLF_WOZoneTypeFrom.Size = New System.Drawing.Size(92, D_LV_ITEM_CLASS)
+        Me.txtLF_WOZoneTypeFrom.Size = New System.Drawing.Size(92, 19)
         Me.txtLF_WOZoneTypeFrom.TabIndex = 212
         Me.txtLF_WOZoneTypeFrom.Tag_Validating = ""
         Me.txtLF_WOZoneTypeFrom.Text2 = ""
@@ -23,7 +23,7 @@ Partial Public Class frmReplenishment_Backup
         Me.txtLF_WOPalletNoFrom.Location = New System.Drawing.Point(51, 43)
         Me.txtLF_WOPalletNoFrom.Name = "txtLF_WOPalletNoFrom"
         Me.txtLF_WOPalletNoFrom.ReadOnly = True
-        Me.txtLF_WOPalletNoFrom.Size = New System.Drawing.Size(186, D_LV_ITEM_CLASS)
+        Me.txtLF_WOPalletNoFrom.Size = New System.Drawing.Size(186, 19)
         Me.txtLF_WOPalletNoFrom.TabIndex = 204
         Me.txtLF_WOPalletNoFrom.Tag_Validating = ""
         Me.txtLF_WOPalletNoFrom.Text2 = ""
@@ -34,10 +34,10 @@ Partial Public Class frmReplenishment_Backup
         Me.txtLF_WOLocationFrom.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.txtLF_WOLocationFrom.HelpCaption = Nothing
         Me.txtLF_WOLocationFrom.HelpURL = Nothing
-        Me.txtLF_WOLocationFrom.Location = New System.Drawing.Point(51, D_LV_PPQ_PACKING)
+        Me.txtLF_WOLocationFrom.Location = New System.Drawing.Point(51, 23)
         Me.txtLF_WOLocationFrom.Name = "txtLF_WOLocationFrom"
         Me.txtLF_WOLocationFrom.ReadOnly = True
-        Me.txtLF_WOLocationFrom.Size = New System.Drawing.Size(186, D_LV_ITEM_CLASS)
+        Me.txtLF_WOLocationFrom.Size = New System.Drawing.Size(186, 19)
         Me.txtLF_WOLocationFrom.TabIndex = 203
         Me.txtLF_WOLocationFrom.Tag_Validating = ""
         Me.txtLF_WOLocationFrom.Text2 = ""
@@ -46,14 +46,14 @@ Partial Public Class frmReplenishment_Backup
         Me.lblLF_WOPalletNoFrom.HelpURL = Nothing
         Me.lblLF_WOPalletNoFrom.Location = New System.Drawing.Point(7, 43)
         Me.lblLF_WOPalletNoFrom.Name = "lblLF_WOPalletNoFrom"
-        Me.lblLF_WOPalletNoFrom.Size = New System.Drawing.Size(68, D_LV_OWNER)
+        Me.lblLF_WOPalletNoFrom.Size = New System.Drawing.Size(68, 21)
         Me.lblLF_WOPalletNoFrom.Text = "Plt Fr"
         Me.lblLF_WOLocationFrom.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.lblLF_WOLocationFrom.HelpCaption = Nothing
         Me.lblLF_WOLocationFrom.HelpURL = Nothing
-        Me.lblLF_WOLocationFrom.Location = New System.Drawing.Point(7, D_LV_PPQ_PACKING)
+        Me.lblLF_WOLocationFrom.Location = New System.Drawing.Point(7, 23)
         Me.lblLF_WOLocationFrom.Name = "lblLF_WOLocationFrom"
-        Me.lblLF_WOLocationFrom.Size = New System.Drawing.Size(68, D_LV_OWNER)
+        Me.lblLF_WOLocationFrom.Size = New System.Drawing.Size(68, 21)
         Me.lblLF_WOLocationFrom.Text = "Loc Fr"
         Me.txtLF_WOZoneFrom.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
@@ -65,7 +65,7 @@ Partial Public Class frmReplenishment_Backup
         Me.txtLF_WOZoneFrom.Location = New System.Drawing.Point(51, 3)
         Me.txtLF_WOZoneFrom.Name = "txtLF_WOZoneFrom"
         Me.txtLF_WOZoneFrom.ReadOnly = True
-        Me.txtLF_WOZoneFrom.Size = New System.Drawing.Size(92, D_LV_ITEM_CLASS)
+        Me.txtLF_WOZoneFrom.Size = New System.Drawing.Size(92, 19)
         Me.txtLF_WOZoneFrom.TabIndex = 205
         Me.txtLF_WOZoneFrom.Tag_Validating = ""
         Me.txtLF_WOZoneFrom.Text2 = ""
@@ -74,28 +74,28 @@ Partial Public Class frmReplenishment_Backup
         Me.lblLF_WOZoneFrom.HelpURL = Nothing
         Me.lblLF_WOZoneFrom.Location = New System.Drawing.Point(7, 4)
         Me.lblLF_WOZoneFrom.Name = "lblLF_WOZoneFrom"
-        Me.lblLF_WOZoneFrom.Size = New System.Drawing.Size(68, D_LV_OWNER)
+        Me.lblLF_WOZoneFrom.Size = New System.Drawing.Size(68, 21)
         Me.lblLF_WOZoneFrom.Text = "Zone Fr"
         Me.lblTF_WOItemNo.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.lblTF_WOItemNo.HelpCaption = Nothing
         Me.lblTF_WOItemNo.HelpURL = Nothing
         Me.lblTF_WOItemNo.Location = New System.Drawing.Point(7, 63)
         Me.lblTF_WOItemNo.Name = "lblTF_WOItemNo"
-        Me.lblTF_WOItemNo.Size = New System.Drawing.Size(68, D_LV_OWNER)
+        Me.lblTF_WOItemNo.Size = New System.Drawing.Size(68, 21)
         Me.lblTF_WOItemNo.Text = "Item"
         Me.lblLF_LocationFrom.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.lblLF_LocationFrom.HelpCaption = Nothing
         Me.lblLF_LocationFrom.HelpURL = Nothing
         Me.lblLF_LocationFrom.Location = New System.Drawing.Point(3, 143)
         Me.lblLF_LocationFrom.Name = "lblLF_LocationFrom"
-        Me.lblLF_LocationFrom.Size = New System.Drawing.Size(68, D_LV_OWNER)
+        Me.lblLF_LocationFrom.Size = New System.Drawing.Size(68, 21)
         Me.lblLF_LocationFrom.Text = "Loc Fr"
         Me.lblLF_ItemNo.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.lblLF_ItemNo.HelpCaption = Nothing
         Me.lblLF_ItemNo.HelpURL = Nothing
         Me.lblLF_ItemNo.Location = New System.Drawing.Point(3, 163)
         Me.lblLF_ItemNo.Name = "lblLF_ItemNo"
-        Me.lblLF_ItemNo.Size = New System.Drawing.Size(68, D_LV_OWNER)
+        Me.lblLF_ItemNo.Size = New System.Drawing.Size(68, 21)
         Me.lblLF_ItemNo.Text = "Item"
         Me.tabLocationTo.BackColor = System.Drawing.Color.Gold
         Me.tabLocationTo.Controls.Add(Me.btnLT_MobileToPickface)
@@ -130,7 +130,7 @@ Partial Public Class frmReplenishment_Backup
         Me.btnLT_MobileToPickface.HelpURL = Nothing
         Me.btnLT_MobileToPickface.Location = New System.Drawing.Point(40, 212)
         Me.btnLT_MobileToPickface.Name = "btnLT_MobileToPickface"
-        Me.btnLT_MobileToPickface.Size = New System.Drawing.Size(156, D_LV_SUPPLIER)
+        Me.btnLT_MobileToPickface.Size = New System.Drawing.Size(156, 20)
         Me.btnLT_MobileToPickface.TabIndex = 261
         Me.btnLT_MobileToPickface.Text = "Mobile To Pickface"
         Me.lblLT_QtyInLowestUOM.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
@@ -139,7 +139,7 @@ Partial Public Class frmReplenishment_Backup
         Me.lblLT_QtyInLowestUOM.HelpURL = Nothing
         Me.lblLT_QtyInLowestUOM.Location = New System.Drawing.Point(40, 145)
         Me.lblLT_QtyInLowestUOM.Name = "lblLT_QtyInLowestUOM"
-        Me.lblLT_QtyInLowestUOM.Size = New System.Drawing.Size(185, D_LV_OWNER)
+        Me.lblLT_QtyInLowestUOM.Size = New System.Drawing.Size(185, 21)
         Me.lblLT_QtyInLowestUOM.Text = "(qty in lowest uom)"
         Me.lblLT_LowestUOM.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.lblLT_LowestUOM.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
@@ -147,7 +147,7 @@ Partial Public Class frmReplenishment_Backup
         Me.lblLT_LowestUOM.HelpURL = Nothing
         Me.lblLT_LowestUOM.Location = New System.Drawing.Point(142, 187)
         Me.lblLT_LowestUOM.Name = "lblLT_LowestUOM"
-        Me.lblLT_LowestUOM.Size = New System.Drawing.Size(61, D_LV_OWNER)
+        Me.lblLT_LowestUOM.Size = New System.Drawing.Size(61, 21)
         Me.lblLT_LowestUOM.Text = "uom"
         Me.txtLT_ActualQty.AllowNegative = False
         Me.txtLT_ActualQty.AllowSpace = False
@@ -162,7 +162,7 @@ Partial Public Class frmReplenishment_Backup
         Me.txtLT_ActualQty.Location = New System.Drawing.Point(48, 187)
         Me.txtLT_ActualQty.Name = "txtLT_ActualQty"
         Me.txtLT_ActualQty.ShowInvalidNumericErrorMessage = True
-        Me.txtLT_ActualQty.Size = New System.Drawing.Size(88, D_LV_ITEM_CLASS)
+        Me.txtLT_ActualQty.Size = New System.Drawing.Size(88, 19)
         Me.txtLT_ActualQty.TabIndex = 251
         Me.txtLT_ActualQty.Tag_Validating = ""
         Me.txtLT_ActualQty.Text2 = ""
@@ -175,7 +175,7 @@ Partial Public Class frmReplenishment_Backup
         Me.txtLT_LocationTo.HelpURL = Nothing
         Me.txtLT_LocationTo.Location = New System.Drawing.Point(48, 166)
         Me.txtLT_LocationTo.Name = "txtLT_LocationTo"
-        Me.txtLT_LocationTo.Size = New System.Drawing.Size(179, D_LV_ITEM_CLASS)
+        Me.txtLT_LocationTo.Size = New System.Drawing.Size(179, 19)
         Me.txtLT_LocationTo.TabIndex = 249
         Me.txtLT_LocationTo.Tag_Validating = ""
         Me.txtLT_LocationTo.Text2 = ""
@@ -184,7 +184,7 @@ Partial Public Class frmReplenishment_Backup
         Me.lblLT_LocationTo.HelpURL = Nothing
         Me.lblLT_LocationTo.Location = New System.Drawing.Point(3, 166)
         Me.lblLT_LocationTo.Name = "lblLT_LocationTo"
-        Me.lblLT_LocationTo.Size = New System.Drawing.Size(68, D_LV_OWNER)
+        Me.lblLT_LocationTo.Size = New System.Drawing.Size(68, 21)
         Me.lblLT_LocationTo.Text = "Loc To"
         Me.txtLT_ItemNo.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
@@ -195,7 +195,7 @@ Partial Public Class frmReplenishment_Backup
         Me.txtLT_ItemNo.HelpURL = Nothing
         Me.txtLT_ItemNo.Location = New System.Drawing.Point(48, 3)
         Me.txtLT_ItemNo.Name = "txtLT_ItemNo"
-        Me.txtLT_ItemNo.Size = New System.Drawing.Size(179, D_LV_ITEM_CLASS)
+        Me.txtLT_ItemNo.Size = New System.Drawing.Size(179, 19)
         Me.txtLT_ItemNo.TabIndex = 243
         Me.txtLT_ItemNo.Tag_Validating = ""
         Me.txtLT_ItemNo.Text2 = ""
@@ -217,7 +217,7 @@ Partial Public Class frmReplenishment_Backup
         Me.txtLT_WOQtyOpen_Pickunit.Location = New System.Drawing.Point(49, 103)
         Me.txtLT_WOQtyOpen_Pickunit.Name = "txtLT_WOQtyOpen_Pickunit"
         Me.txtLT_WOQtyOpen_Pickunit.ReadOnly = True
-        Me.txtLT_WOQtyOpen_Pickunit.Size = New System.Drawing.Size(85, D_LV_ITEM_CLASS)
+        Me.txtLT_WOQtyOpen_Pickunit.Size = New System.Drawing.Size(85, 19)
         Me.txtLT_WOQtyOpen_Pickunit.TabIndex = 237
         Me.txtLT_WOQtyOpen_Pickunit.Tag_Validating = ""
         Me.txtLT_WOQtyOpen_Pickunit.Text2 = ""
@@ -227,7 +227,7 @@ Partial Public Class frmReplenishment_Backup
         Me.lblLT_WOUOM_PickunitRemainder.HelpURL = Nothing
         Me.lblLT_WOUOM_PickunitRemainder.Location = New System.Drawing.Point(140, 123)
         Me.lblLT_WOUOM_PickunitRemainder.Name = "lblLT_WOUOM_PickunitRemainder"
-        Me.lblLT_WOUOM_PickunitRemainder.Size = New System.Drawing.Size(61, D_LV_OWNER)
+        Me.lblLT_WOUOM_PickunitRemainder.Size = New System.Drawing.Size(61, 21)
         Me.lblLT_WOUOM_PickunitRemainder.Text = "uom"
         Me.txtLT_WOQtyOpen_PickunitRemainder.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
@@ -239,7 +239,7 @@ Partial Public Class frmReplenishment_Backup
         Me.txtLT_WOQtyOpen_PickunitRemainder.Location = New System.Drawing.Point(49, 123)
         Me.txtLT_WOQtyOpen_PickunitRemainder.Name = "txtLT_WOQtyOpen_PickunitRemainder"
         Me.txtLT_WOQtyOpen_PickunitRemainder.ReadOnly = True
-        Me.txtLT_WOQtyOpen_PickunitRemainder.Size = New System.Drawing.Size(85, D_LV_ITEM_CLASS)
+        Me.txtLT_WOQtyOpen_PickunitRemainder.Size = New System.Drawing.Size(85, 19)
         Me.txtLT_WOQtyOpen_PickunitRemainder.TabIndex = 236
         Me.txtLT_WOQtyOpen_PickunitRemainder.Tag_Validating = ""
         Me.txtLT_WOQtyOpen_PickunitRemainder.Text2 = ""
@@ -248,7 +248,7 @@ Partial Public Class frmReplenishment_Backup
         Me.CsLabel13.HelpURL = Nothing
         Me.CsLabel13.Location = New System.Drawing.Point(5, 103)
         Me.CsLabel13.Name = "CsLabel13"
-        Me.CsLabel13.Size = New System.Drawing.Size(68, D_LV_OWNER)
+        Me.CsLabel13.Size = New System.Drawing.Size(68, 21)
         Me.CsLabel13.Text = "Qty"
         Me.txtLT_ItemDescription.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
@@ -257,10 +257,10 @@ Partial Public Class frmReplenishment_Backup
         Me.txtLT_ItemDescription.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.txtLT_ItemDescription.HelpCaption = Nothing
         Me.txtLT_ItemDescription.HelpURL = Nothing
-        Me.txtLT_ItemDescription.Location = New System.Drawing.Point(1, D_LV_PPQ_PACKING)
+        Me.txtLT_ItemDescription.Location = New System.Drawing.Point(1, 23)
         Me.txtLT_ItemDescription.Name = "txtLT_ItemDescription"
         Me.txtLT_ItemDescription.ReadOnly = True
-        Me.txtLT_ItemDescription.Size = New System.Drawing.Size(226, D_LV_ITEM_CLASS)
+        Me.txtLT_ItemDescription.Size = New System.Drawing.Size(226, 19)
         Me.txtLT_ItemDescription.TabIndex = 235
         Me.txtLT_ItemDescription.Tag_Validating = Nothing
         Me.txtLT_ItemDescription.Text2 = ""
@@ -275,7 +275,7 @@ Partial Public Class frmReplenishment_Backup
         Me.txtLT_WOZoneTypeTo.Location = New System.Drawing.Point(143, 43)
         Me.txtLT_WOZoneTypeTo.Name = "txtLT_WOZoneTypeTo"
         Me.txtLT_WOZoneTypeTo.ReadOnly = True
-        Me.txtLT_WOZoneTypeTo.Size = New System.Drawing.Size(84, D_LV_ITEM_CLASS)
+        Me.txtLT_WOZoneTypeTo.Size = New System.Drawing.Size(84, 19)
         Me.txtLT_WOZoneTypeTo.TabIndex = 233
         Me.txtLT_WOZoneTypeTo.Tag_Validating = ""
         Me.txtLT_WOZoneTypeTo.Text2 = ""
@@ -289,7 +289,7 @@ Partial Public Class frmReplenishment_Backup
         Me.txtLT_WOPalletNoTo.Location = New System.Drawing.Point(49, 83)
         Me.txtLT_WOPalletNoTo.Name = "txtLT_WOPalletNoTo"
         Me.txtLT_WOPalletNoTo.ReadOnly = True
-        Me.txtLT_WOPalletNoTo.Size = New System.Drawing.Size(178, D_LV_ITEM_CLASS)
+        Me.txtLT_WOPalletNoTo.Size = New System.Drawing.Size(178, 19)
         Me.txtLT_WOPalletNoTo.TabIndex = 231
         Me.txtLT_WOPalletNoTo.Tag_Validating = ""
         Me.txtLT_WOPalletNoTo.Text2 = ""
@@ -303,7 +303,7 @@ Partial Public Class frmReplenishment_Backup
         Me.txtLT_WOLocationTo.Location = New System.Drawing.Point(49, 63)
         Me.txtLT_WOLocationTo.Name = "txtLT_WOLocationTo"
         Me.txtLT_WOLocationTo.ReadOnly = True
-        Me.txtLT_WOLocationTo.Size = New System.Drawing.Size(178, D_LV_ITEM_CLASS)
+        Me.txtLT_WOLocationTo.Size = New System.Drawing.Size(178, 19)
         Me.txtLT_WOLocationTo.TabIndex = 230
         Me.txtLT_WOLocationTo.Tag_Validating = ""
         Me.txtLT_WOLocationTo.Text2 = ""
@@ -312,7 +312,7 @@ Partial Public Class frmReplenishment_Backup
         Me.lblLT_WOPalletNoTo.HelpURL = Nothing
         Me.lblLT_WOPalletNoTo.Location = New System.Drawing.Point(5, 83)
         Me.lblLT_WOPalletNoTo.Name = "lblLT_WOPalletNoTo"
-        Me.lblLT_WOPalletNoTo.Size = New System.Drawing.Size(68, D_LV_OWNER)
+        Me.lblLT_WOPalletNoTo.Size = New System.Drawing.Size(68, 21)
         Me.lblLT_WOPalletNoTo.Text = "Plt To"
         Me.txtLT_WOZoneTo.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
@@ -324,7 +324,7 @@ Partial Public Class frmReplenishment_Backup
         Me.txtLT_WOZoneTo.Location = New System.Drawing.Point(49, 43)
         Me.txtLT_WOZoneTo.Name = "txtLT_WOZoneTo"
         Me.txtLT_WOZoneTo.ReadOnly = True
-        Me.txtLT_WOZoneTo.Size = New System.Drawing.Size(84, D_LV_ITEM_CLASS)
+        Me.txtLT_WOZoneTo.Size = New System.Drawing.Size(84, 19)
         Me.txtLT_WOZoneTo.TabIndex = 232
         Me.txtLT_WOZoneTo.Tag_Validating = ""
         Me.txtLT_WOZoneTo.Text2 = ""
@@ -333,28 +333,28 @@ Partial Public Class frmReplenishment_Backup
         Me.lblLT_WOZoneTo.HelpURL = Nothing
         Me.lblLT_WOZoneTo.Location = New System.Drawing.Point(5, 43)
         Me.lblLT_WOZoneTo.Name = "lblLT_WOZoneTo"
-        Me.lblLT_WOZoneTo.Size = New System.Drawing.Size(68, D_LV_OWNER)
+        Me.lblLT_WOZoneTo.Size = New System.Drawing.Size(68, 21)
         Me.lblLT_WOZoneTo.Text = "Zone To"
         Me.lblLT_ItemNo.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.lblLT_ItemNo.HelpCaption = Nothing
         Me.lblLT_ItemNo.HelpURL = Nothing
         Me.lblLT_ItemNo.Location = New System.Drawing.Point(5, 2)
         Me.lblLT_ItemNo.Name = "lblLT_ItemNo"
-        Me.lblLT_ItemNo.Size = New System.Drawing.Size(68, D_LV_OWNER)
+        Me.lblLT_ItemNo.Size = New System.Drawing.Size(68, 21)
         Me.lblLT_ItemNo.Text = "Item"
         Me.lblLT_WOLocationTo.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.lblLT_WOLocationTo.HelpCaption = Nothing
         Me.lblLT_WOLocationTo.HelpURL = Nothing
         Me.lblLT_WOLocationTo.Location = New System.Drawing.Point(5, 63)
         Me.lblLT_WOLocationTo.Name = "lblLT_WOLocationTo"
-        Me.lblLT_WOLocationTo.Size = New System.Drawing.Size(68, D_LV_OWNER)
+        Me.lblLT_WOLocationTo.Size = New System.Drawing.Size(68, 21)
         Me.lblLT_WOLocationTo.Text = "Loc To"
         Me.lblLT_ActualQty.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.lblLT_ActualQty.HelpCaption = Nothing
         Me.lblLT_ActualQty.HelpURL = Nothing
         Me.lblLT_ActualQty.Location = New System.Drawing.Point(5, 187)
         Me.lblLT_ActualQty.Name = "lblLT_ActualQty"
-        Me.lblLT_ActualQty.Size = New System.Drawing.Size(68, D_LV_OWNER)
+        Me.lblLT_ActualQty.Size = New System.Drawing.Size(68, 21)
         Me.lblLT_ActualQty.Text = "Act Qty"
         Me.tabTrxFrom.Location = New System.Drawing.Point(0, 0)
         Me.tabTrxFrom.Name = "tabTrxFrom"
@@ -396,7 +396,7 @@ Partial Public Class frmReplenishment_Backup
         Me.cboD_ItemDisplayMode.HelpURL = Nothing
         Me.cboD_ItemDisplayMode.Location = New System.Drawing.Point(3, 3)
         Me.cboD_ItemDisplayMode.Name = "cboD_ItemDisplayMode"
-        Me.cboD_ItemDisplayMode.Size = New System.Drawing.Size(145, D_LV_SUPPLIER)
+        Me.cboD_ItemDisplayMode.Size = New System.Drawing.Size(145, 20)
         Me.cboD_ItemDisplayMode.TabIndex = 118
         Me.cboD_ItemDisplayMode.Tag_Validating = ""
         Me.cboD_ItemDisplayMode.Text2 = ""
@@ -406,7 +406,7 @@ Partial Public Class frmReplenishment_Backup
         Me.btnD_Select.HelpURL = Nothing
         Me.btnD_Select.Location = New System.Drawing.Point(164, 207)
         Me.btnD_Select.Name = "btnD_Select"
-        Me.btnD_Select.Size = New System.Drawing.Size(61, D_LV_SUPPLIER)
+        Me.btnD_Select.Size = New System.Drawing.Size(61, 20)
         Me.btnD_Select.TabIndex = 110
         Me.btnD_Select.Text = "Select"
         Me.Label11.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
@@ -414,7 +414,7 @@ Partial Public Class frmReplenishment_Backup
         Me.Label11.HelpURL = Nothing
         Me.Label11.Location = New System.Drawing.Point(0, 145)
         Me.Label11.Name = "Label11"
-        Me.Label11.Size = New System.Drawing.Size(53, D_LV_ITEM_CLASS)
+        Me.Label11.Size = New System.Drawing.Size(53, 19)
         Me.Label11.Text = "Location"
         Me.txtD_Zone.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
@@ -426,7 +426,7 @@ Partial Public Class frmReplenishment_Backup
         Me.txtD_Zone.Location = New System.Drawing.Point(157, 145)
         Me.txtD_Zone.Name = "txtD_Zone"
         Me.txtD_Zone.ReadOnly = True
-        Me.txtD_Zone.Size = New System.Drawing.Size(68, D_LV_ITEM_CLASS)
+        Me.txtD_Zone.Size = New System.Drawing.Size(68, 19)
         Me.txtD_Zone.TabIndex = 109
         Me.txtD_Zone.Tag_Validating = ""
         Me.txtD_Zone.Text2 = ""
@@ -440,7 +440,7 @@ Partial Public Class frmReplenishment_Backup
         Me.txtD_Location.Location = New System.Drawing.Point(69, 145)
         Me.txtD_Location.Name = "txtD_Location"
         Me.txtD_Location.ReadOnly = True
-        Me.txtD_Location.Size = New System.Drawing.Size(74, D_LV_ITEM_CLASS)
+        Me.txtD_Location.Size = New System.Drawing.Size(74, 19)
         Me.txtD_Location.TabIndex = 108
         Me.txtD_Location.Tag_Validating = ""
         Me.txtD_Location.Text2 = ""
@@ -449,7 +449,7 @@ Partial Public Class frmReplenishment_Backup
         Me.Label5.HelpURL = Nothing
         Me.Label5.Location = New System.Drawing.Point(0, 125)
         Me.Label5.Name = "Label5"
-        Me.Label5.Size = New System.Drawing.Size(D_LV_SO_NO, D_LV_ITEM_CLASS)
+        Me.Label5.Size = New System.Drawing.Size(36, 19)
         Me.Label5.Text = "Pallet"
         Me.txtD_PalletNo.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
@@ -461,7 +461,7 @@ Partial Public Class frmReplenishment_Backup
         Me.txtD_PalletNo.Location = New System.Drawing.Point(69, 125)
         Me.txtD_PalletNo.Name = "txtD_PalletNo"
         Me.txtD_PalletNo.ReadOnly = True
-        Me.txtD_PalletNo.Size = New System.Drawing.Size(156, D_LV_ITEM_CLASS)
+        Me.txtD_PalletNo.Size = New System.Drawing.Size(156, 19)
         Me.txtD_PalletNo.TabIndex = 107
         Me.txtD_PalletNo.Tag_Validating = ""
         Me.txtD_PalletNo.Text2 = ""
@@ -469,9 +469,9 @@ Partial Public Class frmReplenishment_Backup
         Me.btnD_Expand.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.btnD_Expand.HelpCaption = Nothing
         Me.btnD_Expand.HelpURL = Nothing
-        Me.btnD_Expand.Location = New System.Drawing.Point(D_LV_PPQ_QTY, 165)
+        Me.btnD_Expand.Location = New System.Drawing.Point(24, 165)
         Me.btnD_Expand.Name = "btnD_Expand"
-        Me.btnD_Expand.Size = New System.Drawing.Size(D_LV_MFG_DATE, D_LV_SUPPLIER)
+        Me.btnD_Expand.Size = New System.Drawing.Size(31, 20)
         Me.btnD_Expand.TabIndex = 105
         Me.btnD_Expand.Text = "Exp"
         Me.btnD_Expand.Visible = False
@@ -480,7 +480,7 @@ Partial Public Class frmReplenishment_Backup
         Me.Label25.HelpURL = Nothing
         Me.Label25.Location = New System.Drawing.Point(0, 225)
         Me.Label25.Name = "Label25"
-        Me.Label25.Size = New System.Drawing.Size(63, D_LV_ITEM_CLASS)
+        Me.Label25.Size = New System.Drawing.Size(63, 19)
         Me.Label25.Text = "Qty Open"
         Me.txtD_QtyBal.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
@@ -492,7 +492,7 @@ Partial Public Class frmReplenishment_Backup
         Me.txtD_QtyBal.Location = New System.Drawing.Point(69, 225)
         Me.txtD_QtyBal.Name = "txtD_QtyBal"
         Me.txtD_QtyBal.ReadOnly = True
-        Me.txtD_QtyBal.Size = New System.Drawing.Size(85, D_LV_ITEM_CLASS)
+        Me.txtD_QtyBal.Size = New System.Drawing.Size(85, 19)
         Me.txtD_QtyBal.TabIndex = 104
         Me.txtD_QtyBal.Tag_Validating = ""
         Me.txtD_QtyBal.Text2 = ""
@@ -501,7 +501,7 @@ Partial Public Class frmReplenishment_Backup
         Me.Label27.HelpURL = Nothing
         Me.Label27.Location = New System.Drawing.Point(0, 205)
         Me.Label27.Name = "Label27"
-        Me.Label27.Size = New System.Drawing.Size(63, D_LV_ITEM_CLASS)
+        Me.Label27.Size = New System.Drawing.Size(63, 19)
         Me.Label27.Text = "Qty Picked"
         Me.txtD_QtyPicked.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
@@ -513,7 +513,7 @@ Partial Public Class frmReplenishment_Backup
         Me.txtD_QtyPicked.Location = New System.Drawing.Point(69, 205)
         Me.txtD_QtyPicked.Name = "txtD_QtyPicked"
         Me.txtD_QtyPicked.ReadOnly = True
-        Me.txtD_QtyPicked.Size = New System.Drawing.Size(85, D_LV_ITEM_CLASS)
+        Me.txtD_QtyPicked.Size = New System.Drawing.Size(85, 19)
         Me.txtD_QtyPicked.TabIndex = 103
         Me.txtD_QtyPicked.Tag_Validating = ""
         Me.txtD_QtyPicked.Text2 = ""
@@ -522,14 +522,14 @@ Partial Public Class frmReplenishment_Backup
         Me.Label29.HelpURL = Nothing
         Me.Label29.Location = New System.Drawing.Point(0, 185)
         Me.Label29.Name = "Label29"
-        Me.Label29.Size = New System.Drawing.Size(53, D_LV_ITEM_CLASS)
+        Me.Label29.Size = New System.Drawing.Size(53, 19)
         Me.Label29.Text = "Qty Req"
         Me.Label30.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.Label30.HelpCaption = Nothing
         Me.Label30.HelpURL = Nothing
         Me.Label30.Location = New System.Drawing.Point(0, 165)
         Me.Label30.Name = "Label30"
-        Me.Label30.Size = New System.Drawing.Size(D_LV_SO_NO, D_LV_ITEM_CLASS)
+        Me.Label30.Size = New System.Drawing.Size(36, 19)
         Me.Label30.Text = "Item"
         Me.txtD_QtyReq.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
@@ -541,7 +541,7 @@ Partial Public Class frmReplenishment_Backup
         Me.txtD_QtyReq.Location = New System.Drawing.Point(69, 185)
         Me.txtD_QtyReq.Name = "txtD_QtyReq"
         Me.txtD_QtyReq.ReadOnly = True
-        Me.txtD_QtyReq.Size = New System.Drawing.Size(85, D_LV_ITEM_CLASS)
+        Me.txtD_QtyReq.Size = New System.Drawing.Size(85, 19)
         Me.txtD_QtyReq.TabIndex = 102
         Me.txtD_QtyReq.Tag_Validating = ""
         Me.txtD_QtyReq.Text2 = ""

@@ -9,7 +9,7 @@ Partial Class frmReplenishment_Backup
         '
         'txtD_ItemNo
         '
-        Me.txtD_ItemNo.Size = New System.Drawing.Size(156, D_LV_ITEM_CLASS)
+        Me.txtD_ItemNo.Size = New System.Drawing.Size(156, 19)
         Me.txtD_ItemNo.TabIndex = 101
         Me.txtD_ItemNo.Tag_Validating = ""
         Me.txtD_ItemNo.Text2 = ""
@@ -22,7 +22,7 @@ Partial Class frmReplenishment_Backup
         Me.btnD_Refresh.HelpURL = Nothing
         Me.btnD_Refresh.Location = New System.Drawing.Point(164, 3)
         Me.btnD_Refresh.Name = "btnD_Refresh"
-        Me.btnD_Refresh.Size = New System.Drawing.Size(61, D_LV_SUPPLIER)
+        Me.btnD_Refresh.Size = New System.Drawing.Size(61, 20)
         Me.btnD_Refresh.TabIndex = 100
         Me.btnD_Refresh.Text = "Refresh"
         '
@@ -32,7 +32,7 @@ Partial Class frmReplenishment_Backup
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.lvwD_Listview.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.lvwD_Listview.FullRowSelect = True
-        Me.lvwD_Listview.Location = New System.Drawing.Point(0, D_LV_UDF3)
+        Me.lvwD_Listview.Location = New System.Drawing.Point(0, 27)
         Me.lvwD_Listview.Name = "lvwD_Listview"
         Me.lvwD_Listview.Size = New System.Drawing.Size(232, 95)
         Me.lvwD_Listview.TabIndex = 106
@@ -46,7 +46,7 @@ Partial Class frmReplenishment_Backup
         Me.lblD_UOM.HelpURL = Nothing
         Me.lblD_UOM.Location = New System.Drawing.Point(160, 185)
         Me.lblD_UOM.Name = "lblD_UOM"
-        Me.lblD_UOM.Size = New System.Drawing.Size(61, D_LV_ITEM_CLASS)
+        Me.lblD_UOM.Size = New System.Drawing.Size(61, 19)
         Me.lblD_UOM.Text = "uom"
         '
         'tabTrxQty
@@ -73,7 +73,7 @@ Partial Class frmReplenishment_Backup
         Me.btnTQ_Attr.HelpURL = Nothing
         Me.btnTQ_Attr.Location = New System.Drawing.Point(66, 222)
         Me.btnTQ_Attr.Name = "btnTQ_Attr"
-        Me.btnTQ_Attr.Size = New System.Drawing.Size(15, D_LV_SUPPLIER)
+        Me.btnTQ_Attr.Size = New System.Drawing.Size(15, 20)
         Me.btnTQ_Attr.TabIndex = 147
         Me.btnTQ_Attr.Text = "A"
         '
@@ -85,7 +85,7 @@ Partial Class frmReplenishment_Backup
         Me.btnTQ_Details.HelpURL = Nothing
         Me.btnTQ_Details.Location = New System.Drawing.Point(46, 222)
         Me.btnTQ_Details.Name = "btnTQ_Details"
-        Me.btnTQ_Details.Size = New System.Drawing.Size(15, D_LV_SUPPLIER)
+        Me.btnTQ_Details.Size = New System.Drawing.Size(15, 20)
         Me.btnTQ_Details.TabIndex = 116
         Me.btnTQ_Details.Text = "D"
         '
@@ -95,9 +95,9 @@ Partial Class frmReplenishment_Backup
         Me.btnTQ_Header.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
         Me.btnTQ_Header.HelpCaption = Nothing
         Me.btnTQ_Header.HelpURL = Nothing
-        Me.btnTQ_Header.Location = New System.Drawing.Point(D_LV_UDF2, 222)
+        Me.btnTQ_Header.Location = New System.Drawing.Point(26, 222)
         Me.btnTQ_Header.Name = "btnTQ_Header"
-        Me.btnTQ_Header.Size = New System.Drawing.Size(15, D_LV_SUPPLIER)
+        Me.btnTQ_Header.Size = New System.Drawing.Size(15, 20)
         Me.btnTQ_Header.TabIndex = 115
         Me.btnTQ_Header.Text = "H"
         '
@@ -109,7 +109,7 @@ Partial Class frmReplenishment_Backup
         Me.btnTQ_Back.HelpURL = Nothing
         Me.btnTQ_Back.Location = New System.Drawing.Point(6, 222)
         Me.btnTQ_Back.Name = "btnTQ_Back"
-        Me.btnTQ_Back.Size = New System.Drawing.Size(15, D_LV_SUPPLIER)
+        Me.btnTQ_Back.Size = New System.Drawing.Size(15, 20)
         Me.btnTQ_Back.TabIndex = 97
         Me.btnTQ_Back.Text = "<"
         '
@@ -121,7 +121,7 @@ Partial Class frmReplenishment_Backup
         Me.btnTQ_Clear.HelpURL = Nothing
         Me.btnTQ_Clear.Location = New System.Drawing.Point(107, 222)
         Me.btnTQ_Clear.Name = "btnTQ_Clear"
-        Me.btnTQ_Clear.Size = New System.Drawing.Size(44, D_LV_SUPPLIER)
+        Me.btnTQ_Clear.Size = New System.Drawing.Size(44, 20)
         Me.btnTQ_Clear.TabIndex = 96
         Me.btnTQ_Clear.Text = "Clear"
         '
@@ -130,7 +130,7 @@ Partial Class frmReplenishment_Backup
         Me.Panel1.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.Panel1.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
-        Me.Panel1.Location = New System.Drawing.Point(0, D_LV_UDF1)
+        Me.Panel1.Location = New System.Drawing.Point(0, 25)
         Me.Panel1.Name = "Panel1"
         Me.Panel1.Size = New System.Drawing.Size(232, 190)
         '
@@ -141,7 +141,7 @@ Partial Class frmReplenishment_Backup
         Me.btnTQ_ViewPallet.HelpURL = Nothing
         Me.btnTQ_ViewPallet.Location = New System.Drawing.Point(4, 3)
         Me.btnTQ_ViewPallet.Name = "btnTQ_ViewPallet"
-        Me.btnTQ_ViewPallet.Size = New System.Drawing.Size(D_LV_UDF2, D_LV_SUPPLIER)
+        Me.btnTQ_ViewPallet.Size = New System.Drawing.Size(26, 20)
         Me.btnTQ_ViewPallet.TabIndex = 61
         Me.btnTQ_ViewPallet.Text = "P#"
         '
@@ -156,7 +156,7 @@ Partial Class frmReplenishment_Backup
         Me.cboTQ_PackPalletNo.HelpURL = Nothing
         Me.cboTQ_PackPalletNo.Location = New System.Drawing.Point(60, 3)
         Me.cboTQ_PackPalletNo.Name = "cboTQ_PackPalletNo"
-        Me.cboTQ_PackPalletNo.Size = New System.Drawing.Size(162, D_LV_SUPPLIER)
+        Me.cboTQ_PackPalletNo.Size = New System.Drawing.Size(162, 20)
         Me.cboTQ_PackPalletNo.TabIndex = 0
         Me.cboTQ_PackPalletNo.Tag_Validating = ""
         Me.cboTQ_PackPalletNo.Text2 = ""
@@ -168,7 +168,7 @@ Partial Class frmReplenishment_Backup
         Me.btnTQ_NewPallet.HelpURL = Nothing
         Me.btnTQ_NewPallet.Location = New System.Drawing.Point(40, 3)
         Me.btnTQ_NewPallet.Name = "btnTQ_NewPallet"
-        Me.btnTQ_NewPallet.Size = New System.Drawing.Size(D_LV_ITEM_COLOR, D_LV_SUPPLIER)
+        Me.btnTQ_NewPallet.Size = New System.Drawing.Size(18, 20)
         Me.btnTQ_NewPallet.TabIndex = 60
         Me.btnTQ_NewPallet.Text = "N"
         '
@@ -180,7 +180,7 @@ Partial Class frmReplenishment_Backup
         Me.btnTQ_Pick.HelpURL = Nothing
         Me.btnTQ_Pick.Location = New System.Drawing.Point(173, 222)
         Me.btnTQ_Pick.Name = "btnTQ_Pick"
-        Me.btnTQ_Pick.Size = New System.Drawing.Size(52, D_LV_SUPPLIER)
+        Me.btnTQ_Pick.Size = New System.Drawing.Size(52, 20)
         Me.btnTQ_Pick.TabIndex = 95
         Me.btnTQ_Pick.Text = "Pick"
         '
@@ -219,7 +219,7 @@ Partial Class frmReplenishment_Backup
         Me.chkA1_Acknowledge.BackColor = System.Drawing.Color.GreenYellow
         Me.chkA1_Acknowledge.Location = New System.Drawing.Point(125, 221)
         Me.chkA1_Acknowledge.Name = "chkA1_Acknowledge"
-        Me.chkA1_Acknowledge.Size = New System.Drawing.Size(107, D_LV_SUPPLIER)
+        Me.chkA1_Acknowledge.Size = New System.Drawing.Size(107, 20)
         Me.chkA1_Acknowledge.TabIndex = 136
         Me.chkA1_Acknowledge.Text = "Acknowledge"
         '
@@ -234,7 +234,7 @@ Partial Class frmReplenishment_Backup
         Me.txtA1_CustomLotNo.Location = New System.Drawing.Point(68, 187)
         Me.txtA1_CustomLotNo.Name = "txtA1_CustomLotNo"
         Me.txtA1_CustomLotNo.ReadOnly = True
-        Me.txtA1_CustomLotNo.Size = New System.Drawing.Size(157, D_LV_OWNER)
+        Me.txtA1_CustomLotNo.Size = New System.Drawing.Size(157, 21)
         Me.txtA1_CustomLotNo.TabIndex = 126
         Me.txtA1_CustomLotNo.Tag_Validating = ""
         Me.txtA1_CustomLotNo.Text2 = ""
@@ -247,7 +247,7 @@ Partial Class frmReplenishment_Backup
         Me.btnA1_Trx.HelpURL = Nothing
         Me.btnA1_Trx.Location = New System.Drawing.Point(66, 222)
         Me.btnA1_Trx.Name = "btnA1_Trx"
-        Me.btnA1_Trx.Size = New System.Drawing.Size(15, D_LV_SUPPLIER)
+        Me.btnA1_Trx.Size = New System.Drawing.Size(15, 20)
         Me.btnA1_Trx.TabIndex = 116
         Me.btnA1_Trx.Text = "T"
         '
@@ -259,7 +259,7 @@ Partial Class frmReplenishment_Backup
         Me.btnA1_Details.HelpURL = Nothing
         Me.btnA1_Details.Location = New System.Drawing.Point(46, 222)
         Me.btnA1_Details.Name = "btnA1_Details"
-        Me.btnA1_Details.Size = New System.Drawing.Size(15, D_LV_SUPPLIER)
+        Me.btnA1_Details.Size = New System.Drawing.Size(15, 20)
         Me.btnA1_Details.TabIndex = 115
         Me.btnA1_Details.Text = "D"
         '
@@ -269,9 +269,9 @@ Partial Class frmReplenishment_Backup
         Me.btnA1_Header.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
         Me.btnA1_Header.HelpCaption = Nothing
         Me.btnA1_Header.HelpURL = Nothing
-        Me.btnA1_Header.Location = New System.Drawing.Point(D_LV_UDF2, 222)
+        Me.btnA1_Header.Location = New System.Drawing.Point(26, 222)
         Me.btnA1_Header.Name = "btnA1_Header"
-        Me.btnA1_Header.Size = New System.Drawing.Size(15, D_LV_SUPPLIER)
+        Me.btnA1_Header.Size = New System.Drawing.Size(15, 20)
         Me.btnA1_Header.TabIndex = 99
         Me.btnA1_Header.Text = "H"
         '
@@ -281,7 +281,7 @@ Partial Class frmReplenishment_Backup
         Me.CsLabel9.HelpURL = Nothing
         Me.CsLabel9.Location = New System.Drawing.Point(6, 187)
         Me.CsLabel9.Name = "CsLabel9"
-        Me.CsLabel9.Size = New System.Drawing.Size(59, D_LV_OWNER)
+        Me.CsLabel9.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel9.Text = "C. Lot #"
         '
         'CsLabel7
@@ -290,7 +290,7 @@ Partial Class frmReplenishment_Backup
         Me.CsLabel7.HelpURL = Nothing
         Me.CsLabel7.Location = New System.Drawing.Point(5, 165)
         Me.CsLabel7.Name = "CsLabel7"
-        Me.CsLabel7.Size = New System.Drawing.Size(59, D_LV_OWNER)
+        Me.CsLabel7.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel7.Text = "Country"
         '
         'txtA1_CountryOrigin
@@ -304,7 +304,7 @@ Partial Class frmReplenishment_Backup
         Me.txtA1_CountryOrigin.Location = New System.Drawing.Point(68, 164)
         Me.txtA1_CountryOrigin.Name = "txtA1_CountryOrigin"
         Me.txtA1_CountryOrigin.ReadOnly = True
-        Me.txtA1_CountryOrigin.Size = New System.Drawing.Size(157, D_LV_OWNER)
+        Me.txtA1_CountryOrigin.Size = New System.Drawing.Size(157, 21)
         Me.txtA1_CountryOrigin.TabIndex = 64
         Me.txtA1_CountryOrigin.Tag_Validating = ""
         Me.txtA1_CountryOrigin.Text2 = ""
@@ -317,7 +317,7 @@ Partial Class frmReplenishment_Backup
         Me.btnA1_Back.HelpURL = Nothing
         Me.btnA1_Back.Location = New System.Drawing.Point(6, 222)
         Me.btnA1_Back.Name = "btnA1_Back"
-        Me.btnA1_Back.Size = New System.Drawing.Size(15, D_LV_SUPPLIER)
+        Me.btnA1_Back.Size = New System.Drawing.Size(15, 20)
         Me.btnA1_Back.TabIndex = 67
         Me.btnA1_Back.Text = "<"
         '
@@ -327,7 +327,7 @@ Partial Class frmReplenishment_Backup
         Me.CsLabel6.HelpURL = Nothing
         Me.CsLabel6.Location = New System.Drawing.Point(5, 141)
         Me.CsLabel6.Name = "CsLabel6"
-        Me.CsLabel6.Size = New System.Drawing.Size(59, D_LV_OWNER)
+        Me.CsLabel6.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel6.Text = "Class"
         '
         'txtA1_ItemSize
@@ -341,7 +341,7 @@ Partial Class frmReplenishment_Backup
         Me.txtA1_ItemSize.Location = New System.Drawing.Point(68, 95)
         Me.txtA1_ItemSize.Name = "txtA1_ItemSize"
         Me.txtA1_ItemSize.ReadOnly = True
-        Me.txtA1_ItemSize.Size = New System.Drawing.Size(157, D_LV_OWNER)
+        Me.txtA1_ItemSize.Size = New System.Drawing.Size(157, 21)
         Me.txtA1_ItemSize.TabIndex = 63
         Me.txtA1_ItemSize.Tag_Validating = ""
         Me.txtA1_ItemSize.Text2 = ""
@@ -352,7 +352,7 @@ Partial Class frmReplenishment_Backup
         Me.CsLabel5.HelpURL = Nothing
         Me.CsLabel5.Location = New System.Drawing.Point(5, 118)
         Me.CsLabel5.Name = "CsLabel5"
-        Me.CsLabel5.Size = New System.Drawing.Size(59, D_LV_OWNER)
+        Me.CsLabel5.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel5.Text = "Color"
         '
         'txtA1_ItemColor
@@ -366,7 +366,7 @@ Partial Class frmReplenishment_Backup
         Me.txtA1_ItemColor.Location = New System.Drawing.Point(68, 118)
         Me.txtA1_ItemColor.Name = "txtA1_ItemColor"
         Me.txtA1_ItemColor.ReadOnly = True
-        Me.txtA1_ItemColor.Size = New System.Drawing.Size(157, D_LV_OWNER)
+        Me.txtA1_ItemColor.Size = New System.Drawing.Size(157, 21)
         Me.txtA1_ItemColor.TabIndex = 62
         Me.txtA1_ItemColor.Tag_Validating = ""
         Me.txtA1_ItemColor.Text2 = ""
@@ -377,7 +377,7 @@ Partial Class frmReplenishment_Backup
         Me.CsLabel4.HelpURL = Nothing
         Me.CsLabel4.Location = New System.Drawing.Point(5, 95)
         Me.CsLabel4.Name = "CsLabel4"
-        Me.CsLabel4.Size = New System.Drawing.Size(59, D_LV_OWNER)
+        Me.CsLabel4.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel4.Text = "Size"
         '
         'txtA1_ItemClass
@@ -391,7 +391,7 @@ Partial Class frmReplenishment_Backup
         Me.txtA1_ItemClass.Location = New System.Drawing.Point(68, 141)
         Me.txtA1_ItemClass.Name = "txtA1_ItemClass"
         Me.txtA1_ItemClass.ReadOnly = True
-        Me.txtA1_ItemClass.Size = New System.Drawing.Size(157, D_LV_OWNER)
+        Me.txtA1_ItemClass.Size = New System.Drawing.Size(157, 21)
         Me.txtA1_ItemClass.TabIndex = 61
         Me.txtA1_ItemClass.Tag_Validating = ""
         Me.txtA1_ItemClass.Text2 = ""
@@ -402,7 +402,7 @@ Partial Class frmReplenishment_Backup
         Me.CsLabel3.HelpURL = Nothing
         Me.CsLabel3.Location = New System.Drawing.Point(5, 72)
         Me.CsLabel3.Name = "CsLabel3"
-        Me.CsLabel3.Size = New System.Drawing.Size(59, D_LV_OWNER)
+        Me.CsLabel3.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel3.Text = "Mfg Date"
         '
         'txtA1_MfgDate
@@ -419,7 +419,7 @@ Partial Class frmReplenishment_Backup
         Me.txtA1_MfgDate.Location = New System.Drawing.Point(68, 72)
         Me.txtA1_MfgDate.Name = "txtA1_MfgDate"
         Me.txtA1_MfgDate.ReadOnly = True
-        Me.txtA1_MfgDate.Size = New System.Drawing.Size(157, D_LV_OWNER)
+        Me.txtA1_MfgDate.Size = New System.Drawing.Size(157, 21)
         Me.txtA1_MfgDate.TabIndex = 60
         Me.txtA1_MfgDate.Tag_Validating = ""
         Me.txtA1_MfgDate.Text = "01/01/1900"
@@ -431,7 +431,7 @@ Partial Class frmReplenishment_Backup
         Me.CsLabel2.HelpURL = Nothing
         Me.CsLabel2.Location = New System.Drawing.Point(5, 49)
         Me.CsLabel2.Name = "CsLabel2"
-        Me.CsLabel2.Size = New System.Drawing.Size(59, D_LV_OWNER)
+        Me.CsLabel2.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel2.Text = "Exp Date"
         '
         'txtA1_ExpiryDate
@@ -448,7 +448,7 @@ Partial Class frmReplenishment_Backup
         Me.txtA1_ExpiryDate.Location = New System.Drawing.Point(68, 49)
         Me.txtA1_ExpiryDate.Name = "txtA1_ExpiryDate"
         Me.txtA1_ExpiryDate.ReadOnly = True
-        Me.txtA1_ExpiryDate.Size = New System.Drawing.Size(157, D_LV_OWNER)
+        Me.txtA1_ExpiryDate.Size = New System.Drawing.Size(157, 21)
         Me.txtA1_ExpiryDate.TabIndex = 59
         Me.txtA1_ExpiryDate.Tag_Validating = ""
         Me.txtA1_ExpiryDate.Text = "01/01/1900"
@@ -458,9 +458,9 @@ Partial Class frmReplenishment_Backup
         '
         Me.CsLabel1.HelpCaption = Nothing
         Me.CsLabel1.HelpURL = Nothing
-        Me.CsLabel1.Location = New System.Drawing.Point(5, D_LV_UDF2)
+        Me.CsLabel1.Location = New System.Drawing.Point(5, 26)
         Me.CsLabel1.Name = "CsLabel1"
-        Me.CsLabel1.Size = New System.Drawing.Size(59, D_LV_OWNER)
+        Me.CsLabel1.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel1.Text = "Lot #"
         '
         'txtA1_LotNo
@@ -471,10 +471,10 @@ Partial Class frmReplenishment_Backup
         Me.txtA1_LotNo.EscCodeEnabled = False
         Me.txtA1_LotNo.HelpCaption = Nothing
         Me.txtA1_LotNo.HelpURL = Nothing
-        Me.txtA1_LotNo.Location = New System.Drawing.Point(68, D_LV_UDF2)
+        Me.txtA1_LotNo.Location = New System.Drawing.Point(68, 26)
         Me.txtA1_LotNo.Name = "txtA1_LotNo"
         Me.txtA1_LotNo.ReadOnly = True
-        Me.txtA1_LotNo.Size = New System.Drawing.Size(157, D_LV_OWNER)
+        Me.txtA1_LotNo.Size = New System.Drawing.Size(157, 21)
         Me.txtA1_LotNo.TabIndex = 58
         Me.txtA1_LotNo.Tag_Validating = ""
         Me.txtA1_LotNo.Text2 = ""
@@ -485,7 +485,7 @@ Partial Class frmReplenishment_Backup
         Me.CsLabel8.HelpURL = Nothing
         Me.CsLabel8.Location = New System.Drawing.Point(5, 3)
         Me.CsLabel8.Name = "CsLabel8"
-        Me.CsLabel8.Size = New System.Drawing.Size(59, D_LV_OWNER)
+        Me.CsLabel8.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel8.Text = "Batch #"
         '
         'txtA1_BatchNo
@@ -499,7 +499,7 @@ Partial Class frmReplenishment_Backup
         Me.txtA1_BatchNo.Location = New System.Drawing.Point(68, 3)
         Me.txtA1_BatchNo.Name = "txtA1_BatchNo"
         Me.txtA1_BatchNo.ReadOnly = True
-        Me.txtA1_BatchNo.Size = New System.Drawing.Size(157, D_LV_OWNER)
+        Me.txtA1_BatchNo.Size = New System.Drawing.Size(157, 21)
         Me.txtA1_BatchNo.TabIndex = 56
         Me.txtA1_BatchNo.Tag_Validating = ""
         Me.txtA1_BatchNo.Text2 = ""
@@ -544,7 +544,7 @@ Partial Class frmReplenishment_Backup
         Me.chkA2_Acknowledge.BackColor = System.Drawing.Color.FromArgb(CType(CType(128, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer))
         Me.chkA2_Acknowledge.Location = New System.Drawing.Point(125, 221)
         Me.chkA2_Acknowledge.Name = "chkA2_Acknowledge"
-        Me.chkA2_Acknowledge.Size = New System.Drawing.Size(107, D_LV_SUPPLIER)
+        Me.chkA2_Acknowledge.Size = New System.Drawing.Size(107, 20)
         Me.chkA2_Acknowledge.TabIndex = 144
         Me.chkA2_Acknowledge.Text = "Acknowledge"
         '
@@ -559,7 +559,7 @@ Partial Class frmReplenishment_Backup
         Me.txtA2_Owner.Location = New System.Drawing.Point(68, 187)
         Me.txtA2_Owner.Name = "txtA2_Owner"
         Me.txtA2_Owner.ReadOnly = True
-        Me.txtA2_Owner.Size = New System.Drawing.Size(157, D_LV_OWNER)
+        Me.txtA2_Owner.Size = New System.Drawing.Size(157, 21)
         Me.txtA2_Owner.TabIndex = 129
         Me.txtA2_Owner.Tag_Validating = ""
         Me.txtA2_Owner.Text2 = ""
@@ -572,7 +572,7 @@ Partial Class frmReplenishment_Backup
         Me.btnA2_Trx.HelpURL = Nothing
         Me.btnA2_Trx.Location = New System.Drawing.Point(66, 222)
         Me.btnA2_Trx.Name = "btnA2_Trx"
-        Me.btnA2_Trx.Size = New System.Drawing.Size(15, D_LV_SUPPLIER)
+        Me.btnA2_Trx.Size = New System.Drawing.Size(15, 20)
         Me.btnA2_Trx.TabIndex = 114
         Me.btnA2_Trx.Text = "T"
         '
@@ -584,7 +584,7 @@ Partial Class frmReplenishment_Backup
         Me.btnA2_Details.HelpURL = Nothing
         Me.btnA2_Details.Location = New System.Drawing.Point(46, 222)
         Me.btnA2_Details.Name = "btnA2_Details"
-        Me.btnA2_Details.Size = New System.Drawing.Size(15, D_LV_SUPPLIER)
+        Me.btnA2_Details.Size = New System.Drawing.Size(15, 20)
         Me.btnA2_Details.TabIndex = 113
         Me.btnA2_Details.Text = "D"
         '
@@ -594,9 +594,9 @@ Partial Class frmReplenishment_Backup
         Me.btnA2_Header.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
         Me.btnA2_Header.HelpCaption = Nothing
         Me.btnA2_Header.HelpURL = Nothing
-        Me.btnA2_Header.Location = New System.Drawing.Point(D_LV_UDF2, 222)
+        Me.btnA2_Header.Location = New System.Drawing.Point(26, 222)
         Me.btnA2_Header.Name = "btnA2_Header"
-        Me.btnA2_Header.Size = New System.Drawing.Size(15, D_LV_SUPPLIER)
+        Me.btnA2_Header.Size = New System.Drawing.Size(15, 20)
         Me.btnA2_Header.TabIndex = 98
         Me.btnA2_Header.Text = "H"
         '
@@ -606,7 +606,7 @@ Partial Class frmReplenishment_Backup
         Me.CsLabel22.HelpURL = Nothing
         Me.CsLabel22.Location = New System.Drawing.Point(4, 188)
         Me.CsLabel22.Name = "CsLabel22"
-        Me.CsLabel22.Size = New System.Drawing.Size(59, D_LV_OWNER)
+        Me.CsLabel22.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel22.Text = "Owner"
         '
         'btnA2_Back
@@ -617,7 +617,7 @@ Partial Class frmReplenishment_Backup
         Me.btnA2_Back.HelpURL = Nothing
         Me.btnA2_Back.Location = New System.Drawing.Point(6, 222)
         Me.btnA2_Back.Name = "btnA2_Back"
-        Me.btnA2_Back.Size = New System.Drawing.Size(15, D_LV_SUPPLIER)
+        Me.btnA2_Back.Size = New System.Drawing.Size(15, 20)
         Me.btnA2_Back.TabIndex = 71
         Me.btnA2_Back.Text = "<"
         '
@@ -627,7 +627,7 @@ Partial Class frmReplenishment_Backup
         Me.CsLabel10.HelpURL = Nothing
         Me.CsLabel10.Location = New System.Drawing.Point(4, 165)
         Me.CsLabel10.Name = "CsLabel10"
-        Me.CsLabel10.Size = New System.Drawing.Size(59, D_LV_OWNER)
+        Me.CsLabel10.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel10.Text = "Supplier"
         '
         'txtA2_Supplier
@@ -641,7 +641,7 @@ Partial Class frmReplenishment_Backup
         Me.txtA2_Supplier.Location = New System.Drawing.Point(68, 164)
         Me.txtA2_Supplier.Name = "txtA2_Supplier"
         Me.txtA2_Supplier.ReadOnly = True
-        Me.txtA2_Supplier.Size = New System.Drawing.Size(157, D_LV_OWNER)
+        Me.txtA2_Supplier.Size = New System.Drawing.Size(157, 21)
         Me.txtA2_Supplier.TabIndex = 70
         Me.txtA2_Supplier.Tag_Validating = ""
         Me.txtA2_Supplier.Text2 = ""
@@ -652,7 +652,7 @@ Partial Class frmReplenishment_Backup
         Me.CsLabel23.HelpURL = Nothing
         Me.CsLabel23.Location = New System.Drawing.Point(210, 4)
         Me.CsLabel23.Name = "CsLabel23"
-        Me.CsLabel23.Size = New System.Drawing.Size(D_LV_UDF2, D_LV_OWNER)
+        Me.CsLabel23.Size = New System.Drawing.Size(26, 21)
         Me.CsLabel23.Text = "kg"
         '
         'CsLabel33
@@ -661,7 +661,7 @@ Partial Class frmReplenishment_Backup
         Me.CsLabel33.HelpURL = Nothing
         Me.CsLabel33.Location = New System.Drawing.Point(210, 96)
         Me.CsLabel33.Name = "CsLabel33"
-        Me.CsLabel33.Size = New System.Drawing.Size(D_LV_UDF2, D_LV_OWNER)
+        Me.CsLabel33.Size = New System.Drawing.Size(26, 21)
         Me.CsLabel33.Text = "kg"
         '
         'CsLabel32
@@ -670,7 +670,7 @@ Partial Class frmReplenishment_Backup
         Me.CsLabel32.HelpURL = Nothing
         Me.CsLabel32.Location = New System.Drawing.Point(210, 74)
         Me.CsLabel32.Name = "CsLabel32"
-        Me.CsLabel32.Size = New System.Drawing.Size(D_LV_UDF2, D_LV_OWNER)
+        Me.CsLabel32.Size = New System.Drawing.Size(26, 21)
         Me.CsLabel32.Text = "mm"
         '
         'CsLabel31
@@ -679,16 +679,16 @@ Partial Class frmReplenishment_Backup
         Me.CsLabel31.HelpURL = Nothing
         Me.CsLabel31.Location = New System.Drawing.Point(210, 50)
         Me.CsLabel31.Name = "CsLabel31"
-        Me.CsLabel31.Size = New System.Drawing.Size(D_LV_UDF2, D_LV_OWNER)
+        Me.CsLabel31.Size = New System.Drawing.Size(26, 21)
         Me.CsLabel31.Text = "mm"
         '
         'CsLabel30
         '
         Me.CsLabel30.HelpCaption = Nothing
         Me.CsLabel30.HelpURL = Nothing
-        Me.CsLabel30.Location = New System.Drawing.Point(210, D_LV_UDF3)
+        Me.CsLabel30.Location = New System.Drawing.Point(210, 27)
         Me.CsLabel30.Name = "CsLabel30"
-        Me.CsLabel30.Size = New System.Drawing.Size(D_LV_UDF2, D_LV_OWNER)
+        Me.CsLabel30.Size = New System.Drawing.Size(26, 21)
         Me.CsLabel30.Text = "mm"
         '
         'CsLabel21
@@ -697,7 +697,7 @@ Partial Class frmReplenishment_Backup
         Me.CsLabel21.HelpURL = Nothing
         Me.CsLabel21.Location = New System.Drawing.Point(4, 4)
         Me.CsLabel21.Name = "CsLabel21"
-        Me.CsLabel21.Size = New System.Drawing.Size(59, D_LV_OWNER)
+        Me.CsLabel21.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel21.Text = "Catch Wt"
         '
         'txtA2_CatchWeight
@@ -715,7 +715,7 @@ Partial Class frmReplenishment_Backup
         Me.txtA2_CatchWeight.Name = "txtA2_CatchWeight"
         Me.txtA2_CatchWeight.ReadOnly = True
         Me.txtA2_CatchWeight.ShowInvalidNumericErrorMessage = True
-        Me.txtA2_CatchWeight.Size = New System.Drawing.Size(127, D_LV_OWNER)
+        Me.txtA2_CatchWeight.Size = New System.Drawing.Size(127, 21)
         Me.txtA2_CatchWeight.TabIndex = 63
         Me.txtA2_CatchWeight.Tag_Validating = ""
         Me.txtA2_CatchWeight.Text2 = ""
@@ -726,7 +726,7 @@ Partial Class frmReplenishment_Backup
         Me.CsLabel24.HelpURL = Nothing
         Me.CsLabel24.Location = New System.Drawing.Point(4, 142)
         Me.CsLabel24.Name = "CsLabel24"
-        Me.CsLabel24.Size = New System.Drawing.Size(59, D_LV_OWNER)
+        Me.CsLabel24.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel24.Text = "PPQ Qty"
         '
         'txtA2_PPQQty

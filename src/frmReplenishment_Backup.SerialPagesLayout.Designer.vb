@@ -13,9 +13,9 @@ Partial Public Class frmReplenishment_Backup
         Me.btnTSK_Header.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
         Me.btnTSK_Header.HelpCaption = Nothing
         Me.btnTSK_Header.HelpURL = Nothing
-        Me.btnTSK_Header.Location = New System.Drawing.Point(D_LV_UDF2, 222)
+        Me.btnTSK_Header.Location = New System.Drawing.Point(26, 222)
         Me.btnTSK_Header.Name = "btnTSK_Header"
-        Me.btnTSK_Header.Size = New System.Drawing.Size(15, D_LV_SUPPLIER)
+        Me.btnTSK_Header.Size = New System.Drawing.Size(15, 20)
         Me.btnTSK_Header.TabIndex = 151
         Me.btnTSK_Header.Text = "H"
         Me.btnTSK_Back.BackColor = System.Drawing.Color.Gold
@@ -24,7 +24,7 @@ Partial Public Class frmReplenishment_Backup
         Me.btnTSK_Back.HelpURL = Nothing
         Me.btnTSK_Back.Location = New System.Drawing.Point(6, 222)
         Me.btnTSK_Back.Name = "btnTSK_Back"
-        Me.btnTSK_Back.Size = New System.Drawing.Size(15, D_LV_SUPPLIER)
+        Me.btnTSK_Back.Size = New System.Drawing.Size(15, 20)
         Me.btnTSK_Back.TabIndex = 150
         Me.btnTSK_Back.Text = "<"
         Me.btnTSK_Clear.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
@@ -33,7 +33,7 @@ Partial Public Class frmReplenishment_Backup
         Me.btnTSK_Clear.HelpURL = Nothing
         Me.btnTSK_Clear.Location = New System.Drawing.Point(107, 222)
         Me.btnTSK_Clear.Name = "btnTSK_Clear"
-        Me.btnTSK_Clear.Size = New System.Drawing.Size(44, D_LV_SUPPLIER)
+        Me.btnTSK_Clear.Size = New System.Drawing.Size(44, 20)
         Me.btnTSK_Clear.TabIndex = 149
         Me.btnTSK_Clear.Text = "Clear"
         Me.Panel2.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
@@ -46,7 +46,7 @@ Partial Public Class frmReplenishment_Backup
         Me.Panel2.Controls.Add(Me.txtTSK_PalletNo)
         Me.Panel2.Controls.Add(Me.btnTSK_Location)
         Me.Panel2.Controls.Add(Me.txtTSK_Location)
-        Me.Panel2.Location = New System.Drawing.Point(0, D_LV_UDF1)
+        Me.Panel2.Location = New System.Drawing.Point(0, 25)
         Me.Panel2.Name = "Panel2"
         Me.Panel2.Size = New System.Drawing.Size(232, 64)
         Me.btnTSK_AbortScan.BackColor = System.Drawing.Color.Lime
@@ -55,7 +55,7 @@ Partial Public Class frmReplenishment_Backup
         Me.btnTSK_AbortScan.HelpURL = Nothing
         Me.btnTSK_AbortScan.Location = New System.Drawing.Point(91, 42)
         Me.btnTSK_AbortScan.Name = "btnTSK_AbortScan"
-        Me.btnTSK_AbortScan.Size = New System.Drawing.Size(62, D_LV_SUPPLIER)
+        Me.btnTSK_AbortScan.Size = New System.Drawing.Size(62, 20)
         Me.btnTSK_AbortScan.TabIndex = 193
         Me.btnTSK_AbortScan.Text = "Abort"
         Me.btnTSK_StartScan.BackColor = System.Drawing.Color.Lime
@@ -64,7 +64,7 @@ Partial Public Class frmReplenishment_Backup
         Me.btnTSK_StartScan.HelpURL = Nothing
         Me.btnTSK_StartScan.Location = New System.Drawing.Point(6, 42)
         Me.btnTSK_StartScan.Name = "btnTSK_StartScan"
-        Me.btnTSK_StartScan.Size = New System.Drawing.Size(62, D_LV_SUPPLIER)
+        Me.btnTSK_StartScan.Size = New System.Drawing.Size(62, 20)
         Me.btnTSK_StartScan.TabIndex = 192
         Me.btnTSK_StartScan.Text = "Start"
         Me.btnTSK_PostTrx.BackColor = System.Drawing.Color.Lime
@@ -73,15 +73,15 @@ Partial Public Class frmReplenishment_Backup
         Me.btnTSK_PostTrx.HelpURL = Nothing
         Me.btnTSK_PostTrx.Location = New System.Drawing.Point(173, 42)
         Me.btnTSK_PostTrx.Name = "btnTSK_PostTrx"
-        Me.btnTSK_PostTrx.Size = New System.Drawing.Size(62, D_LV_SUPPLIER)
+        Me.btnTSK_PostTrx.Size = New System.Drawing.Size(62, 20)
         Me.btnTSK_PostTrx.TabIndex = 191
         Me.btnTSK_PostTrx.Text = "Post Trx"
         Me.btnTSK_PalletFrom.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.btnTSK_PalletFrom.HelpCaption = Nothing
         Me.btnTSK_PalletFrom.HelpURL = Nothing
-        Me.btnTSK_PalletFrom.Location = New System.Drawing.Point(4, D_LV_COUNTRY_ORIGIN)
+        Me.btnTSK_PalletFrom.Location = New System.Drawing.Point(4, 22)
         Me.btnTSK_PalletFrom.Name = "btnTSK_PalletFrom"
-        Me.btnTSK_PalletFrom.Size = New System.Drawing.Size(54, D_LV_ITEM_CLASS)
+        Me.btnTSK_PalletFrom.Size = New System.Drawing.Size(54, 19)
         Me.btnTSK_PalletFrom.TabIndex = 188
         Me.btnTSK_PalletFrom.Text = "Pallet Fr"
         Me.txtTSK_WOZoneFrom.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
@@ -93,7 +93,7 @@ Partial Public Class frmReplenishment_Backup
         Me.txtTSK_WOZoneFrom.Location = New System.Drawing.Point(150, 2)
         Me.txtTSK_WOZoneFrom.Name = "txtTSK_WOZoneFrom"
         Me.txtTSK_WOZoneFrom.ReadOnly = True
-        Me.txtTSK_WOZoneFrom.Size = New System.Drawing.Size(75, D_LV_ITEM_CLASS)
+        Me.txtTSK_WOZoneFrom.Size = New System.Drawing.Size(75, 19)
         Me.txtTSK_WOZoneFrom.TabIndex = 173
         Me.txtTSK_WOZoneFrom.Tag_Validating = ""
         Me.txtTSK_WOZoneFrom.Text2 = ""
@@ -103,9 +103,9 @@ Partial Public Class frmReplenishment_Backup
         Me.txtTSK_PalletNo.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.txtTSK_PalletNo.HelpCaption = Nothing
         Me.txtTSK_PalletNo.HelpURL = Nothing
-        Me.txtTSK_PalletNo.Location = New System.Drawing.Point(59, D_LV_COUNTRY_ORIGIN)
+        Me.txtTSK_PalletNo.Location = New System.Drawing.Point(59, 22)
         Me.txtTSK_PalletNo.Name = "txtTSK_PalletNo"
-        Me.txtTSK_PalletNo.Size = New System.Drawing.Size(166, D_LV_ITEM_CLASS)
+        Me.txtTSK_PalletNo.Size = New System.Drawing.Size(166, 19)
         Me.txtTSK_PalletNo.TabIndex = 2
         Me.txtTSK_PalletNo.Tag_Validating = ""
         Me.txtTSK_PalletNo.Text2 = ""
@@ -114,7 +114,7 @@ Partial Public Class frmReplenishment_Backup
         Me.btnTSK_Location.HelpURL = Nothing
         Me.btnTSK_Location.Location = New System.Drawing.Point(4, 2)
         Me.btnTSK_Location.Name = "btnTSK_Location"
-        Me.btnTSK_Location.Size = New System.Drawing.Size(54, D_LV_ITEM_CLASS)
+        Me.btnTSK_Location.Size = New System.Drawing.Size(54, 19)
         Me.btnTSK_Location.TabIndex = 117
         Me.btnTSK_Location.Text = "Loc Fr"
         Me.txtTSK_Location.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
@@ -125,7 +125,7 @@ Partial Public Class frmReplenishment_Backup
         Me.txtTSK_Location.HelpURL = Nothing
         Me.txtTSK_Location.Location = New System.Drawing.Point(59, 2)
         Me.txtTSK_Location.Name = "txtTSK_Location"
-        Me.txtTSK_Location.Size = New System.Drawing.Size(77, D_LV_ITEM_CLASS)
+        Me.txtTSK_Location.Size = New System.Drawing.Size(77, 19)
         Me.txtTSK_Location.TabIndex = 1
         Me.txtTSK_Location.Tag_Validating = ""
         Me.txtTSK_Location.Text2 = ""
@@ -134,7 +134,7 @@ Partial Public Class frmReplenishment_Backup
         Me.btnTSK_ViewPallet.HelpURL = Nothing
         Me.btnTSK_ViewPallet.Location = New System.Drawing.Point(4, 3)
         Me.btnTSK_ViewPallet.Name = "btnTSK_ViewPallet"
-        Me.btnTSK_ViewPallet.Size = New System.Drawing.Size(D_LV_UDF2, D_LV_SUPPLIER)
+        Me.btnTSK_ViewPallet.Size = New System.Drawing.Size(26, 20)
         Me.btnTSK_ViewPallet.TabIndex = 64
         Me.btnTSK_ViewPallet.Text = "P#"
         Me.cboTSK_PackPalletNo.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
@@ -145,7 +145,7 @@ Partial Public Class frmReplenishment_Backup
         Me.cboTSK_PackPalletNo.HelpURL = Nothing
         Me.cboTSK_PackPalletNo.Location = New System.Drawing.Point(60, 3)
         Me.cboTSK_PackPalletNo.Name = "cboTSK_PackPalletNo"
-        Me.cboTSK_PackPalletNo.Size = New System.Drawing.Size(162, D_LV_SUPPLIER)
+        Me.cboTSK_PackPalletNo.Size = New System.Drawing.Size(162, 20)
         Me.cboTSK_PackPalletNo.TabIndex = 62
         Me.cboTSK_PackPalletNo.Tag_Validating = ""
         Me.cboTSK_PackPalletNo.Text2 = ""
@@ -154,7 +154,7 @@ Partial Public Class frmReplenishment_Backup
         Me.btnTSK_NewPallet.HelpURL = Nothing
         Me.btnTSK_NewPallet.Location = New System.Drawing.Point(40, 3)
         Me.btnTSK_NewPallet.Name = "btnTSK_NewPallet"
-        Me.btnTSK_NewPallet.Size = New System.Drawing.Size(D_LV_ITEM_COLOR, D_LV_SUPPLIER)
+        Me.btnTSK_NewPallet.Size = New System.Drawing.Size(18, 20)
         Me.btnTSK_NewPallet.TabIndex = 63
         Me.btnTSK_NewPallet.Text = "N"
         Me.tabTrxSerial.Controls.Add(Me.Panel_TS)
@@ -193,11 +193,11 @@ Partial Public Class frmReplenishment_Backup
         Me.txtTS_ScanQtyTotal.Name = "txtTS_ScanQtyTotal"
         Me.txtTS_ScanQtyTotal.ReadOnly = True
         Me.txtTS_ScanQtyTotal.ShowInvalidNumericErrorMessage = True
-        Me.txtTS_ScanQtyTotal.Size = New System.Drawing.Size(47, D_LV_OWNER)
+        Me.txtTS_ScanQtyTotal.Size = New System.Drawing.Size(47, 21)
         Me.txtTS_ScanQtyTotal.TabIndex = 69
         Me.txtTS_ScanQtyTotal.Tag_Validating = ""
         Me.txtTS_ScanQtyTotal.Text2 = ""
-        Me.lvwTS_Listview.Location = New System.Drawing.Point(3, D_LV_UDF3)
+        Me.lvwTS_Listview.Location = New System.Drawing.Point(3, 27)
         Me.lvwTS_Listview.Name = "lvwTS_Listview"
         Me.lvwTS_Listview.Size = New System.Drawing.Size(230, 138)
         Me.lvwTS_Listview.TabIndex = 67
@@ -212,7 +212,7 @@ Partial Public Class frmReplenishment_Backup
         Me.cboTS_ActionMode.Items.Add("Remove Item")
         Me.cboTS_ActionMode.Location = New System.Drawing.Point(5, 168)
         Me.cboTS_ActionMode.Name = "cboTS_ActionMode"
-        Me.cboTS_ActionMode.Size = New System.Drawing.Size(100, D_LV_COUNTRY_ORIGIN)
+        Me.cboTS_ActionMode.Size = New System.Drawing.Size(100, 22)
         Me.cboTS_ActionMode.TabIndex = 64
         Me.cboTS_ActionMode.Tag_Validating = ""
         Me.cboTS_ActionMode.Text2 = ""
@@ -227,7 +227,7 @@ Partial Public Class frmReplenishment_Backup
         Me.txtTS_SerialNo.HelpURL = Nothing
         Me.txtTS_SerialNo.Location = New System.Drawing.Point(65, 3)
         Me.txtTS_SerialNo.Name = "txtTS_SerialNo"
-        Me.txtTS_SerialNo.Size = New System.Drawing.Size(168, D_LV_OWNER)
+        Me.txtTS_SerialNo.Size = New System.Drawing.Size(168, 21)
         Me.txtTS_SerialNo.TabIndex = 62
         Me.txtTS_SerialNo.Tag_Validating = ""
         Me.txtTS_SerialNo.Text2 = ""
@@ -247,27 +247,27 @@ Partial Public Class frmReplenishment_Backup
         Me.btnTS_AbortScan.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
         Me.btnTS_AbortScan.HelpCaption = Nothing
         Me.btnTS_AbortScan.HelpURL = Nothing
-        Me.btnTS_AbortScan.Location = New System.Drawing.Point(90, D_LV_OWNER)
+        Me.btnTS_AbortScan.Location = New System.Drawing.Point(90, 21)
         Me.btnTS_AbortScan.Name = "btnTS_AbortScan"
-        Me.btnTS_AbortScan.Size = New System.Drawing.Size(62, D_LV_SUPPLIER)
+        Me.btnTS_AbortScan.Size = New System.Drawing.Size(62, 20)
         Me.btnTS_AbortScan.TabIndex = 76
         Me.btnTS_AbortScan.Text = "Abort"
         Me.btnTS_StartScan.BackColor = System.Drawing.Color.Lime
         Me.btnTS_StartScan.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
         Me.btnTS_StartScan.HelpCaption = Nothing
         Me.btnTS_StartScan.HelpURL = Nothing
-        Me.btnTS_StartScan.Location = New System.Drawing.Point(5, D_LV_OWNER)
+        Me.btnTS_StartScan.Location = New System.Drawing.Point(5, 21)
         Me.btnTS_StartScan.Name = "btnTS_StartScan"
-        Me.btnTS_StartScan.Size = New System.Drawing.Size(62, D_LV_SUPPLIER)
+        Me.btnTS_StartScan.Size = New System.Drawing.Size(62, 20)
         Me.btnTS_StartScan.TabIndex = 75
         Me.btnTS_StartScan.Text = "Start"
         Me.btnTS_PostTrx.BackColor = System.Drawing.Color.Lime
         Me.btnTS_PostTrx.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
         Me.btnTS_PostTrx.HelpCaption = Nothing
         Me.btnTS_PostTrx.HelpURL = Nothing
-        Me.btnTS_PostTrx.Location = New System.Drawing.Point(172, D_LV_OWNER)
+        Me.btnTS_PostTrx.Location = New System.Drawing.Point(172, 21)
         Me.btnTS_PostTrx.Name = "btnTS_PostTrx"
-        Me.btnTS_PostTrx.Size = New System.Drawing.Size(62, D_LV_SUPPLIER)
+        Me.btnTS_PostTrx.Size = New System.Drawing.Size(62, 20)
         Me.btnTS_PostTrx.TabIndex = 74
         Me.btnTS_PostTrx.Text = "Post Trx"
         Me.tabTrxItemSerial.Controls.Add(Me.Panel_TIS)
@@ -300,9 +300,9 @@ Partial Public Class frmReplenishment_Backup
         Me.txtTIS_SerialNo.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.txtTIS_SerialNo.HelpCaption = Nothing
         Me.txtTIS_SerialNo.HelpURL = Nothing
-        Me.txtTIS_SerialNo.Location = New System.Drawing.Point(59, D_LV_UDF1)
+        Me.txtTIS_SerialNo.Location = New System.Drawing.Point(59, 25)
         Me.txtTIS_SerialNo.Name = "txtTIS_SerialNo"
-        Me.txtTIS_SerialNo.Size = New System.Drawing.Size(173, D_LV_ITEM_CLASS)
+        Me.txtTIS_SerialNo.Size = New System.Drawing.Size(173, 19)
         Me.txtTIS_SerialNo.TabIndex = 192
         Me.txtTIS_SerialNo.Tag_Validating = ""
         Me.txtTIS_SerialNo.Text2 = ""
@@ -317,7 +317,7 @@ Partial Public Class frmReplenishment_Backup
         Me.txtTIS_ScanQtyTotal.Name = "txtTIS_ScanQtyTotal"
         Me.txtTIS_ScanQtyTotal.ReadOnly = True
         Me.txtTIS_ScanQtyTotal.ShowInvalidNumericErrorMessage = True
-        Me.txtTIS_ScanQtyTotal.Size = New System.Drawing.Size(47, D_LV_OWNER)
+        Me.txtTIS_ScanQtyTotal.Size = New System.Drawing.Size(47, 21)
         Me.txtTIS_ScanQtyTotal.TabIndex = 189
         Me.txtTIS_ScanQtyTotal.Tag_Validating = ""
         Me.txtTIS_ScanQtyTotal.Text2 = ""
@@ -337,7 +337,7 @@ Partial Public Class frmReplenishment_Backup
         Me.cboTIS_ActionMode.Items.Add("Remove Item")
         Me.cboTIS_ActionMode.Location = New System.Drawing.Point(0, 132)
         Me.cboTIS_ActionMode.Name = "cboTIS_ActionMode"
-        Me.cboTIS_ActionMode.Size = New System.Drawing.Size(100, D_LV_COUNTRY_ORIGIN)
+        Me.cboTIS_ActionMode.Size = New System.Drawing.Size(100, 22)
         Me.cboTIS_ActionMode.TabIndex = 186
         Me.cboTIS_ActionMode.Tag_Validating = ""
         Me.cboTIS_ActionMode.Text2 = ""
@@ -354,7 +354,7 @@ Partial Public Class frmReplenishment_Backup
         Me.txtTIS_ItemNo.HelpURL = Nothing
         Me.txtTIS_ItemNo.Location = New System.Drawing.Point(59, 3)
         Me.txtTIS_ItemNo.Name = "txtTIS_ItemNo"
-        Me.txtTIS_ItemNo.Size = New System.Drawing.Size(173, D_LV_ITEM_CLASS)
+        Me.txtTIS_ItemNo.Size = New System.Drawing.Size(173, 19)
         Me.txtTIS_ItemNo.TabIndex = 182
         Me.txtTIS_ItemNo.Tag_Validating = ""
         Me.txtTIS_ItemNo.Text2 = ""
@@ -363,14 +363,14 @@ Partial Public Class frmReplenishment_Backup
         Me.CsLabel39.HelpURL = Nothing
         Me.CsLabel39.Location = New System.Drawing.Point(6, 3)
         Me.CsLabel39.Name = "CsLabel39"
-        Me.CsLabel39.Size = New System.Drawing.Size(68, D_LV_OWNER)
+        Me.CsLabel39.Size = New System.Drawing.Size(68, 21)
         Me.CsLabel39.Text = "Item #"
         Me.CsLabel40.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.CsLabel40.HelpCaption = Nothing
         Me.CsLabel40.HelpURL = Nothing
-        Me.CsLabel40.Location = New System.Drawing.Point(4, D_LV_PPQ_QTY)
+        Me.CsLabel40.Location = New System.Drawing.Point(4, 24)
         Me.CsLabel40.Name = "CsLabel40"
-        Me.CsLabel40.Size = New System.Drawing.Size(68, D_LV_OWNER)
+        Me.CsLabel40.Size = New System.Drawing.Size(68, 21)
         Me.CsLabel40.Text = "Serial #"
         Me.Panel3.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.Panel3.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
@@ -382,7 +382,7 @@ Partial Public Class frmReplenishment_Backup
         Me.Panel3.Controls.Add(Me.txtTIS_PalletNo)
         Me.Panel3.Controls.Add(Me.btnTIS_Location)
         Me.Panel3.Controls.Add(Me.txtTIS_Location)
-        Me.Panel3.Location = New System.Drawing.Point(0, D_LV_UDF1)
+        Me.Panel3.Location = New System.Drawing.Point(0, 25)
         Me.Panel3.Name = "Panel3"
         Me.Panel3.Size = New System.Drawing.Size(232, 64)
         Me.btnTIS_AbortScan.BackColor = System.Drawing.Color.Lime
@@ -391,7 +391,7 @@ Partial Public Class frmReplenishment_Backup
         Me.btnTIS_AbortScan.HelpURL = Nothing
         Me.btnTIS_AbortScan.Location = New System.Drawing.Point(91, 42)
         Me.btnTIS_AbortScan.Name = "btnTIS_AbortScan"
-        Me.btnTIS_AbortScan.Size = New System.Drawing.Size(62, D_LV_SUPPLIER)
+        Me.btnTIS_AbortScan.Size = New System.Drawing.Size(62, 20)
         Me.btnTIS_AbortScan.TabIndex = 193
         Me.btnTIS_AbortScan.Text = "Abort"
         Me.btnTIS_StartScan.BackColor = System.Drawing.Color.Lime
@@ -400,7 +400,7 @@ Partial Public Class frmReplenishment_Backup
         Me.btnTIS_StartScan.HelpURL = Nothing
         Me.btnTIS_StartScan.Location = New System.Drawing.Point(6, 42)
         Me.btnTIS_StartScan.Name = "btnTIS_StartScan"
-        Me.btnTIS_StartScan.Size = New System.Drawing.Size(62, D_LV_SUPPLIER)
+        Me.btnTIS_StartScan.Size = New System.Drawing.Size(62, 20)
         Me.btnTIS_StartScan.TabIndex = 192
         Me.btnTIS_StartScan.Text = "Start"
         Me.btnTIS_PostTrx.BackColor = System.Drawing.Color.Lime
@@ -409,15 +409,15 @@ Partial Public Class frmReplenishment_Backup
         Me.btnTIS_PostTrx.HelpURL = Nothing
         Me.btnTIS_PostTrx.Location = New System.Drawing.Point(173, 42)
         Me.btnTIS_PostTrx.Name = "btnTIS_PostTrx"
-        Me.btnTIS_PostTrx.Size = New System.Drawing.Size(62, D_LV_SUPPLIER)
+        Me.btnTIS_PostTrx.Size = New System.Drawing.Size(62, 20)
         Me.btnTIS_PostTrx.TabIndex = 191
         Me.btnTIS_PostTrx.Text = "Post Trx"
         Me.btnTIS_PalletFrom.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.btnTIS_PalletFrom.HelpCaption = Nothing
         Me.btnTIS_PalletFrom.HelpURL = Nothing
-        Me.btnTIS_PalletFrom.Location = New System.Drawing.Point(4, D_LV_COUNTRY_ORIGIN)
+        Me.btnTIS_PalletFrom.Location = New System.Drawing.Point(4, 22)
         Me.btnTIS_PalletFrom.Name = "btnTIS_PalletFrom"
-        Me.btnTIS_PalletFrom.Size = New System.Drawing.Size(54, D_LV_ITEM_CLASS)
+        Me.btnTIS_PalletFrom.Size = New System.Drawing.Size(54, 19)
         Me.btnTIS_PalletFrom.TabIndex = 188
         Me.btnTIS_PalletFrom.Text = "Pallet Fr"
         Me.txtTIS_WOZoneFrom.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
@@ -429,7 +429,7 @@ Partial Public Class frmReplenishment_Backup
         Me.txtTIS_WOZoneFrom.Location = New System.Drawing.Point(150, 2)
         Me.txtTIS_WOZoneFrom.Name = "txtTIS_WOZoneFrom"
         Me.txtTIS_WOZoneFrom.ReadOnly = True
-        Me.txtTIS_WOZoneFrom.Size = New System.Drawing.Size(75, D_LV_ITEM_CLASS)
+        Me.txtTIS_WOZoneFrom.Size = New System.Drawing.Size(75, 19)
         Me.txtTIS_WOZoneFrom.TabIndex = 173
         Me.txtTIS_WOZoneFrom.Tag_Validating = ""
         Me.txtTIS_WOZoneFrom.Text2 = ""
@@ -439,9 +439,9 @@ Partial Public Class frmReplenishment_Backup
         Me.txtTIS_PalletNo.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.txtTIS_PalletNo.HelpCaption = Nothing
         Me.txtTIS_PalletNo.HelpURL = Nothing
-        Me.txtTIS_PalletNo.Location = New System.Drawing.Point(59, D_LV_COUNTRY_ORIGIN)
+        Me.txtTIS_PalletNo.Location = New System.Drawing.Point(59, 22)
         Me.txtTIS_PalletNo.Name = "txtTIS_PalletNo"
-        Me.txtTIS_PalletNo.Size = New System.Drawing.Size(166, D_LV_ITEM_CLASS)
+        Me.txtTIS_PalletNo.Size = New System.Drawing.Size(166, 19)
         Me.txtTIS_PalletNo.TabIndex = 2
         Me.txtTIS_PalletNo.Tag_Validating = ""
         Me.txtTIS_PalletNo.Text2 = ""
@@ -450,7 +450,7 @@ Partial Public Class frmReplenishment_Backup
         Me.btnTIS_Location.HelpURL = Nothing
         Me.btnTIS_Location.Location = New System.Drawing.Point(4, 2)
         Me.btnTIS_Location.Name = "btnTIS_Location"
-        Me.btnTIS_Location.Size = New System.Drawing.Size(54, D_LV_ITEM_CLASS)
+        Me.btnTIS_Location.Size = New System.Drawing.Size(54, 19)
         Me.btnTIS_Location.TabIndex = 117
         Me.btnTIS_Location.Text = "Loc Fr"
         Me.txtTIS_Location.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
@@ -461,7 +461,7 @@ Partial Public Class frmReplenishment_Backup
         Me.txtTIS_Location.HelpURL = Nothing
         Me.txtTIS_Location.Location = New System.Drawing.Point(59, 2)
         Me.txtTIS_Location.Name = "txtTIS_Location"
-        Me.txtTIS_Location.Size = New System.Drawing.Size(77, D_LV_ITEM_CLASS)
+        Me.txtTIS_Location.Size = New System.Drawing.Size(77, 19)
         Me.txtTIS_Location.TabIndex = 1
         Me.txtTIS_Location.Tag_Validating = ""
         Me.txtTIS_Location.Text2 = ""
@@ -470,7 +470,7 @@ Partial Public Class frmReplenishment_Backup
         Me.btnTIS_ViewPallet.HelpURL = Nothing
         Me.btnTIS_ViewPallet.Location = New System.Drawing.Point(4, 3)
         Me.btnTIS_ViewPallet.Name = "btnTIS_ViewPallet"
-        Me.btnTIS_ViewPallet.Size = New System.Drawing.Size(D_LV_UDF2, D_LV_SUPPLIER)
+        Me.btnTIS_ViewPallet.Size = New System.Drawing.Size(26, 20)
         Me.btnTIS_ViewPallet.TabIndex = 67
         Me.btnTIS_ViewPallet.Text = "P#"
         Me.cboTIS_PackPalletNo.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
@@ -481,7 +481,7 @@ Partial Public Class frmReplenishment_Backup
         Me.cboTIS_PackPalletNo.HelpURL = Nothing
         Me.cboTIS_PackPalletNo.Location = New System.Drawing.Point(60, 3)
         Me.cboTIS_PackPalletNo.Name = "cboTIS_PackPalletNo"
-        Me.cboTIS_PackPalletNo.Size = New System.Drawing.Size(162, D_LV_SUPPLIER)
+        Me.cboTIS_PackPalletNo.Size = New System.Drawing.Size(162, 20)
         Me.cboTIS_PackPalletNo.TabIndex = 65
         Me.cboTIS_PackPalletNo.Tag_Validating = ""
         Me.cboTIS_PackPalletNo.Text2 = ""
@@ -490,7 +490,7 @@ Partial Public Class frmReplenishment_Backup
         Me.btnTIS_NewPallet.HelpURL = Nothing
         Me.btnTIS_NewPallet.Location = New System.Drawing.Point(40, 3)
         Me.btnTIS_NewPallet.Name = "btnTIS_NewPallet"
-        Me.btnTIS_NewPallet.Size = New System.Drawing.Size(D_LV_ITEM_COLOR, D_LV_SUPPLIER)
+        Me.btnTIS_NewPallet.Size = New System.Drawing.Size(18, 20)
         Me.btnTIS_NewPallet.TabIndex = 66
         Me.btnTIS_NewPallet.Text = "N"
         Me.CsButton8.BackColor = System.Drawing.Color.Gold
@@ -499,7 +499,7 @@ Partial Public Class frmReplenishment_Backup
         Me.CsButton8.HelpURL = Nothing
         Me.CsButton8.Location = New System.Drawing.Point(66, 222)
         Me.CsButton8.Name = "CsButton8"
-        Me.CsButton8.Size = New System.Drawing.Size(15, D_LV_SUPPLIER)
+        Me.CsButton8.Size = New System.Drawing.Size(15, 20)
         Me.CsButton8.TabIndex = 158
         Me.CsButton8.Text = "A"
         Me.CsButton9.BackColor = System.Drawing.Color.Gold
@@ -508,16 +508,16 @@ Partial Public Class frmReplenishment_Backup
         Me.CsButton9.HelpURL = Nothing
         Me.CsButton9.Location = New System.Drawing.Point(46, 222)
         Me.CsButton9.Name = "CsButton9"
-        Me.CsButton9.Size = New System.Drawing.Size(15, D_LV_SUPPLIER)
+        Me.CsButton9.Size = New System.Drawing.Size(15, 20)
         Me.CsButton9.TabIndex = 157
         Me.CsButton9.Text = "D"
         Me.CsButton10.BackColor = System.Drawing.Color.Gold
         Me.CsButton10.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
         Me.CsButton10.HelpCaption = Nothing
         Me.CsButton10.HelpURL = Nothing
-        Me.CsButton10.Location = New System.Drawing.Point(D_LV_UDF2, 222)
+        Me.CsButton10.Location = New System.Drawing.Point(26, 222)
         Me.CsButton10.Name = "CsButton10"
-        Me.CsButton10.Size = New System.Drawing.Size(15, D_LV_SUPPLIER)
+        Me.CsButton10.Size = New System.Drawing.Size(15, 20)
         Me.CsButton10.TabIndex = 156
         Me.CsButton10.Text = "H"
         Me.CsButton11.BackColor = System.Drawing.Color.Gold
@@ -526,7 +526,7 @@ Partial Public Class frmReplenishment_Backup
         Me.CsButton11.HelpURL = Nothing
         Me.CsButton11.Location = New System.Drawing.Point(6, 222)
         Me.CsButton11.Name = "CsButton11"
-        Me.CsButton11.Size = New System.Drawing.Size(15, D_LV_SUPPLIER)
+        Me.CsButton11.Size = New System.Drawing.Size(15, 20)
         Me.CsButton11.TabIndex = 155
         Me.CsButton11.Text = "<"
         Me.CsButton12.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
@@ -535,7 +535,7 @@ Partial Public Class frmReplenishment_Backup
         Me.CsButton12.HelpURL = Nothing
         Me.CsButton12.Location = New System.Drawing.Point(107, 222)
         Me.CsButton12.Name = "CsButton12"
-        Me.CsButton12.Size = New System.Drawing.Size(44, D_LV_SUPPLIER)
+        Me.CsButton12.Size = New System.Drawing.Size(44, 20)
         Me.CsButton12.TabIndex = 154
         Me.CsButton12.Text = "Clear"
         Me.tabTrxCarton.Controls.Add(Me.Label2)

@@ -9,7 +9,7 @@ Partial Class frmReplenishment_Backup
         '
         'Label2
         '
-        Me.Label2.Location = New System.Drawing.Point(D_LV_MFG_DATE, 89)
+        Me.Label2.Location = New System.Drawing.Point(31, 89)
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(178, 67)
         Me.Label2.Text = "Under Development (Carton)"
@@ -31,7 +31,7 @@ Partial Class frmReplenishment_Backup
         Me.btnU_UnPick.HelpURL = Nothing
         Me.btnU_UnPick.Location = New System.Drawing.Point(158, 200)
         Me.btnU_UnPick.Name = "btnU_UnPick"
-        Me.btnU_UnPick.Size = New System.Drawing.Size(66, D_LV_SUPPLIER)
+        Me.btnU_UnPick.Size = New System.Drawing.Size(66, 20)
         Me.btnU_UnPick.TabIndex = 124
         Me.btnU_UnPick.Text = "UnPick"
         '
@@ -59,7 +59,7 @@ Partial Class frmReplenishment_Backup
         Me.lblU_SerialNo.HelpURL = Nothing
         Me.lblU_SerialNo.Location = New System.Drawing.Point(3, 5)
         Me.lblU_SerialNo.Name = "lblU_SerialNo"
-        Me.lblU_SerialNo.Size = New System.Drawing.Size(46, D_LV_ITEM_CLASS)
+        Me.lblU_SerialNo.Size = New System.Drawing.Size(46, 19)
         Me.lblU_SerialNo.Text = "Serial"
         Me.lblU_SerialNo.Visible = False
         '
@@ -70,7 +70,7 @@ Partial Class frmReplenishment_Backup
         Me.lblU_PalletNo.HelpURL = Nothing
         Me.lblU_PalletNo.Location = New System.Drawing.Point(4, 86)
         Me.lblU_PalletNo.Name = "lblU_PalletNo"
-        Me.lblU_PalletNo.Size = New System.Drawing.Size(46, D_LV_ITEM_CLASS)
+        Me.lblU_PalletNo.Size = New System.Drawing.Size(46, 19)
         Me.lblU_PalletNo.Text = "Pallet"
         Me.lblU_PalletNo.Visible = False
         '
@@ -85,7 +85,7 @@ Partial Class frmReplenishment_Backup
         Me.txtU_PalletQty.Location = New System.Drawing.Point(60, 113)
         Me.txtU_PalletQty.Name = "txtU_PalletQty"
         Me.txtU_PalletQty.ReadOnly = True
-        Me.txtU_PalletQty.Size = New System.Drawing.Size(111, D_LV_OWNER)
+        Me.txtU_PalletQty.Size = New System.Drawing.Size(111, 21)
         Me.txtU_PalletQty.TabIndex = 114
         Me.txtU_PalletQty.Tag_Validating = ""
         Me.txtU_PalletQty.Text2 = ""
@@ -98,7 +98,7 @@ Partial Class frmReplenishment_Backup
         Me.lblU_PalletQty.HelpURL = Nothing
         Me.lblU_PalletQty.Location = New System.Drawing.Point(4, 115)
         Me.lblU_PalletQty.Name = "lblU_PalletQty"
-        Me.lblU_PalletQty.Size = New System.Drawing.Size(46, D_LV_ITEM_CLASS)
+        Me.lblU_PalletQty.Size = New System.Drawing.Size(46, 19)
         Me.lblU_PalletQty.Text = "Plt Qty"
         Me.lblU_PalletQty.Visible = False
         '
@@ -113,7 +113,7 @@ Partial Class frmReplenishment_Backup
         Me.txtU_SerialNo.Location = New System.Drawing.Point(60, 5)
         Me.txtU_SerialNo.Name = "txtU_SerialNo"
         Me.txtU_SerialNo.ReadOnly = True
-        Me.txtU_SerialNo.Size = New System.Drawing.Size(170, D_LV_OWNER)
+        Me.txtU_SerialNo.Size = New System.Drawing.Size(170, 21)
         Me.txtU_SerialNo.TabIndex = 108
         Me.txtU_SerialNo.Tag_Validating = ""
         Me.txtU_SerialNo.Text2 = ""
@@ -125,7 +125,7 @@ Partial Class frmReplenishment_Backup
         Me.lblU_CartonNo.HelpURL = Nothing
         Me.lblU_CartonNo.Location = New System.Drawing.Point(3, 32)
         Me.lblU_CartonNo.Name = "lblU_CartonNo"
-        Me.lblU_CartonNo.Size = New System.Drawing.Size(46, D_LV_ITEM_CLASS)
+        Me.lblU_CartonNo.Size = New System.Drawing.Size(46, 19)
         Me.lblU_CartonNo.Text = "Carton"
         '
         'txtU_PalletNo
@@ -138,7 +138,7 @@ Partial Class frmReplenishment_Backup
         Me.txtU_PalletNo.HelpURL = Nothing
         Me.txtU_PalletNo.Location = New System.Drawing.Point(60, 86)
         Me.txtU_PalletNo.Name = "txtU_PalletNo"
-        Me.txtU_PalletNo.Size = New System.Drawing.Size(170, D_LV_OWNER)
+        Me.txtU_PalletNo.Size = New System.Drawing.Size(170, 21)
         Me.txtU_PalletNo.TabIndex = 113
         Me.txtU_PalletNo.Tag_Validating = ""
         Me.txtU_PalletNo.Text2 = ""
@@ -154,7 +154,7 @@ Partial Class frmReplenishment_Backup
         Me.txtU_CartonNo.Location = New System.Drawing.Point(60, 32)
         Me.txtU_CartonNo.Name = "txtU_CartonNo"
         Me.txtU_CartonNo.ReadOnly = True
-        Me.txtU_CartonNo.Size = New System.Drawing.Size(170, D_LV_OWNER)
+        Me.txtU_CartonNo.Size = New System.Drawing.Size(170, 21)
         Me.txtU_CartonNo.TabIndex = 109
         Me.txtU_CartonNo.Tag_Validating = ""
         Me.txtU_CartonNo.Text2 = ""
@@ -165,7 +165,7 @@ Partial Class frmReplenishment_Backup
         Me.lblU_CartonQty.HelpURL = Nothing
         Me.lblU_CartonQty.Location = New System.Drawing.Point(4, 59)
         Me.lblU_CartonQty.Name = "lblU_CartonQty"
-        Me.lblU_CartonQty.Size = New System.Drawing.Size(46, D_LV_ITEM_CLASS)
+        Me.lblU_CartonQty.Size = New System.Drawing.Size(46, 19)
         Me.lblU_CartonQty.Text = "Ctn Qty"
         '
         'txtU_CartonQty
@@ -178,7 +178,7 @@ Partial Class frmReplenishment_Backup
         Me.txtU_CartonQty.Location = New System.Drawing.Point(60, 59)
         Me.txtU_CartonQty.Name = "txtU_CartonQty"
         Me.txtU_CartonQty.ReadOnly = True
-        Me.txtU_CartonQty.Size = New System.Drawing.Size(111, D_LV_OWNER)
+        Me.txtU_CartonQty.Size = New System.Drawing.Size(111, 21)
         Me.txtU_CartonQty.TabIndex = 110
         Me.txtU_CartonQty.Tag_Validating = ""
         Me.txtU_CartonQty.Text2 = ""
@@ -193,7 +193,7 @@ Partial Class frmReplenishment_Backup
         Me.txtU_PackPalletNo.Location = New System.Drawing.Point(63, 3)
         Me.txtU_PackPalletNo.Name = "txtU_PackPalletNo"
         Me.txtU_PackPalletNo.ReadOnly = True
-        Me.txtU_PackPalletNo.Size = New System.Drawing.Size(162, D_LV_OWNER)
+        Me.txtU_PackPalletNo.Size = New System.Drawing.Size(162, 21)
         Me.txtU_PackPalletNo.TabIndex = 120
         Me.txtU_PackPalletNo.Tag_Validating = ""
         Me.txtU_PackPalletNo.Text2 = ""
@@ -204,7 +204,7 @@ Partial Class frmReplenishment_Backup
         Me.Label34.HelpURL = Nothing
         Me.Label34.Location = New System.Drawing.Point(3, 5)
         Me.Label34.Name = "Label34"
-        Me.Label34.Size = New System.Drawing.Size(71, D_LV_ITEM_CLASS)
+        Me.Label34.Size = New System.Drawing.Size(71, 19)
         Me.Label34.Text = "Pack Plt #"
         '
         'TabPage1
@@ -229,9 +229,9 @@ Partial Class frmReplenishment_Backup
         Me.txtTSK_UOM.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.txtTSK_UOM.HelpCaption = Nothing
         Me.txtTSK_UOM.HelpURL = Nothing
-        Me.txtTSK_UOM.Location = New System.Drawing.Point(D_LV_ACTIVITY_NO, D_LV_OWNER)
+        Me.txtTSK_UOM.Location = New System.Drawing.Point(34, 21)
         Me.txtTSK_UOM.Name = "txtTSK_UOM"
-        Me.txtTSK_UOM.Size = New System.Drawing.Size(148, D_LV_ITEM_CLASS)
+        Me.txtTSK_UOM.Size = New System.Drawing.Size(148, 19)
         Me.txtTSK_UOM.TabIndex = 130
         Me.txtTSK_UOM.Tag_Validating = ""
         Me.txtTSK_UOM.Text2 = ""
@@ -241,9 +241,9 @@ Partial Class frmReplenishment_Backup
         Me.btnTSK_UOM.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.btnTSK_UOM.HelpCaption = Nothing
         Me.btnTSK_UOM.HelpURL = Nothing
-        Me.btnTSK_UOM.Location = New System.Drawing.Point(D_LV_ACTIVITY_NO, 197)
+        Me.btnTSK_UOM.Location = New System.Drawing.Point(34, 197)
         Me.btnTSK_UOM.Name = "btnTSK_UOM"
-        Me.btnTSK_UOM.Size = New System.Drawing.Size(156, D_LV_ITEM_CLASS)
+        Me.btnTSK_UOM.Size = New System.Drawing.Size(156, 19)
         Me.btnTSK_UOM.TabIndex = 135
         Me.btnTSK_UOM.Text = "UOM"
         '
@@ -255,10 +255,10 @@ Partial Class frmReplenishment_Backup
         Me.txtTSK_ItemDescription.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.txtTSK_ItemDescription.HelpCaption = Nothing
         Me.txtTSK_ItemDescription.HelpURL = Nothing
-        Me.txtTSK_ItemDescription.Location = New System.Drawing.Point(D_LV_ACTIVITY_NO, 71)
+        Me.txtTSK_ItemDescription.Location = New System.Drawing.Point(34, 71)
         Me.txtTSK_ItemDescription.Name = "txtTSK_ItemDescription"
         Me.txtTSK_ItemDescription.ReadOnly = True
-        Me.txtTSK_ItemDescription.Size = New System.Drawing.Size(148, D_LV_ITEM_CLASS)
+        Me.txtTSK_ItemDescription.Size = New System.Drawing.Size(148, 19)
         Me.txtTSK_ItemDescription.TabIndex = 134
         Me.txtTSK_ItemDescription.Tag_Validating = Nothing
         Me.txtTSK_ItemDescription.Text2 = ""
@@ -268,9 +268,9 @@ Partial Class frmReplenishment_Backup
         '
         Me.chkTSK_BondedStatus.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.chkTSK_BondedStatus.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
-        Me.chkTSK_BondedStatus.Location = New System.Drawing.Point(D_LV_UDF2, 146)
+        Me.chkTSK_BondedStatus.Location = New System.Drawing.Point(26, 146)
         Me.chkTSK_BondedStatus.Name = "chkTSK_BondedStatus"
-        Me.chkTSK_BondedStatus.Size = New System.Drawing.Size(156, D_LV_SUPPLIER)
+        Me.chkTSK_BondedStatus.Size = New System.Drawing.Size(156, 20)
         Me.chkTSK_BondedStatus.TabIndex = 133
         Me.chkTSK_BondedStatus.Text = "Bonded"
         '
@@ -282,10 +282,10 @@ Partial Class frmReplenishment_Backup
         Me.txtTSK_Grade.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.txtTSK_Grade.HelpCaption = Nothing
         Me.txtTSK_Grade.HelpURL = Nothing
-        Me.txtTSK_Grade.Location = New System.Drawing.Point(D_LV_ACTIVITY_NO, 121)
+        Me.txtTSK_Grade.Location = New System.Drawing.Point(34, 121)
         Me.txtTSK_Grade.Name = "txtTSK_Grade"
         Me.txtTSK_Grade.ReadOnly = True
-        Me.txtTSK_Grade.Size = New System.Drawing.Size(148, D_LV_ITEM_CLASS)
+        Me.txtTSK_Grade.Size = New System.Drawing.Size(148, 19)
         Me.txtTSK_Grade.TabIndex = 132
         Me.txtTSK_Grade.Tag_Validating = ""
         Me.txtTSK_Grade.Text2 = ""
@@ -300,10 +300,10 @@ Partial Class frmReplenishment_Backup
         Me.txtTSK_Qty.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.txtTSK_Qty.HelpCaption = Nothing
         Me.txtTSK_Qty.HelpURL = Nothing
-        Me.txtTSK_Qty.Location = New System.Drawing.Point(D_LV_ACTIVITY_NO, 172)
+        Me.txtTSK_Qty.Location = New System.Drawing.Point(34, 172)
         Me.txtTSK_Qty.Name = "txtTSK_Qty"
         Me.txtTSK_Qty.ShowInvalidNumericErrorMessage = True
-        Me.txtTSK_Qty.Size = New System.Drawing.Size(148, D_LV_ITEM_CLASS)
+        Me.txtTSK_Qty.Size = New System.Drawing.Size(148, 19)
         Me.txtTSK_Qty.TabIndex = 129
         Me.txtTSK_Qty.Tag_Validating = ""
         Me.txtTSK_Qty.Text2 = ""
@@ -314,9 +314,9 @@ Partial Class frmReplenishment_Backup
         Me.lblTSK_UOM.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.lblTSK_UOM.HelpCaption = Nothing
         Me.lblTSK_UOM.HelpURL = Nothing
-        Me.lblTSK_UOM.Location = New System.Drawing.Point(D_LV_UDF2, 219)
+        Me.lblTSK_UOM.Location = New System.Drawing.Point(26, 219)
         Me.lblTSK_UOM.Name = "lblTSK_UOM"
-        Me.lblTSK_UOM.Size = New System.Drawing.Size(156, D_LV_OWNER)
+        Me.lblTSK_UOM.Size = New System.Drawing.Size(156, 21)
         Me.lblTSK_UOM.Text = "uom"
         '
         'txtTSK_WOQtyOpen
@@ -327,10 +327,10 @@ Partial Class frmReplenishment_Backup
         Me.txtTSK_WOQtyOpen.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.txtTSK_WOQtyOpen.HelpCaption = Nothing
         Me.txtTSK_WOQtyOpen.HelpURL = Nothing
-        Me.txtTSK_WOQtyOpen.Location = New System.Drawing.Point(D_LV_ACTIVITY_NO, 96)
+        Me.txtTSK_WOQtyOpen.Location = New System.Drawing.Point(34, 96)
         Me.txtTSK_WOQtyOpen.Name = "txtTSK_WOQtyOpen"
         Me.txtTSK_WOQtyOpen.ReadOnly = True
-        Me.txtTSK_WOQtyOpen.Size = New System.Drawing.Size(148, D_LV_ITEM_CLASS)
+        Me.txtTSK_WOQtyOpen.Size = New System.Drawing.Size(148, 19)
         Me.txtTSK_WOQtyOpen.TabIndex = 131
         Me.txtTSK_WOQtyOpen.Tag_Validating = ""
         Me.txtTSK_WOQtyOpen.Text2 = ""
@@ -343,10 +343,10 @@ Partial Class frmReplenishment_Backup
         Me.txtTSK_ItemNo.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.txtTSK_ItemNo.HelpCaption = Nothing
         Me.txtTSK_ItemNo.HelpURL = Nothing
-        Me.txtTSK_ItemNo.Location = New System.Drawing.Point(D_LV_ACTIVITY_NO, 46)
+        Me.txtTSK_ItemNo.Location = New System.Drawing.Point(34, 46)
         Me.txtTSK_ItemNo.Name = "txtTSK_ItemNo"
         Me.txtTSK_ItemNo.ReadOnly = True
-        Me.txtTSK_ItemNo.Size = New System.Drawing.Size(148, D_LV_ITEM_CLASS)
+        Me.txtTSK_ItemNo.Size = New System.Drawing.Size(148, 19)
         Me.txtTSK_ItemNo.TabIndex = 128
         Me.txtTSK_ItemNo.Tag_Validating = ""
         Me.txtTSK_ItemNo.Text2 = ""
@@ -370,15 +370,15 @@ Partial Class frmReplenishment_Backup
         '
         Me.rbH_PickByWO.Location = New System.Drawing.Point(210, 60)
         Me.rbH_PickByWO.Name = "rbH_PickByWO"
-        Me.rbH_PickByWO.Size = New System.Drawing.Size(D_LV_ITEM_CLASS, D_LV_OWNER)
+        Me.rbH_PickByWO.Size = New System.Drawing.Size(19, 21)
         Me.rbH_PickByWO.TabIndex = 123
         Me.rbH_PickByWO.Text = "RadioButton2"
         '
         'rbH_PickBySO
         '
-        Me.rbH_PickBySO.Location = New System.Drawing.Point(210, D_LV_TASK_NO)
+        Me.rbH_PickBySO.Location = New System.Drawing.Point(210, 33)
         Me.rbH_PickBySO.Name = "rbH_PickBySO"
-        Me.rbH_PickBySO.Size = New System.Drawing.Size(D_LV_ITEM_CLASS, D_LV_OWNER)
+        Me.rbH_PickBySO.Size = New System.Drawing.Size(19, 21)
         Me.rbH_PickBySO.TabIndex = 122
         Me.rbH_PickBySO.Text = "RadioButton1"
         '
@@ -387,9 +387,9 @@ Partial Class frmReplenishment_Backup
         Me.btnH_SONo.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
         Me.btnH_SONo.HelpCaption = Nothing
         Me.btnH_SONo.HelpURL = Nothing
-        Me.btnH_SONo.Location = New System.Drawing.Point(7, D_LV_ACTIVITY_NO)
+        Me.btnH_SONo.Location = New System.Drawing.Point(7, 34)
         Me.btnH_SONo.Name = "btnH_SONo"
-        Me.btnH_SONo.Size = New System.Drawing.Size(65, D_LV_OWNER)
+        Me.btnH_SONo.Size = New System.Drawing.Size(65, 21)
         Me.btnH_SONo.TabIndex = 121
         Me.btnH_SONo.Text = "SO #"
         '
@@ -399,9 +399,9 @@ Partial Class frmReplenishment_Backup
         Me.txtH_SONo.EscCodeEnabled = False
         Me.txtH_SONo.HelpCaption = Nothing
         Me.txtH_SONo.HelpURL = Nothing
-        Me.txtH_SONo.Location = New System.Drawing.Point(78, D_LV_ACTIVITY_NO)
+        Me.txtH_SONo.Location = New System.Drawing.Point(78, 34)
         Me.txtH_SONo.Name = "txtH_SONo"
-        Me.txtH_SONo.Size = New System.Drawing.Size(118, D_LV_OWNER)
+        Me.txtH_SONo.Size = New System.Drawing.Size(118, 21)
         Me.txtH_SONo.TabIndex = 1
         Me.txtH_SONo.Tag_Validating = ""
         Me.txtH_SONo.Text2 = ""
@@ -416,7 +416,7 @@ Partial Class frmReplenishment_Backup
         Me.txtH_CustomerName.Location = New System.Drawing.Point(9, 142)
         Me.txtH_CustomerName.Name = "txtH_CustomerName"
         Me.txtH_CustomerName.ReadOnly = True
-        Me.txtH_CustomerName.Size = New System.Drawing.Size(217, D_LV_OWNER)
+        Me.txtH_CustomerName.Size = New System.Drawing.Size(217, 21)
         Me.txtH_CustomerName.TabIndex = 5
         Me.txtH_CustomerName.Tag_Validating = ""
         Me.txtH_CustomerName.Text2 = ""
@@ -428,7 +428,7 @@ Partial Class frmReplenishment_Backup
         Me.dtpH_DlvrDate.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
         Me.dtpH_DlvrDate.Location = New System.Drawing.Point(79, 169)
         Me.dtpH_DlvrDate.Name = "dtpH_DlvrDate"
-        Me.dtpH_DlvrDate.Size = New System.Drawing.Size(147, D_LV_COUNTRY_ORIGIN)
+        Me.dtpH_DlvrDate.Size = New System.Drawing.Size(147, 22)
         Me.dtpH_DlvrDate.TabIndex = 6
         '
         'Label10
@@ -437,7 +437,7 @@ Partial Class frmReplenishment_Backup
         Me.Label10.HelpURL = Nothing
         Me.Label10.Location = New System.Drawing.Point(9, 171)
         Me.Label10.Name = "Label10"
-        Me.Label10.Size = New System.Drawing.Size(64, D_LV_ITEM_CLASS)
+        Me.Label10.Size = New System.Drawing.Size(64, 19)
         Me.Label10.Text = "Dlvr Date"
         '
         'txtH_Customer
@@ -450,7 +450,7 @@ Partial Class frmReplenishment_Backup
         Me.txtH_Customer.Location = New System.Drawing.Point(78, 115)
         Me.txtH_Customer.Name = "txtH_Customer"
         Me.txtH_Customer.ReadOnly = True
-        Me.txtH_Customer.Size = New System.Drawing.Size(147, D_LV_OWNER)
+        Me.txtH_Customer.Size = New System.Drawing.Size(147, 21)
         Me.txtH_Customer.TabIndex = 4
         Me.txtH_Customer.Tag_Validating = ""
         Me.txtH_Customer.Text2 = ""
@@ -461,7 +461,7 @@ Partial Class frmReplenishment_Backup
         Me.Label9.HelpURL = Nothing
         Me.Label9.Location = New System.Drawing.Point(6, 117)
         Me.Label9.Name = "Label9"
-        Me.Label9.Size = New System.Drawing.Size(62, D_LV_ITEM_CLASS)
+        Me.Label9.Size = New System.Drawing.Size(62, 19)
         Me.Label9.Text = "Customer"
         '
         'frmReplenishment

@@ -396,7 +396,7 @@ Partial Class frmReplenishment_Backup
         Me.btnH_End.HelpURL = Nothing
         Me.btnH_End.Location = New System.Drawing.Point(76, 142)
         Me.btnH_End.Name = "btnH_End"
-        Me.btnH_End.Size = New System.Drawing.Size(155, D_LV_PPQ_PACKING)
+        Me.btnH_End.Size = New System.Drawing.Size(155, 23)
         Me.btnH_End.TabIndex = 57
         Me.btnH_End.Text = "End Replenishment"
         '
@@ -408,7 +408,7 @@ Partial Class frmReplenishment_Backup
         Me.btnH_RefreshStatus.HelpURL = Nothing
         Me.btnH_RefreshStatus.Location = New System.Drawing.Point(76, 61)
         Me.btnH_RefreshStatus.Name = "btnH_RefreshStatus"
-        Me.btnH_RefreshStatus.Size = New System.Drawing.Size(155, D_LV_PPQ_PACKING)
+        Me.btnH_RefreshStatus.Size = New System.Drawing.Size(155, 23)
         Me.btnH_RefreshStatus.TabIndex = 56
         Me.btnH_RefreshStatus.Text = "Refresh Status"
         '
@@ -420,7 +420,7 @@ Partial Class frmReplenishment_Backup
         Me.btnH_Start.HelpURL = Nothing
         Me.btnH_Start.Location = New System.Drawing.Point(78, 113)
         Me.btnH_Start.Name = "btnH_Start"
-        Me.btnH_Start.Size = New System.Drawing.Size(155, D_LV_PPQ_PACKING)
+        Me.btnH_Start.Size = New System.Drawing.Size(155, 23)
         Me.btnH_Start.TabIndex = 55
         Me.btnH_Start.Text = "Start Replenishment"
         '
@@ -433,7 +433,7 @@ Partial Class frmReplenishment_Backup
         Me.btnH_ClosePick.HelpURL = Nothing
         Me.btnH_ClosePick.Location = New System.Drawing.Point(78, 208)
         Me.btnH_ClosePick.Name = "btnH_ClosePick"
-        Me.btnH_ClosePick.Size = New System.Drawing.Size(71, D_LV_SUPPLIER)
+        Me.btnH_ClosePick.Size = New System.Drawing.Size(71, 20)
         Me.btnH_ClosePick.TabIndex = 7
         Me.btnH_ClosePick.Text = "Close Pick"
         Me.btnH_ClosePick.Visible = False
@@ -446,10 +446,10 @@ Partial Class frmReplenishment_Backup
         Me.txtH_Status.EscCodeEnabled = False
         Me.txtH_Status.HelpCaption = Nothing
         Me.txtH_Status.HelpURL = Nothing
-        Me.txtH_Status.Location = New System.Drawing.Point(76, D_LV_ACTIVITY_NO)
+        Me.txtH_Status.Location = New System.Drawing.Point(76, 34)
         Me.txtH_Status.Name = "txtH_Status"
         Me.txtH_Status.ReadOnly = True
-        Me.txtH_Status.Size = New System.Drawing.Size(156, D_LV_OWNER)
+        Me.txtH_Status.Size = New System.Drawing.Size(156, 21)
         Me.txtH_Status.TabIndex = 3
         Me.txtH_Status.Tag_Validating = ""
         Me.txtH_Status.Text2 = ""
@@ -464,7 +464,7 @@ Partial Class frmReplenishment_Backup
         Me.txtH_WONo.HelpURL = Nothing
         Me.txtH_WONo.Location = New System.Drawing.Point(76, 181)
         Me.txtH_WONo.Name = "txtH_WONo"
-        Me.txtH_WONo.Size = New System.Drawing.Size(157, D_LV_OWNER)
+        Me.txtH_WONo.Size = New System.Drawing.Size(157, 21)
         Me.txtH_WONo.TabIndex = 2
         Me.txtH_WONo.Tag_Validating = ""
         Me.txtH_WONo.Text2 = ""
@@ -478,7 +478,7 @@ Partial Class frmReplenishment_Backup
         Me.btnH_WONo.HelpURL = Nothing
         Me.btnH_WONo.Location = New System.Drawing.Point(5, 181)
         Me.btnH_WONo.Name = "btnH_WONo"
-        Me.btnH_WONo.Size = New System.Drawing.Size(65, D_LV_OWNER)
+        Me.btnH_WONo.Size = New System.Drawing.Size(65, 21)
         Me.btnH_WONo.TabIndex = 51
         Me.btnH_WONo.Text = "WO #"
         Me.btnH_WONo.Visible = False
@@ -492,7 +492,7 @@ Partial Class frmReplenishment_Backup
         Me.txtH_Client.HelpURL = Nothing
         Me.txtH_Client.Location = New System.Drawing.Point(78, 7)
         Me.txtH_Client.Name = "txtH_Client"
-        Me.txtH_Client.Size = New System.Drawing.Size(155, D_LV_OWNER)
+        Me.txtH_Client.Size = New System.Drawing.Size(155, 21)
         Me.txtH_Client.TabIndex = 0
         Me.txtH_Client.Tag_Validating = ""
         Me.txtH_Client.Text2 = ""
@@ -504,8 +504,8 @@ Partial Class frmReplenishment_Backup
         Me.btnH_Client.HelpURL = Nothing
         Me.btnH_Client.Location = New System.Drawing.Point(7, 7)
         Me.btnH_Client.Name = "btnH_Client"
-        Me.btnH_Client.Size = New System.Drawing.Size(65, D_LV_OWNER)
-        Me.btnH_Client.TabIndex = D_LV_EXPIRY_DATE
+        Me.btnH_Client.Size = New System.Drawing.Size(65, 21)
+        Me.btnH_Client.TabIndex = 30
         Me.btnH_Client.Text = "Client"
         '
         'PanelB
@@ -513,7 +513,7 @@ Partial Class frmReplenishment_Backup
         Me.PanelB.Controls.Add(Me.btnH_Get)
         Me.PanelB.Location = New System.Drawing.Point(172, 208)
         Me.PanelB.Name = "PanelB"
-        Me.PanelB.Size = New System.Drawing.Size(61, D_LV_PPQ_QTY)
+        Me.PanelB.Size = New System.Drawing.Size(61, 24)
         '
         'btnH_Get
         '
@@ -523,7 +523,7 @@ Partial Class frmReplenishment_Backup
         Me.btnH_Get.HelpURL = Nothing
         Me.btnH_Get.Location = New System.Drawing.Point(0, 0)
         Me.btnH_Get.Name = "btnH_Get"
-        Me.btnH_Get.Size = New System.Drawing.Size(54, D_LV_OWNER)
+        Me.btnH_Get.Size = New System.Drawing.Size(54, 21)
         Me.btnH_Get.TabIndex = 69
         Me.btnH_Get.Text = "Get"
         '
@@ -532,7 +532,7 @@ Partial Class frmReplenishment_Backup
         Me.PanelA.Controls.Add(Me.btnH_Clear)
         Me.PanelA.Location = New System.Drawing.Point(7, 208)
         Me.PanelA.Name = "PanelA"
-        Me.PanelA.Size = New System.Drawing.Size(61, D_LV_PPQ_QTY)
+        Me.PanelA.Size = New System.Drawing.Size(61, 24)
         '
         'btnH_Clear
         '
@@ -541,7 +541,7 @@ Partial Class frmReplenishment_Backup
         Me.btnH_Clear.HelpURL = Nothing
         Me.btnH_Clear.Location = New System.Drawing.Point(0, 0)
         Me.btnH_Clear.Name = "btnH_Clear"
-        Me.btnH_Clear.Size = New System.Drawing.Size(60, D_LV_OWNER)
+        Me.btnH_Clear.Size = New System.Drawing.Size(60, 21)
         Me.btnH_Clear.TabIndex = 69
         Me.btnH_Clear.Text = "Clear"
         '
@@ -549,9 +549,9 @@ Partial Class frmReplenishment_Backup
         '
         Me.Label8.HelpCaption = Nothing
         Me.Label8.HelpURL = Nothing
-        Me.Label8.Location = New System.Drawing.Point(5, D_LV_SO_NO)
+        Me.Label8.Location = New System.Drawing.Point(5, 36)
         Me.Label8.Name = "Label8"
-        Me.Label8.Size = New System.Drawing.Size(62, D_LV_ITEM_CLASS)
+        Me.Label8.Size = New System.Drawing.Size(62, 19)
         Me.Label8.Text = "Status"
         '
         'tabLocationFrom
@@ -594,7 +594,7 @@ Partial Class frmReplenishment_Backup
         Me.UpperCaseTextBox1.HelpURL = Nothing
         Me.UpperCaseTextBox1.Location = New System.Drawing.Point(50, 185)
         Me.UpperCaseTextBox1.Name = "UpperCaseTextBox1"
-        Me.UpperCaseTextBox1.Size = New System.Drawing.Size(187, D_LV_ITEM_CLASS)
+        Me.UpperCaseTextBox1.Size = New System.Drawing.Size(187, 19)
         Me.UpperCaseTextBox1.TabIndex = 249
         Me.UpperCaseTextBox1.Tag_Validating = ""
         Me.UpperCaseTextBox1.Text2 = ""
@@ -610,7 +610,7 @@ Partial Class frmReplenishment_Backup
         Me.txtLF_ItemNo.HelpURL = Nothing
         Me.txtLF_ItemNo.Location = New System.Drawing.Point(50, 163)
         Me.txtLF_ItemNo.Name = "txtLF_ItemNo"
-        Me.txtLF_ItemNo.Size = New System.Drawing.Size(187, D_LV_ITEM_CLASS)
+        Me.txtLF_ItemNo.Size = New System.Drawing.Size(187, 19)
         Me.txtLF_ItemNo.TabIndex = 239
         Me.txtLF_ItemNo.Tag_Validating = ""
         Me.txtLF_ItemNo.Text2 = ""
@@ -626,7 +626,7 @@ Partial Class frmReplenishment_Backup
         Me.txtLF_LocationFrom.HelpURL = Nothing
         Me.txtLF_LocationFrom.Location = New System.Drawing.Point(50, 143)
         Me.txtLF_LocationFrom.Name = "txtLF_LocationFrom"
-        Me.txtLF_LocationFrom.Size = New System.Drawing.Size(187, D_LV_ITEM_CLASS)
+        Me.txtLF_LocationFrom.Size = New System.Drawing.Size(187, 19)
         Me.txtLF_LocationFrom.TabIndex = 231
         Me.txtLF_LocationFrom.Tag_Validating = ""
         Me.txtLF_LocationFrom.Text2 = ""
@@ -639,7 +639,7 @@ Partial Class frmReplenishment_Backup
         Me.btnLF_MoveToMobilePallet.HelpURL = Nothing
         Me.btnLF_MoveToMobilePallet.Location = New System.Drawing.Point(50, 210)
         Me.btnLF_MoveToMobilePallet.Name = "btnLF_MoveToMobilePallet"
-        Me.btnLF_MoveToMobilePallet.Size = New System.Drawing.Size(156, D_LV_SUPPLIER)
+        Me.btnLF_MoveToMobilePallet.Size = New System.Drawing.Size(156, 20)
         Me.btnLF_MoveToMobilePallet.TabIndex = 230
         Me.btnLF_MoveToMobilePallet.Text = "Move To Mobile Pallet"
         '
@@ -666,7 +666,7 @@ Partial Class frmReplenishment_Backup
         Me.txtLF_WOQtyOpen_Pickunit.Location = New System.Drawing.Point(50, 103)
         Me.txtLF_WOQtyOpen_Pickunit.Name = "txtLF_WOQtyOpen_Pickunit"
         Me.txtLF_WOQtyOpen_Pickunit.ReadOnly = True
-        Me.txtLF_WOQtyOpen_Pickunit.Size = New System.Drawing.Size(93, D_LV_ITEM_CLASS)
+        Me.txtLF_WOQtyOpen_Pickunit.Size = New System.Drawing.Size(93, 19)
         Me.txtLF_WOQtyOpen_Pickunit.TabIndex = 223
         Me.txtLF_WOQtyOpen_Pickunit.Tag_Validating = ""
         Me.txtLF_WOQtyOpen_Pickunit.Text2 = ""
@@ -679,7 +679,7 @@ Partial Class frmReplenishment_Backup
         Me.lblLF_WOUOM_PickunitRemainder.HelpURL = Nothing
         Me.lblLF_WOUOM_PickunitRemainder.Location = New System.Drawing.Point(149, 123)
         Me.lblLF_WOUOM_PickunitRemainder.Name = "lblLF_WOUOM_PickunitRemainder"
-        Me.lblLF_WOUOM_PickunitRemainder.Size = New System.Drawing.Size(61, D_LV_OWNER)
+        Me.lblLF_WOUOM_PickunitRemainder.Size = New System.Drawing.Size(61, 21)
         Me.lblLF_WOUOM_PickunitRemainder.Text = "uom"
         '
         'txtLF_WOQtyOpen_PickunitRemainder
@@ -694,7 +694,7 @@ Partial Class frmReplenishment_Backup
         Me.txtLF_WOQtyOpen_PickunitRemainder.Location = New System.Drawing.Point(50, 123)
         Me.txtLF_WOQtyOpen_PickunitRemainder.Name = "txtLF_WOQtyOpen_PickunitRemainder"
         Me.txtLF_WOQtyOpen_PickunitRemainder.ReadOnly = True
-        Me.txtLF_WOQtyOpen_PickunitRemainder.Size = New System.Drawing.Size(93, D_LV_ITEM_CLASS)
+        Me.txtLF_WOQtyOpen_PickunitRemainder.Size = New System.Drawing.Size(93, 19)
         Me.txtLF_WOQtyOpen_PickunitRemainder.TabIndex = 222
         Me.txtLF_WOQtyOpen_PickunitRemainder.Tag_Validating = ""
         Me.txtLF_WOQtyOpen_PickunitRemainder.Text2 = ""
@@ -706,7 +706,7 @@ Partial Class frmReplenishment_Backup
         Me.lblTF_WOQty1.HelpURL = Nothing
         Me.lblTF_WOQty1.Location = New System.Drawing.Point(3, 103)
         Me.lblTF_WOQty1.Name = "lblTF_WOQty1"
-        Me.lblTF_WOQty1.Size = New System.Drawing.Size(68, D_LV_OWNER)
+        Me.lblTF_WOQty1.Size = New System.Drawing.Size(68, 21)
         Me.lblTF_WOQty1.Text = "Qty"
         '
         'txtLF_WOItemDescription
@@ -721,7 +721,7 @@ Partial Class frmReplenishment_Backup
         Me.txtLF_WOItemDescription.Location = New System.Drawing.Point(3, 83)
         Me.txtLF_WOItemDescription.Name = "txtLF_WOItemDescription"
         Me.txtLF_WOItemDescription.ReadOnly = True
-        Me.txtLF_WOItemDescription.Size = New System.Drawing.Size(234, D_LV_ITEM_CLASS)
+        Me.txtLF_WOItemDescription.Size = New System.Drawing.Size(234, 19)
         Me.txtLF_WOItemDescription.TabIndex = 214
         Me.txtLF_WOItemDescription.Tag_Validating = Nothing
         Me.txtLF_WOItemDescription.Text2 = ""
@@ -738,7 +738,7 @@ Partial Class frmReplenishment_Backup
         Me.txtLF_WOItemNo.HelpURL = Nothing
         Me.txtLF_WOItemNo.Location = New System.Drawing.Point(51, 63)
         Me.txtLF_WOItemNo.Name = "txtLF_WOItemNo"
-        Me.txtLF_WOItemNo.Size = New System.Drawing.Size(186, D_LV_ITEM_CLASS)
+        Me.txtLF_WOItemNo.Size = New System.Drawing.Size(186, 19)
         Me.txtLF_WOItemNo.TabIndex = 213
         Me.txtLF_WOItemNo.Tag_Validating = ""
         Me.txtLF_WOItemNo.Text2 = ""

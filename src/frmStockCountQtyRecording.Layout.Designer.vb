@@ -220,7 +220,7 @@ Partial Public Class frmStockCountQtyRecording
         '
         'txtT_Location
         '
-        Me.txtT_Location.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtT_Location.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtT_Location.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer))
         Me.txtT_Location.EscCodeEnabled = False
         Me.txtT_Location.HelpCaption = Nothing
@@ -228,7 +228,7 @@ Partial Public Class frmStockCountQtyRecording
         Me.txtT_Location.Location = New System.Drawing.Point(60, 4)
         Me.txtT_Location.Name = "txtT_Location"
         Me.txtT_Location.ReadOnly = True
-        Me.txtT_Location.Size = New System.Drawing.Size(164, D_LV_SUPPLIER)
+        Me.txtT_Location.Size = New System.Drawing.Size(164, 21)
         Me.txtT_Location.TabIndex = 122
         Me.txtT_Location.Tag_Validating = ""
         '
@@ -240,13 +240,13 @@ Partial Public Class frmStockCountQtyRecording
         Me.btnT_StopRecording.HelpURL = Nothing
         Me.btnT_StopRecording.Location = New System.Drawing.Point(60, 191)
         Me.btnT_StopRecording.Name = "btnT_StopRecording"
-        Me.btnT_StopRecording.Size = New System.Drawing.Size(95, D_LV_UDF2)
+        Me.btnT_StopRecording.Size = New System.Drawing.Size(95, 24)
         Me.btnT_StopRecording.TabIndex = 117
         Me.btnT_StopRecording.Text = "Stop Recording"
         '
         'txtT_SerialCount
         '
-        Me.txtT_SerialCount.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtT_SerialCount.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtT_SerialCount.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer))
         Me.txtT_SerialCount.EscCodeEnabled = False
         Me.txtT_SerialCount.HelpCaption = Nothing
@@ -254,13 +254,13 @@ Partial Public Class frmStockCountQtyRecording
         Me.txtT_SerialCount.Location = New System.Drawing.Point(175, 221)
         Me.txtT_SerialCount.Name = "txtT_SerialCount"
         Me.txtT_SerialCount.ReadOnly = True
-        Me.txtT_SerialCount.Size = New System.Drawing.Size(54, D_LV_SUPPLIER)
+        Me.txtT_SerialCount.Size = New System.Drawing.Size(54, 21)
         Me.txtT_SerialCount.TabIndex = 111
         Me.txtT_SerialCount.Tag_Validating = ""
         '
         'txtT_CartonCount
         '
-        Me.txtT_CartonCount.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtT_CartonCount.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtT_CartonCount.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer))
         Me.txtT_CartonCount.EscCodeEnabled = False
         Me.txtT_CartonCount.HelpCaption = Nothing
@@ -268,7 +268,7 @@ Partial Public Class frmStockCountQtyRecording
         Me.txtT_CartonCount.Location = New System.Drawing.Point(46, 221)
         Me.txtT_CartonCount.Name = "txtT_CartonCount"
         Me.txtT_CartonCount.ReadOnly = True
-        Me.txtT_CartonCount.Size = New System.Drawing.Size(54, D_LV_SUPPLIER)
+        Me.txtT_CartonCount.Size = New System.Drawing.Size(54, 21)
         Me.txtT_CartonCount.TabIndex = 96
         Me.txtT_CartonCount.Tag_Validating = ""
         '
@@ -278,12 +278,12 @@ Partial Public Class frmStockCountQtyRecording
         Me.Label12.HelpURL = Nothing
         Me.Label12.Location = New System.Drawing.Point(0, 221)
         Me.Label12.Name = "Label12"
-        Me.Label12.Size = New System.Drawing.Size(76, D_LV_SUPPLIER)
+        Me.Label12.Size = New System.Drawing.Size(76, 21)
         Me.Label12.Text = "# Ctns"
         '
         'PanelT_Add
         '
-        Me.PanelT_Add.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.PanelT_Add.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.PanelT_Add.BackColor = System.Drawing.Color.Tan
         Me.PanelT_Add.Controls.Add(Me.btnT_Remove)
         Me.PanelT_Add.Controls.Add(Me.txtT_LastSerialNo)
@@ -310,13 +310,13 @@ Partial Public Class frmStockCountQtyRecording
         Me.btnT_Remove.HelpURL = Nothing
         Me.btnT_Remove.Location = New System.Drawing.Point(52, 79)
         Me.btnT_Remove.Name = "btnT_Remove"
-        Me.btnT_Remove.Size = New System.Drawing.Size(57, D_LV_PPQ_QTY)
+        Me.btnT_Remove.Size = New System.Drawing.Size(57, 20)
         Me.btnT_Remove.TabIndex = 121
         Me.btnT_Remove.Text = "Remove"
         '
         'txtT_LastSerialNo
         '
-        Me.txtT_LastSerialNo.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtT_LastSerialNo.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtT_LastSerialNo.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer))
         Me.txtT_LastSerialNo.EscCodeEnabled = False
         Me.txtT_LastSerialNo.HelpCaption = Nothing
@@ -324,20 +324,20 @@ Partial Public Class frmStockCountQtyRecording
         Me.txtT_LastSerialNo.Location = New System.Drawing.Point(60, 129)
         Me.txtT_LastSerialNo.Name = "txtT_LastSerialNo"
         Me.txtT_LastSerialNo.ReadOnly = True
-        Me.txtT_LastSerialNo.Size = New System.Drawing.Size(138, D_LV_SUPPLIER)
+        Me.txtT_LastSerialNo.Size = New System.Drawing.Size(138, 21)
         Me.txtT_LastSerialNo.TabIndex = 118
         Me.txtT_LastSerialNo.Tag_Validating = ""
         '
         'cboT_SerialNo
         '
-        Me.cboT_SerialNo.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.cboT_SerialNo.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.cboT_SerialNo.BackColor = System.Drawing.Color.White
         Me.cboT_SerialNo.EscCodeEnabled = False
         Me.cboT_SerialNo.HelpCaption = Nothing
         Me.cboT_SerialNo.HelpURL = Nothing
         Me.cboT_SerialNo.Location = New System.Drawing.Point(60, 104)
         Me.cboT_SerialNo.Name = "cboT_SerialNo"
-        Me.cboT_SerialNo.Size = New System.Drawing.Size(138, D_LV_OWNER)
+        Me.cboT_SerialNo.Size = New System.Drawing.Size(138, 22)
         Me.cboT_SerialNo.TabIndex = 116
         Me.cboT_SerialNo.Tag_Validating = ""
         '
@@ -347,12 +347,12 @@ Partial Public Class frmStockCountQtyRecording
         Me.CsLabel3.HelpURL = Nothing
         Me.CsLabel3.Location = New System.Drawing.Point(4, 4)
         Me.CsLabel3.Name = "CsLabel3"
-        Me.CsLabel3.Size = New System.Drawing.Size(46, D_LV_PPQ_PACKING)
+        Me.CsLabel3.Size = New System.Drawing.Size(46, 19)
         Me.CsLabel3.Text = "Ctn #"
         '
         'txtT_LastCartonNo
         '
-        Me.txtT_LastCartonNo.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtT_LastCartonNo.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtT_LastCartonNo.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer))
         Me.txtT_LastCartonNo.EscCodeEnabled = False
         Me.txtT_LastCartonNo.HelpCaption = Nothing
@@ -360,7 +360,7 @@ Partial Public Class frmStockCountQtyRecording
         Me.txtT_LastCartonNo.Location = New System.Drawing.Point(60, 52)
         Me.txtT_LastCartonNo.Name = "txtT_LastCartonNo"
         Me.txtT_LastCartonNo.ReadOnly = True
-        Me.txtT_LastCartonNo.Size = New System.Drawing.Size(138, D_LV_SUPPLIER)
+        Me.txtT_LastCartonNo.Size = New System.Drawing.Size(138, 21)
         Me.txtT_LastCartonNo.TabIndex = 112
         Me.txtT_LastCartonNo.Tag_Validating = ""
         '
@@ -372,7 +372,7 @@ Partial Public Class frmStockCountQtyRecording
         Me.btnT_Add.HelpURL = Nothing
         Me.btnT_Add.Location = New System.Drawing.Point(139, 79)
         Me.btnT_Add.Name = "btnT_Add"
-        Me.btnT_Add.Size = New System.Drawing.Size(59, D_LV_PPQ_QTY)
+        Me.btnT_Add.Size = New System.Drawing.Size(59, 20)
         Me.btnT_Add.TabIndex = 110
         Me.btnT_Add.Text = "Add"
         '
@@ -384,7 +384,7 @@ Partial Public Class frmStockCountQtyRecording
         Me.btnT_CartonDetails.HelpURL = Nothing
         Me.btnT_CartonDetails.Location = New System.Drawing.Point(204, 5)
         Me.btnT_CartonDetails.Name = "btnT_CartonDetails"
-        Me.btnT_CartonDetails.Size = New System.Drawing.Size(D_LV_PPQ_QTY, D_LV_PPQ_QTY)
+        Me.btnT_CartonDetails.Size = New System.Drawing.Size(20, 20)
         Me.btnT_CartonDetails.TabIndex = 98
         Me.btnT_CartonDetails.Text = "?"
         '
@@ -394,33 +394,33 @@ Partial Public Class frmStockCountQtyRecording
         Me.Label13.HelpURL = Nothing
         Me.Label13.Location = New System.Drawing.Point(4, 29)
         Me.Label13.Name = "Label13"
-        Me.Label13.Size = New System.Drawing.Size(46, D_LV_PPQ_PACKING)
+        Me.Label13.Size = New System.Drawing.Size(46, 19)
         Me.Label13.Text = "Ctn Qty"
         '
         'txtT_CartonQty
         '
-        Me.txtT_CartonQty.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtT_CartonQty.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtT_CartonQty.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer))
         Me.txtT_CartonQty.EscCodeEnabled = False
         Me.txtT_CartonQty.HelpCaption = Nothing
         Me.txtT_CartonQty.HelpURL = Nothing
-        Me.txtT_CartonQty.Location = New System.Drawing.Point(60, D_LV_UDF5)
+        Me.txtT_CartonQty.Location = New System.Drawing.Point(60, 27)
         Me.txtT_CartonQty.Name = "txtT_CartonQty"
         Me.txtT_CartonQty.ReadOnly = True
-        Me.txtT_CartonQty.Size = New System.Drawing.Size(92, D_LV_SUPPLIER)
+        Me.txtT_CartonQty.Size = New System.Drawing.Size(92, 21)
         Me.txtT_CartonQty.TabIndex = 95
         Me.txtT_CartonQty.Tag_Validating = ""
         '
         'cboT_CartonNo
         '
-        Me.cboT_CartonNo.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.cboT_CartonNo.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.cboT_CartonNo.BackColor = System.Drawing.Color.White
         Me.cboT_CartonNo.EscCodeEnabled = False
         Me.cboT_CartonNo.HelpCaption = Nothing
         Me.cboT_CartonNo.HelpURL = Nothing
         Me.cboT_CartonNo.Location = New System.Drawing.Point(60, 3)
         Me.cboT_CartonNo.Name = "cboT_CartonNo"
-        Me.cboT_CartonNo.Size = New System.Drawing.Size(138, D_LV_OWNER)
+        Me.cboT_CartonNo.Size = New System.Drawing.Size(138, 22)
         Me.cboT_CartonNo.TabIndex = 94
         Me.cboT_CartonNo.Tag_Validating = ""
         '
@@ -431,7 +431,7 @@ Partial Public Class frmStockCountQtyRecording
         Me.Label14.HelpURL = Nothing
         Me.Label14.Location = New System.Drawing.Point(5, 52)
         Me.Label14.Name = "Label14"
-        Me.Label14.Size = New System.Drawing.Size(58, D_LV_PPQ_PACKING)
+        Me.Label14.Size = New System.Drawing.Size(58, 19)
         Me.Label14.Text = "Last Ctn"
         '
         'CsLabel4
@@ -440,7 +440,7 @@ Partial Public Class frmStockCountQtyRecording
         Me.CsLabel4.HelpURL = Nothing
         Me.CsLabel4.Location = New System.Drawing.Point(4, 105)
         Me.CsLabel4.Name = "CsLabel4"
-        Me.CsLabel4.Size = New System.Drawing.Size(59, D_LV_PPQ_PACKING)
+        Me.CsLabel4.Size = New System.Drawing.Size(59, 19)
         Me.CsLabel4.Text = "Serial #"
         '
         'CsLabel5
@@ -450,7 +450,7 @@ Partial Public Class frmStockCountQtyRecording
         Me.CsLabel5.HelpURL = Nothing
         Me.CsLabel5.Location = New System.Drawing.Point(5, 129)
         Me.CsLabel5.Name = "CsLabel5"
-        Me.CsLabel5.Size = New System.Drawing.Size(58, D_LV_PPQ_PACKING)
+        Me.CsLabel5.Size = New System.Drawing.Size(58, 19)
         Me.CsLabel5.Text = "Last Ser"
         '
         'Label31
@@ -459,7 +459,7 @@ Partial Public Class frmStockCountQtyRecording
         Me.Label31.HelpURL = Nothing
         Me.Label31.Location = New System.Drawing.Point(0, 4)
         Me.Label31.Name = "Label31"
-        Me.Label31.Size = New System.Drawing.Size(63, D_LV_PPQ_PACKING)
+        Me.Label31.Size = New System.Drawing.Size(63, 19)
         Me.Label31.Text = "Location"
         '
         'Label7
@@ -468,7 +468,7 @@ Partial Public Class frmStockCountQtyRecording
         Me.Label7.HelpURL = Nothing
         Me.Label7.Location = New System.Drawing.Point(120, 221)
         Me.Label7.Name = "Label7"
-        Me.Label7.Size = New System.Drawing.Size(76, D_LV_SUPPLIER)
+        Me.Label7.Size = New System.Drawing.Size(76, 21)
         Me.Label7.Text = "# Serials"
         '
         'TabPage11
@@ -488,7 +488,7 @@ Partial Public Class frmStockCountQtyRecording
         Me.Label10.HelpURL = Nothing
         Me.Label10.Location = New System.Drawing.Point(39, 6)
         Me.Label10.Name = "Label10"
-        Me.Label10.Size = New System.Drawing.Size(194, D_LV_SUPPLIER)
+        Me.Label10.Size = New System.Drawing.Size(194, 21)
         Me.Label10.Text = "Carton List"
         Me.Label10.TextAlign = System.Drawing.ContentAlignment.TopCenter
         '
@@ -499,15 +499,15 @@ Partial Public Class frmStockCountQtyRecording
         Me.btnC_Back.HelpURL = Nothing
         Me.btnC_Back.Location = New System.Drawing.Point(3, 3)
         Me.btnC_Back.Name = "btnC_Back"
-        Me.btnC_Back.Size = New System.Drawing.Size(30, D_LV_PPQ_QTY)
+        Me.btnC_Back.Size = New System.Drawing.Size(30, 20)
         Me.btnC_Back.TabIndex = 84
         Me.btnC_Back.Text = "Back"
         '
         'lvwC_Listview
         '
-        Me.lvwC_Listview.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.lvwC_Listview.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.lvwC_Listview.FullRowSelect = True
-        Me.lvwC_Listview.Location = New System.Drawing.Point(0, D_LV_RECORD_NO)
+        Me.lvwC_Listview.Location = New System.Drawing.Point(0, 28)
         Me.lvwC_Listview.Name = "lvwC_Listview"
         Me.lvwC_Listview.Size = New System.Drawing.Size(232, 217)
         Me.lvwC_Listview.TabIndex = 68
@@ -536,7 +536,7 @@ Partial Public Class frmStockCountQtyRecording
         Me.btnS_Back.HelpURL = Nothing
         Me.btnS_Back.Location = New System.Drawing.Point(3, 3)
         Me.btnS_Back.Name = "btnS_Back"
-        Me.btnS_Back.Size = New System.Drawing.Size(30, D_LV_PPQ_QTY)
+        Me.btnS_Back.Size = New System.Drawing.Size(30, 20)
         Me.btnS_Back.TabIndex = 85
         Me.btnS_Back.Text = "Back"
         '
@@ -546,7 +546,7 @@ Partial Public Class frmStockCountQtyRecording
         Me.Label3.HelpURL = Nothing
         Me.Label3.Location = New System.Drawing.Point(8, 170)
         Me.Label3.Name = "Label3"
-        Me.Label3.Size = New System.Drawing.Size(53, D_LV_SUPPLIER)
+        Me.Label3.Size = New System.Drawing.Size(53, 21)
         Me.Label3.Text = "Serial #"
         '
         'Label6
@@ -555,12 +555,12 @@ Partial Public Class frmStockCountQtyRecording
         Me.Label6.HelpURL = Nothing
         Me.Label6.Location = New System.Drawing.Point(7, 194)
         Me.Label6.Name = "Label6"
-        Me.Label6.Size = New System.Drawing.Size(53, D_LV_SUPPLIER)
+        Me.Label6.Size = New System.Drawing.Size(53, 21)
         Me.Label6.Text = "Carton #"
         '
         'txtS_SerialNo
         '
-        Me.txtS_SerialNo.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtS_SerialNo.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtS_SerialNo.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer))
         Me.txtS_SerialNo.EscCodeEnabled = False
         Me.txtS_SerialNo.HelpCaption = Nothing
@@ -568,13 +568,13 @@ Partial Public Class frmStockCountQtyRecording
         Me.txtS_SerialNo.Location = New System.Drawing.Point(66, 170)
         Me.txtS_SerialNo.Name = "txtS_SerialNo"
         Me.txtS_SerialNo.ReadOnly = True
-        Me.txtS_SerialNo.Size = New System.Drawing.Size(159, D_LV_SUPPLIER)
+        Me.txtS_SerialNo.Size = New System.Drawing.Size(159, 21)
         Me.txtS_SerialNo.TabIndex = 35
         Me.txtS_SerialNo.Tag_Validating = ""
         '
         'txtS_CartonNo
         '
-        Me.txtS_CartonNo.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtS_CartonNo.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtS_CartonNo.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer))
         Me.txtS_CartonNo.EscCodeEnabled = False
         Me.txtS_CartonNo.HelpCaption = Nothing
@@ -582,13 +582,13 @@ Partial Public Class frmStockCountQtyRecording
         Me.txtS_CartonNo.Location = New System.Drawing.Point(66, 194)
         Me.txtS_CartonNo.Name = "txtS_CartonNo"
         Me.txtS_CartonNo.ReadOnly = True
-        Me.txtS_CartonNo.Size = New System.Drawing.Size(159, D_LV_SUPPLIER)
+        Me.txtS_CartonNo.Size = New System.Drawing.Size(159, 21)
         Me.txtS_CartonNo.TabIndex = 33
         Me.txtS_CartonNo.Tag_Validating = ""
         '
         'txtS_PalletNo
         '
-        Me.txtS_PalletNo.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtS_PalletNo.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtS_PalletNo.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer))
         Me.txtS_PalletNo.EscCodeEnabled = False
         Me.txtS_PalletNo.HelpCaption = Nothing
@@ -596,7 +596,7 @@ Partial Public Class frmStockCountQtyRecording
         Me.txtS_PalletNo.Location = New System.Drawing.Point(66, 221)
         Me.txtS_PalletNo.Name = "txtS_PalletNo"
         Me.txtS_PalletNo.ReadOnly = True
-        Me.txtS_PalletNo.Size = New System.Drawing.Size(159, D_LV_SUPPLIER)
+        Me.txtS_PalletNo.Size = New System.Drawing.Size(159, 21)
         Me.txtS_PalletNo.TabIndex = 32
         Me.txtS_PalletNo.Tag_Validating = ""
         '
@@ -606,13 +606,13 @@ Partial Public Class frmStockCountQtyRecording
         Me.lblTH_SCPType.HelpURL = Nothing
         Me.lblTH_SCPType.Location = New System.Drawing.Point(7, 221)
         Me.lblTH_SCPType.Name = "lblTH_SCPType"
-        Me.lblTH_SCPType.Size = New System.Drawing.Size(53, D_LV_SUPPLIER)
+        Me.lblTH_SCPType.Size = New System.Drawing.Size(53, 21)
         Me.lblTH_SCPType.Text = "Pallet #"
         '
         'lvwS_Listview
         '
         Me.lvwS_Listview.FullRowSelect = True
-        Me.lvwS_Listview.Location = New System.Drawing.Point(0, D_LV_UDF4)
+        Me.lvwS_Listview.Location = New System.Drawing.Point(0, 26)
         Me.lvwS_Listview.Name = "lvwS_Listview"
         Me.lvwS_Listview.Size = New System.Drawing.Size(240, 138)
         Me.lvwS_Listview.TabIndex = 31
@@ -625,7 +625,7 @@ Partial Public Class frmStockCountQtyRecording
         Me.Label4.HelpURL = Nothing
         Me.Label4.Location = New System.Drawing.Point(39, 6)
         Me.Label4.Name = "Label4"
-        Me.Label4.Size = New System.Drawing.Size(194, D_LV_SUPPLIER)
+        Me.Label4.Size = New System.Drawing.Size(194, 21)
         Me.Label4.Text = "Serial List"
         Me.Label4.TextAlign = System.Drawing.ContentAlignment.TopCenter
         '
@@ -646,7 +646,7 @@ Partial Public Class frmStockCountQtyRecording
         Me.Label16.HelpURL = Nothing
         Me.Label16.Location = New System.Drawing.Point(39, 5)
         Me.Label16.Name = "Label16"
-        Me.Label16.Size = New System.Drawing.Size(194, D_LV_SUPPLIER)
+        Me.Label16.Size = New System.Drawing.Size(194, 21)
         Me.Label16.Text = "Pallet List"
         Me.Label16.TextAlign = System.Drawing.ContentAlignment.TopCenter
         '
@@ -666,7 +666,7 @@ Partial Public Class frmStockCountQtyRecording
         Me.btnP_Back.HelpURL = Nothing
         Me.btnP_Back.Location = New System.Drawing.Point(3, 3)
         Me.btnP_Back.Name = "btnP_Back"
-        Me.btnP_Back.Size = New System.Drawing.Size(30, D_LV_PPQ_QTY)
+        Me.btnP_Back.Size = New System.Drawing.Size(30, 20)
         Me.btnP_Back.TabIndex = 86
         Me.btnP_Back.Text = "Back"
         '
@@ -694,32 +694,32 @@ Partial Public Class frmStockCountQtyRecording
         Me.Label1.HelpURL = Nothing
         Me.Label1.Location = New System.Drawing.Point(7, 164)
         Me.Label1.Name = "Label1"
-        Me.Label1.Size = New System.Drawing.Size(112, D_LV_PPQ_PACKING)
+        Me.Label1.Size = New System.Drawing.Size(112, 19)
         Me.Label1.Text = "# Cartons Picked"
         '
         'txtT_PickedCartonCount
         '
-        Me.txtT_PickedCartonCount.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtT_PickedCartonCount.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtT_PickedCartonCount.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer))
         Me.txtT_PickedCartonCount.EscCodeEnabled = False
         Me.txtT_PickedCartonCount.HelpCaption = Nothing
         Me.txtT_PickedCartonCount.HelpURL = Nothing
         Me.txtT_PickedCartonCount.Location = New System.Drawing.Point(166, 164)
         Me.txtT_PickedCartonCount.Name = "txtT_PickedCartonCount"
-        Me.txtT_PickedCartonCount.Size = New System.Drawing.Size(49, D_LV_SUPPLIER)
+        Me.txtT_PickedCartonCount.Size = New System.Drawing.Size(49, 21)
         Me.txtT_PickedCartonCount.TabIndex = 63
         Me.txtT_PickedCartonCount.Tag_Validating = ""
         '
         'txtT_LastQty
         '
-        Me.txtT_LastQty.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtT_LastQty.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtT_LastQty.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer))
         Me.txtT_LastQty.EscCodeEnabled = False
         Me.txtT_LastQty.HelpCaption = Nothing
         Me.txtT_LastQty.HelpURL = Nothing
         Me.txtT_LastQty.Location = New System.Drawing.Point(91, 137)
         Me.txtT_LastQty.Name = "txtT_LastQty"
-        Me.txtT_LastQty.Size = New System.Drawing.Size(89, D_LV_SUPPLIER)
+        Me.txtT_LastQty.Size = New System.Drawing.Size(89, 21)
         Me.txtT_LastQty.TabIndex = 57
         Me.txtT_LastQty.Tag_Validating = ""
         '
@@ -727,21 +727,21 @@ Partial Public Class frmStockCountQtyRecording
         '
         Me.Label18.HelpCaption = Nothing
         Me.Label18.HelpURL = Nothing
-        Me.Label18.Location = New System.Drawing.Point(D_LV_COUNTRY_ORIGIN, 139)
+        Me.Label18.Location = New System.Drawing.Point(12, 139)
         Me.Label18.Name = "Label18"
-        Me.Label18.Size = New System.Drawing.Size(73, D_LV_PPQ_PACKING)
+        Me.Label18.Size = New System.Drawing.Size(73, 19)
         Me.Label18.Text = "Last Qty"
         '
         'txtT_LastItemNo
         '
-        Me.txtT_LastItemNo.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtT_LastItemNo.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtT_LastItemNo.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer))
         Me.txtT_LastItemNo.EscCodeEnabled = False
         Me.txtT_LastItemNo.HelpCaption = Nothing
         Me.txtT_LastItemNo.HelpURL = Nothing
         Me.txtT_LastItemNo.Location = New System.Drawing.Point(91, 87)
         Me.txtT_LastItemNo.Name = "txtT_LastItemNo"
-        Me.txtT_LastItemNo.Size = New System.Drawing.Size(130, D_LV_SUPPLIER)
+        Me.txtT_LastItemNo.Size = New System.Drawing.Size(130, 21)
         Me.txtT_LastItemNo.TabIndex = 56
         Me.txtT_LastItemNo.Tag_Validating = ""
         '
@@ -749,9 +749,9 @@ Partial Public Class frmStockCountQtyRecording
         '
         Me.Label19.HelpCaption = Nothing
         Me.Label19.HelpURL = Nothing
-        Me.Label19.Location = New System.Drawing.Point(D_LV_CUSTOM_LOT_NO, 87)
+        Me.Label19.Location = New System.Drawing.Point(13, 87)
         Me.Label19.Name = "Label19"
-        Me.Label19.Size = New System.Drawing.Size(73, D_LV_PPQ_PACKING)
+        Me.Label19.Size = New System.Drawing.Size(73, 19)
         Me.Label19.Text = "Last Item"
         '
         'Label28
@@ -760,32 +760,32 @@ Partial Public Class frmStockCountQtyRecording
         Me.Label28.HelpURL = Nothing
         Me.Label28.Location = New System.Drawing.Point(8, 64)
         Me.Label28.Name = "Label28"
-        Me.Label28.Size = New System.Drawing.Size(53, D_LV_SUPPLIER)
+        Me.Label28.Size = New System.Drawing.Size(53, 21)
         Me.Label28.Text = "Batch"
         '
         'txtD_BatchNo
         '
-        Me.txtD_BatchNo.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtD_BatchNo.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtD_BatchNo.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer))
         Me.txtD_BatchNo.EscCodeEnabled = False
         Me.txtD_BatchNo.HelpCaption = Nothing
         Me.txtD_BatchNo.HelpURL = Nothing
         Me.txtD_BatchNo.Location = New System.Drawing.Point(77, 61)
         Me.txtD_BatchNo.Name = "txtD_BatchNo"
-        Me.txtD_BatchNo.Size = New System.Drawing.Size(148, D_LV_SUPPLIER)
+        Me.txtD_BatchNo.Size = New System.Drawing.Size(148, 21)
         Me.txtD_BatchNo.TabIndex = 52
         Me.txtD_BatchNo.Tag_Validating = ""
         '
         'txtT_LastBatchNo
         '
-        Me.txtT_LastBatchNo.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtT_LastBatchNo.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtT_LastBatchNo.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer))
         Me.txtT_LastBatchNo.EscCodeEnabled = False
         Me.txtT_LastBatchNo.HelpCaption = Nothing
         Me.txtT_LastBatchNo.HelpURL = Nothing
         Me.txtT_LastBatchNo.Location = New System.Drawing.Point(85, 34)
         Me.txtT_LastBatchNo.Name = "txtT_LastBatchNo"
-        Me.txtT_LastBatchNo.Size = New System.Drawing.Size(130, D_LV_SUPPLIER)
+        Me.txtT_LastBatchNo.Size = New System.Drawing.Size(130, 21)
         Me.txtT_LastBatchNo.TabIndex = 45
         Me.txtT_LastBatchNo.Tag_Validating = ""
         '
@@ -795,7 +795,7 @@ Partial Public Class frmStockCountQtyRecording
         Me.Label20.HelpURL = Nothing
         Me.Label20.Location = New System.Drawing.Point(6, 34)
         Me.Label20.Name = "Label20"
-        Me.Label20.Size = New System.Drawing.Size(73, D_LV_PPQ_PACKING)
+        Me.Label20.Size = New System.Drawing.Size(73, 19)
         Me.Label20.Text = "Last Batch"
         '
         'Label15
@@ -804,18 +804,18 @@ Partial Public Class frmStockCountQtyRecording
         Me.Label15.HelpURL = Nothing
         Me.Label15.Location = New System.Drawing.Point(7, 7)
         Me.Label15.Name = "Label15"
-        Me.Label15.Size = New System.Drawing.Size(50, D_LV_PPQ_PACKING)
+        Me.Label15.Size = New System.Drawing.Size(50, 19)
         Me.Label15.Text = "Batch"
         '
         'txtT_BatchNo
         '
-        Me.txtT_BatchNo.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtT_BatchNo.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtT_BatchNo.EscCodeEnabled = False
         Me.txtT_BatchNo.HelpCaption = Nothing
         Me.txtT_BatchNo.HelpURL = Nothing
         Me.txtT_BatchNo.Location = New System.Drawing.Point(68, 7)
         Me.txtT_BatchNo.Name = "txtT_BatchNo"
-        Me.txtT_BatchNo.Size = New System.Drawing.Size(157, D_LV_SUPPLIER)
+        Me.txtT_BatchNo.Size = New System.Drawing.Size(157, 21)
         Me.txtT_BatchNo.TabIndex = 36
         Me.txtT_BatchNo.Tag_Validating = ""
         '
@@ -834,7 +834,7 @@ Partial Public Class frmStockCountQtyRecording
         '
         'TabControl1
         '
-        Me.TabControl1.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.TabControl1.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.TabControl1.Controls.Add(Me.tabStkTakeRef)
         Me.TabControl1.Controls.Add(Me.tabHeader)
         Me.TabControl1.Controls.Add(Me.tabTrx)
@@ -874,7 +874,7 @@ Partial Public Class frmStockCountQtyRecording
         Me.btnN_Go.HelpURL = Nothing
         Me.btnN_Go.Location = New System.Drawing.Point(174, 61)
         Me.btnN_Go.Name = "btnN_Go"
-        Me.btnN_Go.Size = New System.Drawing.Size(59, D_LV_UDF2)
+        Me.btnN_Go.Size = New System.Drawing.Size(59, 24)
         Me.btnN_Go.TabIndex = 58
         Me.btnN_Go.Text = "GO ->"
         '
@@ -884,12 +884,12 @@ Partial Public Class frmStockCountQtyRecording
         Me.lblStkTakeNo.HelpURL = Nothing
         Me.lblStkTakeNo.Location = New System.Drawing.Point(6, 36)
         Me.lblStkTakeNo.Name = "lblStkTakeNo"
-        Me.lblStkTakeNo.Size = New System.Drawing.Size(66, D_LV_PPQ_PACKING)
+        Me.lblStkTakeNo.Size = New System.Drawing.Size(66, 19)
         Me.lblStkTakeNo.Text = "Stk Take #"
         '
         'txtN_StockTakeNo
         '
-        Me.txtN_StockTakeNo.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtN_StockTakeNo.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtN_StockTakeNo.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer))
         Me.txtN_StockTakeNo.EscCodeEnabled = False
         Me.txtN_StockTakeNo.HelpCaption = Nothing
@@ -897,7 +897,7 @@ Partial Public Class frmStockCountQtyRecording
         Me.txtN_StockTakeNo.Location = New System.Drawing.Point(78, 34)
         Me.txtN_StockTakeNo.Name = "txtN_StockTakeNo"
         Me.txtN_StockTakeNo.ReadOnly = True
-        Me.txtN_StockTakeNo.Size = New System.Drawing.Size(155, D_LV_SUPPLIER)
+        Me.txtN_StockTakeNo.Size = New System.Drawing.Size(155, 21)
         Me.txtN_StockTakeNo.TabIndex = 53
         Me.txtN_StockTakeNo.Tag_Validating = ""
         '
@@ -908,19 +908,19 @@ Partial Public Class frmStockCountQtyRecording
         Me.btnN_Client.HelpURL = Nothing
         Me.btnN_Client.Location = New System.Drawing.Point(7, 7)
         Me.btnN_Client.Name = "btnN_Client"
-        Me.btnN_Client.Size = New System.Drawing.Size(65, D_LV_SUPPLIER)
+        Me.btnN_Client.Size = New System.Drawing.Size(65, 21)
         Me.btnN_Client.TabIndex = 51
         Me.btnN_Client.Text = "Client"
         '
         'txtN_Client
         '
-        Me.txtN_Client.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtN_Client.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtN_Client.EscCodeEnabled = False
         Me.txtN_Client.HelpCaption = Nothing
         Me.txtN_Client.HelpURL = Nothing
         Me.txtN_Client.Location = New System.Drawing.Point(78, 7)
         Me.txtN_Client.Name = "txtN_Client"
-        Me.txtN_Client.Size = New System.Drawing.Size(155, D_LV_SUPPLIER)
+        Me.txtN_Client.Size = New System.Drawing.Size(155, 21)
         Me.txtN_Client.TabIndex = 50
         Me.txtN_Client.Tag_Validating = ""
         '
@@ -950,7 +950,7 @@ Partial Public Class frmStockCountQtyRecording
         Me.btnH_ViewPallet.HelpURL = Nothing
         Me.btnH_ViewPallet.Location = New System.Drawing.Point(217, 33)
         Me.btnH_ViewPallet.Name = "btnH_ViewPallet"
-        Me.btnH_ViewPallet.Size = New System.Drawing.Size(D_LV_ITEM_WEIGHT, D_LV_PPQ_QTY)
+        Me.btnH_ViewPallet.Size = New System.Drawing.Size(18, 20)
         Me.btnH_ViewPallet.TabIndex = 139
         Me.btnH_ViewPallet.Text = "V"
         '
@@ -961,7 +961,7 @@ Partial Public Class frmStockCountQtyRecording
         Me.btnH_Location.HelpURL = Nothing
         Me.btnH_Location.Location = New System.Drawing.Point(6, 8)
         Me.btnH_Location.Name = "btnH_Location"
-        Me.btnH_Location.Size = New System.Drawing.Size(66, D_LV_PPQ_QTY)
+        Me.btnH_Location.Size = New System.Drawing.Size(66, 20)
         Me.btnH_Location.TabIndex = 135
         Me.btnH_Location.Text = "Location"
         '
@@ -972,20 +972,20 @@ Partial Public Class frmStockCountQtyRecording
         Me.btnH_Pallet.HelpURL = Nothing
         Me.btnH_Pallet.Location = New System.Drawing.Point(6, 33)
         Me.btnH_Pallet.Name = "btnH_Pallet"
-        Me.btnH_Pallet.Size = New System.Drawing.Size(42, D_LV_PPQ_QTY)
+        Me.btnH_Pallet.Size = New System.Drawing.Size(42, 20)
         Me.btnH_Pallet.TabIndex = 134
         Me.btnH_Pallet.Text = "Pallet"
         '
         'cboH_PalletNo
         '
-        Me.cboH_PalletNo.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.cboH_PalletNo.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.cboH_PalletNo.DisplayMember = "12"
         Me.cboH_PalletNo.EscCodeEnabled = False
         Me.cboH_PalletNo.HelpCaption = Nothing
         Me.cboH_PalletNo.HelpURL = Nothing
         Me.cboH_PalletNo.Location = New System.Drawing.Point(78, 33)
         Me.cboH_PalletNo.Name = "cboH_PalletNo"
-        Me.cboH_PalletNo.Size = New System.Drawing.Size(136, D_LV_OWNER)
+        Me.cboH_PalletNo.Size = New System.Drawing.Size(136, 22)
         Me.cboH_PalletNo.TabIndex = 132
         Me.cboH_PalletNo.Tag_Validating = ""
         '
@@ -996,7 +996,7 @@ Partial Public Class frmStockCountQtyRecording
         Me.btnH_NewPallet.HelpURL = Nothing
         Me.btnH_NewPallet.Location = New System.Drawing.Point(54, 33)
         Me.btnH_NewPallet.Name = "btnH_NewPallet"
-        Me.btnH_NewPallet.Size = New System.Drawing.Size(D_LV_ITEM_WEIGHT, D_LV_PPQ_QTY)
+        Me.btnH_NewPallet.Size = New System.Drawing.Size(18, 20)
         Me.btnH_NewPallet.TabIndex = 133
         Me.btnH_NewPallet.Text = "N"
         '
@@ -1008,7 +1008,7 @@ Partial Public Class frmStockCountQtyRecording
         Me.btnH_StopRecording.HelpURL = Nothing
         Me.btnH_StopRecording.Location = New System.Drawing.Point(78, 93)
         Me.btnH_StopRecording.Name = "btnH_StopRecording"
-        Me.btnH_StopRecording.Size = New System.Drawing.Size(97, D_LV_UDF2)
+        Me.btnH_StopRecording.Size = New System.Drawing.Size(97, 24)
         Me.btnH_StopRecording.TabIndex = 124
         Me.btnH_StopRecording.Text = "Stop Recording"
         '
@@ -1018,7 +1018,7 @@ Partial Public Class frmStockCountQtyRecording
         Me.CsLabel1.HelpURL = Nothing
         Me.CsLabel1.Location = New System.Drawing.Point(6, 68)
         Me.CsLabel1.Name = "CsLabel1"
-        Me.CsLabel1.Size = New System.Drawing.Size(62, D_LV_PPQ_PACKING)
+        Me.CsLabel1.Size = New System.Drawing.Size(62, 19)
         Me.CsLabel1.Text = "Pallet No"
         '
         'btnH_StartRecording
@@ -1029,19 +1029,19 @@ Partial Public Class frmStockCountQtyRecording
         Me.btnH_StartRecording.HelpURL = Nothing
         Me.btnH_StartRecording.Location = New System.Drawing.Point(78, 61)
         Me.btnH_StartRecording.Name = "btnH_StartRecording"
-        Me.btnH_StartRecording.Size = New System.Drawing.Size(97, D_LV_UDF4)
+        Me.btnH_StartRecording.Size = New System.Drawing.Size(97, 26)
         Me.btnH_StartRecording.TabIndex = 92
         Me.btnH_StartRecording.Text = "Start Recording"
         '
         'txtH_Location
         '
-        Me.txtH_Location.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtH_Location.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtH_Location.EscCodeEnabled = False
         Me.txtH_Location.HelpCaption = Nothing
         Me.txtH_Location.HelpURL = Nothing
         Me.txtH_Location.Location = New System.Drawing.Point(78, 7)
         Me.txtH_Location.Name = "txtH_Location"
-        Me.txtH_Location.Size = New System.Drawing.Size(155, D_LV_SUPPLIER)
+        Me.txtH_Location.Size = New System.Drawing.Size(155, 21)
         Me.txtH_Location.TabIndex = 75
         Me.txtH_Location.Tag_Validating = ""
         '
@@ -1051,7 +1051,7 @@ Partial Public Class frmStockCountQtyRecording
         Me.PanelB.Controls.Add(Me.btnH_Get)
         Me.PanelB.Location = New System.Drawing.Point(181, 218)
         Me.PanelB.Name = "PanelB"
-        Me.PanelB.Size = New System.Drawing.Size(56, D_LV_UDF2)
+        Me.PanelB.Size = New System.Drawing.Size(56, 24)
         '
         'btnH_Get
         '
@@ -1060,16 +1060,16 @@ Partial Public Class frmStockCountQtyRecording
         Me.btnH_Get.HelpURL = Nothing
         Me.btnH_Get.Location = New System.Drawing.Point(0, 0)
         Me.btnH_Get.Name = "btnH_Get"
-        Me.btnH_Get.Size = New System.Drawing.Size(54, D_LV_SUPPLIER)
+        Me.btnH_Get.Size = New System.Drawing.Size(54, 21)
         Me.btnH_Get.TabIndex = 68
         Me.btnH_Get.Text = "Get"
         '
         'PanelA
         '
         Me.PanelA.Controls.Add(Me.btnH_Clear)
-        Me.PanelA.Location = New System.Drawing.Point(D_LV_COUNTRY_ORIGIN, 221)
+        Me.PanelA.Location = New System.Drawing.Point(12, 221)
         Me.PanelA.Name = "PanelA"
-        Me.PanelA.Size = New System.Drawing.Size(56, D_LV_SUPPLIER)
+        Me.PanelA.Size = New System.Drawing.Size(56, 21)
         '
         'btnH_Clear
         '
@@ -1077,7 +1077,7 @@ Partial Public Class frmStockCountQtyRecording
         Me.btnH_Clear.HelpURL = Nothing
         Me.btnH_Clear.Location = New System.Drawing.Point(1, 0)
         Me.btnH_Clear.Name = "btnH_Clear"
-        Me.btnH_Clear.Size = New System.Drawing.Size(50, D_LV_SUPPLIER)
+        Me.btnH_Clear.Size = New System.Drawing.Size(50, 21)
         Me.btnH_Clear.TabIndex = 68
         Me.btnH_Clear.Text = "Clear"
         '
@@ -1107,7 +1107,7 @@ Partial Public Class frmStockCountQtyRecording
         Me.chkTQ_BondedStatus.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.chkTQ_BondedStatus.Location = New System.Drawing.Point(156, 47)
         Me.chkTQ_BondedStatus.Name = "chkTQ_BondedStatus"
-        Me.chkTQ_BondedStatus.Size = New System.Drawing.Size(74, D_LV_PPQ_QTY)
+        Me.chkTQ_BondedStatus.Size = New System.Drawing.Size(74, 20)
         Me.chkTQ_BondedStatus.TabIndex = 127
         Me.chkTQ_BondedStatus.Text = "Bonded"
         '
@@ -1128,7 +1128,7 @@ Partial Public Class frmStockCountQtyRecording
         Me.btnTQ_Remove.HelpURL = Nothing
         Me.btnTQ_Remove.Location = New System.Drawing.Point(173, 70)
         Me.btnTQ_Remove.Name = "btnTQ_Remove"
-        Me.btnTQ_Remove.Size = New System.Drawing.Size(57, D_LV_PPQ_QTY)
+        Me.btnTQ_Remove.Size = New System.Drawing.Size(57, 20)
         Me.btnTQ_Remove.TabIndex = 124
         Me.btnTQ_Remove.Text = "Remove"
         '
@@ -1140,21 +1140,21 @@ Partial Public Class frmStockCountQtyRecording
         Me.btnTQ_Add.HelpURL = Nothing
         Me.btnTQ_Add.Location = New System.Drawing.Point(173, 92)
         Me.btnTQ_Add.Name = "btnTQ_Add"
-        Me.btnTQ_Add.Size = New System.Drawing.Size(59, D_LV_PPQ_QTY)
+        Me.btnTQ_Add.Size = New System.Drawing.Size(59, 20)
         Me.btnTQ_Add.TabIndex = 122
         Me.btnTQ_Add.Text = "Add"
         '
         'txtTQ_ItemDescription
         '
-        Me.txtTQ_ItemDescription.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtTQ_ItemDescription.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtTQ_ItemDescription.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer))
         Me.txtTQ_ItemDescription.EscCodeEnabled = False
         Me.txtTQ_ItemDescription.HelpCaption = Nothing
         Me.txtTQ_ItemDescription.HelpURL = Nothing
-        Me.txtTQ_ItemDescription.Location = New System.Drawing.Point(D_LV_ITEM_COLOR, D_LV_UDF3)
+        Me.txtTQ_ItemDescription.Location = New System.Drawing.Point(10, 25)
         Me.txtTQ_ItemDescription.Name = "txtTQ_ItemDescription"
         Me.txtTQ_ItemDescription.ReadOnly = True
-        Me.txtTQ_ItemDescription.Size = New System.Drawing.Size(221, D_LV_SUPPLIER)
+        Me.txtTQ_ItemDescription.Size = New System.Drawing.Size(221, 21)
         Me.txtTQ_ItemDescription.TabIndex = 70
         Me.txtTQ_ItemDescription.Tag_Validating = Nothing
         Me.txtTQ_ItemDescription.WordWrap = False
@@ -1164,9 +1164,9 @@ Partial Public Class frmStockCountQtyRecording
         Me.btnTQ_ItemNo.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
         Me.btnTQ_ItemNo.HelpCaption = Nothing
         Me.btnTQ_ItemNo.HelpURL = Nothing
-        Me.btnTQ_ItemNo.Location = New System.Drawing.Point(D_LV_ITEM_COLOR, 3)
+        Me.btnTQ_ItemNo.Location = New System.Drawing.Point(10, 3)
         Me.btnTQ_ItemNo.Name = "btnTQ_ItemNo"
-        Me.btnTQ_ItemNo.Size = New System.Drawing.Size(50, D_LV_PPQ_PACKING)
+        Me.btnTQ_ItemNo.Size = New System.Drawing.Size(50, 19)
         Me.btnTQ_ItemNo.TabIndex = 72
         Me.btnTQ_ItemNo.Text = "Item"
         '
@@ -1177,7 +1177,7 @@ Partial Public Class frmStockCountQtyRecording
         Me.btnTQ_UOM.HelpURL = Nothing
         Me.btnTQ_UOM.Location = New System.Drawing.Point(9, 70)
         Me.btnTQ_UOM.Name = "btnTQ_UOM"
-        Me.btnTQ_UOM.Size = New System.Drawing.Size(50, D_LV_PPQ_QTY)
+        Me.btnTQ_UOM.Size = New System.Drawing.Size(50, 20)
         Me.btnTQ_UOM.TabIndex = 71
         Me.btnTQ_UOM.Text = "UOM"
         '
@@ -1186,33 +1186,33 @@ Partial Public Class frmStockCountQtyRecording
         Me.btnTQ_Grade.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular)
         Me.btnTQ_Grade.HelpCaption = Nothing
         Me.btnTQ_Grade.HelpURL = Nothing
-        Me.btnTQ_Grade.Location = New System.Drawing.Point(D_LV_ITEM_COLOR, 47)
+        Me.btnTQ_Grade.Location = New System.Drawing.Point(10, 47)
         Me.btnTQ_Grade.Name = "btnTQ_Grade"
-        Me.btnTQ_Grade.Size = New System.Drawing.Size(50, D_LV_PPQ_QTY)
+        Me.btnTQ_Grade.Size = New System.Drawing.Size(50, 20)
         Me.btnTQ_Grade.TabIndex = 69
         Me.btnTQ_Grade.Text = "Grade"
         '
         'txtTQ_Grade
         '
-        Me.txtTQ_Grade.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtTQ_Grade.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtTQ_Grade.EscCodeEnabled = False
         Me.txtTQ_Grade.HelpCaption = Nothing
         Me.txtTQ_Grade.HelpURL = Nothing
         Me.txtTQ_Grade.Location = New System.Drawing.Point(66, 47)
         Me.txtTQ_Grade.Name = "txtTQ_Grade"
-        Me.txtTQ_Grade.Size = New System.Drawing.Size(71, D_LV_SUPPLIER)
+        Me.txtTQ_Grade.Size = New System.Drawing.Size(71, 21)
         Me.txtTQ_Grade.TabIndex = 66
         Me.txtTQ_Grade.Tag_Validating = ""
         '
         'txtTQ_UOM
         '
-        Me.txtTQ_UOM.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtTQ_UOM.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtTQ_UOM.EscCodeEnabled = False
         Me.txtTQ_UOM.HelpCaption = Nothing
         Me.txtTQ_UOM.HelpURL = Nothing
         Me.txtTQ_UOM.Location = New System.Drawing.Point(66, 70)
         Me.txtTQ_UOM.Name = "txtTQ_UOM"
-        Me.txtTQ_UOM.Size = New System.Drawing.Size(71, D_LV_SUPPLIER)
+        Me.txtTQ_UOM.Size = New System.Drawing.Size(71, 21)
         Me.txtTQ_UOM.TabIndex = 67
         Me.txtTQ_UOM.Tag_Validating = ""
         '
@@ -1220,32 +1220,32 @@ Partial Public Class frmStockCountQtyRecording
         '
         Me.CsLabel2.HelpCaption = Nothing
         Me.CsLabel2.HelpURL = Nothing
-        Me.CsLabel2.Location = New System.Drawing.Point(D_LV_ITEM_WIDTH, 92)
+        Me.CsLabel2.Location = New System.Drawing.Point(16, 92)
         Me.CsLabel2.Name = "CsLabel2"
-        Me.CsLabel2.Size = New System.Drawing.Size(46, D_LV_PPQ_PACKING)
+        Me.CsLabel2.Size = New System.Drawing.Size(46, 19)
         Me.CsLabel2.Text = "Qty"
         '
         'txtTQ_Qty
         '
-        Me.txtTQ_Qty.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtTQ_Qty.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtTQ_Qty.EscCodeEnabled = False
         Me.txtTQ_Qty.HelpCaption = Nothing
         Me.txtTQ_Qty.HelpURL = Nothing
         Me.txtTQ_Qty.Location = New System.Drawing.Point(66, 92)
         Me.txtTQ_Qty.Name = "txtTQ_Qty"
-        Me.txtTQ_Qty.Size = New System.Drawing.Size(71, D_LV_SUPPLIER)
+        Me.txtTQ_Qty.Size = New System.Drawing.Size(71, 21)
         Me.txtTQ_Qty.TabIndex = 68
         Me.txtTQ_Qty.Tag_Validating = ""
         '
         'txtTQ_ItemNo
         '
-        Me.txtTQ_ItemNo.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtTQ_ItemNo.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtTQ_ItemNo.EscCodeEnabled = False
         Me.txtTQ_ItemNo.HelpCaption = Nothing
         Me.txtTQ_ItemNo.HelpURL = Nothing
         Me.txtTQ_ItemNo.Location = New System.Drawing.Point(66, 3)
         Me.txtTQ_ItemNo.Name = "txtTQ_ItemNo"
-        Me.txtTQ_ItemNo.Size = New System.Drawing.Size(164, D_LV_SUPPLIER)
+        Me.txtTQ_ItemNo.Size = New System.Drawing.Size(164, 21)
         Me.txtTQ_ItemNo.TabIndex = 65
         Me.txtTQ_ItemNo.Tag_Validating = ""
         '
@@ -1281,19 +1281,19 @@ Partial Public Class frmStockCountQtyRecording
         Me.CsLabel15.HelpURL = Nothing
         Me.CsLabel15.Location = New System.Drawing.Point(3, 187)
         Me.CsLabel15.Name = "CsLabel15"
-        Me.CsLabel15.Size = New System.Drawing.Size(59, D_LV_SUPPLIER)
+        Me.CsLabel15.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel15.Text = "C. Lot #"
         '
         'txtA1_CustomLotNo
         '
-        Me.txtA1_CustomLotNo.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtA1_CustomLotNo.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtA1_CustomLotNo.EscCodeEnabled = False
         Me.txtA1_CustomLotNo.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
         Me.txtA1_CustomLotNo.HelpCaption = Nothing
         Me.txtA1_CustomLotNo.HelpURL = Nothing
         Me.txtA1_CustomLotNo.Location = New System.Drawing.Point(68, 187)
         Me.txtA1_CustomLotNo.Name = "txtA1_CustomLotNo"
-        Me.txtA1_CustomLotNo.Size = New System.Drawing.Size(165, D_LV_PPQ_PACKING)
+        Me.txtA1_CustomLotNo.Size = New System.Drawing.Size(165, 19)
         Me.txtA1_CustomLotNo.TabIndex = 8
         Me.txtA1_CustomLotNo.Tag_Validating = ""
         '
@@ -1303,18 +1303,18 @@ Partial Public Class frmStockCountQtyRecording
         Me.CsLabel7.HelpURL = Nothing
         Me.CsLabel7.Location = New System.Drawing.Point(3, 166)
         Me.CsLabel7.Name = "CsLabel7"
-        Me.CsLabel7.Size = New System.Drawing.Size(59, D_LV_SUPPLIER)
+        Me.CsLabel7.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel7.Text = "Country"
         '
         'txtA1_CountryOrigin
         '
-        Me.txtA1_CountryOrigin.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtA1_CountryOrigin.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtA1_CountryOrigin.EscCodeEnabled = False
         Me.txtA1_CountryOrigin.HelpCaption = Nothing
         Me.txtA1_CountryOrigin.HelpURL = Nothing
         Me.txtA1_CountryOrigin.Location = New System.Drawing.Point(68, 164)
         Me.txtA1_CountryOrigin.Name = "txtA1_CountryOrigin"
-        Me.txtA1_CountryOrigin.Size = New System.Drawing.Size(165, D_LV_SUPPLIER)
+        Me.txtA1_CountryOrigin.Size = New System.Drawing.Size(165, 21)
         Me.txtA1_CountryOrigin.TabIndex = 7
         Me.txtA1_CountryOrigin.Tag_Validating = ""
         '
@@ -1324,18 +1324,18 @@ Partial Public Class frmStockCountQtyRecording
         Me.CsLabel6.HelpURL = Nothing
         Me.CsLabel6.Location = New System.Drawing.Point(3, 142)
         Me.CsLabel6.Name = "CsLabel6"
-        Me.CsLabel6.Size = New System.Drawing.Size(59, D_LV_SUPPLIER)
+        Me.CsLabel6.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel6.Text = "Class"
         '
         'txtA1_ItemSize
         '
-        Me.txtA1_ItemSize.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtA1_ItemSize.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtA1_ItemSize.EscCodeEnabled = False
         Me.txtA1_ItemSize.HelpCaption = Nothing
         Me.txtA1_ItemSize.HelpURL = Nothing
         Me.txtA1_ItemSize.Location = New System.Drawing.Point(68, 95)
         Me.txtA1_ItemSize.Name = "txtA1_ItemSize"
-        Me.txtA1_ItemSize.Size = New System.Drawing.Size(165, D_LV_SUPPLIER)
+        Me.txtA1_ItemSize.Size = New System.Drawing.Size(165, 21)
         Me.txtA1_ItemSize.TabIndex = 4
         Me.txtA1_ItemSize.Tag_Validating = ""
         '
@@ -1345,18 +1345,18 @@ Partial Public Class frmStockCountQtyRecording
         Me.CsLabel8.HelpURL = Nothing
         Me.CsLabel8.Location = New System.Drawing.Point(3, 119)
         Me.CsLabel8.Name = "CsLabel8"
-        Me.CsLabel8.Size = New System.Drawing.Size(59, D_LV_SUPPLIER)
+        Me.CsLabel8.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel8.Text = "Color"
         '
         'txtA1_ItemColor
         '
-        Me.txtA1_ItemColor.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtA1_ItemColor.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtA1_ItemColor.EscCodeEnabled = False
         Me.txtA1_ItemColor.HelpCaption = Nothing
         Me.txtA1_ItemColor.HelpURL = Nothing
         Me.txtA1_ItemColor.Location = New System.Drawing.Point(68, 118)
         Me.txtA1_ItemColor.Name = "txtA1_ItemColor"
-        Me.txtA1_ItemColor.Size = New System.Drawing.Size(165, D_LV_SUPPLIER)
+        Me.txtA1_ItemColor.Size = New System.Drawing.Size(165, 21)
         Me.txtA1_ItemColor.TabIndex = 5
         Me.txtA1_ItemColor.Tag_Validating = ""
         '
@@ -1366,18 +1366,18 @@ Partial Public Class frmStockCountQtyRecording
         Me.CsLabel9.HelpURL = Nothing
         Me.CsLabel9.Location = New System.Drawing.Point(3, 96)
         Me.CsLabel9.Name = "CsLabel9"
-        Me.CsLabel9.Size = New System.Drawing.Size(59, D_LV_SUPPLIER)
+        Me.CsLabel9.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel9.Text = "Size"
         '
         'txtA1_ItemClass
         '
-        Me.txtA1_ItemClass.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtA1_ItemClass.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtA1_ItemClass.EscCodeEnabled = False
         Me.txtA1_ItemClass.HelpCaption = Nothing
         Me.txtA1_ItemClass.HelpURL = Nothing
         Me.txtA1_ItemClass.Location = New System.Drawing.Point(68, 141)
         Me.txtA1_ItemClass.Name = "txtA1_ItemClass"
-        Me.txtA1_ItemClass.Size = New System.Drawing.Size(165, D_LV_SUPPLIER)
+        Me.txtA1_ItemClass.Size = New System.Drawing.Size(165, 21)
         Me.txtA1_ItemClass.TabIndex = 6
         Me.txtA1_ItemClass.Tag_Validating = ""
         '
@@ -1387,12 +1387,12 @@ Partial Public Class frmStockCountQtyRecording
         Me.CsLabel10.HelpURL = Nothing
         Me.CsLabel10.Location = New System.Drawing.Point(3, 73)
         Me.CsLabel10.Name = "CsLabel10"
-        Me.CsLabel10.Size = New System.Drawing.Size(59, D_LV_SUPPLIER)
+        Me.CsLabel10.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel10.Text = "Mfg Date"
         '
         'txtA1_MfgDate
         '
-        Me.txtA1_MfgDate.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtA1_MfgDate.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtA1_MfgDate.DateFormat = ""
         Me.txtA1_MfgDate.DateValue = New Date(1900, 1, 1, 0, 0, 0, 0)
         Me.txtA1_MfgDate.EnforceValidDate = True
@@ -1401,7 +1401,7 @@ Partial Public Class frmStockCountQtyRecording
         Me.txtA1_MfgDate.HelpURL = Nothing
         Me.txtA1_MfgDate.Location = New System.Drawing.Point(68, 72)
         Me.txtA1_MfgDate.Name = "txtA1_MfgDate"
-        Me.txtA1_MfgDate.Size = New System.Drawing.Size(165, D_LV_SUPPLIER)
+        Me.txtA1_MfgDate.Size = New System.Drawing.Size(165, 21)
         Me.txtA1_MfgDate.TabIndex = 3
         Me.txtA1_MfgDate.Tag_Validating = ""
         Me.txtA1_MfgDate.Text = "01/01/1900"
@@ -1412,12 +1412,12 @@ Partial Public Class frmStockCountQtyRecording
         Me.CsLabel11.HelpURL = Nothing
         Me.CsLabel11.Location = New System.Drawing.Point(3, 50)
         Me.CsLabel11.Name = "CsLabel11"
-        Me.CsLabel11.Size = New System.Drawing.Size(59, D_LV_SUPPLIER)
+        Me.CsLabel11.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel11.Text = "Exp Date"
         '
         'txtA1_ExpiryDate
         '
-        Me.txtA1_ExpiryDate.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtA1_ExpiryDate.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtA1_ExpiryDate.DateFormat = ""
         Me.txtA1_ExpiryDate.DateValue = New Date(1900, 1, 1, 0, 0, 0, 0)
         Me.txtA1_ExpiryDate.EnforceValidDate = True
@@ -1426,7 +1426,7 @@ Partial Public Class frmStockCountQtyRecording
         Me.txtA1_ExpiryDate.HelpURL = Nothing
         Me.txtA1_ExpiryDate.Location = New System.Drawing.Point(68, 49)
         Me.txtA1_ExpiryDate.Name = "txtA1_ExpiryDate"
-        Me.txtA1_ExpiryDate.Size = New System.Drawing.Size(165, D_LV_SUPPLIER)
+        Me.txtA1_ExpiryDate.Size = New System.Drawing.Size(165, 21)
         Me.txtA1_ExpiryDate.TabIndex = 2
         Me.txtA1_ExpiryDate.Tag_Validating = ""
         Me.txtA1_ExpiryDate.Text = "01/01/1900"
@@ -1435,20 +1435,20 @@ Partial Public Class frmStockCountQtyRecording
         '
         Me.CsLabel12.HelpCaption = Nothing
         Me.CsLabel12.HelpURL = Nothing
-        Me.CsLabel12.Location = New System.Drawing.Point(3, D_LV_UDF5)
+        Me.CsLabel12.Location = New System.Drawing.Point(3, 27)
         Me.CsLabel12.Name = "CsLabel12"
-        Me.CsLabel12.Size = New System.Drawing.Size(59, D_LV_SUPPLIER)
+        Me.CsLabel12.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel12.Text = "Lot #"
         '
         'txtA1_LotNo
         '
-        Me.txtA1_LotNo.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtA1_LotNo.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtA1_LotNo.EscCodeEnabled = False
         Me.txtA1_LotNo.HelpCaption = Nothing
         Me.txtA1_LotNo.HelpURL = Nothing
-        Me.txtA1_LotNo.Location = New System.Drawing.Point(68, D_LV_UDF4)
+        Me.txtA1_LotNo.Location = New System.Drawing.Point(68, 26)
         Me.txtA1_LotNo.Name = "txtA1_LotNo"
-        Me.txtA1_LotNo.Size = New System.Drawing.Size(165, D_LV_SUPPLIER)
+        Me.txtA1_LotNo.Size = New System.Drawing.Size(165, 21)
         Me.txtA1_LotNo.TabIndex = 1
         Me.txtA1_LotNo.Tag_Validating = ""
         '
@@ -1458,18 +1458,18 @@ Partial Public Class frmStockCountQtyRecording
         Me.CsLabel13.HelpURL = Nothing
         Me.CsLabel13.Location = New System.Drawing.Point(3, 4)
         Me.CsLabel13.Name = "CsLabel13"
-        Me.CsLabel13.Size = New System.Drawing.Size(59, D_LV_SUPPLIER)
+        Me.CsLabel13.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel13.Text = "Batch #"
         '
         'txtA1_BatchNo
         '
-        Me.txtA1_BatchNo.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtA1_BatchNo.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtA1_BatchNo.EscCodeEnabled = False
         Me.txtA1_BatchNo.HelpCaption = Nothing
         Me.txtA1_BatchNo.HelpURL = Nothing
         Me.txtA1_BatchNo.Location = New System.Drawing.Point(68, 3)
         Me.txtA1_BatchNo.Name = "txtA1_BatchNo"
-        Me.txtA1_BatchNo.Size = New System.Drawing.Size(165, D_LV_SUPPLIER)
+        Me.txtA1_BatchNo.Size = New System.Drawing.Size(165, 21)
         Me.txtA1_BatchNo.TabIndex = 0
         Me.txtA1_BatchNo.Tag_Validating = ""
         '
@@ -1510,18 +1510,18 @@ Partial Public Class frmStockCountQtyRecording
         Me.CsLabel38.HelpURL = Nothing
         Me.CsLabel38.Location = New System.Drawing.Point(3, 189)
         Me.CsLabel38.Name = "CsLabel38"
-        Me.CsLabel38.Size = New System.Drawing.Size(59, D_LV_SUPPLIER)
+        Me.CsLabel38.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel38.Text = "Owner"
         '
         'txtA2_Owner
         '
-        Me.txtA2_Owner.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtA2_Owner.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtA2_Owner.EscCodeEnabled = False
         Me.txtA2_Owner.HelpCaption = Nothing
         Me.txtA2_Owner.HelpURL = Nothing
         Me.txtA2_Owner.Location = New System.Drawing.Point(68, 187)
         Me.txtA2_Owner.Name = "txtA2_Owner"
-        Me.txtA2_Owner.Size = New System.Drawing.Size(157, D_LV_SUPPLIER)
+        Me.txtA2_Owner.Size = New System.Drawing.Size(157, 21)
         Me.txtA2_Owner.TabIndex = 31
         Me.txtA2_Owner.Tag_Validating = ""
         '
@@ -1531,18 +1531,18 @@ Partial Public Class frmStockCountQtyRecording
         Me.CsLabel14.HelpURL = Nothing
         Me.CsLabel14.Location = New System.Drawing.Point(3, 165)
         Me.CsLabel14.Name = "CsLabel14"
-        Me.CsLabel14.Size = New System.Drawing.Size(59, D_LV_SUPPLIER)
+        Me.CsLabel14.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel14.Text = "Supplier"
         '
         'txtA2_Supplier
         '
-        Me.txtA2_Supplier.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtA2_Supplier.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtA2_Supplier.EscCodeEnabled = False
         Me.txtA2_Supplier.HelpCaption = Nothing
         Me.txtA2_Supplier.HelpURL = Nothing
         Me.txtA2_Supplier.Location = New System.Drawing.Point(68, 164)
         Me.txtA2_Supplier.Name = "txtA2_Supplier"
-        Me.txtA2_Supplier.Size = New System.Drawing.Size(157, D_LV_SUPPLIER)
+        Me.txtA2_Supplier.Size = New System.Drawing.Size(157, 21)
         Me.txtA2_Supplier.TabIndex = 30
         Me.txtA2_Supplier.Tag_Validating = ""
         '
@@ -1552,7 +1552,7 @@ Partial Public Class frmStockCountQtyRecording
         Me.CsLabel23.HelpURL = Nothing
         Me.CsLabel23.Location = New System.Drawing.Point(209, 4)
         Me.CsLabel23.Name = "CsLabel23"
-        Me.CsLabel23.Size = New System.Drawing.Size(D_LV_UDF4, D_LV_SUPPLIER)
+        Me.CsLabel23.Size = New System.Drawing.Size(26, 21)
         Me.CsLabel23.Text = "kg"
         '
         'CsLabel33
@@ -1561,7 +1561,7 @@ Partial Public Class frmStockCountQtyRecording
         Me.CsLabel33.HelpURL = Nothing
         Me.CsLabel33.Location = New System.Drawing.Point(209, 96)
         Me.CsLabel33.Name = "CsLabel33"
-        Me.CsLabel33.Size = New System.Drawing.Size(D_LV_UDF4, D_LV_SUPPLIER)
+        Me.CsLabel33.Size = New System.Drawing.Size(26, 21)
         Me.CsLabel33.Text = "kg"
         '
         'CsLabel32
@@ -1570,7 +1570,7 @@ Partial Public Class frmStockCountQtyRecording
         Me.CsLabel32.HelpURL = Nothing
         Me.CsLabel32.Location = New System.Drawing.Point(209, 74)
         Me.CsLabel32.Name = "CsLabel32"
-        Me.CsLabel32.Size = New System.Drawing.Size(D_LV_UDF4, D_LV_SUPPLIER)
+        Me.CsLabel32.Size = New System.Drawing.Size(26, 21)
         Me.CsLabel32.Text = "mm"
         '
         'CsLabel31
@@ -1579,16 +1579,16 @@ Partial Public Class frmStockCountQtyRecording
         Me.CsLabel31.HelpURL = Nothing
         Me.CsLabel31.Location = New System.Drawing.Point(209, 50)
         Me.CsLabel31.Name = "CsLabel31"
-        Me.CsLabel31.Size = New System.Drawing.Size(D_LV_UDF4, D_LV_SUPPLIER)
+        Me.CsLabel31.Size = New System.Drawing.Size(26, 21)
         Me.CsLabel31.Text = "mm"
         '
         'CsLabel30
         '
         Me.CsLabel30.HelpCaption = Nothing
         Me.CsLabel30.HelpURL = Nothing
-        Me.CsLabel30.Location = New System.Drawing.Point(209, D_LV_UDF5)
+        Me.CsLabel30.Location = New System.Drawing.Point(209, 27)
         Me.CsLabel30.Name = "CsLabel30"
-        Me.CsLabel30.Size = New System.Drawing.Size(D_LV_UDF4, D_LV_SUPPLIER)
+        Me.CsLabel30.Size = New System.Drawing.Size(26, 21)
         Me.CsLabel30.Text = "mm"
         '
         'CsLabel21
@@ -1597,14 +1597,14 @@ Partial Public Class frmStockCountQtyRecording
         Me.CsLabel21.HelpURL = Nothing
         Me.CsLabel21.Location = New System.Drawing.Point(3, 4)
         Me.CsLabel21.Name = "CsLabel21"
-        Me.CsLabel21.Size = New System.Drawing.Size(59, D_LV_SUPPLIER)
+        Me.CsLabel21.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel21.Text = "Catch Wt"
         '
         'txtA2_CatchWeight
         '
         Me.txtA2_CatchWeight.AllowNegative = False
         Me.txtA2_CatchWeight.AllowSpace = False
-        Me.txtA2_CatchWeight.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtA2_CatchWeight.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtA2_CatchWeight.ClearIfInvalid = True
         Me.txtA2_CatchWeight.EscCodeEnabled = False
         Me.txtA2_CatchWeight.HelpCaption = Nothing
@@ -1614,8 +1614,8 @@ Partial Public Class frmStockCountQtyRecording
         Me.txtA2_CatchWeight.ShowInvalidNumbersInRed = True
         Me.txtA2_CatchWeight.ShowInvalidNumericErrorMessage = True
         Me.txtA2_CatchWeight.ShowNegativeNumbersInRead = True
-        Me.txtA2_CatchWeight.Size = New System.Drawing.Size(127, D_LV_SUPPLIER)
-        Me.txtA2_CatchWeight.TabIndex = D_LV_OWNER
+        Me.txtA2_CatchWeight.Size = New System.Drawing.Size(127, 21)
+        Me.txtA2_CatchWeight.TabIndex = 22
         Me.txtA2_CatchWeight.Tag_Validating = ""
         '
         'CsLabel24
@@ -1624,14 +1624,14 @@ Partial Public Class frmStockCountQtyRecording
         Me.CsLabel24.HelpURL = Nothing
         Me.CsLabel24.Location = New System.Drawing.Point(3, 142)
         Me.CsLabel24.Name = "CsLabel24"
-        Me.CsLabel24.Size = New System.Drawing.Size(59, D_LV_SUPPLIER)
+        Me.CsLabel24.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel24.Text = "PPQ Qty"
         '
         'txtA2_PPQQty
         '
         Me.txtA2_PPQQty.AllowNegative = False
         Me.txtA2_PPQQty.AllowSpace = False
-        Me.txtA2_PPQQty.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtA2_PPQQty.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtA2_PPQQty.ClearIfInvalid = True
         Me.txtA2_PPQQty.EscCodeEnabled = False
         Me.txtA2_PPQQty.HelpCaption = Nothing
@@ -1641,7 +1641,7 @@ Partial Public Class frmStockCountQtyRecording
         Me.txtA2_PPQQty.ShowInvalidNumbersInRed = True
         Me.txtA2_PPQQty.ShowInvalidNumericErrorMessage = True
         Me.txtA2_PPQQty.ShowNegativeNumbersInRead = True
-        Me.txtA2_PPQQty.Size = New System.Drawing.Size(157, D_LV_SUPPLIER)
+        Me.txtA2_PPQQty.Size = New System.Drawing.Size(157, 21)
         Me.txtA2_PPQQty.TabIndex = 29
         Me.txtA2_PPQQty.Tag_Validating = ""
         '
@@ -1651,19 +1651,19 @@ Partial Public Class frmStockCountQtyRecording
         Me.CsLabel25.HelpURL = Nothing
         Me.CsLabel25.Location = New System.Drawing.Point(3, 119)
         Me.CsLabel25.Name = "CsLabel25"
-        Me.CsLabel25.Size = New System.Drawing.Size(59, D_LV_SUPPLIER)
+        Me.CsLabel25.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel25.Text = "PPQ Pkg"
         '
         'txtA2_PPQPacking
         '
-        Me.txtA2_PPQPacking.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtA2_PPQPacking.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtA2_PPQPacking.EscCodeEnabled = False
         Me.txtA2_PPQPacking.HelpCaption = Nothing
         Me.txtA2_PPQPacking.HelpURL = Nothing
         Me.txtA2_PPQPacking.Location = New System.Drawing.Point(68, 118)
         Me.txtA2_PPQPacking.Name = "txtA2_PPQPacking"
-        Me.txtA2_PPQPacking.Size = New System.Drawing.Size(157, D_LV_SUPPLIER)
-        Me.txtA2_PPQPacking.TabIndex = D_LV_RECORD_NO
+        Me.txtA2_PPQPacking.Size = New System.Drawing.Size(157, 21)
+        Me.txtA2_PPQPacking.TabIndex = 28
         Me.txtA2_PPQPacking.Tag_Validating = ""
         '
         'CsLabel26
@@ -1672,14 +1672,14 @@ Partial Public Class frmStockCountQtyRecording
         Me.CsLabel26.HelpURL = Nothing
         Me.CsLabel26.Location = New System.Drawing.Point(3, 96)
         Me.CsLabel26.Name = "CsLabel26"
-        Me.CsLabel26.Size = New System.Drawing.Size(59, D_LV_SUPPLIER)
+        Me.CsLabel26.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel26.Text = "Weight"
         '
         'txtA2_ItemWeight
         '
         Me.txtA2_ItemWeight.AllowNegative = False
         Me.txtA2_ItemWeight.AllowSpace = False
-        Me.txtA2_ItemWeight.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtA2_ItemWeight.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtA2_ItemWeight.ClearIfInvalid = True
         Me.txtA2_ItemWeight.EscCodeEnabled = False
         Me.txtA2_ItemWeight.HelpCaption = Nothing
@@ -1689,8 +1689,8 @@ Partial Public Class frmStockCountQtyRecording
         Me.txtA2_ItemWeight.ShowInvalidNumbersInRed = True
         Me.txtA2_ItemWeight.ShowInvalidNumericErrorMessage = True
         Me.txtA2_ItemWeight.ShowNegativeNumbersInRead = True
-        Me.txtA2_ItemWeight.Size = New System.Drawing.Size(127, D_LV_SUPPLIER)
-        Me.txtA2_ItemWeight.TabIndex = D_LV_UDF5
+        Me.txtA2_ItemWeight.Size = New System.Drawing.Size(127, 21)
+        Me.txtA2_ItemWeight.TabIndex = 27
         Me.txtA2_ItemWeight.Tag_Validating = ""
         '
         'CsLabel27
@@ -1699,14 +1699,14 @@ Partial Public Class frmStockCountQtyRecording
         Me.CsLabel27.HelpURL = Nothing
         Me.CsLabel27.Location = New System.Drawing.Point(3, 73)
         Me.CsLabel27.Name = "CsLabel27"
-        Me.CsLabel27.Size = New System.Drawing.Size(59, D_LV_SUPPLIER)
+        Me.CsLabel27.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel27.Text = "Depth"
         '
         'txtA2_ItemDepth
         '
         Me.txtA2_ItemDepth.AllowNegative = False
         Me.txtA2_ItemDepth.AllowSpace = False
-        Me.txtA2_ItemDepth.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtA2_ItemDepth.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtA2_ItemDepth.ClearIfInvalid = True
         Me.txtA2_ItemDepth.EscCodeEnabled = False
         Me.txtA2_ItemDepth.HelpCaption = Nothing
@@ -1716,8 +1716,8 @@ Partial Public Class frmStockCountQtyRecording
         Me.txtA2_ItemDepth.ShowInvalidNumbersInRed = True
         Me.txtA2_ItemDepth.ShowInvalidNumericErrorMessage = True
         Me.txtA2_ItemDepth.ShowNegativeNumbersInRead = True
-        Me.txtA2_ItemDepth.Size = New System.Drawing.Size(127, D_LV_SUPPLIER)
-        Me.txtA2_ItemDepth.TabIndex = D_LV_UDF4
+        Me.txtA2_ItemDepth.Size = New System.Drawing.Size(127, 21)
+        Me.txtA2_ItemDepth.TabIndex = 26
         Me.txtA2_ItemDepth.Tag_Validating = ""
         '
         'CsLabel28
@@ -1726,14 +1726,14 @@ Partial Public Class frmStockCountQtyRecording
         Me.CsLabel28.HelpURL = Nothing
         Me.CsLabel28.Location = New System.Drawing.Point(3, 50)
         Me.CsLabel28.Name = "CsLabel28"
-        Me.CsLabel28.Size = New System.Drawing.Size(59, D_LV_SUPPLIER)
+        Me.CsLabel28.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel28.Text = "Width"
         '
         'txtA2_ItemWidth
         '
         Me.txtA2_ItemWidth.AllowNegative = False
         Me.txtA2_ItemWidth.AllowSpace = False
-        Me.txtA2_ItemWidth.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtA2_ItemWidth.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtA2_ItemWidth.ClearIfInvalid = True
         Me.txtA2_ItemWidth.EscCodeEnabled = False
         Me.txtA2_ItemWidth.HelpCaption = Nothing
@@ -1743,35 +1743,35 @@ Partial Public Class frmStockCountQtyRecording
         Me.txtA2_ItemWidth.ShowInvalidNumbersInRed = True
         Me.txtA2_ItemWidth.ShowInvalidNumericErrorMessage = True
         Me.txtA2_ItemWidth.ShowNegativeNumbersInRead = True
-        Me.txtA2_ItemWidth.Size = New System.Drawing.Size(127, D_LV_SUPPLIER)
-        Me.txtA2_ItemWidth.TabIndex = D_LV_UDF3
+        Me.txtA2_ItemWidth.Size = New System.Drawing.Size(127, 21)
+        Me.txtA2_ItemWidth.TabIndex = 25
         Me.txtA2_ItemWidth.Tag_Validating = ""
         '
         'CsLabel29
         '
         Me.CsLabel29.HelpCaption = Nothing
         Me.CsLabel29.HelpURL = Nothing
-        Me.CsLabel29.Location = New System.Drawing.Point(3, D_LV_UDF5)
+        Me.CsLabel29.Location = New System.Drawing.Point(3, 27)
         Me.CsLabel29.Name = "CsLabel29"
-        Me.CsLabel29.Size = New System.Drawing.Size(59, D_LV_SUPPLIER)
+        Me.CsLabel29.Size = New System.Drawing.Size(59, 21)
         Me.CsLabel29.Text = "Height"
         '
         'txtA2_ItemHeight
         '
         Me.txtA2_ItemHeight.AllowNegative = False
         Me.txtA2_ItemHeight.AllowSpace = False
-        Me.txtA2_ItemHeight.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtA2_ItemHeight.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtA2_ItemHeight.ClearIfInvalid = True
         Me.txtA2_ItemHeight.EscCodeEnabled = False
         Me.txtA2_ItemHeight.HelpCaption = Nothing
         Me.txtA2_ItemHeight.HelpURL = Nothing
-        Me.txtA2_ItemHeight.Location = New System.Drawing.Point(68, D_LV_UDF4)
+        Me.txtA2_ItemHeight.Location = New System.Drawing.Point(68, 26)
         Me.txtA2_ItemHeight.Name = "txtA2_ItemHeight"
         Me.txtA2_ItemHeight.ShowInvalidNumbersInRed = True
         Me.txtA2_ItemHeight.ShowInvalidNumericErrorMessage = True
         Me.txtA2_ItemHeight.ShowNegativeNumbersInRead = True
-        Me.txtA2_ItemHeight.Size = New System.Drawing.Size(127, D_LV_SUPPLIER)
-        Me.txtA2_ItemHeight.TabIndex = D_LV_UDF2
+        Me.txtA2_ItemHeight.Size = New System.Drawing.Size(127, 21)
+        Me.txtA2_ItemHeight.TabIndex = 24
         Me.txtA2_ItemHeight.Tag_Validating = ""
         '
         'tabAttr3
@@ -1805,67 +1805,67 @@ Partial Public Class frmStockCountQtyRecording
         Me.chkA3_KeepValues.CheckState = System.Windows.Forms.CheckState.Checked
         Me.chkA3_KeepValues.Location = New System.Drawing.Point(127, 223)
         Me.chkA3_KeepValues.Name = "chkA3_KeepValues"
-        Me.chkA3_KeepValues.Size = New System.Drawing.Size(98, D_LV_PPQ_QTY)
+        Me.chkA3_KeepValues.Size = New System.Drawing.Size(98, 20)
         Me.chkA3_KeepValues.TabIndex = 142
         Me.chkA3_KeepValues.Text = "Keep Values"
         '
         'txtA3_UDF5
         '
-        Me.txtA3_UDF5.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtA3_UDF5.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtA3_UDF5.EscCodeEnabled = False
         Me.txtA3_UDF5.HelpCaption = Nothing
         Me.txtA3_UDF5.HelpURL = Nothing
         Me.txtA3_UDF5.Location = New System.Drawing.Point(7, 176)
         Me.txtA3_UDF5.Name = "txtA3_UDF5"
-        Me.txtA3_UDF5.Size = New System.Drawing.Size(218, D_LV_SUPPLIER)
+        Me.txtA3_UDF5.Size = New System.Drawing.Size(218, 21)
         Me.txtA3_UDF5.TabIndex = 141
         Me.txtA3_UDF5.Tag_Validating = ""
         '
         'txtA3_UDF4
         '
-        Me.txtA3_UDF4.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtA3_UDF4.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtA3_UDF4.EscCodeEnabled = False
         Me.txtA3_UDF4.HelpCaption = Nothing
         Me.txtA3_UDF4.HelpURL = Nothing
         Me.txtA3_UDF4.Location = New System.Drawing.Point(7, 136)
         Me.txtA3_UDF4.Name = "txtA3_UDF4"
-        Me.txtA3_UDF4.Size = New System.Drawing.Size(218, D_LV_SUPPLIER)
+        Me.txtA3_UDF4.Size = New System.Drawing.Size(218, 21)
         Me.txtA3_UDF4.TabIndex = 140
         Me.txtA3_UDF4.Tag_Validating = ""
         '
         'txtA3_UDF3
         '
-        Me.txtA3_UDF3.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtA3_UDF3.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtA3_UDF3.EscCodeEnabled = False
         Me.txtA3_UDF3.HelpCaption = Nothing
         Me.txtA3_UDF3.HelpURL = Nothing
         Me.txtA3_UDF3.Location = New System.Drawing.Point(7, 96)
         Me.txtA3_UDF3.Name = "txtA3_UDF3"
-        Me.txtA3_UDF3.Size = New System.Drawing.Size(218, D_LV_SUPPLIER)
+        Me.txtA3_UDF3.Size = New System.Drawing.Size(218, 21)
         Me.txtA3_UDF3.TabIndex = 139
         Me.txtA3_UDF3.Tag_Validating = ""
         '
         'txtA3_UDF2
         '
-        Me.txtA3_UDF2.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtA3_UDF2.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtA3_UDF2.EscCodeEnabled = False
         Me.txtA3_UDF2.HelpCaption = Nothing
         Me.txtA3_UDF2.HelpURL = Nothing
         Me.txtA3_UDF2.Location = New System.Drawing.Point(7, 56)
         Me.txtA3_UDF2.Name = "txtA3_UDF2"
-        Me.txtA3_UDF2.Size = New System.Drawing.Size(218, D_LV_SUPPLIER)
+        Me.txtA3_UDF2.Size = New System.Drawing.Size(218, 21)
         Me.txtA3_UDF2.TabIndex = 138
         Me.txtA3_UDF2.Tag_Validating = ""
         '
         'txtA3_UDF1
         '
-        Me.txtA3_UDF1.Anchor = CType(D_LV_CUSTOM_LOT_NO, System.Windows.Forms.AnchorStyles)
+        Me.txtA3_UDF1.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.txtA3_UDF1.EscCodeEnabled = False
         Me.txtA3_UDF1.HelpCaption = Nothing
         Me.txtA3_UDF1.HelpURL = Nothing
-        Me.txtA3_UDF1.Location = New System.Drawing.Point(7, D_LV_ITEM_WIDTH)
+        Me.txtA3_UDF1.Location = New System.Drawing.Point(7, 16)
         Me.txtA3_UDF1.Name = "txtA3_UDF1"
-        Me.txtA3_UDF1.Size = New System.Drawing.Size(218, D_LV_SUPPLIER)
+        Me.txtA3_UDF1.Size = New System.Drawing.Size(218, 21)
         Me.txtA3_UDF1.TabIndex = 137
         Me.txtA3_UDF1.Tag_Validating = ""
         '
@@ -1875,7 +1875,7 @@ Partial Public Class frmStockCountQtyRecording
         Me.lblA3_UDF1.HelpURL = Nothing
         Me.lblA3_UDF1.Location = New System.Drawing.Point(7, 1)
         Me.lblA3_UDF1.Name = "lblA3_UDF1"
-        Me.lblA3_UDF1.Size = New System.Drawing.Size(40, D_LV_SUPPLIER)
+        Me.lblA3_UDF1.Size = New System.Drawing.Size(40, 21)
         Me.lblA3_UDF1.Text = "UDF1"
         '
         'lblA3_UDF2
@@ -1884,7 +1884,7 @@ Partial Public Class frmStockCountQtyRecording
         Me.lblA3_UDF2.HelpURL = Nothing
         Me.lblA3_UDF2.Location = New System.Drawing.Point(7, 41)
         Me.lblA3_UDF2.Name = "lblA3_UDF2"
-        Me.lblA3_UDF2.Size = New System.Drawing.Size(40, D_LV_SUPPLIER)
+        Me.lblA3_UDF2.Size = New System.Drawing.Size(40, 21)
         Me.lblA3_UDF2.Text = "UDF2"
         '
         'lblA3_UDF3
@@ -1893,7 +1893,7 @@ Partial Public Class frmStockCountQtyRecording
         Me.lblA3_UDF3.HelpURL = Nothing
         Me.lblA3_UDF3.Location = New System.Drawing.Point(7, 81)
         Me.lblA3_UDF3.Name = "lblA3_UDF3"
-        Me.lblA3_UDF3.Size = New System.Drawing.Size(40, D_LV_SUPPLIER)
+        Me.lblA3_UDF3.Size = New System.Drawing.Size(40, 21)
         Me.lblA3_UDF3.Text = "UDF3"
         '
         'lblA3_UDF4
@@ -1902,7 +1902,7 @@ Partial Public Class frmStockCountQtyRecording
         Me.lblA3_UDF4.HelpURL = Nothing
         Me.lblA3_UDF4.Location = New System.Drawing.Point(7, 121)
         Me.lblA3_UDF4.Name = "lblA3_UDF4"
-        Me.lblA3_UDF4.Size = New System.Drawing.Size(40, D_LV_SUPPLIER)
+        Me.lblA3_UDF4.Size = New System.Drawing.Size(40, 21)
         Me.lblA3_UDF4.Text = "UDF4"
         '
         'lblA3_UDF5
@@ -1911,7 +1911,7 @@ Partial Public Class frmStockCountQtyRecording
         Me.lblA3_UDF5.HelpURL = Nothing
         Me.lblA3_UDF5.Location = New System.Drawing.Point(7, 161)
         Me.lblA3_UDF5.Name = "lblA3_UDF5"
-        Me.lblA3_UDF5.Size = New System.Drawing.Size(40, D_LV_SUPPLIER)
+        Me.lblA3_UDF5.Size = New System.Drawing.Size(40, 21)
         Me.lblA3_UDF5.Text = "UDF5"
         '
         'lblA3_UDF1_Description
@@ -1920,7 +1920,7 @@ Partial Public Class frmStockCountQtyRecording
         Me.lblA3_UDF1_Description.HelpURL = Nothing
         Me.lblA3_UDF1_Description.Location = New System.Drawing.Point(45, 1)
         Me.lblA3_UDF1_Description.Name = "lblA3_UDF1_Description"
-        Me.lblA3_UDF1_Description.Size = New System.Drawing.Size(188, D_LV_SUPPLIER)
+        Me.lblA3_UDF1_Description.Size = New System.Drawing.Size(188, 21)
         Me.lblA3_UDF1_Description.Text = "UDF1 Description"
         Me.lblA3_UDF1_Description.Visible = False
         '
@@ -1930,7 +1930,7 @@ Partial Public Class frmStockCountQtyRecording
         Me.lblA3_UDF2_Description.HelpURL = Nothing
         Me.lblA3_UDF2_Description.Location = New System.Drawing.Point(45, 41)
         Me.lblA3_UDF2_Description.Name = "lblA3_UDF2_Description"
-        Me.lblA3_UDF2_Description.Size = New System.Drawing.Size(188, D_LV_SUPPLIER)
+        Me.lblA3_UDF2_Description.Size = New System.Drawing.Size(188, 21)
         Me.lblA3_UDF2_Description.Text = "UDF2 Description"
         Me.lblA3_UDF2_Description.Visible = False
         '
@@ -1940,7 +1940,7 @@ Partial Public Class frmStockCountQtyRecording
         Me.lblA3_UDF3_Description.HelpURL = Nothing
         Me.lblA3_UDF3_Description.Location = New System.Drawing.Point(45, 81)
         Me.lblA3_UDF3_Description.Name = "lblA3_UDF3_Description"
-        Me.lblA3_UDF3_Description.Size = New System.Drawing.Size(188, D_LV_SUPPLIER)
+        Me.lblA3_UDF3_Description.Size = New System.Drawing.Size(188, 21)
         Me.lblA3_UDF3_Description.Text = "UDF3 Description"
         Me.lblA3_UDF3_Description.Visible = False
         '
@@ -1950,7 +1950,7 @@ Partial Public Class frmStockCountQtyRecording
         Me.lblA3_UDF4_Description.HelpURL = Nothing
         Me.lblA3_UDF4_Description.Location = New System.Drawing.Point(45, 121)
         Me.lblA3_UDF4_Description.Name = "lblA3_UDF4_Description"
-        Me.lblA3_UDF4_Description.Size = New System.Drawing.Size(188, D_LV_SUPPLIER)
+        Me.lblA3_UDF4_Description.Size = New System.Drawing.Size(188, 21)
         Me.lblA3_UDF4_Description.Text = "UDF4 Description"
         Me.lblA3_UDF4_Description.Visible = False
         '
@@ -1960,7 +1960,7 @@ Partial Public Class frmStockCountQtyRecording
         Me.lblA3_UDF5_Description.HelpURL = Nothing
         Me.lblA3_UDF5_Description.Location = New System.Drawing.Point(45, 161)
         Me.lblA3_UDF5_Description.Name = "lblA3_UDF5_Description"
-        Me.lblA3_UDF5_Description.Size = New System.Drawing.Size(188, D_LV_SUPPLIER)
+        Me.lblA3_UDF5_Description.Size = New System.Drawing.Size(188, 21)
         Me.lblA3_UDF5_Description.Text = "UDF5 Description"
         Me.lblA3_UDF5_Description.Visible = False
         '
@@ -1982,13 +1982,13 @@ Partial Public Class frmStockCountQtyRecording
         Me.chkA4_KeepValues.CheckState = System.Windows.Forms.CheckState.Checked
         Me.chkA4_KeepValues.Location = New System.Drawing.Point(127, 223)
         Me.chkA4_KeepValues.Name = "chkA4_KeepValues"
-        Me.chkA4_KeepValues.Size = New System.Drawing.Size(98, D_LV_PPQ_QTY)
+        Me.chkA4_KeepValues.Size = New System.Drawing.Size(98, 20)
         Me.chkA4_KeepValues.TabIndex = 143
         Me.chkA4_KeepValues.Text = "Keep Values"
         '
         'txtA4_LineRemark
         '
-        Me.txtA4_LineRemark.Location = New System.Drawing.Point(6, D_LV_SUPPLIER)
+        Me.txtA4_LineRemark.Location = New System.Drawing.Point(6, 21)
         Me.txtA4_LineRemark.Multiline = True
         Me.txtA4_LineRemark.Name = "txtA4_LineRemark"
         Me.txtA4_LineRemark.ScrollBars = System.Windows.Forms.ScrollBars.Both
@@ -2001,7 +2001,7 @@ Partial Public Class frmStockCountQtyRecording
         Me.lblA4_LineRemark.HelpURL = Nothing
         Me.lblA4_LineRemark.Location = New System.Drawing.Point(7, 4)
         Me.lblA4_LineRemark.Name = "lblA4_LineRemark"
-        Me.lblA4_LineRemark.Size = New System.Drawing.Size(188, D_LV_SUPPLIER)
+        Me.lblA4_LineRemark.Size = New System.Drawing.Size(188, 21)
         Me.lblA4_LineRemark.Text = "Line Remark"
         '
         'TextBox1
@@ -2012,7 +2012,7 @@ Partial Public Class frmStockCountQtyRecording
         Me.TextBox1.HelpURL = Nothing
         Me.TextBox1.Location = New System.Drawing.Point(77, 217)
         Me.TextBox1.Name = "TextBox1"
-        Me.TextBox1.Size = New System.Drawing.Size(89, D_LV_SUPPLIER)
+        Me.TextBox1.Size = New System.Drawing.Size(89, 21)
         Me.TextBox1.TabIndex = 75
         Me.TextBox1.Tag_Validating = ""
         Me.TextBox1.Text = "200"
@@ -2025,7 +2025,7 @@ Partial Public Class frmStockCountQtyRecording
         Me.TextBox7.HelpURL = Nothing
         Me.TextBox7.Location = New System.Drawing.Point(77, 195)
         Me.TextBox7.Name = "TextBox7"
-        Me.TextBox7.Size = New System.Drawing.Size(89, D_LV_SUPPLIER)
+        Me.TextBox7.Size = New System.Drawing.Size(89, 21)
         Me.TextBox7.TabIndex = 74
         Me.TextBox7.Tag_Validating = ""
         Me.TextBox7.Text = "300"
@@ -2038,7 +2038,7 @@ Partial Public Class frmStockCountQtyRecording
         Me.TextBox21.HelpURL = Nothing
         Me.TextBox21.Location = New System.Drawing.Point(77, 172)
         Me.TextBox21.Name = "TextBox21"
-        Me.TextBox21.Size = New System.Drawing.Size(89, D_LV_SUPPLIER)
+        Me.TextBox21.Size = New System.Drawing.Size(89, 21)
         Me.TextBox21.TabIndex = 72
         Me.TextBox21.Tag_Validating = ""
         Me.TextBox21.Text = "500"
@@ -2051,7 +2051,7 @@ Partial Public Class frmStockCountQtyRecording
         Me.TextBox8.HelpURL = Nothing
         Me.TextBox8.Location = New System.Drawing.Point(77, 149)
         Me.TextBox8.Name = "TextBox8"
-        Me.TextBox8.Size = New System.Drawing.Size(156, D_LV_SUPPLIER)
+        Me.TextBox8.Size = New System.Drawing.Size(156, 21)
         Me.TextBox8.TabIndex = 73
         Me.TextBox8.Tag_Validating = ""
         Me.TextBox8.Text = "BATCH-1"
@@ -2064,7 +2064,7 @@ Partial Public Class frmStockCountQtyRecording
         Me.TextBox22.HelpURL = Nothing
         Me.TextBox22.Location = New System.Drawing.Point(77, 126)
         Me.TextBox22.Name = "TextBox22"
-        Me.TextBox22.Size = New System.Drawing.Size(156, D_LV_SUPPLIER)
+        Me.TextBox22.Size = New System.Drawing.Size(156, 21)
         Me.TextBox22.TabIndex = 71
         Me.TextBox22.Tag_Validating = ""
         Me.TextBox22.Text = "ITEM-1"
@@ -2076,7 +2076,7 @@ Partial Public Class frmStockCountQtyRecording
         Me.Button1.HelpURL = Nothing
         Me.Button1.Location = New System.Drawing.Point(173, 217)
         Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(60, D_LV_PPQ_QTY)
+        Me.Button1.Size = New System.Drawing.Size(60, 20)
         Me.Button1.TabIndex = 76
         Me.Button1.Text = "Expand"
         '
@@ -2087,7 +2087,7 @@ Partial Public Class frmStockCountQtyRecording
         Me.Button2.HelpURL = Nothing
         Me.Button2.Location = New System.Drawing.Point(166, 7)
         Me.Button2.Name = "Button2"
-        Me.Button2.Size = New System.Drawing.Size(67, D_LV_PPQ_QTY)
+        Me.Button2.Size = New System.Drawing.Size(67, 20)
         Me.Button2.TabIndex = 69
         Me.Button2.Text = "Refresh"
         '
@@ -2097,7 +2097,7 @@ Partial Public Class frmStockCountQtyRecording
         Me.Label24.HelpURL = Nothing
         Me.Label24.Location = New System.Drawing.Point(8, 214)
         Me.Label24.Name = "Label24"
-        Me.Label24.Size = New System.Drawing.Size(63, D_LV_SUPPLIER)
+        Me.Label24.Size = New System.Drawing.Size(63, 21)
         Me.Label24.Text = "Qty Bal"
         '
         'Label2
@@ -2106,7 +2106,7 @@ Partial Public Class frmStockCountQtyRecording
         Me.Label2.HelpURL = Nothing
         Me.Label2.Location = New System.Drawing.Point(8, 192)
         Me.Label2.Name = "Label2"
-        Me.Label2.Size = New System.Drawing.Size(63, D_LV_SUPPLIER)
+        Me.Label2.Size = New System.Drawing.Size(63, 21)
         Me.Label2.Text = "Qty Rcvd"
         '
         'Label21
@@ -2115,7 +2115,7 @@ Partial Public Class frmStockCountQtyRecording
         Me.Label21.HelpURL = Nothing
         Me.Label21.Location = New System.Drawing.Point(8, 146)
         Me.Label21.Name = "Label21"
-        Me.Label21.Size = New System.Drawing.Size(53, D_LV_SUPPLIER)
+        Me.Label21.Size = New System.Drawing.Size(53, 21)
         Me.Label21.Text = "Batch"
         '
         'Label22
@@ -2124,7 +2124,7 @@ Partial Public Class frmStockCountQtyRecording
         Me.Label22.HelpURL = Nothing
         Me.Label22.Location = New System.Drawing.Point(8, 169)
         Me.Label22.Name = "Label22"
-        Me.Label22.Size = New System.Drawing.Size(53, D_LV_SUPPLIER)
+        Me.Label22.Size = New System.Drawing.Size(53, 21)
         Me.Label22.Text = "Qty Req"
         '
         'Label23
@@ -2133,7 +2133,7 @@ Partial Public Class frmStockCountQtyRecording
         Me.Label23.HelpURL = Nothing
         Me.Label23.Location = New System.Drawing.Point(8, 123)
         Me.Label23.Name = "Label23"
-        Me.Label23.Size = New System.Drawing.Size(36, D_LV_SUPPLIER)
+        Me.Label23.Size = New System.Drawing.Size(36, 21)
         Me.Label23.Text = "Item"
         '
         'cboReceiptItemDisplayMode
@@ -2144,7 +2144,7 @@ Partial Public Class frmStockCountQtyRecording
         Me.cboReceiptItemDisplayMode.Items.Add("All Items")
         Me.cboReceiptItemDisplayMode.Location = New System.Drawing.Point(7, 4)
         Me.cboReceiptItemDisplayMode.Name = "cboReceiptItemDisplayMode"
-        Me.cboReceiptItemDisplayMode.Size = New System.Drawing.Size(145, D_LV_OWNER)
+        Me.cboReceiptItemDisplayMode.Size = New System.Drawing.Size(145, 22)
         Me.cboReceiptItemDisplayMode.TabIndex = 40
         '
         'frmStockCountQtyRecording
