@@ -6,10 +6,7 @@ Imports System.Data.SqlClient
 Partial Public Class frmPicking
 	Inherits WMS_RF3_ControlLibrary.CSForm
 	
-	''' <summary>
-	''' Despite the D_LV_ prefix it shares with the column index below, this value is compared
-	''' against the user's access level, not used as a column.
-	''' </summary>
+	''' <summary>Subitem index of the SD UDF3 column in each pick task row.</summary>
 	Private Const D_LV_SD_UDF3 As Integer = 50
 	''' <summary>
 	''' Subitem index of the serial number flag in each pick task row, so every row in the private
@@ -94,7 +91,7 @@ Partial Public Class frmPicking
                 '--------- Mar 16 2009 ---------
                 'Aim        : Close WO and confirm ALL without picking any qty
                 'Start
-                If g_UserProfile.UserAccessLevel >= D_LV_SD_UDF3 Then
+                If g_UserProfile.UserAccessLevel >= 50 Then
                     Call g_frmOption.PopupOption(Me, CType(sender, Control), "Confirm ALL with Required Qtys", "Confirm ALL with ZERO Qtys", "Cancel")
                 Else
                     Call g_frmOption.PopupOption(Me, CType(sender, Control), "Confirm ALL with Required Qtys", "", "Cancel")

@@ -295,7 +295,7 @@ Partial Public Class frmPicking
 
         cmdTemp.Parameters.Add(New SqlParameter("@line_no", m_PickLine.TaskActivityNo))
 
-        cmdTemp.Parameters.Add(New SqlParameter("@sqlstatus", SqlDbType.NVarChar, D_LV_SD_UDF3))
+        cmdTemp.Parameters.Add(New SqlParameter("@sqlstatus", SqlDbType.NVarChar, 50))
         cmdTemp.Parameters("@sqlstatus").Direction = ParameterDirection.Output
 
         cmdTemp.Parameters.Add(New SqlParameter("@sqlmsg", SqlDbType.NVarChar, 255))
@@ -420,7 +420,7 @@ Partial Public Class frmPicking
         cmdCheck.Parameters.Add(New SqlParameter("@client", txtH_Client.Text))
         cmdCheck.Parameters.Add(New SqlParameter("@operator", g_UserProfile.UserID))
 
-        cmdCheck.Parameters.Add(New SqlParameter("@sqlstatus", SqlDbType.NVarChar, D_LV_SD_UDF3))
+        cmdCheck.Parameters.Add(New SqlParameter("@sqlstatus", SqlDbType.NVarChar, 50))
         cmdCheck.Parameters("@sqlstatus").Direction = ParameterDirection.InputOutput
         ' @sqlstatus is used both ways: 1 or 0 goes in to turn the procedure's debug on or off,
         ' and a status comes back out.

@@ -187,8 +187,7 @@ Partial Public Class frmPicking
         'Initialize Parameters
         cmdQuery.Parameters.Add(New SqlParameter("@client", txtH_Client.Text))
         cmdQuery.Parameters.Add(New SqlParameter("@operator", g_UserProfile.UserID))
-        ' D_LV_SD_UDF3 gives the @sqlstatus output parameter a size of 50 characters.
-        cmdQuery.Parameters.Add(New SqlParameter("@sqlstatus", SqlDbType.NVarChar, D_LV_SD_UDF3))
+        cmdQuery.Parameters.Add(New SqlParameter("@sqlstatus", SqlDbType.NVarChar, 50))
         cmdQuery.Parameters("@sqlstatus").Direction = ParameterDirection.Output
         cmdQuery.Parameters.Add(New SqlParameter("@sqlmsg", SqlDbType.NVarChar, 255))
         cmdQuery.Parameters("@sqlmsg").Direction = ParameterDirection.Output
@@ -272,7 +271,7 @@ ReadDone:
         'Initialize Parameters
         cmdQuery.Parameters.Add(New SqlParameter("@client", txtH_Client.Text))
         cmdQuery.Parameters.Add(New SqlParameter("@operator", g_UserProfile.UserID))
-        cmdQuery.Parameters.Add(New SqlParameter("@sqlstatus", SqlDbType.NVarChar, D_LV_SD_UDF3))
+        cmdQuery.Parameters.Add(New SqlParameter("@sqlstatus", SqlDbType.NVarChar, 50))
         cmdQuery.Parameters("@sqlstatus").Direction = ParameterDirection.Output
         cmdQuery.Parameters.Add(New SqlParameter("@sqlmsg", SqlDbType.NVarChar, 255))
         cmdQuery.Parameters("@sqlmsg").Direction = ParameterDirection.Output
@@ -344,7 +343,7 @@ ReadDone:
         'Initialize Parameters
         cmdQuery.Parameters.Add(New SqlParameter("@client", txtH_Client.Text))
         cmdQuery.Parameters.Add(New SqlParameter("@operator", g_UserProfile.UserID))
-        cmdQuery.Parameters.Add(New SqlParameter("@sqlstatus", SqlDbType.NVarChar, D_LV_SD_UDF3))
+        cmdQuery.Parameters.Add(New SqlParameter("@sqlstatus", SqlDbType.NVarChar, 50))
         cmdQuery.Parameters("@sqlstatus").Direction = ParameterDirection.Output
         cmdQuery.Parameters.Add(New SqlParameter("@sqlmsg", SqlDbType.NVarChar, 255))
         cmdQuery.Parameters("@sqlmsg").Direction = ParameterDirection.Output

@@ -304,7 +304,7 @@ ExitSub:
             .CommandText = "rf3_pick_update_serial"
             .Parameters.Add(New SqlParameter("@client", txtH_Client.Text))
             .Parameters.Add(New SqlParameter("@operator", g_UserProfile.UserID))
-            .Parameters.Add(New SqlParameter("@sqlstatus", SqlDbType.NVarChar, D_LV_SD_UDF3))
+            .Parameters.Add(New SqlParameter("@sqlstatus", SqlDbType.NVarChar, 50))
             .Parameters("@sqlstatus").Direction = ParameterDirection.Output
             .Parameters.Add(New SqlParameter("@sqlmsg", SqlDbType.NVarChar, 255))
             .Parameters("@sqlmsg").Direction = ParameterDirection.Output

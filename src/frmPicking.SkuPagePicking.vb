@@ -46,8 +46,7 @@ Partial Public Class frmPicking
 
         oSqlCommand.Parameters.Add(New SqlParameter("@client", CType(txtH_Client.Text, String)))
         oSqlCommand.Parameters.Add(New SqlParameter("@operator", CType(g_UserProfile.UserID, String)))
-        ' The status output is sized with D_LV_SD_UDF3, which is 50 characters.
-        oSqlCommand.Parameters.Add(New SqlParameter("@sqlstatus", SqlDbType.VarChar, D_LV_SD_UDF3))
+        oSqlCommand.Parameters.Add(New SqlParameter("@sqlstatus", SqlDbType.VarChar, 50))
         oSqlCommand.Parameters("@sqlstatus").Direction = ParameterDirection.Output
         oSqlCommand.Parameters.Add(New SqlParameter("@sqlmsg", SqlDbType.VarChar, 255))
         oSqlCommand.Parameters("@sqlmsg").Direction = ParameterDirection.Output
@@ -138,7 +137,7 @@ CheckProcStatus:
             Else
                 ' Each failed row adds a block to the message: a line of 40 dashes, then "SKU :
                 ' status - message".
-                sbSOTRXSSkuStatus.Append(StrDup(D_LV_SO_UDF3, "-"))
+                sbSOTRXSSkuStatus.Append(StrDup(40, "-"))
                 sbSOTRXSSkuStatus.AppendLine()
                 sbSOTRXSSkuStatus.Append(WSSkuNo)
                 sbSOTRXSSkuStatus.Append(" : ")
@@ -228,7 +227,7 @@ CheckProcStatus:
 
         oSqlCommand.Parameters.Add(New SqlParameter("@client", CType(txtH_Client.Text, String)))
         oSqlCommand.Parameters.Add(New SqlParameter("@operator", CType(g_UserProfile.UserID, String)))
-        oSqlCommand.Parameters.Add(New SqlParameter("@sqlstatus", SqlDbType.VarChar, D_LV_SD_UDF3))
+        oSqlCommand.Parameters.Add(New SqlParameter("@sqlstatus", SqlDbType.VarChar, 50))
         oSqlCommand.Parameters("@sqlstatus").Direction = ParameterDirection.Output
         oSqlCommand.Parameters.Add(New SqlParameter("@sqlmsg", SqlDbType.VarChar, 255))
         oSqlCommand.Parameters("@sqlmsg").Direction = ParameterDirection.Output
@@ -313,7 +312,7 @@ CheckProcStatus:
                     .SubItems(2).Text = ""
                 End With
             Else
-                sbSOTRXSSkuStatus.Append(StrDup(D_LV_SO_UDF3, "-"))
+                sbSOTRXSSkuStatus.Append(StrDup(40, "-"))
                 sbSOTRXSSkuStatus.AppendLine()
                 sbSOTRXSSkuStatus.Append(WSSkuNo)
                 sbSOTRXSSkuStatus.Append(" : ")
@@ -356,7 +355,7 @@ CheckProcStatus:
 #Region "Private Sub txtTSK_Location_KeyUp"
     Private Sub txtTSK_Location_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtTSK_Location.KeyUp
 
-        If e.KeyCode = 13 Then 'Enter key
+        If e.KeyCode = Keys.Enter Then
             ProcessText2(txtTSK_Location)
             m_Location = txtTSK_Location.Text
             If g_WarehouseInfo.CheckDigit_Flag = "Y" Then
@@ -404,7 +403,7 @@ CheckProcStatus:
 
 #Region "Private Sub txtTSK_PalletNo_KeyUp"
     Private Sub txtTSK_PalletNo_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtTSK_PalletNo.KeyUp
-        If e.KeyCode = 13 Then 'Enter key
+        If e.KeyCode = Keys.Enter Then
             ProcessText2(txtTSK_PalletNo)
             If txtTSK_Location.Text = "" Then
                 Sound_Error()

@@ -38,7 +38,7 @@ Partial Public Class frmPicking
                 .Parameters.Add(New SqlClient.SqlParameter("@operator", g_UserProfile.UserID))
 
                 '   Return status and message
-                .Parameters.Add(New SqlClient.SqlParameter("@sqlstatus", SqlDbType.VarChar, D_LV_SD_UDF3))
+                .Parameters.Add(New SqlClient.SqlParameter("@sqlstatus", SqlDbType.VarChar, 50))
                 .Parameters("@sqlstatus").Direction = ParameterDirection.InputOutput
                 ' The same parameter carries the debug flag in (1 when client debugging is
                 ' enabled, otherwise 0) and the procedure's status text out.

@@ -85,7 +85,7 @@ Partial Public Class frmPickingAdhoc
     Private m_SourceLocation As clsLocation = New clsLocation
     Private m_UndoLocation As clsLocation = New clsLocation
     Private m_SOHeader As clsSOHeader = New clsSOHeader("", "")
-    Private m_ProductInfo As clsProductInfo = New clsProductInfo("", "", D_LV_ITEM_COLOR)
+    Private m_ProductInfo As clsProductInfo = New clsProductInfo("", "", clsProductInfo.QueryMode_Enum.ALL)
     Private m_SkuInfo As clsSkuInfo = New clsSkuInfo("", "")
     Private m_SerialInfo As clsSerialInfo = New clsSerialInfo("", "", "", "")
     Private m_CartonInfo As clsCartonInfo = New clsCartonInfo("", "", "")

@@ -15,7 +15,7 @@ Partial Public Class frmReceivingPallet
     ''' Created with empty keys so these members are never Nothing before a receipt line loads.
     ''' </summary>
     Private m_ReceiptDetailInfo As New clsReceiptDetail("", "")
-    Private m_ProductInfo As New clsProductInfo("", "", D_LV_COUNTRY_ORIGIN)
+    Private m_ProductInfo As New clsProductInfo("", "", clsProductInfo.QueryMode_Enum.ALL)
     Private m_ClientInfo As New clsClientInfo
     Private m_POInfo As New clsPO("", "")
 

@@ -315,8 +315,8 @@ Partial Public Class frmReceivingPallet
                 .Add(LV_GridColumnHeader("Weight", -1, ""))
                 .Add(LV_GridColumnHeader("Rcpt Line", 5, ""))
                 .Add(LV_GridColumnHeader("PO Line", 5, ""))
-                .Add(LV_GridColumnHeader("Rcpt No", D_LV_ITEM_SIZE, ""))
-                .Add(LV_GridColumnHeader("Rcpt Line Status", D_LV_ITEM_SIZE, ""))
+                .Add(LV_GridColumnHeader("Rcpt No", 10, ""))
+                .Add(LV_GridColumnHeader("Rcpt Line Status", 10, ""))
             End With
             .FullRowSelect = True
             .View = View.Details

@@ -262,7 +262,7 @@ Partial Public Class frmReceivingRALVIMEX_WELTAVEX
 
     Private Sub cboU_PalletNo_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cboU_PalletNo.KeyUp
         ' Key code 13 is Enter.
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             RefreshUndoPalletStatus()
         End If
     End Sub
@@ -302,7 +302,7 @@ Partial Public Class frmReceivingRALVIMEX_WELTAVEX
         strCurrentText = CType(sender, TextBox).Text
         strCurrentControl = CType(sender, TextBox).Name.ToString
 
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             ' Retrieve the keyed in barcode. 
             ' Display the received item/carton number in the picking textboxes
             g_BarcodeParam.Parse(strCurrentText)
@@ -346,7 +346,7 @@ Partial Public Class frmReceivingRALVIMEX_WELTAVEX
     End Sub
 
     Private Sub txtT_ItemNo_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtT_ItemNo.KeyUp
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             SetFocusTextbox(txtT_CartonNo, False)
         End If
     End Sub

@@ -393,7 +393,7 @@ DetermineItem_ExitCode:
         Dim strDI_InText As String = ""
 
         ' Key code 13 is Enter.
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             ProcessText2(txtLT_ActualQty)
             strDI_InText = txtLT_ActualQty.Text
 

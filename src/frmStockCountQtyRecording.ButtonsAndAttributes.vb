@@ -186,7 +186,7 @@ Partial Public Class frmStockCountQtyRecording
         Dim rtn As Integer = 0
         Dim strInput As String = ""
 
-        If e.KeyCode = D_LV_CUSTOM_LOT_NO Then
+        If e.KeyCode = Keys.Enter Then
             ' The text is processed before the per-field data identifier check below.
             modUI_EscCode.ProcessText2(CType(sender, CSTextBox))
 
@@ -311,7 +311,7 @@ Partial Public Class frmStockCountQtyRecording
                                                                                                 txtA2_CatchWeight.KeyUp, txtA2_ItemDepth.KeyUp, _
                                                                                                 txtA2_ItemHeight.KeyUp, txtA2_ItemWeight.KeyUp, txtA2_ItemWidth.KeyUp
 
-        If e.KeyCode = D_LV_CUSTOM_LOT_NO Then
+        If e.KeyCode = Keys.Enter Then
             ProcessText2(CType(sender, CSTextBox))
 
             If FocusUnfilledAttribute(Me.txtA2_CatchWeight) < 0 Then Exit Sub
