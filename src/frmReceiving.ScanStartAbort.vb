@@ -36,7 +36,7 @@ Partial Public Class frmReceiving
     End Sub
 
     Private Sub txtH_PONo_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtH_PONo.KeyUp
-        If (e.KeyCode = w.VK_RETURN) Then
+        If (e.KeyCode = Keys.Enter) Then
             ProcessText2(txtH_PONo)
 
             ' On Enter, the header is saved only for a receipt that does not exist yet, and only

@@ -73,10 +73,3 @@ Public Enum eTab As Integer
   Tq_QtyPickedAll = 3
   Tsk_Pick = 12
 End Enum
-
-''' <summary>
-''' Windows virtual-key codes of the scanner keys.
-''' </summary>
-Public NotInheritable Class w
-  Public Const VK_RETURN As Integer = &HD
-End Class
