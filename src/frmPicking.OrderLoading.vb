@@ -837,7 +837,7 @@ Partial Public Class frmPicking
     End Sub
 
     Private Sub TabControl1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabControl1.SelectedIndexChanged
-        SwitchTabPage(CType(TabControl1, TabControl).SelectedIndex, False)
+        SwitchTabPage(TabControl1.SelectedIndex, False)
 
     End Sub
 

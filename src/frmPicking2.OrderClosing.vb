@@ -667,7 +667,7 @@ Partial Public Class frmPicking2
                     cboTSK_PackPalletNo.Focus()
                     Exit Sub
                 Else
-                    g_frmPopup.PopupPackPalletItemStandard(Me, CType(txtTSK_ItemNo, System.Windows.Forms.TextBox), txtH_Client.Text, cboTSK_PackPalletNo.Text)
+                    g_frmPopup.PopupPackPalletItemStandard(Me, txtTSK_ItemNo, txtH_Client.Text, cboTSK_PackPalletNo.Text)
                 End If
 
             Case "btnTQ_ViewPallet"
@@ -677,7 +677,7 @@ Partial Public Class frmPicking2
                     cboTQ_PackPalletNo.Focus()
                     Exit Sub
                 Else
-                    g_frmPopup.PopupPackPalletItemStandard(Me, CType(txtTQ_ItemNo, System.Windows.Forms.TextBox), txtH_Client.Text, cboTQ_PackPalletNo.Text)
+                    g_frmPopup.PopupPackPalletItemStandard(Me, txtTQ_ItemNo, txtH_Client.Text, cboTQ_PackPalletNo.Text)
                 End If
         End Select
 
@@ -694,7 +694,7 @@ Partial Public Class frmPicking2
             ErrorMsgBox("Client must be specified!", "New Pallet No")
             'default the current tabcontrol back to client page
             m_PreviousTabControlPage = m_CurrentTabControlPage
-            SwitchTabPage(0)
+            SwitchTabPage(TAB_HEADER)
             txtH_Client.Focus()
             Exit Sub
         End If
@@ -754,28 +754,24 @@ Partial Public Class frmPicking2
     Private Function MatchLvwDSkuItem(ByVal InPtr As Integer, ByVal InItemNo As String, _
                                        ByVal InSkuNo As String) As Boolean
         Dim TestLviStkItem As ListViewItem
-        Dim TestLviSkuItem As ListViewItem
-        Dim DescFound As Boolean
-        Dim ItemFound As Boolean
 
         TestLviStkItem = m_lvwD_ListviewPrivate.Items(InPtr)
-        DescFound = False
 
         If InSkuNo = "" Then
-            If TestLviStkItem.SubItems(1).Text <> InItemNo Then
+            If TestLviStkItem.SubItems(D_LV_ITEM_NO).Text <> InItemNo Then
                 Return False
             Else
                 Return True
             End If
         Else
-            If TestLviStkItem.SubItems(1).Text <> m_SkuInfo.ItemNo Then
+            If TestLviStkItem.SubItems(D_LV_ITEM_NO).Text <> m_SkuInfo.ItemNo Then
                 Return False
             Else
                 ' A blank attribute on the row acts as a wildcard. For example, a row with empty
                 ' size matches a SKU of any size even when ItemSizeFlag is "Y".
                 If m_ProductInfo.ItemSizeFlag = "Y" And _
-                    TestLviStkItem.SubItems(17).Text <> "" And _
-                    TestLviStkItem.SubItems(17).Text <> m_SkuInfo.ItemSize Then
+                    TestLviStkItem.SubItems(D_LV_ITEM_SIZE).Text <> "" And _
+                    TestLviStkItem.SubItems(D_LV_ITEM_SIZE).Text <> m_SkuInfo.ItemSize Then
                     Return False
                 Else
                     If m_ProductInfo.ItemColorFlag = "Y" And _
