@@ -302,19 +302,19 @@ Partial Public Class frmPicking2
 
     Private Sub RF3_PICK_GET_PACKING_PALLET()
         ' Purpose : to get packing pallet list
-        Dim conn As New SqlClient.SqlCommand
+        Dim cmd As New SqlClient.SqlCommand
         Dim rs As SqlClient.SqlDataReader = Nothing
 
-        TestConnection(conn)
+        TestConnection(cmd)
         ShowWaitCursor()
-        conn.CommandType = CommandType.StoredProcedure
-        conn.CommandText = "rf3_pick_get_packing_pallet"
-        conn.Parameters.Add(New System.Data.SqlClient.SqlParameter("@client", txtH_Client.Text))
-        conn.Parameters.Add(New System.Data.SqlClient.SqlParameter("@wo_no", CStr(IIf(rbH_PickBySO.Checked, txtH_SONo.Text, txtH_WONo.Text))))
-        conn.Parameters.Add(New System.Data.SqlClient.SqlParameter("@mode", ""))
+        cmd.CommandType = CommandType.StoredProcedure
+        cmd.CommandText = "rf3_pick_get_packing_pallet"
+        cmd.Parameters.Add(New System.Data.SqlClient.SqlParameter("@client", txtH_Client.Text))
+        cmd.Parameters.Add(New System.Data.SqlClient.SqlParameter("@wo_no", CStr(IIf(rbH_PickBySO.Checked, txtH_SONo.Text, txtH_WONo.Text))))
+        cmd.Parameters.Add(New System.Data.SqlClient.SqlParameter("@mode", ""))
         cboTQ_PackPalletNo.Items.Clear()
         Try
-            rs = conn.ExecuteReader()
+            rs = cmd.ExecuteReader()
             Do While rs.Read
                 cboTQ_PackPalletNo.Items.Add(rs("pallet_no").ToString)
             Loop

@@ -175,15 +175,15 @@ Partial Public Class frmPickingRALVIMEX_WELTAVEX
 #Region "Procedures"
     Private Sub RF_GET_WO()
         ' Purpose : Get WO header status
-        Dim conn As New SqlClient.SqlCommand
+        Dim cmd As New SqlClient.SqlCommand
         Dim rs As SqlClient.SqlDataReader = Nothing
-        TestConnection(conn)
+        TestConnection(cmd)
         ShowWaitCursor()
-        conn.CommandType = CommandType.StoredProcedure
-        conn.CommandText = "rf_get_wo"
-        conn.Parameters.Add(New System.Data.SqlClient.SqlParameter("@wo_no", txtH_WONo.Text))
+        cmd.CommandType = CommandType.StoredProcedure
+        cmd.CommandText = "rf_get_wo"
+        cmd.Parameters.Add(New System.Data.SqlClient.SqlParameter("@wo_no", txtH_WONo.Text))
         Try
-            rs = conn.ExecuteReader()
+            rs = cmd.ExecuteReader()
             ' Only the first row is used. If no row comes back, the status box keeps its old text.
             Do While rs.Read
                 txtH_Status.Text = rs("status").ToString
@@ -198,25 +198,25 @@ Partial Public Class frmPickingRALVIMEX_WELTAVEX
     End Sub
     Private Sub RF3_PICK_GET_PICK_ORDER_ITEM_QTY()
         ' Purpose : to get open qty and uom of the order item
-        Dim conn As New SqlClient.SqlCommand
+        Dim cmd As New SqlClient.SqlCommand
         Dim rs As SqlClient.SqlDataReader = Nothing
         Dim strItemNo As String
         Dim errNumber As Integer
         Dim strErrMsg As String
         strErrMsg = ""
         strItemNo = ""
-        TestConnection(conn)
+        TestConnection(cmd)
         ShowWaitCursor()
-        conn.CommandType = CommandType.StoredProcedure
-        conn.CommandText = "rf3_pick_get_pick_order_item_qty"
-        conn.Parameters.Add(New System.Data.SqlClient.SqlParameter("@client", txtH_Client.Text))
-        conn.Parameters.Add(New System.Data.SqlClient.SqlParameter("@wo_no", txtH_WONo.Text))
-        conn.Parameters.Add(New System.Data.SqlClient.SqlParameter("@item_no", txtT_ItemNo.Text))
+        cmd.CommandType = CommandType.StoredProcedure
+        cmd.CommandText = "rf3_pick_get_pick_order_item_qty"
+        cmd.Parameters.Add(New System.Data.SqlClient.SqlParameter("@client", txtH_Client.Text))
+        cmd.Parameters.Add(New System.Data.SqlClient.SqlParameter("@wo_no", txtH_WONo.Text))
+        cmd.Parameters.Add(New System.Data.SqlClient.SqlParameter("@item_no", txtT_ItemNo.Text))
         errNumber = 0
         txtT_WOQtyOpen.Text = ""
         lblT_WOUOM.Text = ""
         Try
-            rs = conn.ExecuteReader()
+            rs = cmd.ExecuteReader()
             ' Only the first row is read. If there is no row, the open quantity and UOM stay
             ' blank.
             Do While rs.Read
@@ -232,21 +232,21 @@ Partial Public Class frmPickingRALVIMEX_WELTAVEX
     End Sub
     Private Sub RF3_PICK_GET_PACKING_PALLET()
         ' Purpose : to get packing pallet list
-        Dim conn As New SqlClient.SqlCommand
+        Dim cmd As New SqlClient.SqlCommand
         Dim rs As SqlClient.SqlDataReader = Nothing
 
-        TestConnection(conn)
+        TestConnection(cmd)
         ShowWaitCursor()
-        conn.CommandType = CommandType.StoredProcedure
-        conn.CommandText = "rf3_pick_get_packing_pallet"
-        conn.Parameters.Add(New System.Data.SqlClient.SqlParameter("@client", txtH_Client.Text))
-        conn.Parameters.Add(New System.Data.SqlClient.SqlParameter("@wo_no", txtH_WONo.Text))
-        conn.Parameters.Add(New System.Data.SqlClient.SqlParameter("@mode", ""))
+        cmd.CommandType = CommandType.StoredProcedure
+        cmd.CommandText = "rf3_pick_get_packing_pallet"
+        cmd.Parameters.Add(New System.Data.SqlClient.SqlParameter("@client", txtH_Client.Text))
+        cmd.Parameters.Add(New System.Data.SqlClient.SqlParameter("@wo_no", txtH_WONo.Text))
+        cmd.Parameters.Add(New System.Data.SqlClient.SqlParameter("@mode", ""))
         ' The list is cleared before the query runs, so a failed or empty result leaves no pallets
         ' from an earlier order.
         cboT_PackPalletNo.Items.Clear()
         Try
-            rs = conn.ExecuteReader()
+            rs = cmd.ExecuteReader()
             Do While rs.Read
                 cboT_PackPalletNo.Items.Add(rs("pallet_no").ToString)
             Loop
