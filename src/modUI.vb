@@ -41,7 +41,7 @@ Module modUI
   ''' <summary>
   ''' Asks a Yes/No question. InDefaultButton 2 makes No the default answer.
   ''' </summary>
-  Public Function YesNoMsgBox(ByVal InMessage As String, ByVal InTitle As String, Optional ByVal InDefaultButton As Integer = 1) As MsgBoxResult
+  Public Function YesNoMsgBox(ByVal InMessage As String, ByVal InTitle As String, Optional ByVal InDefaultButton As Integer = eMsgBoxDefaultButton.FIRST_BUTTON) As MsgBoxResult
     Dim Style As MsgBoxStyle = MsgBoxStyle.YesNo Or MsgBoxStyle.Question
     If InDefaultButton = eMsgBoxDefaultButton.SECOND_BUTTON Then
       Style = Style Or MsgBoxStyle.DefaultButton2
