@@ -32,6 +32,16 @@ Public Class ReceivingTests
   End Sub
 
   <Fact>
+  Public Sub Receiving_ItemWithItsCheckDigitInFront_IsTakenWhereTheProductFlagSaysSo()
+    Dim Receiving As Form = OpenStandardReceipt("R0000001", "UPDATE client SET product_checkdigit_flag = 'T', serial_checkdigit_flag = 'N', serial_checkdigit_type = 'MOD10' WHERE client = 'TOSHI-NEU'")
+    Sql("INSERT INTO product (client, item_no, item_description, status, serial_no_flag, lowest_uom, default_grade) VALUES ('TOSHI-NEU', '12345', 'Widget 12345', 'ACTIVE', 'N', 'EA', 'A')")
+    Assert.Equal("", Tap(Ctl(Receiving, "btnTQ_NewPallet")))
+    ' 7 is the MOD10 check digit of 12345.
+    Assert.DoesNotContain("Checkdigit Error", Scan(Receiving, "txtTQ_ItemNo", "712345"))
+    Assert.Equal("12345", Ctl(Receiving, "txtTQ_ItemNo").Text)
+  End Sub
+
+  <Fact>
   Public Sub Receiving_ClosedOrUnknownReceipt_IsRefused()
     Dim Receiving As Form = OpenReceiving("frmReceiving")
     Assert.Equal("", Scan(Receiving, "txtH_Client", "ACME"))
