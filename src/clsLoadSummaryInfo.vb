@@ -429,6 +429,8 @@ Public Class clsLoadSummaryInfo
     Private Function RunCommand(ByVal cmd As SqlClient.SqlCommand) As Integer
         Try
             rdr = cmd.ExecuteReader()
+            ' Output and return values are filled only once the reader is closed.
+            rdr.Close()
             m_SQLStatus = cmd.Parameters("@sqlstatus").Value.ToString
             m_SQLMsg = cmd.Parameters("@sqlmsg").Value.ToString
             m_Retval = cmd.Parameters("RETURN_VALUE").Value
