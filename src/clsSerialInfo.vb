@@ -62,6 +62,7 @@ Public Class clsSerialInfo
     Private m_Occurrences As Integer
 
     Private m_PalletNoInput As String
+    Private m_ItemNoInput As String
 
     ''' <summary>
     ''' A lookup runs only when both client and serial number are given. Otherwise every looked-up
@@ -72,6 +73,7 @@ Public Class clsSerialInfo
         m_Client = InClient
         m_SerialNo = InSerialNo
         m_ItemNo = InItemNo
+        m_ItemNoInput = InItemNo
         m_PalletNoInput = InPalletNoInput
 
         If m_Client <> "" And m_SerialNo <> "" Then
@@ -81,8 +83,8 @@ Public Class clsSerialInfo
     End Sub
 
     ''' <summary>
-    ''' Re-queries with the current Client, SerialNo and ItemNo. Any values assigned through the
-    ''' other property setters are replaced.
+    ''' Re-queries with the current Client and SerialNo and the ItemNo last given (not one a lookup
+    ''' filled in). Any values assigned through the other property setters are replaced.
     ''' </summary>
     Public Sub Refresh()
         GetSerialInfo()
@@ -108,6 +110,8 @@ Public Class clsSerialInfo
 
         'Reset all local variables
         ClearSerialInfo()
+        ' An item number filled by an earlier lookup is not carried into this one.
+        m_ItemNo = m_ItemNoInput
 
         'Return blank variables if supplied client code or serial number is blank
         If m_Client = "" Or m_SerialNo = "" Then
@@ -277,6 +281,7 @@ Public Class clsSerialInfo
         End Get
         Set(ByVal Value As String)
             m_ItemNo = Value
+            m_ItemNoInput = Value
         End Set
     End Property
 

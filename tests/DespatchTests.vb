@@ -147,6 +147,18 @@ Public Class DespatchTests
   End Sub
 
   <Fact>
+  Public Sub Replenish_SerialOfTheTaskScannedAfterOneOfAnotherItem_TakesTheTask()
+    Dim Replenish As Form = OpenJob("frmReplenishment")
+    Sql("insert into serial(client, serial_no, item_no, rec_num, pallet_no, carton_no, status, warehouse, location, amh_status) values ('TOSHI-NEU', 'SN901', 'TN-100', 11, 'P0000011', '', 'IN STOCK', 'WH1', 'B-01-01-1', 'M')")
+    Assert.Equal("", Scan(Replenish, "txtH_Client", "TOSHI-NEU"))
+    Assert.Equal("", Tap(Ctl(Replenish, "btnH_Start")))
+    Assert.Equal("", Scan(Replenish, "txtLF_LocationFrom", "B-01-01-1"))
+    Assert.Contains("Item No TN-200 is not in pending replenishment tasks", Scan(Replenish, "txtLF_InputText", "SN201"))
+    Assert.Equal("", Scan(Replenish, "txtLF_InputText", "SN901"))
+    Assert.Contains(Rows(Replenish, "lvwLTD_Listview"), Function(r) r.Contains("|TN-100|30|EA|"))
+  End Sub
+
+  <Fact>
   Public Sub TruckLoading_ScansTheLoadsPalletsUntilTheLoadIsLoaded()
     Dim Loading As Form = OpenDespatchJob("5", "frmDespatchTruckLoading")
     Sql("insert into load_summary_pallet(load_summary_no, pallet_no, pallet_type, client, maker) values ('LS0001', 'P0000091', 'DESPATCH_PALLET', 'TOSHI-NEU', 'SUPER1'), ('LS0001', 'P0000092', 'DESPATCH_PALLET', 'TOSHI-NEU', 'SUPER1')")
