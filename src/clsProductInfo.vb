@@ -894,10 +894,14 @@ SkipUOM:
         cmdX.Parameters("@pu_uom").Direction = ParameterDirection.Output
         cmdX.Parameters.Add(New SqlParameter("@pu_qty", SqlDbType.Decimal))
         cmdX.Parameters("@pu_qty").Direction = ParameterDirection.Output
+        cmdX.Parameters("@pu_qty").Precision = 28
+        cmdX.Parameters("@pu_qty").Scale = 8
         cmdX.Parameters.Add(New SqlParameter("@pu_rem_uom", SqlDbType.VarChar, 50))
         cmdX.Parameters("@pu_rem_uom").Direction = ParameterDirection.Output
         cmdX.Parameters.Add(New SqlParameter("@pu_rem_qty", SqlDbType.Decimal))
         cmdX.Parameters("@pu_rem_qty").Direction = ParameterDirection.Output
+        cmdX.Parameters("@pu_rem_qty").Precision = 28
+        cmdX.Parameters("@pu_rem_qty").Scale = 8
         cmdX.Parameters.Add(New SqlParameter("RETURN_VALUE", SqlDbType.Int))
         cmdX.Parameters("RETURN_VALUE").Direction = ParameterDirection.ReturnValue
 
