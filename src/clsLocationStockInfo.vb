@@ -138,9 +138,11 @@ Public Class clsLocationStockInfo
     ' now get some pallets
     m_PalletList.Clear()
     Try
-      ' If the pallet query fails, the pallet list stays empty and the item query still runs.
+      ' If the pallet query fails, the pallet list stays empty, the error is shown and the item
+      ' query still runs.
       rdr = cmd.ExecuteReader
     Catch e1
+      ErrorMsgBox(ExceptionMessage("SQL Exception", e1, cmd), "Location")
       GoTo DonePallet
     End Try
 

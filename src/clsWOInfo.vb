@@ -59,7 +59,7 @@ Public Class clsWOInfo
         Try
             rdr = cmd.ExecuteReader()
         Catch ex As Exception
-            'No Action (just exit else region)
+            ErrorMsgBox(ExceptionMessage("SQL Exception", ex, cmd), "Work Order")
             Exit Sub
         End Try
         'Get first record only
