@@ -59,11 +59,9 @@ Partial Public Class frmReplenishment_Backup
         End If
 
         FirstLine = False
-        ' Row 0 is always skipped: the first pass only sets FirstLine, and the row at index 1 is
-        ' loaded, after which Exit For stops the loop. With a single row nothing is copied, so the
-        ' form fields stay as cleared above and the function still returns 0.
+        ' The first row is loaded, after which Exit For stops the loop.
         For Indx = 0 To m_lvwD_ListviewPrivate.Items.Count - 1
-            If FirstLine Then
+            If Not FirstLine Then
                 With m_PickLine
                     .ItemNo = m_lvwD_ListviewPrivate.Items(Indx).SubItems(1).Text
                     .ItemDescription = m_lvwD_ListviewPrivate.Items(Indx).SubItems(13).Text
