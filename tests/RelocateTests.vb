@@ -136,6 +136,15 @@ Public Class RelocateTests
   End Sub
 
   <Fact>
+  Public Sub RelocateQty_UnknownSourcePalletEnteredAgain_IsRefusedAgain()
+    StartAs(RfUser, RfPassword)
+    Dim F As Form = Open("frmRelocateQty")
+    Scan(F, "txtM_Client", "ACME")
+    Assert.Contains("Pallet P9999999 does not exist!", Scan(F, "txtM_SourceNo", "P9999999"))
+    Assert.Contains("Pallet P9999999 does not exist!", Scan(F, "txtM_SourceNo", "P9999999"))
+  End Sub
+
+  <Fact>
   Public Sub Relocate2_BeginPickPalletEnd_DropsTheMobilePalletAtTheDestination()
     StartAs(RfUser, RfPassword)
     Dim F As Form = Open("frmRelocate2")
