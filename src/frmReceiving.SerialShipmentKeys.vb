@@ -7,7 +7,7 @@ Partial Public Class frmReceiving
 
     ''' <summary>
     ''' Handles Enter on the serial field. Checks run in this order: data identifier, empty,
-    ''' length, check digit, GS1 parse, then the add or remove step. Each failure sounds an
+    ''' GS1 parse, length, check digit, then the add or remove step. Each failure sounds an
     ''' error and returns before the list changes.
     ''' </summary>
     Private Sub txtTS_SerialNo_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtTS_SerialNo.KeyUp
@@ -36,6 +36,14 @@ Partial Public Class frmReceiving
                 Exit Sub
             End If
 
+            ' The GS1 parse runs before the length and check digit tests, so those tests and
+            ' the duplicate, status and list steps all see the serial, not the raw scan.
+            If clsGS1_128.ProcessingEnabled = True Then
+                clsGS1_128.Parse(txtTS_SerialNo.Text)
+                clsGS1_128.UpdateSerialNoTextBox(txtTS_SerialNo)
+                txtSerialNo = txtTS_SerialNo.Text
+            End If
+
             ' A SerialLength equal to the type's default (Nothing) turns the length check off.
             If m_ProductInfo.SerialLength <> Nothing Then
                 If Len(txtSerialNo) <> m_ProductInfo.SerialLength Then
@@ -62,15 +70,6 @@ Partial Public Class frmReceiving
                         txtTS_SerialNo.Text = txtSerialNo
                     End If
                 End If
-            End If
-
-            ' The GS1 parse runs after the length and check digit tests, so those tests see
-            ' the raw scan. txtSerialNo is reloaded afterwards so the duplicate, status and
-            ' list steps use the parsed value.
-            If clsGS1_128.ProcessingEnabled = True Then
-                clsGS1_128.Parse(txtTS_SerialNo.Text)
-                clsGS1_128.UpdateSerialNoTextBox(txtTS_SerialNo)
-                txtSerialNo = txtTS_SerialNo.Text
             End If
 
             Dim lsvItem As ListViewItem
