@@ -2063,10 +2063,14 @@ ExitFunction:
         cmd.Parameters("@pu_uom").Direction = ParameterDirection.Output
         cmd.Parameters.Add(New SqlParameter("@pu_qty", SqlDbType.Decimal))
         cmd.Parameters("@pu_qty").Direction = ParameterDirection.Output
+        cmd.Parameters("@pu_qty").Precision = 28
+        cmd.Parameters("@pu_qty").Scale = 8
         cmd.Parameters.Add(New SqlParameter("@pu_rem_uom", SqlDbType.NVarChar, 50))
         cmd.Parameters("@pu_rem_uom").Direction = ParameterDirection.Output
         cmd.Parameters.Add(New SqlParameter("@pu_rem_qty", SqlDbType.Decimal))
         cmd.Parameters("@pu_rem_qty").Direction = ParameterDirection.Output
+        cmd.Parameters("@pu_rem_qty").Precision = 28
+        cmd.Parameters("@pu_rem_qty").Scale = 8
         cmd.Parameters.Add(New SqlParameter("RETURN_VALUE", SqlDbType.Int))
         cmd.Parameters("RETURN_VALUE").Direction = ParameterDirection.ReturnValue
 
