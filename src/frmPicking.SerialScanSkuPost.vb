@@ -8,7 +8,7 @@ Partial Public Class frmPicking
 #Region " Tab 6 (Individual Item) Events "
 
     ''' <summary>
-    ''' Checks run in a fixed order: uppercase, Data Identifier, length, check digit, GS1-128 parse,
+    ''' Checks run in a fixed order: uppercase, Data Identifier, GS1-128 parse, length, check digit,
     ''' then the pick or remove logic. Any failure exits early, and most of them clear the textbox.
     ''' </summary>
     Private Sub txtTS_SerialNo_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtTS_SerialNo.KeyUp
@@ -33,10 +33,22 @@ Partial Public Class frmPicking
         strSerialNo = txtTS_SerialNo.Text
         If strSerialNo = "" Then Exit Sub
 
+        ' Process GS1 128 Data
+        If clsGS1_128.ProcessingEnabled Then
+            clsGS1_128.Parse(txtTS_SerialNo.Text)
+            clsGS1_128.UpdateSerialNoTextBox(txtTS_SerialNo)
+
+            ' The serial is re-read after parsing, so the length, check-digit, duplicate and
+            ' database checks use the parsed value. An empty result exits without an error
+            ' message.
+            strSerialNo = txtTS_SerialNo.Text
+            If strSerialNo = "" Then Exit Sub
+        End If
+
         ' Check length & checkdigit
         If m_ProductInfo.SerialLength <> 0 Then
-            ' The length is checked against the text after Data Identifier processing but before
-            ' GS1-128 parsing. A SerialLength of 0 turns the check off.
+            ' The length is checked against the text after Data Identifier processing and GS1-128
+            ' parsing. A SerialLength of 0 turns the check off.
             If Len(strSerialNo) <> m_ProductInfo.SerialLength Then
                 Sound_Error()
                 ErrorMsgBox("Serial No " & txtTS_SerialNo.Text & " is not " & m_ProductInfo.SerialLength & " characters long!", "Error!")
@@ -55,24 +67,12 @@ Partial Public Class frmPicking
                 SetFocusTextbox(txtTS_SerialNo, False)
                 Exit Sub
             Else
-                ' Writes strSerialNo back only when it differs from the textbox, so the GS1-128
-                ' parse below reads the same value that was verified.
+                ' Writes strSerialNo back only when it differs from the textbox, so the box shows
+                ' the serial without its check digit.
                 If strSerialNo <> txtTS_SerialNo.Text Then
                     txtTS_SerialNo.Text = strSerialNo
                 End If
             End If
-        End If
-
-        ' Process GS1 128 Data
-        If clsGS1_128.ProcessingEnabled Then
-            clsGS1_128.Parse(txtTS_SerialNo.Text)
-            clsGS1_128.UpdateSerialNoTextBox(txtTS_SerialNo)
-
-            ' The serial is re-read after parsing, so the duplicate and database checks use the
-            ' parsed value. The length and check-digit checks saw the unparsed text. An empty
-            ' result exits without an error message.
-            strSerialNo = txtTS_SerialNo.Text
-            If strSerialNo = "" Then Exit Sub
         End If
 
         ' Select pick mode
