@@ -320,8 +320,8 @@ Public Class frmQuerySerial
     Private Sub txtSerialNo_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtSerialNo.KeyUp
         If e.KeyCode = Keys.Enter Then
             ProcessText2(Me.txtSerialNo)
-            ' The order is: Data Identifier check, then the empty test, then the check digit, then
-            ' GS1 parsing. A failed Data Identifier check leaves the text in place, while a failed
+            ' The order is: Data Identifier check, then the empty test, then GS1 parsing, then the
+            ' check digit. A failed Data Identifier check leaves the text in place, while a failed
             ' check digit clears it.
             If DI_ProcessText(Me.txtSerialNo, m_ClientInfo.DataIdentifier.DI_SerialNo, m_ClientInfo.DIEnabledFlag) = False Then
                 Sound_Error()
@@ -331,6 +331,10 @@ Public Class frmQuerySerial
             Else
                 If Me.txtSerialNo.Text = "" Then
                     Exit Sub
+                End If
+                If clsGS1_128.ProcessingEnabled = True Then
+                    clsGS1_128.Parse(Me.txtSerialNo.Text)
+                    clsGS1_128.UpdateSerialNoTextBox(Me.txtSerialNo)
                 End If
                 ' Flag "Y" or "T" turns the check on, and only "T" passes True as the third
                 ' argument.
@@ -344,15 +348,11 @@ Public Class frmQuerySerial
                         Exit Sub
                     Else
                         ' When the verified value comes back changed, it replaces the box text
-                        ' before GS1 parsing runs on it.
+                        ' before the query runs on it.
                         If serialnowithcheckdigit <> Me.txtSerialNo.Text Then
                             Me.txtSerialNo.Text = serialnowithcheckdigit
                         End If
                     End If
-                End If
-                If clsGS1_128.ProcessingEnabled = True Then
-                    clsGS1_128.Parse(Me.txtSerialNo.Text)
-                    clsGS1_128.UpdateSerialNoTextBox(Me.txtSerialNo)
                 End If
                 GetSerialInfo()
             End If
