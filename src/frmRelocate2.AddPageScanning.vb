@@ -300,8 +300,8 @@ Partial Public Class frmRelocate2
 
     End Sub
     ''' <summary>
-    ''' Same pipeline as SKU scanning: Enter only, then text clean-up, data identifier, check digit,
-    ''' GS1-128, then add or remove.
+    ''' Enter only, then text clean-up, data identifier, GS1-128, check digit, then add or remove;
+    ''' the GS1-128 parse comes first so the check digit is tested on the serial, not the raw scan.
     ''' </summary>
     Private Sub txtAS_SerialNo_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtAS_SerialNo.KeyUp
 
@@ -320,6 +320,20 @@ Partial Public Class frmRelocate2
         Dim tSerialNo As String = CStr(txtAS_SerialNo.Text)
         If tSerialNo = "" Then Exit Sub
 
+        '------------------------------------------------
+        ' GS1 128 Processing
+        '------------------------------------------------
+        If clsGS1_128.ProcessingEnabled Then
+
+            clsGS1_128.Parse(txtAS_SerialNo.Text)
+
+            clsGS1_128.UpdateSerialNoTextBox(txtAS_SerialNo)
+
+            tSerialNo = txtAS_SerialNo.Text
+            If tSerialNo = "" Then Exit Sub
+
+        End If
+
         ' Barcode CheckDigit Verification.  Globally controlled by WMS_CUSTOMISATION table
         If m_ClientInfo.SerialCheckdigitFlag = "Y" Or m_ClientInfo.SerialCheckdigitFlag = "T" Then
 
@@ -336,20 +350,6 @@ Partial Public Class frmRelocate2
             If tSerialNo <> txtAS_SerialNo.Text Then
                 txtAS_SerialNo.Text = tSerialNo
             End If
-        End If
-
-        '------------------------------------------------
-        ' GS1 128 Processing
-        '------------------------------------------------
-        If clsGS1_128.ProcessingEnabled Then
-
-            clsGS1_128.Parse(txtAS_SerialNo.Text)
-
-            clsGS1_128.UpdateSerialNoTextBox(txtAS_SerialNo)
-
-            tSerialNo = txtAS_SerialNo.Text
-            If tSerialNo = "" Then Exit Sub
-
         End If
 
         '=================================================================================================================
