@@ -282,8 +282,8 @@ Partial Public Class frmPicking
         lvwD_Listview.Items.Clear()
         m_lvwD_ListviewPrivate.Items.Clear()
         Try
-            ' If an error is caught below, the rows read so far stay in both lists, and the detail
-            ' tab is still marked clean as if the load had finished.
+            ' If an error is caught below, the operator is told, the rows read so far stay in both
+            ' lists, and the detail tab is still marked clean.
             oDataReader = oSQL.ExecuteReader()
 
             While oDataReader.Read()
@@ -422,6 +422,8 @@ Partial Public Class frmPicking
         Catch oExcept As Exception
 
             'If there is a network or database error, the exception will be caught here.
+            Call modSound.Sound_Error()
+            ErrorMsgBox("Work order " & txtH_WONo.Text & " could not be read in full. " & oExcept.Message, Me.Text)
 
         End Try
 
@@ -656,6 +658,8 @@ Partial Public Class frmPicking
         Catch oExcept As Exception
 
             'If there is a network or database error, the exception will be caught here.
+            Call modSound.Sound_Error()
+            ErrorMsgBox("Sales order " & txtH_SONo.Text & " could not be read in full. " & oExcept.Message, Me.Text)
 
         End Try
 
@@ -799,6 +803,8 @@ Partial Public Class frmPicking
         Catch oExcept As Exception
 
             'If there is a network or database error, the exception will be caught here.
+            Call modSound.Sound_Error()
+            ErrorMsgBox("Sales order " & txtH_SONo.Text & " could not be read in full. " & oExcept.Message, Me.Text)
 
         End Try
 

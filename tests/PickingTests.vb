@@ -124,6 +124,20 @@ Public Class PickingTests
     Assert.Contains("the Sales Order must be in WAITING or PICKING status", Enter(Picking, "btnTQ_Pick", "cboTQ_PackPalletNo", "P0000098", "txtTQ_ItemNo", "TN-100"))
   End Sub
 
+  <Theory>
+  <InlineData("WO0001", "", "update stock_movement set task_no = null where works_order = 'WO0001'", "Work order WO0001 could not be read in full.")>
+  <InlineData("SO0001", "", "alter table so_detail rename to so_detail_lost", "Sales order SO0001 could not be read in full.")>
+  <InlineData("SO0001", "BELDAVIK", "alter table so_detail rename to so_detail_lost", "Sales order SO0001 could not be read in full.")>
+  Public Sub PickOrderLinesThatCannotBeRead_AreReported(Order As String, Customisation As String, Breaking As String, Report As String)
+    Dim Picking As Form = OpenJob("frmPicking")
+    Sql("update client set customisation_code = @p0 where client = 'TOSHI-NEU'", Customisation)
+    Sql(Breaking)
+    Dim ByWO As Boolean = Order.StartsWith("WO")
+    Tick(Picking, If(ByWO, "rbH_PickByWO", "rbH_PickBySO"))
+    Scan(Picking, "txtH_Client", "TOSHI-NEU")
+    Assert.Contains(Report, Scan(Picking, If(ByWO, "txtH_WONo", "txtH_SONo"), Order))
+  End Sub
+
   <Fact>
   Public Sub PickAdhoc_NewSOForCustomer_CreatesTheADHOCHeader()
     Dim Adhoc As Form = OpenJob("frmPickingAdhoc")
