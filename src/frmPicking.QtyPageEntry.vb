@@ -131,9 +131,9 @@ Partial Public Class frmPicking
 				End If
 			End If
 			
-			' Picking by work order never reaches the pick line search; it always exits here with
-			' focus on the location, pallet or quantity.
-			If rbH_PickByWO.Checked Then
+			' A work order task already chosen (its item checked above) needs no pick line search;
+			' it exits here with focus on the location, pallet or quantity.
+			If rbH_PickByWO.Checked And txtTQ_ItemDescription.Text <> "" Then
 				If m_ClientInfo.PickByWOAllowBlankLocationFlag = "Y" Then
 					txtTQ_Location.Text = txtTQ_WOLocationFrom.Text
 					If m_ClientInfo.PickingRequirePickedPalletNoFlag = "N" Then

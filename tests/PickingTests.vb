@@ -430,6 +430,18 @@ Public Class PickingTests
   End Sub
 
   <Fact>
+  Public Sub PickByWO_ItemScannedWithNoTaskSelected_IsLookedUpAmongTheTasks()
+    Dim Picking As Form = OpenJob("frmPicking")
+    Tick(Picking, "rbH_PickByWO")
+    Scan(Picking, "txtH_Client", "TOSHI-NEU")
+    Scan(Picking, "txtH_WONo", "WO0001")
+    Assert.Contains("Item TN-200 is not specified in the Sales Order/Work Order.", Scan(Picking, "txtTQ_ItemNo", "TN-200"))
+    Assert.Equal("", Scan(Picking, "txtTQ_ItemNo", "TN-100"))
+    Assert.Equal("B-01-01-1", Text(Picking, "txtTQ_WOLocationFrom"))
+    Assert.Equal("P0000011", Text(Picking, "txtTQ_WOPalletFrom"))
+  End Sub
+
+  <Fact>
   Public Sub PickByWO_TaskLocationScannedWithItsCheckDigit_IsTaken()
     Dim Picking As Form = OpenJob("frmPicking")
     Sql("update warehouse set checkdigit_flag = 'Y'")
