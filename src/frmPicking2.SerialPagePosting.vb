@@ -314,16 +314,16 @@ CheckResult:
         If e.KeyCode = System.Windows.Forms.Keys.Enter Then
             blnItemFound = False
 
-            ' The text is copied before DI_ProcessText is called. All later checks use this copy,
-            ' not the textbox.
-            strSerial = txtTS_SerialNo.Text
-
             If Not DI_ProcessText(txtTS_SerialNo, m_ClientInfo.DataIdentifier.DI_SerialNo, m_ClientInfo.DIEnabledFlag) Then
                 Sound_Error()
                 ErrorMsgBox("""" & txtTS_SerialNo.Text & """ must start with Data Identifier """ & m_ClientInfo.DataIdentifier.DI_SerialNo & """!", Me.Text)
                 SetFocusTextbox(Me.txtTS_SerialNo, False)
                 Exit Sub
             End If
+
+            ' The text is copied once DI_ProcessText has taken off the Data Identifier. All later
+            ' checks use this copy, not the textbox.
+            strSerial = txtTS_SerialNo.Text
 
             ' Empty input is ignored silently, but only after the Data Identifier check has
             ' passed.

@@ -8,9 +8,10 @@ Imports System.Reflection
 Public MustInherit Class PickingSteps
   Inherits MiscSteps
 
-  ''' <summary>Fresh data, the user logged in, and the job's form opened as its menu key does.</summary>
-  Protected Shared Function OpenJob(FormName As String, Optional UserID As String = RfUser, Optional Password As String = RfPassword, Optional MenuType As String = "STANDARD") As Form
+  ''' <summary>Fresh data (after the SQL Arrange, if given), the user logged in, and the job's form opened as its menu key does.</summary>
+  Protected Shared Function OpenJob(FormName As String, Optional UserID As String = RfUser, Optional Password As String = RfPassword, Optional MenuType As String = "STANDARD", Optional Arrange As String = "") As Form
     ConnectAsMain(MenuType)
+    If Arrange <> "" Then Sql(Arrange)
     Assert.Equal("", LogIn(UserID, Password))
     OnUi(Sub()
            g_WarehouseInfo.Warehouse = g_UserProfile.Warehouse
@@ -381,6 +382,22 @@ Public Class PickingTests
     Finally
       OnUi(Sub() g_WarehouseInfo.Warehouse = "")
     End Try
+  End Sub
+
+  <Fact>
+  Public Sub Picking2_SerialWithItsDataIdentifier_IsListedWithoutIt()
+    Dim Picking2 As Form = OpenJob("frmPicking2", "TESTUSER1", "TEST1", Arrange:="update client set di_enabled_flag = 'Y' where client = 'TOSHI-NEU'; " &
+                                   "insert into client_data_identifier (client, seq, di_type, data_identifier) values ('TOSHI-NEU', 2, 'SERIAL_NO', 'S')")
+    Tick(Picking2, "rbH_PickBySO")
+    Scan(Picking2, "txtH_Client", "TOSHI-NEU")
+    Scan(Picking2, "txtH_SONo", "SO0001")
+    ShowTab(Picking2, "tabOrderItems")
+    PickRow(Picking2, "lvwOI_Listview", 1)
+    Dim Items As Control = Ctl(Picking2, "lvwOI_Listview")
+    Act(Sub() GetType(ListView).GetMethod("OnItemActivate", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Items, New Object() {EventArgs.Empty}))
+    ShowTab(Picking2, "tabTrxSerial")
+    Assert.Equal("", Scan(Picking2, "txtTS_SerialNo", "SSN001"))
+    Assert.Equal({"SN001"}, Rows(Picking2, "lvwTS_Listview"))
   End Sub
 
   ''' <summary>Picking2 by SO on the SKU page: SO0001, pack pallet P0000097, source A-01-01-1/P0000001, scan started and SKU 4900000001002 (12 of TN-100) scanned once.</summary>
