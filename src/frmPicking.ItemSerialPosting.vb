@@ -203,9 +203,9 @@ Partial Public Class frmPicking
         End If
 
         ' The location text must still contain the last validated picking location. If the field
-        ' was edited after validation and no longer contains it, the location has to be scanned
-        ' again.
-        If InStr(txtTIS_Location.Text, m_PickingLocation.Location) = 0 Then
+        ' was edited after validation and no longer contains it, or no location was validated,
+        ' the location has to be scanned again.
+        If m_PickingLocation.Location = "" Or InStr(txtTIS_Location.Text, m_PickingLocation.Location) = 0 Then
             Sound_Error()
             ErrorMsgBox("Please re-validate Location From.", Me.Text)
             SetFocusTextbox(txtTIS_Location, False)

@@ -329,8 +329,9 @@ Partial Public Class frmPicking
             End If
 
             ' InStr returns 0 when m_PickingLocation.Location does not appear anywhere in the
-            ' typed text. A match anywhere in the text passes, not only an exact one.
-            If InStr(txtTSK_Location.Text, m_PickingLocation.Location) = 0 Then
+            ' typed text. A match anywhere in the text passes, not only an exact one, but an empty
+            ' validated location, which any text would contain, does not.
+            If m_PickingLocation.Location = "" Or InStr(txtTSK_Location.Text, m_PickingLocation.Location) = 0 Then
                 Sound_Error()
                 ErrorMsgBox("Please re-validate Location From.", Me.Text)
                 SetFocusTextbox(txtTSK_Location, False)

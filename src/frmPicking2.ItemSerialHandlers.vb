@@ -205,8 +205,9 @@ Partial Public Class frmPicking2
             End If
 
             ' The scanned text only has to contain the validated location, not equal it, so extra
-            ' characters around the location code still pass.
-            If InStr(txtTIS_Location.Text, m_PickingLocation.Location) = 0 Then
+            ' characters around the location code still pass. With no location validated yet
+            ' there is nothing to contain, so the location must be validated first.
+            If m_PickingLocation.Location = "" Or InStr(txtTIS_Location.Text, m_PickingLocation.Location) = 0 Then
                 Call Sound_Error()
                 Call ErrorMsgBox("Please re-validate Location From.", Me.Text)
                 SetFocusTextbox(txtTIS_Location, False)

@@ -543,7 +543,7 @@ CheckResult:
             SetFocusTextbox(Me.txtTSK_Location, False)
             Exit Sub
 
-        ElseIf InStr(txtTSK_Location.Text, m_PickingLocation.Location) = 0 Then
+        ElseIf m_PickingLocation.Location = "" Or InStr(txtTSK_Location.Text, m_PickingLocation.Location) = 0 Then
             Sound_Error()
             ErrorMsgBox("Please re-validate Location From.", Me.Text)
             SetFocusTextbox(Me.txtTSK_Location, False)

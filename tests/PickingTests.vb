@@ -400,6 +400,23 @@ Public Class PickingTests
     Assert.Equal({"SN001"}, Rows(Picking2, "lvwTS_Listview"))
   End Sub
 
+  <Theory>
+  <InlineData("frmPicking", "tabTrxItemSerial", "TIS")>
+  <InlineData("frmPicking", "tabTrxSKU", "TSK")>
+  <InlineData("frmPicking2", "tabTrxItemSerial", "TIS")>
+  <InlineData("frmPicking2", "tabTrxSKU", "TSK")>
+  Public Sub StartScan_FromALocationNeverValidated_IsRefused(Job As String, Page As String, Prefix As String)
+    Dim Picking As Form = OpenJob(Job, "TESTUSER1", "TEST1")
+    Tick(Picking, "rbH_PickBySO")
+    Scan(Picking, "txtH_Client", "TOSHI-NEU")
+    Scan(Picking, "txtH_SONo", "SO0001")
+    ShowTab(Picking, Page)
+    Fill(Picking, "cbo" & Prefix & "_PackPalletNo", "P0000097")
+    Fill(Picking, "txt" & Prefix & "_Location", "A-01-01-1")
+    Fill(Picking, "txt" & Prefix & "_PalletNo", "P0000001")
+    Assert.Contains("Please re-validate Location From.", Tap(Ctl(Picking, "btn" & Prefix & "_StartScan")))
+  End Sub
+
   ''' <summary>Picking2 by SO on the SKU page: SO0001, pack pallet P0000097, source A-01-01-1/P0000001, scan started and SKU 4900000001002 (12 of TN-100) scanned once.</summary>
   Private Function SkuScanOfSO0001() As Form
     Dim Picking2 As Form = OpenJob("frmPicking2", "TESTUSER1", "TEST1")
