@@ -8,9 +8,10 @@ Imports System.Reflection
 Public MustInherit Class PickingSteps
   Inherits MiscSteps
 
-  ''' <summary>Fresh data, the user logged in, and the job's form opened as its menu key does.</summary>
-  Protected Shared Function OpenJob(FormName As String, Optional UserID As String = RfUser, Optional Password As String = RfPassword, Optional MenuType As String = "STANDARD") As Form
+  ''' <summary>Fresh data (after the SQL Arrange, if given), the user logged in, and the job's form opened as its menu key does.</summary>
+  Protected Shared Function OpenJob(FormName As String, Optional UserID As String = RfUser, Optional Password As String = RfPassword, Optional MenuType As String = "STANDARD", Optional Arrange As String = "") As Form
     ConnectAsMain(MenuType)
+    If Arrange <> "" Then Sql(Arrange)
     Assert.Equal("", LogIn(UserID, Password))
     OnUi(Sub()
            g_WarehouseInfo.Warehouse = g_UserProfile.Warehouse
@@ -122,6 +123,20 @@ Public Class PickingTests
     Scan(Picking, "txtH_Client", "TOSHI-NEU")
     Assert.Contains(Refusal, Scan(Picking, "txtH_SONo", "SO0001"))
     Assert.Contains("the Sales Order must be in WAITING or PICKING status", Enter(Picking, "btnTQ_Pick", "cboTQ_PackPalletNo", "P0000098", "txtTQ_ItemNo", "TN-100"))
+  End Sub
+
+  <Theory>
+  <InlineData("WO0001", "", "update stock_movement set task_no = null where works_order = 'WO0001'", "Work order WO0001 could not be read in full.")>
+  <InlineData("SO0001", "", "alter table so_detail rename to so_detail_lost", "Sales order SO0001 could not be read in full.")>
+  <InlineData("SO0001", "BELDAVIK", "alter table so_detail rename to so_detail_lost", "Sales order SO0001 could not be read in full.")>
+  Public Sub PickOrderLinesThatCannotBeRead_AreReported(Order As String, Customisation As String, Breaking As String, Report As String)
+    Dim Picking As Form = OpenJob("frmPicking")
+    Sql("update client set customisation_code = @p0 where client = 'TOSHI-NEU'", Customisation)
+    Sql(Breaking)
+    Dim ByWO As Boolean = Order.StartsWith("WO")
+    Tick(Picking, If(ByWO, "rbH_PickByWO", "rbH_PickBySO"))
+    Scan(Picking, "txtH_Client", "TOSHI-NEU")
+    Assert.Contains(Report, Scan(Picking, If(ByWO, "txtH_WONo", "txtH_SONo"), Order))
   End Sub
 
   <Fact>
@@ -369,6 +384,39 @@ Public Class PickingTests
     End Try
   End Sub
 
+  <Fact>
+  Public Sub Picking2_SerialWithItsDataIdentifier_IsListedWithoutIt()
+    Dim Picking2 As Form = OpenJob("frmPicking2", "TESTUSER1", "TEST1", Arrange:="update client set di_enabled_flag = 'Y' where client = 'TOSHI-NEU'; " &
+                                   "insert into client_data_identifier (client, seq, di_type, data_identifier) values ('TOSHI-NEU', 2, 'SERIAL_NO', 'S')")
+    Tick(Picking2, "rbH_PickBySO")
+    Scan(Picking2, "txtH_Client", "TOSHI-NEU")
+    Scan(Picking2, "txtH_SONo", "SO0001")
+    ShowTab(Picking2, "tabOrderItems")
+    PickRow(Picking2, "lvwOI_Listview", 1)
+    Dim Items As Control = Ctl(Picking2, "lvwOI_Listview")
+    Act(Sub() GetType(ListView).GetMethod("OnItemActivate", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Items, New Object() {EventArgs.Empty}))
+    ShowTab(Picking2, "tabTrxSerial")
+    Assert.Equal("", Scan(Picking2, "txtTS_SerialNo", "SSN001"))
+    Assert.Equal({"SN001"}, Rows(Picking2, "lvwTS_Listview"))
+  End Sub
+
+  <Theory>
+  <InlineData("frmPicking", "tabTrxItemSerial", "TIS")>
+  <InlineData("frmPicking", "tabTrxSKU", "TSK")>
+  <InlineData("frmPicking2", "tabTrxItemSerial", "TIS")>
+  <InlineData("frmPicking2", "tabTrxSKU", "TSK")>
+  Public Sub StartScan_FromALocationNeverValidated_IsRefused(Job As String, Page As String, Prefix As String)
+    Dim Picking As Form = OpenJob(Job, "TESTUSER1", "TEST1")
+    Tick(Picking, "rbH_PickBySO")
+    Scan(Picking, "txtH_Client", "TOSHI-NEU")
+    Scan(Picking, "txtH_SONo", "SO0001")
+    ShowTab(Picking, Page)
+    Fill(Picking, "cbo" & Prefix & "_PackPalletNo", "P0000097")
+    Fill(Picking, "txt" & Prefix & "_Location", "A-01-01-1")
+    Fill(Picking, "txt" & Prefix & "_PalletNo", "P0000001")
+    Assert.Contains("Please re-validate Location From.", Tap(Ctl(Picking, "btn" & Prefix & "_StartScan")))
+  End Sub
+
   ''' <summary>Picking2 by SO on the SKU page: SO0001, pack pallet P0000097, source A-01-01-1/P0000001, scan started and SKU 4900000001002 (12 of TN-100) scanned once.</summary>
   Private Function SkuScanOfSO0001() As Form
     Dim Picking2 As Form = OpenJob("frmPicking2", "TESTUSER1", "TEST1")
@@ -413,6 +461,18 @@ Public Class PickingTests
     Fill(Adhoc, "txtT_ItemNo", "TN-100")
     Assert.Equal("", Scan(Adhoc, "txtT_Qty", "12"))
     Assert.Equal("TOSHI-NEU*SO1001", Sql("select pallet_no from carton where carton_no = 'C0000001'"))
+  End Sub
+
+  <Fact>
+  Public Sub PickByWO_ItemScannedWithNoTaskSelected_IsLookedUpAmongTheTasks()
+    Dim Picking As Form = OpenJob("frmPicking")
+    Tick(Picking, "rbH_PickByWO")
+    Scan(Picking, "txtH_Client", "TOSHI-NEU")
+    Scan(Picking, "txtH_WONo", "WO0001")
+    Assert.Contains("Item TN-200 is not specified in the Sales Order/Work Order.", Scan(Picking, "txtTQ_ItemNo", "TN-200"))
+    Assert.Equal("", Scan(Picking, "txtTQ_ItemNo", "TN-100"))
+    Assert.Equal("B-01-01-1", Text(Picking, "txtTQ_WOLocationFrom"))
+    Assert.Equal("P0000011", Text(Picking, "txtTQ_WOPalletFrom"))
   End Sub
 
   <Fact>
