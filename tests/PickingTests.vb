@@ -498,24 +498,17 @@ Public Class PickingTests
 
   <Fact>
   Public Sub PickBySO_SerialScannedAsAGS1Barcode_IsCheckedAndListedWithoutItsPrefixes()
-    Dim OldEnabled As Boolean = clsGS1_128.ProcessingEnabled
-    Dim OldPrefix As String = clsGS1_128.GS1Prefix
-    Try
-      clsGS1_128.ProcessingEnabled = True
-      clsGS1_128.GS1Prefix = "]C1"
-      Dim Picking As Form = OpenJob("frmPicking")
-      Tick(Picking, "rbH_PickBySO")
-      Scan(Picking, "txtH_Client", "TOSHI-NEU")
-      Scan(Picking, "txtH_SONo", "SO0001")
-      Assert.Equal("", SelectDetailLine(Picking, 1))
-      Tap(Ctl(Picking, "btnTQ_Serial"))
-      ' TN-200's serials are 5 characters long; AI 21 holds the serial.
-      Assert.Equal("", Scan(Picking, "txtTS_SerialNo", "]C121SN001"))
-      Assert.Equal({"SN001"}, Rows(Picking, "lvwTS_Listview"))
-    Finally
-      clsGS1_128.ProcessingEnabled = OldEnabled
-      clsGS1_128.GS1Prefix = OldPrefix
-    End Try
+    WithGS1(Sub()
+              Dim Picking As Form = OpenJob("frmPicking")
+              Tick(Picking, "rbH_PickBySO")
+              Scan(Picking, "txtH_Client", "TOSHI-NEU")
+              Scan(Picking, "txtH_SONo", "SO0001")
+              Assert.Equal("", SelectDetailLine(Picking, 1))
+              Tap(Ctl(Picking, "btnTQ_Serial"))
+              ' TN-200's serials are 5 characters long; AI 21 holds the serial.
+              Assert.Equal("", Scan(Picking, "txtTS_SerialNo", "]C121SN001"))
+              Assert.Equal({"SN001"}, Rows(Picking, "lvwTS_Listview"))
+            End Sub)
   End Sub
 
 End Class

@@ -90,25 +90,18 @@ Public Class QueryTests
 
   <Fact>
   Public Sub QuerySerial_ScannedAsAGS1BarcodeWithItsCheckDigit_ShowsTheSerial()
-    Dim OldEnabled As Boolean = clsGS1_128.ProcessingEnabled
-    Dim OldPrefix As String = clsGS1_128.GS1Prefix
-    Try
-      clsGS1_128.ProcessingEnabled = True
-      clsGS1_128.GS1Prefix = "]C1"
-      ConnectAsMain()
-      Sql("UPDATE client SET serial_checkdigit_flag = 'Y', serial_checkdigit_type = 'MOD10' WHERE client = @p0", "TOSHI-NEU")
-      Sql("UPDATE serial SET serial_no = '1234' WHERE serial_no = 'SN001'")
-      Assert.Equal("", LogIn(RfUser, RfPassword))
-      Dim Query As Form = OpenJob("frmQuerySerial")
-      Assert.Equal("", Scan(Query, "txtClient", "TOSHI-NEU"))
-      ' AI 21 holds serial 1234 and its check digit 8.
-      Assert.Equal("", Scan(Query, "txtSerialNo", "]C12112348"))
-      Assert.Equal("1234", Ctl(Query, "txtSerialNo").Text)
-      Assert.Equal("P0000002", Ctl(Query, "txtPalletNo").Text)
-    Finally
-      clsGS1_128.ProcessingEnabled = OldEnabled
-      clsGS1_128.GS1Prefix = OldPrefix
-    End Try
+    WithGS1(Sub()
+              ConnectAsMain()
+              Sql("UPDATE client SET serial_checkdigit_flag = 'Y', serial_checkdigit_type = 'MOD10' WHERE client = @p0", "TOSHI-NEU")
+              Sql("UPDATE serial SET serial_no = '1234' WHERE serial_no = 'SN001'")
+              Assert.Equal("", LogIn(RfUser, RfPassword))
+              Dim Query As Form = OpenJob("frmQuerySerial")
+              Assert.Equal("", Scan(Query, "txtClient", "TOSHI-NEU"))
+              ' AI 21 holds serial 1234 and its check digit 8.
+              Assert.Equal("", Scan(Query, "txtSerialNo", "]C12112348"))
+              Assert.Equal("1234", Ctl(Query, "txtSerialNo").Text)
+              Assert.Equal("P0000002", Ctl(Query, "txtPalletNo").Text)
+            End Sub)
   End Sub
 
   <Fact>

@@ -43,22 +43,15 @@ Public Class ReceivingTests
 
   <Fact>
   Public Sub Receiving_SerialScannedAsAGS1Barcode_IsCheckedAndListedWithoutItsPrefixes()
-    Dim OldEnabled As Boolean = clsGS1_128.ProcessingEnabled
-    Dim OldPrefix As String = clsGS1_128.GS1Prefix
-    Try
-      clsGS1_128.ProcessingEnabled = True
-      clsGS1_128.GS1Prefix = "]C1"
-      Dim Receiving As Form = OpenStandardReceipt("R0000001")
-      Assert.Equal("", Tap(Ctl(Receiving, "btnTQ_NewPallet")))
-      Assert.Equal("", Scan(Receiving, "txtTQ_ItemNo", "TN-200"))
-      Assert.Equal("", Press(Ctl(Receiving, "btnTS_StartScan"), "txtTQ_UOM", "EA", "txtTQ_Grade", "A"))
-      ' TN-200's serials are 5 characters long; AI 21 holds the serial.
-      Assert.Equal("", Scan(Receiving, "txtTS_SerialNo", "]C121SN777"))
-      Assert.Equal("SN777", Cell(Receiving, "lvwTS_Listview", 0, 0))
-    Finally
-      clsGS1_128.ProcessingEnabled = OldEnabled
-      clsGS1_128.GS1Prefix = OldPrefix
-    End Try
+    WithGS1(Sub()
+              Dim Receiving As Form = OpenStandardReceipt("R0000001")
+              Assert.Equal("", Tap(Ctl(Receiving, "btnTQ_NewPallet")))
+              Assert.Equal("", Scan(Receiving, "txtTQ_ItemNo", "TN-200"))
+              Assert.Equal("", Press(Ctl(Receiving, "btnTS_StartScan"), "txtTQ_UOM", "EA", "txtTQ_Grade", "A"))
+              ' TN-200's serials are 5 characters long; AI 21 holds the serial.
+              Assert.Equal("", Scan(Receiving, "txtTS_SerialNo", "]C121SN777"))
+              Assert.Equal("SN777", Cell(Receiving, "lvwTS_Listview", 0, 0))
+            End Sub)
   End Sub
 
   <Fact>

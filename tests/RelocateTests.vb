@@ -176,26 +176,19 @@ Public Class RelocateTests
 
   <Fact>
   Public Sub Relocate2_SerialScannedAsAGS1BarcodeWithItsCheckDigit_IsListed()
-    Dim OldEnabled As Boolean = clsGS1_128.ProcessingEnabled
-    Dim OldPrefix As String = clsGS1_128.GS1Prefix
-    Try
-      clsGS1_128.ProcessingEnabled = True
-      clsGS1_128.GS1Prefix = "]C1"
-      StartAs(RfUser, RfPassword)
-      Sql("update client set serial_checkdigit_flag = 'Y', serial_checkdigit_type = 'MOD10' where client = 'TOSHI-NEU'")
-      Sql("update serial set serial_no = '1234' where serial_no = 'SN001'")
-      Dim F As Form = Open("frmRelocate2")
-      Assert.Equal("", Press(F, "btnSt_BeginRelocate"))
-      ShowTab(F, "tabAddSerial")
-      Scan(F, "txtAS_SourceLocation", "RCV01")
-      Scan(F, "txtAS_SourcePalletNo", "P0000002")
-      ' AI 21 holds serial 1234 and its check digit 8.
-      Assert.Equal("", Scan(F, "txtAS_SerialNo", "]C12112348"))
-      Assert.Equal({"1|1234|TN-200"}, Rows(F, "lvwAS_ListView"))
-    Finally
-      clsGS1_128.ProcessingEnabled = OldEnabled
-      clsGS1_128.GS1Prefix = OldPrefix
-    End Try
+    WithGS1(Sub()
+              StartAs(RfUser, RfPassword)
+              Sql("update client set serial_checkdigit_flag = 'Y', serial_checkdigit_type = 'MOD10' where client = 'TOSHI-NEU'")
+              Sql("update serial set serial_no = '1234' where serial_no = 'SN001'")
+              Dim F As Form = Open("frmRelocate2")
+              Assert.Equal("", Press(F, "btnSt_BeginRelocate"))
+              ShowTab(F, "tabAddSerial")
+              Scan(F, "txtAS_SourceLocation", "RCV01")
+              Scan(F, "txtAS_SourcePalletNo", "P0000002")
+              ' AI 21 holds serial 1234 and its check digit 8.
+              Assert.Equal("", Scan(F, "txtAS_SerialNo", "]C12112348"))
+              Assert.Equal({"1|1234|TN-200"}, Rows(F, "lvwAS_ListView"))
+            End Sub)
   End Sub
 
   <Fact>

@@ -68,6 +68,20 @@ Public Module TestHost
          End Function)
   End Sub
 
+  ''' <summary>Runs Work with GS1-128 processing on and the "]C1" prefix, then puts both back as they were.</summary>
+  Public Sub WithGS1(Work As Action)
+    Dim OldEnabled As Boolean = clsGS1_128.ProcessingEnabled
+    Dim OldPrefix As String = clsGS1_128.GS1Prefix
+    Try
+      clsGS1_128.ProcessingEnabled = True
+      clsGS1_128.GS1Prefix = "]C1"
+      Work()
+    Finally
+      clsGS1_128.ProcessingEnabled = OldEnabled
+      clsGS1_128.GS1Prefix = OldPrefix
+    End Try
+  End Sub
+
   ''' <summary>A call of the program's that runs on the UI thread while the test goes on.</summary>
   Public Class Pending
     Public ReadOnly Done As New ManualResetEvent(False)
